@@ -1,0 +1,17 @@
+Imports System.IO
+
+Module FuncoesGerais
+    ''' <summary>
+    '''     Retorna o caminho onde está o EXE do programa, o path da aplicação
+    ''' </summary>
+    Function App_Path() As String
+        Dim EXEPath As String = System.AppDomain.CurrentDomain.BaseDirectory()
+        ' Adds a backslash only when missing, so callers can append file names directly.
+        If Mid(EXEPath, EXEPath.Length, 1) = "\" Then
+            Return EXEPath
+        Else
+            Return EXEPath & "\"
+        End If
+    End Function
+
+End Module

@@ -1,0 +1,6 @@
+''' <summary>
+''' No members are declared, so instances carry no state.
+''' </summary>
+Class ItemMarcacoes
+
+End Class
