@@ -594,9 +594,9 @@ Public Class DadosLocalDBLite
                 " logradouro, " &
                 " numero, " &
                 " complemento, " &
-                " bairro, " &
                 " municipio, " &
                 " codmunicipio, " &
+                " bairro, " &
                 " banco, " &
                 " codigobanco, " &
                 " agencia, " &
@@ -706,9 +706,9 @@ Public Class DadosLocalDBLite
                 " logradouro= @p13, " &
                 " numero= @p14, " &
                 " complemento= @p15, " &
-                " bairro= @p16, " &
-                " municipio= @p17, " &
-                " codmunicipio= @p18, " &
+                " municipio= @p16, " &
+                " codmunicipio= @p17, " &
+                " bairro= @p18, " &
                 " banco= @p19, " &
                 " codigobanco= @p20, " &
                 " agencia= @p21, " &
