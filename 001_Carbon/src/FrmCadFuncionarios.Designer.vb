@@ -314,7 +314,7 @@ Partial Class FrmCadFuncionarios
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 25)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(984, 521)
+        Me.Panel1.Size = New System.Drawing.Size(858, 470)
         Me.Panel1.TabIndex = 0
         '
         'CarbonFind1
@@ -356,7 +356,7 @@ Partial Class FrmCadFuncionarios
         Me.framedadosfuncionarios.Controls.Add(Me.framecomandos)
         Me.framedadosfuncionarios.Location = New System.Drawing.Point(3, 3)
         Me.framedadosfuncionarios.Name = "framedadosfuncionarios"
-        Me.framedadosfuncionarios.Size = New System.Drawing.Size(975, 518)
+        Me.framedadosfuncionarios.Size = New System.Drawing.Size(852, 464)
         Me.framedadosfuncionarios.TabIndex = 2
         '
         'Label1
@@ -412,7 +412,7 @@ Partial Class FrmCadFuncionarios
         Me.txtnome.Location = New System.Drawing.Point(110, 36)
         Me.txtnome.MaxLength = 150
         Me.txtnome.Name = "txtnome"
-        Me.txtnome.Size = New System.Drawing.Size(650, 20)
+        Me.txtnome.Size = New System.Drawing.Size(540, 20)
         Me.txtnome.TabIndex = 5
         '
         'Label7
@@ -447,13 +447,13 @@ Partial Class FrmCadFuncionarios
         Me.txtPIS.Location = New System.Drawing.Point(310, 62)
         Me.txtPIS.MaxLength = 14
         Me.txtPIS.Name = "txtPIS"
-        Me.txtPIS.Size = New System.Drawing.Size(130, 20)
+        Me.txtPIS.Size = New System.Drawing.Size(120, 20)
         Me.txtPIS.TabIndex = 9
         '
         'Label27
         '
         Me.Label27.AutoSize = True
-        Me.Label27.Location = New System.Drawing.Point(460, 65)
+        Me.Label27.Location = New System.Drawing.Point(445, 65)
         Me.Label27.Name = "Label27"
         Me.Label27.Size = New System.Drawing.Size(118, 13)
         Me.Label27.TabIndex = 10
@@ -461,7 +461,7 @@ Partial Class FrmCadFuncionarios
         '
         'txtnascimento
         '
-        Me.txtnascimento.Location = New System.Drawing.Point(575, 62)
+        Me.txtnascimento.Location = New System.Drawing.Point(560, 62)
         Me.txtnascimento.Mask = "00/00/0000"
         Me.txtnascimento.Name = "txtnascimento"
         Me.txtnascimento.Size = New System.Drawing.Size(90, 20)
@@ -499,7 +499,7 @@ Partial Class FrmCadFuncionarios
         Me.txtcargo.Location = New System.Drawing.Point(310, 88)
         Me.txtcargo.MaxLength = 100
         Me.txtcargo.Name = "txtcargo"
-        Me.txtcargo.Size = New System.Drawing.Size(450, 20)
+        Me.txtcargo.Size = New System.Drawing.Size(340, 20)
         Me.txtcargo.TabIndex = 15
         '
         'framecargahoraria
@@ -510,7 +510,7 @@ Partial Class FrmCadFuncionarios
         Me.framecargahoraria.Controls.Add(Me.CmdVolta)
         Me.framecargahoraria.Location = New System.Drawing.Point(3, 116)
         Me.framecargahoraria.Name = "framecargahoraria"
-        Me.framecargahoraria.Size = New System.Drawing.Size(765, 398)
+        Me.framecargahoraria.Size = New System.Drawing.Size(655, 346)
         Me.framecargahoraria.TabIndex = 16
         Me.framecargahoraria.Visible = False
         '
@@ -533,9 +533,9 @@ Partial Class FrmCadFuncionarios
         Me.frameescolhecarga.Controls.Add(Me.cmdabrircargahoraria)
         Me.frameescolhecarga.Controls.Add(Me.cmdgeracargaindividual)
         Me.frameescolhecarga.Controls.Add(Me.Label62)
-        Me.frameescolhecarga.Location = New System.Drawing.Point(10, 40)
+        Me.frameescolhecarga.Location = New System.Drawing.Point(5, 40)
         Me.frameescolhecarga.Name = "frameescolhecarga"
-        Me.frameescolhecarga.Size = New System.Drawing.Size(740, 140)
+        Me.frameescolhecarga.Size = New System.Drawing.Size(643, 140)
         Me.frameescolhecarga.TabIndex = 1
         '
         'Label36
@@ -564,7 +564,7 @@ Partial Class FrmCadFuncionarios
         Me.lbldescricaocarga.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbldescricaocarga.Location = New System.Drawing.Point(155, 5)
         Me.lbldescricaocarga.Name = "lbldescricaocarga"
-        Me.lbldescricaocarga.Size = New System.Drawing.Size(575, 21)
+        Me.lbldescricaocarga.Size = New System.Drawing.Size(483, 21)
         Me.lbldescricaocarga.TabIndex = 2
         Me.lbldescricaocarga.Text = "ESCALA MENSAL NÃO SELECIONADA"
         Me.lbldescricaocarga.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -573,25 +573,25 @@ Partial Class FrmCadFuncionarios
         '
         Me.cmdselecionacargahoraria.Location = New System.Drawing.Point(3, 40)
         Me.cmdselecionacargahoraria.Name = "cmdselecionacargahoraria"
-        Me.cmdselecionacargahoraria.Size = New System.Drawing.Size(200, 35)
+        Me.cmdselecionacargahoraria.Size = New System.Drawing.Size(205, 35)
         Me.cmdselecionacargahoraria.TabIndex = 3
         Me.cmdselecionacargahoraria.Text = "&Selecionar Escala Cadastrada"
         Me.cmdselecionacargahoraria.UseVisualStyleBackColor = True
         '
         'cmdabrircargahoraria
         '
-        Me.cmdabrircargahoraria.Location = New System.Drawing.Point(210, 40)
+        Me.cmdabrircargahoraria.Location = New System.Drawing.Point(215, 40)
         Me.cmdabrircargahoraria.Name = "cmdabrircargahoraria"
-        Me.cmdabrircargahoraria.Size = New System.Drawing.Size(200, 35)
+        Me.cmdabrircargahoraria.Size = New System.Drawing.Size(205, 35)
         Me.cmdabrircargahoraria.TabIndex = 4
         Me.cmdabrircargahoraria.Text = "&Abrir Escala do Funcionário"
         Me.cmdabrircargahoraria.UseVisualStyleBackColor = True
         '
         'cmdgeracargaindividual
         '
-        Me.cmdgeracargaindividual.Location = New System.Drawing.Point(417, 40)
+        Me.cmdgeracargaindividual.Location = New System.Drawing.Point(427, 40)
         Me.cmdgeracargaindividual.Name = "cmdgeracargaindividual"
-        Me.cmdgeracargaindividual.Size = New System.Drawing.Size(220, 35)
+        Me.cmdgeracargaindividual.Size = New System.Drawing.Size(211, 35)
         Me.cmdgeracargaindividual.TabIndex = 5
         Me.cmdgeracargaindividual.Text = "&Gerar Escala Individual"
         Me.cmdgeracargaindividual.UseVisualStyleBackColor = True
@@ -601,7 +601,7 @@ Partial Class FrmCadFuncionarios
         Me.Label62.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.Label62.Location = New System.Drawing.Point(3, 85)
         Me.Label62.Name = "Label62"
-        Me.Label62.Size = New System.Drawing.Size(727, 45)
+        Me.Label62.Size = New System.Drawing.Size(635, 45)
         Me.Label62.TabIndex = 6
         Me.Label62.Text = "Selecione uma escala mensal já cadastrada, abra a escala do funcionário para ajustá-la ou gere uma escala individual com o nome do funcionário. O registro do funcionário é salvo com a escala escolhida."
         Me.Label62.TextAlign = System.Drawing.ContentAlignment.TopLeft
@@ -620,7 +620,7 @@ Partial Class FrmCadFuncionarios
         Me.frameendereco.Controls.Add(Me.tabdados)
         Me.frameendereco.Location = New System.Drawing.Point(3, 116)
         Me.frameendereco.Name = "frameendereco"
-        Me.frameendereco.Size = New System.Drawing.Size(765, 398)
+        Me.frameendereco.Size = New System.Drawing.Size(655, 346)
         Me.frameendereco.TabIndex = 17
         '
         'tabdados
@@ -637,7 +637,7 @@ Partial Class FrmCadFuncionarios
         Me.tabdados.Location = New System.Drawing.Point(0, 0)
         Me.tabdados.Name = "tabdados"
         Me.tabdados.SelectedIndex = 0
-        Me.tabdados.Size = New System.Drawing.Size(765, 398)
+        Me.tabdados.Size = New System.Drawing.Size(655, 346)
         Me.tabdados.TabIndex = 0
         '
         'paginaendereco01
@@ -661,7 +661,7 @@ Partial Class FrmCadFuncionarios
         Me.paginaendereco01.Location = New System.Drawing.Point(4, 22)
         Me.paginaendereco01.Name = "paginaendereco01"
         Me.paginaendereco01.Padding = New System.Windows.Forms.Padding(3)
-        Me.paginaendereco01.Size = New System.Drawing.Size(757, 372)
+        Me.paginaendereco01.Size = New System.Drawing.Size(647, 320)
         Me.paginaendereco01.TabIndex = 0
         Me.paginaendereco01.Text = "Endereço"
         Me.paginaendereco01.UseVisualStyleBackColor = True
@@ -717,13 +717,13 @@ Partial Class FrmCadFuncionarios
         Me.txtlogradouro.Location = New System.Drawing.Point(110, 37)
         Me.txtlogradouro.MaxLength = 200
         Me.txtlogradouro.Name = "txtlogradouro"
-        Me.txtlogradouro.Size = New System.Drawing.Size(450, 20)
+        Me.txtlogradouro.Size = New System.Drawing.Size(340, 20)
         Me.txtlogradouro.TabIndex = 5
         '
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(575, 40)
+        Me.Label16.Location = New System.Drawing.Point(460, 40)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(46, 13)
         Me.Label16.TabIndex = 6
@@ -731,10 +731,10 @@ Partial Class FrmCadFuncionarios
         '
         'txtnumero
         '
-        Me.txtnumero.Location = New System.Drawing.Point(625, 37)
+        Me.txtnumero.Location = New System.Drawing.Point(510, 37)
         Me.txtnumero.MaxLength = 15
         Me.txtnumero.Name = "txtnumero"
-        Me.txtnumero.Size = New System.Drawing.Size(100, 20)
+        Me.txtnumero.Size = New System.Drawing.Size(80, 20)
         Me.txtnumero.TabIndex = 7
         '
         'Label17
@@ -751,13 +751,13 @@ Partial Class FrmCadFuncionarios
         Me.txtcomplemento.Location = New System.Drawing.Point(110, 64)
         Me.txtcomplemento.MaxLength = 60
         Me.txtcomplemento.Name = "txtcomplemento"
-        Me.txtcomplemento.Size = New System.Drawing.Size(200, 20)
+        Me.txtcomplemento.Size = New System.Drawing.Size(180, 20)
         Me.txtcomplemento.TabIndex = 9
         '
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.Location = New System.Drawing.Point(325, 67)
+        Me.Label18.Location = New System.Drawing.Point(300, 67)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(46, 13)
         Me.Label18.TabIndex = 10
@@ -765,10 +765,10 @@ Partial Class FrmCadFuncionarios
         '
         'txtbairro
         '
-        Me.txtbairro.Location = New System.Drawing.Point(375, 64)
+        Me.txtbairro.Location = New System.Drawing.Point(350, 64)
         Me.txtbairro.MaxLength = 150
         Me.txtbairro.Name = "txtbairro"
-        Me.txtbairro.Size = New System.Drawing.Size(350, 20)
+        Me.txtbairro.Size = New System.Drawing.Size(240, 20)
         Me.txtbairro.TabIndex = 11
         '
         'Label19
@@ -785,13 +785,13 @@ Partial Class FrmCadFuncionarios
         Me.txtmunicipio.Location = New System.Drawing.Point(110, 91)
         Me.txtmunicipio.MaxLength = 150
         Me.txtmunicipio.Name = "txtmunicipio"
-        Me.txtmunicipio.Size = New System.Drawing.Size(300, 20)
+        Me.txtmunicipio.Size = New System.Drawing.Size(240, 20)
         Me.txtmunicipio.TabIndex = 13
         '
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(425, 94)
+        Me.Label21.Location = New System.Drawing.Point(360, 94)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(148, 13)
         Me.Label21.TabIndex = 14
@@ -799,7 +799,7 @@ Partial Class FrmCadFuncionarios
         '
         'txtcodmunicipio
         '
-        Me.txtcodmunicipio.Location = New System.Drawing.Point(565, 91)
+        Me.txtcodmunicipio.Location = New System.Drawing.Point(510, 91)
         Me.txtcodmunicipio.MaxLength = 7
         Me.txtcodmunicipio.Name = "txtcodmunicipio"
         Me.txtcodmunicipio.Size = New System.Drawing.Size(80, 20)
@@ -820,7 +820,7 @@ Partial Class FrmCadFuncionarios
         Me.tabrh.Location = New System.Drawing.Point(4, 22)
         Me.tabrh.Name = "tabrh"
         Me.tabrh.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabrh.Size = New System.Drawing.Size(757, 372)
+        Me.tabrh.Size = New System.Drawing.Size(647, 320)
         Me.tabrh.TabIndex = 1
         Me.tabrh.Text = "Dados Pessoais"
         Me.tabrh.UseVisualStyleBackColor = True
@@ -835,7 +835,7 @@ Partial Class FrmCadFuncionarios
         Me.Panel4.Controls.Add(Me.txtemail)
         Me.Panel4.Location = New System.Drawing.Point(3, 3)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(748, 60)
+        Me.Panel4.Size = New System.Drawing.Size(640, 60)
         Me.Panel4.TabIndex = 0
         '
         'Label26
@@ -942,7 +942,6 @@ Partial Class FrmCadFuncionarios
         'txtiniciohe04
         '
         Me.txtiniciohe04.Location = New System.Drawing.Point(430, 75)
-        Me.txtiniciohe04.MaxLength = 1
         Me.txtiniciohe04.Name = "txtiniciohe04"
         Me.txtiniciohe04.Size = New System.Drawing.Size(30, 20)
         Me.txtiniciohe04.TabIndex = 3
@@ -1031,7 +1030,6 @@ Partial Class FrmCadFuncionarios
         'txtfimhe04
         '
         Me.txtfimhe04.Location = New System.Drawing.Point(430, 139)
-        Me.txtfimhe04.MaxLength = 1
         Me.txtfimhe04.Name = "txtfimhe04"
         Me.txtfimhe04.Size = New System.Drawing.Size(30, 20)
         Me.txtfimhe04.TabIndex = 8
@@ -1069,7 +1067,7 @@ Partial Class FrmCadFuncionarios
         Me.tabindicadores.Location = New System.Drawing.Point(4, 22)
         Me.tabindicadores.Name = "tabindicadores"
         Me.tabindicadores.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabindicadores.Size = New System.Drawing.Size(757, 372)
+        Me.tabindicadores.Size = New System.Drawing.Size(647, 320)
         Me.tabindicadores.TabIndex = 2
         Me.tabindicadores.Text = "Dados Funcionais"
         Me.tabindicadores.UseVisualStyleBackColor = True
@@ -1082,7 +1080,7 @@ Partial Class FrmCadFuncionarios
         Me.Frameindica.Controls.Add(Me.txtnomeempresa)
         Me.Frameindica.Location = New System.Drawing.Point(3, 3)
         Me.Frameindica.Name = "Frameindica"
-        Me.Frameindica.Size = New System.Drawing.Size(748, 32)
+        Me.Frameindica.Size = New System.Drawing.Size(640, 32)
         Me.Frameindica.TabIndex = 0
         '
         'Label52
@@ -1117,7 +1115,7 @@ Partial Class FrmCadFuncionarios
         Me.txtnomeempresa.Location = New System.Drawing.Point(267, 6)
         Me.txtnomeempresa.MaxLength = 150
         Me.txtnomeempresa.Name = "txtnomeempresa"
-        Me.txtnomeempresa.Size = New System.Drawing.Size(470, 20)
+        Me.txtnomeempresa.Size = New System.Drawing.Size(365, 20)
         Me.txtnomeempresa.TabIndex = 3
         Me.txtnomeempresa.TabStop = False
         Me.txtnomeempresa.Text = "SELECIONE A EMPRESA"
@@ -1272,7 +1270,7 @@ Partial Class FrmCadFuncionarios
         Me.framemotivo.Controls.Add(Me.txtmotivo)
         Me.framemotivo.Location = New System.Drawing.Point(3, 185)
         Me.framemotivo.Name = "framemotivo"
-        Me.framemotivo.Size = New System.Drawing.Size(748, 32)
+        Me.framemotivo.Size = New System.Drawing.Size(640, 32)
         Me.framemotivo.TabIndex = 17
         '
         'Label31
@@ -1289,7 +1287,7 @@ Partial Class FrmCadFuncionarios
         Me.txtmotivo.Location = New System.Drawing.Point(127, 6)
         Me.txtmotivo.MaxLength = 200
         Me.txtmotivo.Name = "txtmotivo"
-        Me.txtmotivo.Size = New System.Drawing.Size(610, 20)
+        Me.txtmotivo.Size = New System.Drawing.Size(505, 20)
         Me.txtmotivo.TabIndex = 1
         '
         'tabcorrespondencia
@@ -1312,9 +1310,9 @@ Partial Class FrmCadFuncionarios
         Me.tabcorrespondencia.Location = New System.Drawing.Point(4, 22)
         Me.tabcorrespondencia.Name = "tabcorrespondencia"
         Me.tabcorrespondencia.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabcorrespondencia.Size = New System.Drawing.Size(757, 372)
+        Me.tabcorrespondencia.Size = New System.Drawing.Size(647, 320)
         Me.tabcorrespondencia.TabIndex = 3
-        Me.tabcorrespondencia.Text = "Dados Financeiros"
+        Me.tabcorrespondencia.Text = "Financeiro"
         Me.tabcorrespondencia.UseVisualStyleBackColor = True
         '
         'framedadosfinanceiro
@@ -1329,7 +1327,7 @@ Partial Class FrmCadFuncionarios
         Me.framedadosfinanceiro.Controls.Add(Me.opttiposalario4)
         Me.framedadosfinanceiro.Location = New System.Drawing.Point(3, 3)
         Me.framedadosfinanceiro.Name = "framedadosfinanceiro"
-        Me.framedadosfinanceiro.Size = New System.Drawing.Size(748, 60)
+        Me.framedadosfinanceiro.Size = New System.Drawing.Size(640, 60)
         Me.framedadosfinanceiro.TabIndex = 0
         '
         'Label61
@@ -1423,7 +1421,7 @@ Partial Class FrmCadFuncionarios
         Me.Panel7.Controls.Add(Me.chkvale)
         Me.Panel7.Location = New System.Drawing.Point(3, 68)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(748, 72)
+        Me.Panel7.Size = New System.Drawing.Size(640, 72)
         Me.Panel7.TabIndex = 1
         '
         'Label57
@@ -1625,7 +1623,7 @@ Partial Class FrmCadFuncionarios
         Me.tabhoraextra.Location = New System.Drawing.Point(4, 22)
         Me.tabhoraextra.Name = "tabhoraextra"
         Me.tabhoraextra.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabhoraextra.Size = New System.Drawing.Size(757, 372)
+        Me.tabhoraextra.Size = New System.Drawing.Size(647, 320)
         Me.tabhoraextra.TabIndex = 4
         Me.tabhoraextra.Text = "Horas Extras"
         Me.tabhoraextra.UseVisualStyleBackColor = True
@@ -1858,9 +1856,9 @@ Partial Class FrmCadFuncionarios
         Me.Tabfuncoes.Location = New System.Drawing.Point(4, 22)
         Me.Tabfuncoes.Name = "Tabfuncoes"
         Me.Tabfuncoes.Padding = New System.Windows.Forms.Padding(3)
-        Me.Tabfuncoes.Size = New System.Drawing.Size(757, 372)
+        Me.Tabfuncoes.Size = New System.Drawing.Size(647, 320)
         Me.Tabfuncoes.TabIndex = 5
-        Me.Tabfuncoes.Text = "Confirmação de Ponto"
+        Me.Tabfuncoes.Text = "Confirmação"
         Me.Tabfuncoes.UseVisualStyleBackColor = True
         '
         'Panel5
@@ -1869,7 +1867,7 @@ Partial Class FrmCadFuncionarios
         Me.Panel5.Controls.Add(Me.frameemailconfirmacao)
         Me.Panel5.Location = New System.Drawing.Point(3, 3)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(748, 70)
+        Me.Panel5.Size = New System.Drawing.Size(640, 70)
         Me.Panel5.TabIndex = 0
         '
         'chkenviaconfirmacao
@@ -1888,7 +1886,7 @@ Partial Class FrmCadFuncionarios
         Me.frameemailconfirmacao.Controls.Add(Me.txtconfirmaemail)
         Me.frameemailconfirmacao.Location = New System.Drawing.Point(3, 30)
         Me.frameemailconfirmacao.Name = "frameemailconfirmacao"
-        Me.frameemailconfirmacao.Size = New System.Drawing.Size(740, 32)
+        Me.frameemailconfirmacao.Size = New System.Drawing.Size(634, 32)
         Me.frameemailconfirmacao.TabIndex = 1
         '
         'Label60
@@ -1917,9 +1915,9 @@ Partial Class FrmCadFuncionarios
         Me.tabobs.Location = New System.Drawing.Point(4, 22)
         Me.tabobs.Name = "tabobs"
         Me.tabobs.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabobs.Size = New System.Drawing.Size(757, 372)
+        Me.tabobs.Size = New System.Drawing.Size(647, 320)
         Me.tabobs.TabIndex = 6
-        Me.tabobs.Text = "Família e Observações"
+        Me.tabobs.Text = "Observações"
         Me.tabobs.UseVisualStyleBackColor = True
         '
         'txtimpressaodigital
@@ -1929,7 +1927,7 @@ Partial Class FrmCadFuncionarios
         Me.txtimpressaodigital.Multiline = True
         Me.txtimpressaodigital.Name = "txtimpressaodigital"
         Me.txtimpressaodigital.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtimpressaodigital.Size = New System.Drawing.Size(748, 88)
+        Me.txtimpressaodigital.Size = New System.Drawing.Size(640, 88)
         Me.txtimpressaodigital.TabIndex = 0
         Me.txtimpressaodigital.Visible = False
         '
@@ -1945,7 +1943,7 @@ Partial Class FrmCadFuncionarios
         Me.Frameconjuge.Controls.Add(Me.txtnomefilho)
         Me.Frameconjuge.Location = New System.Drawing.Point(3, 3)
         Me.Frameconjuge.Name = "Frameconjuge"
-        Me.Frameconjuge.Size = New System.Drawing.Size(748, 88)
+        Me.Frameconjuge.Size = New System.Drawing.Size(640, 88)
         Me.Frameconjuge.TabIndex = 1
         '
         'Label10
@@ -1962,13 +1960,13 @@ Partial Class FrmCadFuncionarios
         Me.txtconjuge.Location = New System.Drawing.Point(127, 6)
         Me.txtconjuge.MaxLength = 150
         Me.txtconjuge.Name = "txtconjuge"
-        Me.txtconjuge.Size = New System.Drawing.Size(350, 20)
+        Me.txtconjuge.Size = New System.Drawing.Size(250, 20)
         Me.txtconjuge.TabIndex = 1
         '
         'Lblnacimento
         '
         Me.Lblnacimento.AutoSize = True
-        Me.Lblnacimento.Location = New System.Drawing.Point(495, 9)
+        Me.Lblnacimento.Location = New System.Drawing.Point(390, 9)
         Me.Lblnacimento.Name = "Lblnacimento"
         Me.Lblnacimento.Size = New System.Drawing.Size(136, 13)
         Me.Lblnacimento.TabIndex = 2
@@ -1976,7 +1974,7 @@ Partial Class FrmCadFuncionarios
         '
         'txtnascimento2
         '
-        Me.txtnascimento2.Location = New System.Drawing.Point(625, 6)
+        Me.txtnascimento2.Location = New System.Drawing.Point(525, 6)
         Me.txtnascimento2.Mask = "00/00/0000"
         Me.txtnascimento2.Name = "txtnascimento2"
         Me.txtnascimento2.Size = New System.Drawing.Size(90, 20)
@@ -2014,7 +2012,7 @@ Partial Class FrmCadFuncionarios
         Me.txtnomefilho.Location = New System.Drawing.Point(127, 58)
         Me.txtnomefilho.MaxLength = 255
         Me.txtnomefilho.Name = "txtnomefilho"
-        Me.txtnomefilho.Size = New System.Drawing.Size(588, 20)
+        Me.txtnomefilho.Size = New System.Drawing.Size(488, 20)
         Me.txtnomefilho.TabIndex = 7
         '
         'Label45
@@ -2033,7 +2031,7 @@ Partial Class FrmCadFuncionarios
         Me.txtobs.Multiline = True
         Me.txtobs.Name = "txtobs"
         Me.txtobs.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtobs.Size = New System.Drawing.Size(740, 200)
+        Me.txtobs.Size = New System.Drawing.Size(630, 180)
         Me.txtobs.TabIndex = 3
         '
         'TabPage1
@@ -2047,9 +2045,9 @@ Partial Class FrmCadFuncionarios
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(757, 372)
+        Me.TabPage1.Size = New System.Drawing.Size(647, 320)
         Me.TabPage1.TabIndex = 7
-        Me.TabPage1.Text = "Intervalo Pré-Assinalado"
+        Me.TabPage1.Text = "Intervalo"
         Me.TabPage1.UseVisualStyleBackColor = True
         '
         'Label34
@@ -2254,9 +2252,9 @@ Partial Class FrmCadFuncionarios
         Me.framelistainstevalos.Controls.Add(Me.listaintervalos)
         Me.framelistainstevalos.Controls.Add(Me.cmdintervaloselecionado)
         Me.framelistainstevalos.Controls.Add(Me.cmdvoltaassinalados)
-        Me.framelistainstevalos.Location = New System.Drawing.Point(515, 70)
+        Me.framelistainstevalos.Location = New System.Drawing.Point(8, 70)
         Me.framelistainstevalos.Name = "framelistainstevalos"
-        Me.framelistainstevalos.Size = New System.Drawing.Size(236, 220)
+        Me.framelistainstevalos.Size = New System.Drawing.Size(500, 220)
         Me.framelistainstevalos.TabIndex = 5
         Me.framelistainstevalos.Visible = False
         '
@@ -2277,7 +2275,7 @@ Partial Class FrmCadFuncionarios
         Me.listaintervalos.HideSelection = False
         Me.listaintervalos.Location = New System.Drawing.Point(3, 22)
         Me.listaintervalos.Name = "listaintervalos"
-        Me.listaintervalos.Size = New System.Drawing.Size(228, 150)
+        Me.listaintervalos.Size = New System.Drawing.Size(492, 150)
         Me.listaintervalos.TabIndex = 1
         Me.listaintervalos.UseCompatibleStateImageBehavior = False
         Me.listaintervalos.View = System.Windows.Forms.View.Details
@@ -2285,26 +2283,26 @@ Partial Class FrmCadFuncionarios
         'ColumnHeader10
         '
         Me.ColumnHeader10.Text = "Código"
-        Me.ColumnHeader10.Width = 50
+        Me.ColumnHeader10.Width = 60
         '
         'ColumnHeader6
         '
         Me.ColumnHeader6.Text = "Descrição"
-        Me.ColumnHeader6.Width = 80
+        Me.ColumnHeader6.Width = 240
         '
         'ColumnHeader12
         '
         Me.ColumnHeader12.Text = "Início"
-        Me.ColumnHeader12.Width = 45
+        Me.ColumnHeader12.Width = 80
         '
         'ColumnHeader13
         '
         Me.ColumnHeader13.Text = "Fim"
-        Me.ColumnHeader13.Width = 45
+        Me.ColumnHeader13.Width = 80
         '
         'cmdintervaloselecionado
         '
-        Me.cmdintervaloselecionado.Location = New System.Drawing.Point(3, 180)
+        Me.cmdintervaloselecionado.Location = New System.Drawing.Point(270, 180)
         Me.cmdintervaloselecionado.Name = "cmdintervaloselecionado"
         Me.cmdintervaloselecionado.Size = New System.Drawing.Size(110, 32)
         Me.cmdintervaloselecionado.TabIndex = 2
@@ -2313,7 +2311,7 @@ Partial Class FrmCadFuncionarios
         '
         'cmdvoltaassinalados
         '
-        Me.cmdvoltaassinalados.Location = New System.Drawing.Point(121, 180)
+        Me.cmdvoltaassinalados.Location = New System.Drawing.Point(385, 180)
         Me.cmdvoltaassinalados.Name = "cmdvoltaassinalados"
         Me.cmdvoltaassinalados.Size = New System.Drawing.Size(110, 32)
         Me.cmdvoltaassinalados.TabIndex = 3
@@ -2328,9 +2326,9 @@ Partial Class FrmCadFuncionarios
         Me.framecomandos.Controls.Add(Me.CmdcontroledeCargaHoraria)
         Me.framecomandos.Controls.Add(Me.Frameimpressaodigital)
         Me.framecomandos.Controls.Add(Me.frameproximidade)
-        Me.framecomandos.Location = New System.Drawing.Point(774, 3)
+        Me.framecomandos.Location = New System.Drawing.Point(661, 3)
         Me.framecomandos.Name = "framecomandos"
-        Me.framecomandos.Size = New System.Drawing.Size(196, 511)
+        Me.framecomandos.Size = New System.Drawing.Size(190, 459)
         Me.framecomandos.TabIndex = 18
         '
         'Panel2
@@ -2340,7 +2338,7 @@ Partial Class FrmCadFuncionarios
         Me.Panel2.Controls.Add(Me.Piccapturafoto)
         Me.Panel2.Controls.Add(Me.Piccarregafoto)
         Me.Panel2.Controls.Add(Me.Picexcluifoto)
-        Me.Panel2.Location = New System.Drawing.Point(3, 3)
+        Me.Panel2.Location = New System.Drawing.Point(1, 3)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(188, 202)
         Me.Panel2.TabIndex = 0
@@ -2406,7 +2404,7 @@ Partial Class FrmCadFuncionarios
         '
         'CmdcontroledeCargaHoraria
         '
-        Me.CmdcontroledeCargaHoraria.Location = New System.Drawing.Point(3, 234)
+        Me.CmdcontroledeCargaHoraria.Location = New System.Drawing.Point(1, 234)
         Me.CmdcontroledeCargaHoraria.Name = "CmdcontroledeCargaHoraria"
         Me.CmdcontroledeCargaHoraria.Size = New System.Drawing.Size(188, 32)
         Me.CmdcontroledeCargaHoraria.TabIndex = 3
@@ -2422,7 +2420,7 @@ Partial Class FrmCadFuncionarios
         Me.Frameimpressaodigital.Controls.Add(Me.picexcluiimpressao)
         Me.Frameimpressaodigital.Controls.Add(Me.Label37)
         Me.Frameimpressaodigital.Controls.Add(Me.listSearchDB)
-        Me.Frameimpressaodigital.Location = New System.Drawing.Point(3, 272)
+        Me.Frameimpressaodigital.Location = New System.Drawing.Point(1, 272)
         Me.Frameimpressaodigital.Name = "Frameimpressaodigital"
         Me.Frameimpressaodigital.Size = New System.Drawing.Size(188, 112)
         Me.Frameimpressaodigital.TabIndex = 4
@@ -2512,7 +2510,7 @@ Partial Class FrmCadFuncionarios
         Me.frameproximidade.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.frameproximidade.Controls.Add(Me.Label38)
         Me.frameproximidade.Controls.Add(Me.cmdcartaoproximidade)
-        Me.frameproximidade.Location = New System.Drawing.Point(3, 390)
+        Me.frameproximidade.Location = New System.Drawing.Point(1, 390)
         Me.frameproximidade.Name = "frameproximidade"
         Me.frameproximidade.Size = New System.Drawing.Size(188, 58)
         Me.frameproximidade.TabIndex = 5
@@ -2543,7 +2541,7 @@ Partial Class FrmCadFuncionarios
         Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdNovo, Me.CmdVoltar, Me.CmdAvancar, Me.ToolStripSeparator1, Me.CmdLocalizar, Me.CmdSalvar, Me.CmdModificar, Me.CmdExcluir, Me.ToolStripSeparator2, Me.CmdFechar, Me.ToolStripSeparator3, Me.ToolStripLabel1, Me.Lblstatusfunc})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip.Name = "ToolStrip"
-        Me.ToolStrip.Size = New System.Drawing.Size(984, 25)
+        Me.ToolStrip.Size = New System.Drawing.Size(858, 25)
         Me.ToolStrip.Stretch = True
         Me.ToolStrip.TabIndex = 1
         Me.ToolStrip.Text = "ToolStrip"
@@ -2637,7 +2635,7 @@ Partial Class FrmCadFuncionarios
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(984, 546)
+        Me.ClientSize = New System.Drawing.Size(858, 495)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip)
         Me.Name = "FrmCadFuncionarios"
