@@ -398,13 +398,10 @@ Public Class Relatorios
         Dim codigofuncionario As String = funcionario(0)
         Dim listabanco As List(Of String) = New Dadosbancodehoras().RetornadadosbancodehorasporFuncionario(codigofuncionario, tipobase, conexao)
         Dim iniciobanco As Date = datainicio
-        If IsDate(funcionario(53)) Then
-            iniciobanco = convertedata(funcionario(53))
-        ElseIf IsDate(funcionario(1)) Then
-            iniciobanco = convertedata(funcionario(1))
-        End If
+        If Not ledata(funcionario(53), iniciobanco) AndAlso Not ledata(funcionario(1), iniciobanco) Then iniciobanco = datainicio
+        Dim datainiciocontagem As Date
         For i As Integer = 0 To listabanco.Count - 9 Step 9
-            If listabanco(i + 3) = "INICIO CONTAGEM BANCO DE HORAS" And IsDate(listabanco(i + 5)) Then iniciobanco = convertedata(listabanco(i + 5))
+            If listabanco(i + 3) = "INICIO CONTAGEM BANCO DE HORAS" AndAlso ledata(listabanco(i + 5), datainiciocontagem) Then iniciobanco = datainiciocontagem
         Next
 
         Dim listainseridos As List(Of String) = New Dadosinseridos().Retornalistainseridosporfuncionario(codigofuncionario, tipobase, conexao)
@@ -427,7 +424,8 @@ Public Class Relatorios
         Dim creditos, debitos As Long
         Dim linhas As New StringBuilder
         For Each item As ListViewItem In analise.Items
-            Dim dataitem As Date = convertedata(item.SubItems(3).Text)
+            Dim dataitem As Date
+            ledata(item.SubItems(3).Text, dataitem)
             If dataitem > datafim Then Continue For
             If item.SubItems(5).Text = "+" Then creditos += segundosdehoras(item.SubItems(6).Text)
             If item.SubItems(5).Text = "-" Then debitos += segundosdehoras(item.SubItems(6).Text)
@@ -487,7 +485,8 @@ Public Class Relatorios
             End If
 
             Dim itens As New List(Of ListViewItem)
-            Dim datafinal As Date = convertedata(datalimite).Date
+            Dim datafinal As Date
+            ledata(datalimite, datafinal)
             Dim tolerancia As Long = toleranciaminutos * 60
             Dim ignoraprimeira As Boolean = False
             Dim datadolaco As Date = datainicio.Date
@@ -551,8 +550,8 @@ Public Class Relatorios
             ' Stored events: codigo, datacadastro, codfuncionario, descricao, tempo, datainicio,
             ' datafim, tipo (1 credit, 0 debit), funcionariologado.
             For i As Integer = 0 To listabancodehoras.Count - 9 Step 9
-                If listabancodehoras(i + 2) = codigofuncionario And IsDate(listabancodehoras(i + 5)) Then
-                    Dim dataevento As Date = convertedata(listabancodehoras(i + 5))
+                Dim dataevento As Date
+                If listabancodehoras(i + 2) = codigofuncionario AndAlso ledata(listabancodehoras(i + 5), dataevento) Then
                     If dataevento >= datainicio.Date Then
                         Dim item As New ListViewItem(Format(dataevento, "yyyyMMdd"))
                         item.SubItems.Add(listabancodehoras(i))
@@ -656,8 +655,9 @@ Public Class Relatorios
         ' motivoopcao, datainicio, datafim, marcacoesefetuadas, funcionariologado. Options 6 and 7
         ' record a reason NOT presented, so only the others with marcacoesefetuadas excuse the day.
         For i As Integer = 0 To listaapresentacoes.Count - 11 Step 11
-            If listaapresentacoes(i + 2) = codigofuncionario And IsDate(listaapresentacoes(i + 7)) And IsDate(listaapresentacoes(i + 8)) Then
-                If data >= convertedata(listaapresentacoes(i + 7)) And data <= convertedata(listaapresentacoes(i + 8)) Then
+            Dim inicio, fim As Date
+            If listaapresentacoes(i + 2) = codigofuncionario AndAlso ledata(listaapresentacoes(i + 7), inicio) AndAlso ledata(listaapresentacoes(i + 8), fim) Then
+                If data >= inicio And data <= fim Then
                     dia.justificativa = "JUSTIFICATIVA: " & listaapresentacoes(i + 3)
                     If listaapresentacoes(i + 6).Trim <> "" Then dia.justificativa = dia.justificativa & " (" & listaapresentacoes(i + 6) & ")"
                     Dim abona As String = listaapresentacoes(i + 9)
@@ -1061,12 +1061,18 @@ Public Class Relatorios
     End Function
 
     ''' <summary>
-    ''' Reads a stored date "dd/MM/yyyy" whatever the culture; anything else goes through CDate.
+    ''' Reads a stored date "dd/MM/yyyy" whatever the culture, anything else as the culture reads
+    ''' it (the callers' own date text); False when it is no date ("//", "00/00/0000").
     ''' </summary>
-    Private Function convertedata(data As String) As Date
-        Dim resultado As Date
-        If Date.TryParseExact(data.Trim, {"dd/MM/yyyy", "d/M/yyyy", "dd/MM/yyyy HH:mm:ss"}, CultureInfo.InvariantCulture, DateTimeStyles.None, resultado) Then Return resultado
-        Return CDate(data)
+    Private Function ledata(texto As String, ByRef data As Date) As Boolean
+        If texto Is Nothing Then Return False
+        If Date.TryParseExact(texto.Trim, {"dd/MM/yyyy", "d/M/yyyy", "dd/MM/yyyy HH:mm:ss"}, CultureInfo.InvariantCulture, DateTimeStyles.None, data) Then
+            data = data.Date
+            Return True
+        End If
+        If Not IsDate(texto) Then Return False
+        data = CDate(texto).Date
+        Return True
     End Function
 
     ''' <summary>
@@ -1230,8 +1236,9 @@ Public Class Relatorios
 
     Private Function indiceferias(listaferias As List(Of String), codigofuncionario As String, data As Date) As Integer
         For i As Integer = 0 To listaferias.Count - 7 Step 7
-            If listaferias(i + 1) = codigofuncionario And IsDate(listaferias(i + 2)) And IsDate(listaferias(i + 3)) Then
-                If data.Date >= convertedata(listaferias(i + 2)) And data.Date <= convertedata(listaferias(i + 3)) Then Return i
+            Dim inicio, fim As Date
+            If listaferias(i + 1) = codigofuncionario AndAlso ledata(listaferias(i + 2), inicio) AndAlso ledata(listaferias(i + 3), fim) Then
+                If data.Date >= inicio And data.Date <= fim Then Return i
             End If
         Next
         Return -1
