@@ -101,9 +101,10 @@ Public Class Relatorios
     ''' <summary>
     ''' Builds one HTML time-sheet per employee of opcoes.listafuncionarios for every day from
     ''' datainicio to datafim, writes each one beside caminhohtml (in caminhopastapdf when a folder
-    ''' was chosen) as name_code.html, and returns code, name and HTML for each employee, three
-    ''' items apiece. Item 0 is "NAOSELECIONADO" when no employee came, "ERRODADOSFUNCIONARIO: ..."
-    ''' when data could not be read, and "CANCELADA!" when cancelaemissaorelatorio turned True.
+    ''' was chosen) under the name of caminhohtml plus "_" and the employee code, and returns
+    ''' code, name and HTML for each employee, three items apiece. Item 0 is "NAOSELECIONADO" when
+    ''' no employee came, "ERRODADOSFUNCIONARIO: ..." when data could not be read, and
+    ''' "CANCELADA!" when cancelaemissaorelatorio turned True.
     ''' </summary>
     Public Function GerarRelatorioConvencionaldePonto(opcoes As OpcoesRelatorioObj) As List(Of String)
         Dim retorno As New List(Of String)

@@ -79,6 +79,18 @@ Public Class RelatoriosTests
         Assert.Equal({"ERRO", "sem conexão", "5"}, erro.Items.Cast(Of ListViewItem).Select(Function(item) item.Text))
     End Sub
 
+    <Fact>
+    Public Sub Marcacoes_EmOrdemComOIntervaloPreAssinalado()
+        Dim inseridos As New List(Of String)
+        Marca(inseridos, "1", "04/03/2024", "17:00", "08:00")
+        Marca(inseridos, "2", "04/03/2024", "09:00")
+        Dim horarios As New List(Of String) From {"1", "0001", "#FFFFFF", "08:00", "12:00", "13:00", "17:00"}
+        Dim preassinalados As New List(Of String) From {"3", "ALMOÇO", "12:00", "13:00"}
+        Dim lista As ListView = New Relatorios().RetornaListaMarcacoes(inseridos, "1", #3/4/2024#, New List(Of String), "3", "0001", horarios, preassinalados)
+        Assert.Equal({"08:00", "12:00", "13:00", "17:00"}, lista.Items.Cast(Of ListViewItem).Select(Function(item) item.SubItems(1).Text))
+        Assert.Equal("PRÉ-ASSINALADO", lista.Items(1).SubItems(2).Text)
+    End Sub
+
     ''' <summary>
     ''' Saves, through the Dados* classes, schedule 1 (CH 0001, 08-12 13-17) and schedule 2 (CH
     ''' 0002, 22-06) on the weekdays of March 2024, two employees, and their week of 04..10/03.
