@@ -432,7 +432,7 @@ Public Class Relatorios
             If item.SubItems(5).Text = "-" Then debitos += segundosdehoras(item.SubItems(6).Text)
             If dataitem >= datainicio Then
                 linhas.Append("<tr><td>" & item.SubItems(3).Text & "</td><td>" & item.SubItems(4).Text & "</td><td>" & item.SubItems(5).Text &
-                              "</td><td>" & item.SubItems(6).Text & "</td><td>" & item.SubItems(7).Text & "</td></tr>" & vbCrLf)
+                              "</td><td>" & item.SubItems(6).Text & "</td><td>" & item.SubItems(10).Text & "</td></tr>" & vbCrLf)
             End If
         Next
         If Not opcoes.modobancoresumido And linhas.Length > 0 Then
@@ -454,9 +454,11 @@ Public Class Relatorios
     ''' The hour-bank rows of one employee: a row for every day from datainicio to datalimite whose
     ''' worked time differs from the schedule by more than toleranciaminutos, a row for every
     ''' absence, and a row for every stored event (bancodehoras) dated from datainicio on, in date
-    ''' order. Columns: 0 yyyyMMdd, 1 event code ("0" for a day), 2 event registration date,
-    ''' 3 date, 4 description, 5 "+", "-" or "" (not counted), 6 hours "HH:mm:ss", 7 running
-    ''' balance, 8 user who posted the event, 9 CH of the day, 10 expected, 11 worked.
+    ''' order. Columns, as the form's list has them: 0 yyyyMMdd (order), 1 event code ("0" for a
+    ''' day), 2 event registration date, 3 date, 4 description (a day's with its expected and
+    ''' worked time), 5 "+", "-" or "" (not counted), 6 hours "HH:mm:ss", 7 origin (MARCAÇÕES or
+    ''' BANCO DE HORAS), 8 user who posted the event, 9 CH of the day; and past them 10 running
+    ''' balance, 11 expected, 12 worked.
     ''' naodescontafalta keeps absences out of the balance ("FALTA - NÃO DESCONTADO");
     ''' atribuifolgaferiado makes every holiday a day off (both callers pass option 42).
     ''' listaempresas is taken as the callers pass it; no rule of the bank depends on the company.
@@ -530,6 +532,7 @@ Public Class Relatorios
                     End If
                 End If
                 If descricao <> "" Then
+                    descricao = descricao & " (PREVISTO " & formatahoras(dia.previsto, False) & ", TRABALHADO " & formatahoras(dia.trabalhado, False) & ")"
                     If dia.justificativa <> "" Then descricao = descricao & " - " & dia.justificativa
                     Dim item As New ListViewItem(Format(datadolaco, "yyyyMMdd"))
                     item.SubItems.Add("0")
@@ -538,9 +541,10 @@ Public Class Relatorios
                     item.SubItems.Add(descricao)
                     item.SubItems.Add(sinal)
                     item.SubItems.Add(formatahoras(horas, True))
-                    item.SubItems.Add("")
+                    item.SubItems.Add("MARCAÇÕES")
                     item.SubItems.Add("")
                     item.SubItems.Add(dia.ch)
+                    item.SubItems.Add("")
                     item.SubItems.Add(formatahoras(dia.previsto, True))
                     item.SubItems.Add(formatahoras(dia.trabalhado, True))
                     itens.Add(item)
@@ -561,8 +565,9 @@ Public Class Relatorios
                         item.SubItems.Add(listabancodehoras(i + 3))
                         If listabancodehoras(i + 7) = "1" Then item.SubItems.Add("+") Else item.SubItems.Add("-")
                         item.SubItems.Add(formatahoras(segundosdehoras(listabancodehoras(i + 4)), True))
-                        item.SubItems.Add("")
+                        item.SubItems.Add("BANCO DE HORAS")
                         item.SubItems.Add(listabancodehoras(i + 8))
+                        item.SubItems.Add("")
                         item.SubItems.Add("")
                         item.SubItems.Add("")
                         item.SubItems.Add("")
@@ -576,7 +581,7 @@ Public Class Relatorios
             For Each item As ListViewItem In itens.OrderBy(Function(x) x.Text)
                 If item.SubItems(5).Text = "+" Then saldoacumulado += segundosdehoras(item.SubItems(6).Text)
                 If item.SubItems(5).Text = "-" Then saldoacumulado -= segundosdehoras(item.SubItems(6).Text)
-                item.SubItems(7).Text = formatahoras(saldoacumulado, True, True)
+                item.SubItems(10).Text = formatahoras(saldoacumulado, True, True)
                 listaretorno.Items.Add(item)
             Next
             Return listaretorno

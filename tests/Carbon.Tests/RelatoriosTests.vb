@@ -60,10 +60,10 @@ Public Class RelatoriosTests
                                                                        EscalaDeMarco("1", "0001"), horarios, eventos, "10/03/2024", True, True, inseridos, 10, vazia)
         ' Monday +0:30, Tuesday -1:00, Wednesday absent (not deducted), Thursday 5 min inside the
         ' tolerance, Friday exact, the event -2:00 on Thursday.
-        Dim linhas = banco.Items.Cast(Of ListViewItem).Select(Function(item) item.SubItems(3).Text & " " & item.SubItems(4).Text & " " & item.SubItems(5).Text & item.SubItems(6).Text & " " & item.SubItems(7).Text).ToList
-        Assert.Equal({"04/03/2024 HORAS EXTRAS +00:30:00 +00:30:00",
-                      "05/03/2024 HORAS DEVEDORAS -01:00:00 -00:30:00",
-                      "06/03/2024 FALTA - NÃO DESCONTADO 08:00:00 -00:30:00",
+        Dim linhas = banco.Items.Cast(Of ListViewItem).Select(Function(item) item.SubItems(3).Text & " " & item.SubItems(4).Text & " " & item.SubItems(5).Text & item.SubItems(6).Text & " " & item.SubItems(10).Text).ToList
+        Assert.Equal({"04/03/2024 HORAS EXTRAS (PREVISTO 08:00, TRABALHADO 08:30) +00:30:00 +00:30:00",
+                      "05/03/2024 HORAS DEVEDORAS (PREVISTO 08:00, TRABALHADO 07:00) -01:00:00 -00:30:00",
+                      "06/03/2024 FALTA - NÃO DESCONTADO (PREVISTO 08:00, TRABALHADO 00:00) 08:00:00 -00:30:00",
                       "07/03/2024 COMPENSAÇÃO -02:00:00 -02:30:00"}, linhas)
         Assert.Equal("0001", banco.Items(2).SubItems(9).Text)
         Assert.Equal("5", banco.Items(3).SubItems(1).Text)
@@ -71,7 +71,7 @@ Public Class RelatoriosTests
         banco = New Relatorios().Analisabancodehoras("1", #3/4/2024#, Funcionario("1", "ANA", "1"), vazia, vazia, vazia, vazia, vazia,
                                                      EscalaDeMarco("1", "0001"), horarios, eventos, "10/03/2024", False, True, inseridos, 10, vazia)
         Assert.Equal("-", banco.Items(2).SubItems(5).Text)
-        Assert.Equal("-10:30:00", banco.Items(3).SubItems(7).Text)
+        Assert.Equal("-10:30:00", banco.Items(3).SubItems(10).Text)
 
         Dim erro As ListView = New Relatorios().Analisabancodehoras("1", #3/4/2024#, Funcionario("1", "ANA", "1"), vazia, vazia, vazia, vazia, vazia,
                                                                       EscalaDeMarco("1", "0001"), horarios, eventos, "10/03/2024", True, True,
