@@ -408,7 +408,7 @@ CREATE TABLE IF NOT EXISTS servicos (
 
 CREATE TABLE IF NOT EXISTS subcadastros (
   codigo INT NOT NULL PRIMARY KEY,
-  tipo VARCHAR(255),
+  tipo INT,
   descricao TEXT,
   valor VARCHAR(255),
   valor2 VARCHAR(255)

@@ -3,9 +3,12 @@ Imports MySqlConnector
 
 ''' <summary>
 ''' Bases de teste no MariaDB local (db/setup cria o usuário carbon): cada NovaBase é uma base nova,
-''' criada a partir de db/carbon.sql, para as classes do zalratec com tipobase 2.
+''' criada a partir de db/carbon.sql, para as classes do zalratec com tipobase 2. As bases criadas
+''' são apagadas quando os testes terminam (o xunit descarrega o AppDomain deles).
 ''' </summary>
 Public Module BancoDeTeste
+
+    Private Const Servidor As String = "server=127.0.0.1;user id=carbon;password=carbon"
 
     Public Function NovaBase() As String
         Dim pasta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -13,14 +16,18 @@ Public Module BancoDeTeste
             pasta = pasta.Parent
         End While
         Dim nome As String = "carbon_teste_" & Guid.NewGuid().ToString("N")
-        Dim script As String = File.ReadAllText(Path.Combine(pasta.FullName, "db", "carbon.sql"))
-        Using conexao As New MySqlConnection("server=127.0.0.1;user id=carbon;password=carbon")
+        Executa("CREATE DATABASE " & nome & "; USE " & nome & ";" & vbLf & File.ReadAllText(Path.Combine(pasta.FullName, "db", "carbon.sql")))
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Executa("DROP DATABASE IF EXISTS " & nome)
+        Return Servidor & ";database=" & nome
+    End Function
+
+    Private Sub Executa(sql As String)
+        Using conexao As New MySqlConnection(Servidor)
             conexao.Open()
-            Using comando As New MySqlCommand("CREATE DATABASE " & nome & "; USE " & nome & ";" & vbLf & script, conexao)
+            Using comando As New MySqlCommand(sql, conexao)
                 comando.ExecuteNonQuery()
             End Using
         End Using
-        Return "server=127.0.0.1;user id=carbon;password=carbon;database=" & nome
-    End Function
+    End Sub
 
 End Module
