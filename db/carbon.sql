@@ -188,7 +188,7 @@ CREATE TABLE IF NOT EXISTS inseridos (
   hora VARCHAR(255),
   codigofuncionario VARCHAR(255),
   motivo TEXT,
-  origem VARCHAR(255)
+  origem INT
 );
 
 CREATE TABLE IF NOT EXISTS originals (
