@@ -331,14 +331,14 @@ Partial Class FrmCadClientes
         Me.frameprincipal.Dock = System.Windows.Forms.DockStyle.Fill
         Me.frameprincipal.Location = New System.Drawing.Point(0, 0)
         Me.frameprincipal.Name = "frameprincipal"
-        Me.frameprincipal.Size = New System.Drawing.Size(960, 540)
+        Me.frameprincipal.Size = New System.Drawing.Size(860, 520)
         '
         'ToolStrip
         '
         Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdNovo, Me.CmdVoltar, Me.CmdAvancar, Me.ToolStripSeparator1, Me.CmdLocalizar, Me.CmdSalvar, Me.CmdModificar, Me.CmdExcluir, Me.ToolStripSeparator2, Me.CmdFechar})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip.Name = "ToolStrip"
-        Me.ToolStrip.Size = New System.Drawing.Size(960, 25)
+        Me.ToolStrip.Size = New System.Drawing.Size(860, 25)
         Me.ToolStrip.TabIndex = 0
         Me.ToolStrip.Text = "ToolStrip"
         '
@@ -412,7 +412,7 @@ Partial Class FrmCadClientes
         Me.lblcodigo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblcodigo.Location = New System.Drawing.Point(100, 34)
         Me.lblcodigo.Name = "lblcodigo"
-        Me.lblcodigo.Size = New System.Drawing.Size(110, 20)
+        Me.lblcodigo.Size = New System.Drawing.Size(100, 20)
         Me.lblcodigo.TabIndex = 2
         Me.lblcodigo.Text = "Novo Cadastro"
         Me.lblcodigo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -420,7 +420,7 @@ Partial Class FrmCadClientes
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(225, 37)
+        Me.Label6.Location = New System.Drawing.Point(215, 37)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Data de Cadastro:"
         Me.Label6.TabIndex = 3
@@ -428,9 +428,9 @@ Partial Class FrmCadClientes
         'lbldatacadastro
         '
         Me.lbldatacadastro.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lbldatacadastro.Location = New System.Drawing.Point(325, 34)
+        Me.lbldatacadastro.Location = New System.Drawing.Point(315, 34)
         Me.lbldatacadastro.Name = "lbldatacadastro"
-        Me.lbldatacadastro.Size = New System.Drawing.Size(85, 20)
+        Me.lbldatacadastro.Size = New System.Drawing.Size(80, 20)
         Me.lbldatacadastro.TabIndex = 4
         Me.lbldatacadastro.Text = "00/00/0000"
         Me.lbldatacadastro.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -438,18 +438,18 @@ Partial Class FrmCadClientes
         'lblstatus
         '
         Me.lblstatus.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblstatus.Location = New System.Drawing.Point(425, 34)
+        Me.lblstatus.Location = New System.Drawing.Point(405, 34)
         Me.lblstatus.Name = "lblstatus"
-        Me.lblstatus.Size = New System.Drawing.Size(150, 20)
+        Me.lblstatus.Size = New System.Drawing.Size(140, 20)
         Me.lblstatus.TabIndex = 5
         Me.lblstatus.Text = "Novo Registro"
         Me.lblstatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Lbltempocontador
         '
-        Me.Lbltempocontador.Location = New System.Drawing.Point(590, 34)
+        Me.Lbltempocontador.Location = New System.Drawing.Point(550, 34)
         Me.Lbltempocontador.Name = "Lbltempocontador"
-        Me.Lbltempocontador.Size = New System.Drawing.Size(160, 20)
+        Me.Lbltempocontador.Size = New System.Drawing.Size(118, 20)
         Me.Lbltempocontador.TabIndex = 6
         Me.Lbltempocontador.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -463,27 +463,27 @@ Partial Class FrmCadClientes
         '
         'opttipopessoa1
         '
-        Me.opttipopessoa1.AutoSize = True
         Me.opttipopessoa1.Checked = True
         Me.opttipopessoa1.Location = New System.Drawing.Point(100, 62)
         Me.opttipopessoa1.Name = "opttipopessoa1"
+        Me.opttipopessoa1.Size = New System.Drawing.Size(105, 20)
+        Me.opttipopessoa1.TabIndex = 8
         Me.opttipopessoa1.Text = "Pessoa &Física"
         Me.opttipopessoa1.UseVisualStyleBackColor = True
-        Me.opttipopessoa1.TabIndex = 8
         '
         'opttipopessoa0
         '
-        Me.opttipopessoa0.AutoSize = True
-        Me.opttipopessoa0.Location = New System.Drawing.Point(205, 62)
+        Me.opttipopessoa0.Location = New System.Drawing.Point(210, 62)
         Me.opttipopessoa0.Name = "opttipopessoa0"
+        Me.opttipopessoa0.Size = New System.Drawing.Size(120, 20)
+        Me.opttipopessoa0.TabIndex = 9
         Me.opttipopessoa0.Text = "Pessoa &Jurídica"
         Me.opttipopessoa0.UseVisualStyleBackColor = True
-        Me.opttipopessoa0.TabIndex = 9
         '
         'Label36
         '
         Me.Label36.AutoSize = True
-        Me.Label36.Location = New System.Drawing.Point(400, 64)
+        Me.Label36.Location = New System.Drawing.Point(370, 64)
         Me.Label36.Name = "Label36"
         Me.Label36.Text = "Situação ICMS:"
         Me.Label36.TabIndex = 10
@@ -493,9 +493,9 @@ Partial Class FrmCadClientes
         Me.ComboSituacaoICMS.Items.AddRange(New Object() {"Não Contribuinte", "Contribuinte ICMS", "Contribuinte Isento"})
         Me.ComboSituacaoICMS.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboSituacaoICMS.FormattingEnabled = True
-        Me.ComboSituacaoICMS.Location = New System.Drawing.Point(500, 60)
+        Me.ComboSituacaoICMS.Location = New System.Drawing.Point(470, 60)
         Me.ComboSituacaoICMS.Name = "ComboSituacaoICMS"
-        Me.ComboSituacaoICMS.Size = New System.Drawing.Size(250, 21)
+        Me.ComboSituacaoICMS.Size = New System.Drawing.Size(198, 21)
         Me.ComboSituacaoICMS.TabIndex = 11
         '
         'lblrazaosocial
@@ -510,7 +510,7 @@ Partial Class FrmCadClientes
         '
         Me.txtrazaosocial.Location = New System.Drawing.Point(100, 87)
         Me.txtrazaosocial.Name = "txtrazaosocial"
-        Me.txtrazaosocial.Size = New System.Drawing.Size(650, 20)
+        Me.txtrazaosocial.Size = New System.Drawing.Size(568, 20)
         Me.txtrazaosocial.TabIndex = 13
         '
         'Label4
@@ -525,7 +525,7 @@ Partial Class FrmCadClientes
         '
         Me.txtfantasia.Location = New System.Drawing.Point(100, 113)
         Me.txtfantasia.Name = "txtfantasia"
-        Me.txtfantasia.Size = New System.Drawing.Size(650, 20)
+        Me.txtfantasia.Size = New System.Drawing.Size(568, 20)
         Me.txtfantasia.TabIndex = 15
         '
         'LblCNPJ
@@ -541,14 +541,14 @@ Partial Class FrmCadClientes
         Me.txtcnpj.Location = New System.Drawing.Point(100, 139)
         Me.txtcnpj.Mask = "000,000,000-00"
         Me.txtcnpj.Name = "txtcnpj"
-        Me.txtcnpj.Size = New System.Drawing.Size(150, 20)
+        Me.txtcnpj.Size = New System.Drawing.Size(140, 20)
         Me.txtcnpj.TabIndex = 17
         Me.txtcnpj.ForeColor = System.Drawing.Color.Navy
         Me.txtcnpj.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'cmdalternacnpj
         '
-        Me.cmdalternacnpj.Location = New System.Drawing.Point(255, 138)
+        Me.cmdalternacnpj.Location = New System.Drawing.Point(243, 138)
         Me.cmdalternacnpj.Name = "cmdalternacnpj"
         Me.cmdalternacnpj.Size = New System.Drawing.Size(80, 23)
         Me.cmdalternacnpj.TabIndex = 18
@@ -558,21 +558,21 @@ Partial Class FrmCadClientes
         'lblie
         '
         Me.lblie.AutoSize = True
-        Me.lblie.Location = New System.Drawing.Point(400, 142)
+        Me.lblie.Location = New System.Drawing.Point(370, 142)
         Me.lblie.Name = "lblie"
         Me.lblie.Text = "RG:"
         Me.lblie.TabIndex = 19
         '
         'txtie
         '
-        Me.txtie.Location = New System.Drawing.Point(500, 139)
+        Me.txtie.Location = New System.Drawing.Point(470, 139)
         Me.txtie.Name = "txtie"
-        Me.txtie.Size = New System.Drawing.Size(170, 20)
+        Me.txtie.Size = New System.Drawing.Size(120, 20)
         Me.txtie.TabIndex = 20
         '
         'cmdieisento
         '
-        Me.cmdieisento.Location = New System.Drawing.Point(675, 138)
+        Me.cmdieisento.Location = New System.Drawing.Point(593, 138)
         Me.cmdieisento.Name = "cmdieisento"
         Me.cmdieisento.Size = New System.Drawing.Size(75, 23)
         Me.cmdieisento.TabIndex = 21
@@ -591,23 +591,23 @@ Partial Class FrmCadClientes
         '
         Me.txtim.Location = New System.Drawing.Point(100, 165)
         Me.txtim.Name = "txtim"
-        Me.txtim.Size = New System.Drawing.Size(150, 20)
+        Me.txtim.Size = New System.Drawing.Size(140, 20)
         Me.txtim.TabIndex = 23
         '
         'lblfundacao
         '
         Me.lblfundacao.AutoSize = True
-        Me.lblfundacao.Location = New System.Drawing.Point(400, 168)
+        Me.lblfundacao.Location = New System.Drawing.Point(370, 168)
         Me.lblfundacao.Name = "lblfundacao"
         Me.lblfundacao.Text = "Nascimento:"
         Me.lblfundacao.TabIndex = 24
         '
         'txtfundacao
         '
-        Me.txtfundacao.Location = New System.Drawing.Point(500, 165)
+        Me.txtfundacao.Location = New System.Drawing.Point(470, 165)
         Me.txtfundacao.Mask = "00/00/0000"
         Me.txtfundacao.Name = "txtfundacao"
-        Me.txtfundacao.Size = New System.Drawing.Size(100, 20)
+        Me.txtfundacao.Size = New System.Drawing.Size(90, 20)
         Me.txtfundacao.TabIndex = 25
         Me.txtfundacao.ValidatingType = GetType(Date)
         Me.txtfundacao.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -624,38 +624,38 @@ Partial Class FrmCadClientes
         '
         Me.txtresponsavel.Location = New System.Drawing.Point(100, 191)
         Me.txtresponsavel.Name = "txtresponsavel"
-        Me.txtresponsavel.Size = New System.Drawing.Size(290, 20)
+        Me.txtresponsavel.Size = New System.Drawing.Size(260, 20)
         Me.txtresponsavel.TabIndex = 27
         '
         'lblcodigobarras
         '
         Me.lblcodigobarras.AutoSize = True
-        Me.lblcodigobarras.Location = New System.Drawing.Point(400, 194)
+        Me.lblcodigobarras.Location = New System.Drawing.Point(370, 194)
         Me.lblcodigobarras.Name = "lblcodigobarras"
         Me.lblcodigobarras.Text = "Código de Barras:"
         Me.lblcodigobarras.TabIndex = 28
         '
         'txtbarras
         '
-        Me.txtbarras.Location = New System.Drawing.Point(500, 191)
+        Me.txtbarras.Location = New System.Drawing.Point(470, 191)
         Me.txtbarras.Name = "txtbarras"
-        Me.txtbarras.Size = New System.Drawing.Size(130, 20)
+        Me.txtbarras.Size = New System.Drawing.Size(95, 20)
         Me.txtbarras.TabIndex = 29
         '
         'CmdGerarCodigodeBarras
         '
-        Me.CmdGerarCodigodeBarras.Location = New System.Drawing.Point(633, 190)
+        Me.CmdGerarCodigodeBarras.Location = New System.Drawing.Point(568, 190)
         Me.CmdGerarCodigodeBarras.Name = "CmdGerarCodigodeBarras"
-        Me.CmdGerarCodigodeBarras.Size = New System.Drawing.Size(58, 23)
+        Me.CmdGerarCodigodeBarras.Size = New System.Drawing.Size(50, 23)
         Me.CmdGerarCodigodeBarras.TabIndex = 30
         Me.CmdGerarCodigodeBarras.Text = "Gerar"
         Me.CmdGerarCodigodeBarras.UseVisualStyleBackColor = True
         '
         'CmdChecarcodigodebarras
         '
-        Me.CmdChecarcodigodebarras.Location = New System.Drawing.Point(692, 190)
+        Me.CmdChecarcodigodebarras.Location = New System.Drawing.Point(620, 190)
         Me.CmdChecarcodigodebarras.Name = "CmdChecarcodigodebarras"
-        Me.CmdChecarcodigodebarras.Size = New System.Drawing.Size(58, 23)
+        Me.CmdChecarcodigodebarras.Size = New System.Drawing.Size(48, 23)
         Me.CmdChecarcodigodebarras.TabIndex = 31
         Me.CmdChecarcodigodebarras.Text = "Checar"
         Me.CmdChecarcodigodebarras.UseVisualStyleBackColor = True
@@ -665,7 +665,7 @@ Partial Class FrmCadClientes
         Me.frameendereco.Controls.Add(Me.tabprincipal)
         Me.frameendereco.Location = New System.Drawing.Point(4, 218)
         Me.frameendereco.Name = "frameendereco"
-        Me.frameendereco.Size = New System.Drawing.Size(758, 316)
+        Me.frameendereco.Size = New System.Drawing.Size(668, 298)
         Me.frameendereco.TabIndex = 32
         '
         'tabprincipal
@@ -684,7 +684,7 @@ Partial Class FrmCadClientes
         Me.tabprincipal.Location = New System.Drawing.Point(0, 0)
         Me.tabprincipal.Name = "tabprincipal"
         Me.tabprincipal.SelectedIndex = 0
-        Me.tabprincipal.Size = New System.Drawing.Size(758, 316)
+        Me.tabprincipal.Size = New System.Drawing.Size(668, 298)
         Me.tabprincipal.TabIndex = 0
         '
         'paginaendereco01
@@ -708,7 +708,7 @@ Partial Class FrmCadClientes
         Me.paginaendereco01.Location = New System.Drawing.Point(4, 22)
         Me.paginaendereco01.Name = "paginaendereco01"
         Me.paginaendereco01.Padding = New System.Windows.Forms.Padding(3)
-        Me.paginaendereco01.Size = New System.Drawing.Size(750, 290)
+        Me.paginaendereco01.Size = New System.Drawing.Size(660, 272)
         Me.paginaendereco01.TabIndex = 0
         Me.paginaendereco01.Text = "Endereço"
         Me.paginaendereco01.UseVisualStyleBackColor = True
@@ -726,14 +726,14 @@ Partial Class FrmCadClientes
         Me.txtcep.Location = New System.Drawing.Point(110, 12)
         Me.txtcep.Mask = "00,000-000"
         Me.txtcep.Name = "txtcep"
-        Me.txtcep.Size = New System.Drawing.Size(100, 20)
+        Me.txtcep.Size = New System.Drawing.Size(90, 20)
         Me.txtcep.TabIndex = 1
         Me.txtcep.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(230, 15)
+        Me.Label14.Location = New System.Drawing.Point(220, 15)
         Me.Label14.Name = "Label14"
         Me.Label14.Text = "Estado:"
         Me.Label14.TabIndex = 2
@@ -742,9 +742,9 @@ Partial Class FrmCadClientes
         '
         Me.comboestado.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado.FormattingEnabled = True
-        Me.comboestado.Location = New System.Drawing.Point(290, 11)
+        Me.comboestado.Location = New System.Drawing.Point(270, 11)
         Me.comboestado.Name = "comboestado"
-        Me.comboestado.Size = New System.Drawing.Size(220, 21)
+        Me.comboestado.Size = New System.Drawing.Size(200, 21)
         Me.comboestado.TabIndex = 3
         '
         'Label15
@@ -759,22 +759,22 @@ Partial Class FrmCadClientes
         '
         Me.txtlogradouro.Location = New System.Drawing.Point(110, 38)
         Me.txtlogradouro.Name = "txtlogradouro"
-        Me.txtlogradouro.Size = New System.Drawing.Size(400, 20)
+        Me.txtlogradouro.Size = New System.Drawing.Size(330, 20)
         Me.txtlogradouro.TabIndex = 5
         '
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(525, 41)
+        Me.Label16.Location = New System.Drawing.Point(455, 41)
         Me.Label16.Name = "Label16"
         Me.Label16.Text = "Número:"
         Me.Label16.TabIndex = 6
         '
         'txtnumero
         '
-        Me.txtnumero.Location = New System.Drawing.Point(585, 38)
+        Me.txtnumero.Location = New System.Drawing.Point(510, 38)
         Me.txtnumero.Name = "txtnumero"
-        Me.txtnumero.Size = New System.Drawing.Size(100, 20)
+        Me.txtnumero.Size = New System.Drawing.Size(80, 20)
         Me.txtnumero.TabIndex = 7
         '
         'Label17
@@ -789,22 +789,22 @@ Partial Class FrmCadClientes
         '
         Me.txtcomplemento.Location = New System.Drawing.Point(110, 64)
         Me.txtcomplemento.Name = "txtcomplemento"
-        Me.txtcomplemento.Size = New System.Drawing.Size(200, 20)
+        Me.txtcomplemento.Size = New System.Drawing.Size(180, 20)
         Me.txtcomplemento.TabIndex = 9
         '
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.Location = New System.Drawing.Point(325, 67)
+        Me.Label18.Location = New System.Drawing.Point(300, 67)
         Me.Label18.Name = "Label18"
         Me.Label18.Text = "Bairro:"
         Me.Label18.TabIndex = 10
         '
         'txtbairro
         '
-        Me.txtbairro.Location = New System.Drawing.Point(375, 64)
+        Me.txtbairro.Location = New System.Drawing.Point(345, 64)
         Me.txtbairro.Name = "txtbairro"
-        Me.txtbairro.Size = New System.Drawing.Size(310, 20)
+        Me.txtbairro.Size = New System.Drawing.Size(245, 20)
         Me.txtbairro.TabIndex = 11
         '
         'Label19
@@ -819,20 +819,20 @@ Partial Class FrmCadClientes
         '
         Me.txtmunicipio.Location = New System.Drawing.Point(110, 90)
         Me.txtmunicipio.Name = "txtmunicipio"
-        Me.txtmunicipio.Size = New System.Drawing.Size(270, 20)
+        Me.txtmunicipio.Size = New System.Drawing.Size(230, 20)
         Me.txtmunicipio.TabIndex = 13
         '
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(395, 93)
+        Me.Label21.Location = New System.Drawing.Point(355, 93)
         Me.Label21.Name = "Label21"
         Me.Label21.Text = "Código Município (IBGE):"
         Me.Label21.TabIndex = 14
         '
         'txtcodmunicipio
         '
-        Me.txtcodmunicipio.Location = New System.Drawing.Point(535, 90)
+        Me.txtcodmunicipio.Location = New System.Drawing.Point(510, 90)
         Me.txtcodmunicipio.Name = "txtcodmunicipio"
         Me.txtcodmunicipio.Size = New System.Drawing.Size(80, 20)
         Me.txtcodmunicipio.TabIndex = 15
@@ -858,7 +858,7 @@ Partial Class FrmCadClientes
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(750, 290)
+        Me.TabPage2.Size = New System.Drawing.Size(660, 272)
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "Correspondência"
         Me.TabPage2.UseVisualStyleBackColor = True
@@ -876,14 +876,14 @@ Partial Class FrmCadClientes
         Me.txtcep1.Location = New System.Drawing.Point(110, 12)
         Me.txtcep1.Mask = "00,000-000"
         Me.txtcep1.Name = "txtcep1"
-        Me.txtcep1.Size = New System.Drawing.Size(100, 20)
+        Me.txtcep1.Size = New System.Drawing.Size(90, 20)
         Me.txtcep1.TabIndex = 1
         Me.txtcep1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label26
         '
         Me.Label26.AutoSize = True
-        Me.Label26.Location = New System.Drawing.Point(230, 15)
+        Me.Label26.Location = New System.Drawing.Point(220, 15)
         Me.Label26.Name = "Label26"
         Me.Label26.Text = "Estado:"
         Me.Label26.TabIndex = 2
@@ -892,9 +892,9 @@ Partial Class FrmCadClientes
         '
         Me.comboestado1.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado1.FormattingEnabled = True
-        Me.comboestado1.Location = New System.Drawing.Point(290, 11)
+        Me.comboestado1.Location = New System.Drawing.Point(270, 11)
         Me.comboestado1.Name = "comboestado1"
-        Me.comboestado1.Size = New System.Drawing.Size(220, 21)
+        Me.comboestado1.Size = New System.Drawing.Size(200, 21)
         Me.comboestado1.TabIndex = 3
         '
         'Label25
@@ -909,22 +909,22 @@ Partial Class FrmCadClientes
         '
         Me.txtlogradouro1.Location = New System.Drawing.Point(110, 38)
         Me.txtlogradouro1.Name = "txtlogradouro1"
-        Me.txtlogradouro1.Size = New System.Drawing.Size(400, 20)
+        Me.txtlogradouro1.Size = New System.Drawing.Size(330, 20)
         Me.txtlogradouro1.TabIndex = 5
         '
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(525, 41)
+        Me.Label24.Location = New System.Drawing.Point(455, 41)
         Me.Label24.Name = "Label24"
         Me.Label24.Text = "Número:"
         Me.Label24.TabIndex = 6
         '
         'txtnumero1
         '
-        Me.txtnumero1.Location = New System.Drawing.Point(585, 38)
+        Me.txtnumero1.Location = New System.Drawing.Point(510, 38)
         Me.txtnumero1.Name = "txtnumero1"
-        Me.txtnumero1.Size = New System.Drawing.Size(100, 20)
+        Me.txtnumero1.Size = New System.Drawing.Size(80, 20)
         Me.txtnumero1.TabIndex = 7
         '
         'Label23
@@ -939,22 +939,22 @@ Partial Class FrmCadClientes
         '
         Me.txtcomplemento1.Location = New System.Drawing.Point(110, 64)
         Me.txtcomplemento1.Name = "txtcomplemento1"
-        Me.txtcomplemento1.Size = New System.Drawing.Size(200, 20)
+        Me.txtcomplemento1.Size = New System.Drawing.Size(180, 20)
         Me.txtcomplemento1.TabIndex = 9
         '
         'Label22
         '
         Me.Label22.AutoSize = True
-        Me.Label22.Location = New System.Drawing.Point(325, 67)
+        Me.Label22.Location = New System.Drawing.Point(300, 67)
         Me.Label22.Name = "Label22"
         Me.Label22.Text = "Bairro:"
         Me.Label22.TabIndex = 10
         '
         'txtbairro1
         '
-        Me.txtbairro1.Location = New System.Drawing.Point(375, 64)
+        Me.txtbairro1.Location = New System.Drawing.Point(345, 64)
         Me.txtbairro1.Name = "txtbairro1"
-        Me.txtbairro1.Size = New System.Drawing.Size(310, 20)
+        Me.txtbairro1.Size = New System.Drawing.Size(245, 20)
         Me.txtbairro1.TabIndex = 11
         '
         'Label20
@@ -969,20 +969,20 @@ Partial Class FrmCadClientes
         '
         Me.txtmunicipio1.Location = New System.Drawing.Point(110, 90)
         Me.txtmunicipio1.Name = "txtmunicipio1"
-        Me.txtmunicipio1.Size = New System.Drawing.Size(270, 20)
+        Me.txtmunicipio1.Size = New System.Drawing.Size(230, 20)
         Me.txtmunicipio1.TabIndex = 13
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(395, 93)
+        Me.Label12.Location = New System.Drawing.Point(355, 93)
         Me.Label12.Name = "Label12"
         Me.Label12.Text = "Código Município (IBGE):"
         Me.Label12.TabIndex = 14
         '
         'txtcodmunicipio1
         '
-        Me.txtcodmunicipio1.Location = New System.Drawing.Point(535, 90)
+        Me.txtcodmunicipio1.Location = New System.Drawing.Point(510, 90)
         Me.txtcodmunicipio1.Name = "txtcodmunicipio1"
         Me.txtcodmunicipio1.Size = New System.Drawing.Size(80, 20)
         Me.txtcodmunicipio1.TabIndex = 15
@@ -1005,7 +1005,7 @@ Partial Class FrmCadClientes
         Me.tabcontato.Location = New System.Drawing.Point(4, 22)
         Me.tabcontato.Name = "tabcontato"
         Me.tabcontato.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabcontato.Size = New System.Drawing.Size(750, 290)
+        Me.tabcontato.Size = New System.Drawing.Size(660, 272)
         Me.tabcontato.TabIndex = 2
         Me.tabcontato.Text = "Contato"
         Me.tabcontato.UseVisualStyleBackColor = True
@@ -1023,24 +1023,24 @@ Partial Class FrmCadClientes
         Me.txttel.Location = New System.Drawing.Point(130, 12)
         Me.txttel.Mask = "(99)0 0000-0000"
         Me.txttel.Name = "txttel"
-        Me.txttel.Size = New System.Drawing.Size(150, 20)
+        Me.txttel.Size = New System.Drawing.Size(140, 20)
         Me.txttel.TabIndex = 1
         Me.txttel.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label31
         '
         Me.Label31.AutoSize = True
-        Me.Label31.Location = New System.Drawing.Point(300, 15)
+        Me.Label31.Location = New System.Drawing.Point(290, 15)
         Me.Label31.Name = "Label31"
         Me.Label31.Text = "Tel. Comercial:"
         Me.Label31.TabIndex = 2
         '
         'txttel1
         '
-        Me.txttel1.Location = New System.Drawing.Point(400, 12)
+        Me.txttel1.Location = New System.Drawing.Point(380, 12)
         Me.txttel1.Mask = "(99)0 0000-0000"
         Me.txttel1.Name = "txttel1"
-        Me.txttel1.Size = New System.Drawing.Size(150, 20)
+        Me.txttel1.Size = New System.Drawing.Size(140, 20)
         Me.txttel1.TabIndex = 3
         Me.txttel1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -1057,24 +1057,24 @@ Partial Class FrmCadClientes
         Me.txttel2.Location = New System.Drawing.Point(130, 38)
         Me.txttel2.Mask = "(99)0 0000-0000"
         Me.txttel2.Name = "txttel2"
-        Me.txttel2.Size = New System.Drawing.Size(150, 20)
+        Me.txttel2.Size = New System.Drawing.Size(140, 20)
         Me.txttel2.TabIndex = 5
         Me.txttel2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label32
         '
         Me.Label32.AutoSize = True
-        Me.Label32.Location = New System.Drawing.Point(300, 41)
+        Me.Label32.Location = New System.Drawing.Point(290, 41)
         Me.Label32.Name = "Label32"
         Me.Label32.Text = "Celular:"
         Me.Label32.TabIndex = 6
         '
         'txttel3
         '
-        Me.txttel3.Location = New System.Drawing.Point(400, 38)
+        Me.txttel3.Location = New System.Drawing.Point(380, 38)
         Me.txttel3.Mask = "(99)0 0000-0000"
         Me.txttel3.Name = "txttel3"
-        Me.txttel3.Size = New System.Drawing.Size(150, 20)
+        Me.txttel3.Size = New System.Drawing.Size(140, 20)
         Me.txttel3.TabIndex = 7
         Me.txttel3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -1090,7 +1090,7 @@ Partial Class FrmCadClientes
         '
         Me.txtemail.Location = New System.Drawing.Point(130, 64)
         Me.txtemail.Name = "txtemail"
-        Me.txtemail.Size = New System.Drawing.Size(420, 20)
+        Me.txtemail.Size = New System.Drawing.Size(390, 20)
         Me.txtemail.TabIndex = 9
         '
         'Label35
@@ -1105,7 +1105,7 @@ Partial Class FrmCadClientes
         '
         Me.txtemail1.Location = New System.Drawing.Point(130, 90)
         Me.txtemail1.Name = "txtemail1"
-        Me.txtemail1.Size = New System.Drawing.Size(420, 20)
+        Me.txtemail1.Size = New System.Drawing.Size(390, 20)
         Me.txtemail1.TabIndex = 11
         '
         'cmdenviaremail
@@ -1142,7 +1142,7 @@ Partial Class FrmCadClientes
         Me.tabreferencias.Location = New System.Drawing.Point(4, 22)
         Me.tabreferencias.Name = "tabreferencias"
         Me.tabreferencias.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabreferencias.Size = New System.Drawing.Size(750, 290)
+        Me.tabreferencias.Size = New System.Drawing.Size(660, 272)
         Me.tabreferencias.TabIndex = 3
         Me.tabreferencias.Text = "Referências"
         Me.tabreferencias.UseVisualStyleBackColor = True
@@ -1159,22 +1159,22 @@ Partial Class FrmCadClientes
         '
         Me.txtpais.Location = New System.Drawing.Point(130, 12)
         Me.txtpais.Name = "txtpais"
-        Me.txtpais.Size = New System.Drawing.Size(200, 20)
+        Me.txtpais.Size = New System.Drawing.Size(180, 20)
         Me.txtpais.TabIndex = 1
         '
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(350, 15)
+        Me.Label39.Location = New System.Drawing.Point(330, 15)
         Me.Label39.Name = "Label39"
         Me.Label39.Text = "Código do País:"
         Me.Label39.TabIndex = 2
         '
         'txtcodpais
         '
-        Me.txtcodpais.Location = New System.Drawing.Point(450, 12)
+        Me.txtcodpais.Location = New System.Drawing.Point(440, 12)
         Me.txtcodpais.Name = "txtcodpais"
-        Me.txtcodpais.Size = New System.Drawing.Size(80, 20)
+        Me.txtcodpais.Size = New System.Drawing.Size(70, 20)
         Me.txtcodpais.TabIndex = 3
         '
         'Label37
@@ -1189,35 +1189,35 @@ Partial Class FrmCadClientes
         '
         Me.txtsuframa.Location = New System.Drawing.Point(130, 38)
         Me.txtsuframa.Name = "txtsuframa"
-        Me.txtsuframa.Size = New System.Drawing.Size(200, 20)
+        Me.txtsuframa.Size = New System.Drawing.Size(180, 20)
         Me.txtsuframa.TabIndex = 5
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(350, 41)
+        Me.Label8.Location = New System.Drawing.Point(330, 41)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "Cliente Bloqueado:"
         Me.Label8.TabIndex = 6
         '
         'optsexo
         '
-        Me.optsexo.AutoSize = True
-        Me.optsexo.Location = New System.Drawing.Point(450, 39)
+        Me.optsexo.Location = New System.Drawing.Point(440, 39)
         Me.optsexo.Name = "optsexo"
+        Me.optsexo.Size = New System.Drawing.Size(55, 20)
+        Me.optsexo.TabIndex = 7
         Me.optsexo.Text = "&Sim"
         Me.optsexo.UseVisualStyleBackColor = True
-        Me.optsexo.TabIndex = 7
         '
         'optsexo1
         '
-        Me.optsexo1.AutoSize = True
         Me.optsexo1.Checked = True
-        Me.optsexo1.Location = New System.Drawing.Point(510, 39)
+        Me.optsexo1.Location = New System.Drawing.Point(500, 39)
         Me.optsexo1.Name = "optsexo1"
+        Me.optsexo1.Size = New System.Drawing.Size(55, 20)
+        Me.optsexo1.TabIndex = 8
         Me.optsexo1.Text = "&Não"
         Me.optsexo1.UseVisualStyleBackColor = True
-        Me.optsexo1.TabIndex = 8
         '
         'Label57
         '
@@ -1231,19 +1231,19 @@ Partial Class FrmCadClientes
         '
         Me.txtcodempresa.Location = New System.Drawing.Point(130, 64)
         Me.txtcodempresa.Name = "txtcodempresa"
-        Me.txtcodempresa.Size = New System.Drawing.Size(60, 20)
+        Me.txtcodempresa.Size = New System.Drawing.Size(50, 20)
         Me.txtcodempresa.TabIndex = 10
         '
         'txtnomeempresa
         '
-        Me.txtnomeempresa.Location = New System.Drawing.Point(195, 64)
+        Me.txtnomeempresa.Location = New System.Drawing.Point(185, 64)
         Me.txtnomeempresa.Name = "txtnomeempresa"
-        Me.txtnomeempresa.Size = New System.Drawing.Size(400, 20)
+        Me.txtnomeempresa.Size = New System.Drawing.Size(330, 20)
         Me.txtnomeempresa.TabIndex = 11
         '
         'cmdbuscaempresas
         '
-        Me.cmdbuscaempresas.Location = New System.Drawing.Point(600, 63)
+        Me.cmdbuscaempresas.Location = New System.Drawing.Point(520, 63)
         Me.cmdbuscaempresas.Name = "cmdbuscaempresas"
         Me.cmdbuscaempresas.Size = New System.Drawing.Size(60, 23)
         Me.cmdbuscaempresas.TabIndex = 12
@@ -1262,19 +1262,19 @@ Partial Class FrmCadClientes
         '
         Me.txtcodrevendedor.Location = New System.Drawing.Point(130, 90)
         Me.txtcodrevendedor.Name = "txtcodrevendedor"
-        Me.txtcodrevendedor.Size = New System.Drawing.Size(60, 20)
+        Me.txtcodrevendedor.Size = New System.Drawing.Size(50, 20)
         Me.txtcodrevendedor.TabIndex = 14
         '
         'txtnomerevendedor
         '
-        Me.txtnomerevendedor.Location = New System.Drawing.Point(195, 90)
+        Me.txtnomerevendedor.Location = New System.Drawing.Point(185, 90)
         Me.txtnomerevendedor.Name = "txtnomerevendedor"
-        Me.txtnomerevendedor.Size = New System.Drawing.Size(400, 20)
+        Me.txtnomerevendedor.Size = New System.Drawing.Size(330, 20)
         Me.txtnomerevendedor.TabIndex = 15
         '
         'cmdbuscarevenda
         '
-        Me.cmdbuscarevenda.Location = New System.Drawing.Point(600, 89)
+        Me.cmdbuscarevenda.Location = New System.Drawing.Point(520, 89)
         Me.cmdbuscarevenda.Name = "cmdbuscarevenda"
         Me.cmdbuscarevenda.Size = New System.Drawing.Size(60, 23)
         Me.cmdbuscarevenda.TabIndex = 16
@@ -1293,12 +1293,12 @@ Partial Class FrmCadClientes
         '
         Me.txtnomemensalista.Location = New System.Drawing.Point(130, 116)
         Me.txtnomemensalista.Name = "txtnomemensalista"
-        Me.txtnomemensalista.Size = New System.Drawing.Size(465, 20)
+        Me.txtnomemensalista.Size = New System.Drawing.Size(385, 20)
         Me.txtnomemensalista.TabIndex = 18
         '
         'cmdbuscamensalista
         '
-        Me.cmdbuscamensalista.Location = New System.Drawing.Point(600, 115)
+        Me.cmdbuscamensalista.Location = New System.Drawing.Point(520, 115)
         Me.cmdbuscamensalista.Name = "cmdbuscamensalista"
         Me.cmdbuscamensalista.Size = New System.Drawing.Size(60, 23)
         Me.cmdbuscamensalista.TabIndex = 19
@@ -1323,7 +1323,7 @@ Partial Class FrmCadClientes
         Me.tabfinanceiro.Location = New System.Drawing.Point(4, 22)
         Me.tabfinanceiro.Name = "tabfinanceiro"
         Me.tabfinanceiro.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabfinanceiro.Size = New System.Drawing.Size(750, 290)
+        Me.tabfinanceiro.Size = New System.Drawing.Size(660, 272)
         Me.tabfinanceiro.TabIndex = 4
         Me.tabfinanceiro.Text = "Financeiro"
         Me.tabfinanceiro.UseVisualStyleBackColor = True
@@ -1340,22 +1340,22 @@ Partial Class FrmCadClientes
         '
         Me.txtbanco.Location = New System.Drawing.Point(130, 12)
         Me.txtbanco.Name = "txtbanco"
-        Me.txtbanco.Size = New System.Drawing.Size(300, 20)
+        Me.txtbanco.Size = New System.Drawing.Size(250, 20)
         Me.txtbanco.TabIndex = 1
         '
         'Label41
         '
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(450, 15)
+        Me.Label41.Location = New System.Drawing.Point(395, 15)
         Me.Label41.Name = "Label41"
         Me.Label41.Text = "Código do Banco:"
         Me.Label41.TabIndex = 2
         '
         'txtcodbanco
         '
-        Me.txtcodbanco.Location = New System.Drawing.Point(560, 12)
+        Me.txtcodbanco.Location = New System.Drawing.Point(495, 12)
         Me.txtcodbanco.Name = "txtcodbanco"
-        Me.txtcodbanco.Size = New System.Drawing.Size(80, 20)
+        Me.txtcodbanco.Size = New System.Drawing.Size(70, 20)
         Me.txtcodbanco.TabIndex = 3
         '
         'Label42
@@ -1370,22 +1370,22 @@ Partial Class FrmCadClientes
         '
         Me.txtagencia.Location = New System.Drawing.Point(130, 38)
         Me.txtagencia.Name = "txtagencia"
-        Me.txtagencia.Size = New System.Drawing.Size(120, 20)
+        Me.txtagencia.Size = New System.Drawing.Size(100, 20)
         Me.txtagencia.TabIndex = 5
         '
         'Label43
         '
         Me.Label43.AutoSize = True
-        Me.Label43.Location = New System.Drawing.Point(270, 41)
+        Me.Label43.Location = New System.Drawing.Point(250, 41)
         Me.Label43.Name = "Label43"
         Me.Label43.Text = "Número Conta:"
         Me.Label43.TabIndex = 6
         '
         'txtconta
         '
-        Me.txtconta.Location = New System.Drawing.Point(350, 38)
+        Me.txtconta.Location = New System.Drawing.Point(340, 38)
         Me.txtconta.Name = "txtconta"
-        Me.txtconta.Size = New System.Drawing.Size(120, 20)
+        Me.txtconta.Size = New System.Drawing.Size(110, 20)
         Me.txtconta.TabIndex = 7
         '
         'Label44
@@ -1400,7 +1400,7 @@ Partial Class FrmCadClientes
         '
         Me.txtlimcred.Location = New System.Drawing.Point(130, 64)
         Me.txtlimcred.Name = "txtlimcred"
-        Me.txtlimcred.Size = New System.Drawing.Size(120, 20)
+        Me.txtlimcred.Size = New System.Drawing.Size(100, 20)
         Me.txtlimcred.TabIndex = 9
         Me.txtlimcred.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1416,7 +1416,7 @@ Partial Class FrmCadClientes
         '
         Me.txtemail2.Location = New System.Drawing.Point(130, 90)
         Me.txtemail2.Name = "txtemail2"
-        Me.txtemail2.Size = New System.Drawing.Size(420, 20)
+        Me.txtemail2.Size = New System.Drawing.Size(390, 20)
         Me.txtemail2.TabIndex = 11
         '
         'cmdverificapendencias
@@ -1435,7 +1435,7 @@ Partial Class FrmCadClientes
         Me.tabmensalista.Location = New System.Drawing.Point(4, 22)
         Me.tabmensalista.Name = "tabmensalista"
         Me.tabmensalista.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabmensalista.Size = New System.Drawing.Size(750, 290)
+        Me.tabmensalista.Size = New System.Drawing.Size(660, 272)
         Me.tabmensalista.TabIndex = 5
         Me.tabmensalista.Text = "Mensalista"
         Me.tabmensalista.UseVisualStyleBackColor = True
@@ -1449,7 +1449,7 @@ Partial Class FrmCadClientes
         Me.frameopcoesmensalista.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.frameopcoesmensalista.Location = New System.Drawing.Point(6, 6)
         Me.frameopcoesmensalista.Name = "frameopcoesmensalista"
-        Me.frameopcoesmensalista.Size = New System.Drawing.Size(736, 34)
+        Me.frameopcoesmensalista.Size = New System.Drawing.Size(648, 34)
         Me.frameopcoesmensalista.TabIndex = 0
         '
         'lblstatuscontrato
@@ -1457,37 +1457,37 @@ Partial Class FrmCadClientes
         Me.lblstatuscontrato.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblstatuscontrato.Location = New System.Drawing.Point(4, 6)
         Me.lblstatuscontrato.Name = "lblstatuscontrato"
-        Me.lblstatuscontrato.Size = New System.Drawing.Size(250, 20)
+        Me.lblstatuscontrato.Size = New System.Drawing.Size(200, 20)
         Me.lblstatuscontrato.TabIndex = 0
         Me.lblstatuscontrato.Text = "Situação do Contrato"
         Me.lblstatuscontrato.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'cmdtornarmensalista
         '
-        Me.cmdtornarmensalista.Location = New System.Drawing.Point(262, 4)
+        Me.cmdtornarmensalista.Location = New System.Drawing.Point(208, 4)
         Me.cmdtornarmensalista.Name = "cmdtornarmensalista"
-        Me.cmdtornarmensalista.Size = New System.Drawing.Size(150, 24)
+        Me.cmdtornarmensalista.Size = New System.Drawing.Size(140, 24)
         Me.cmdtornarmensalista.TabIndex = 1
         Me.cmdtornarmensalista.Text = "Tornar Mensalista"
         Me.cmdtornarmensalista.UseVisualStyleBackColor = True
         '
         'cmdrecebemensalidade
         '
-        Me.cmdrecebemensalidade.Location = New System.Drawing.Point(416, 4)
+        Me.cmdrecebemensalidade.Location = New System.Drawing.Point(352, 4)
         Me.cmdrecebemensalidade.Name = "cmdrecebemensalidade"
-        Me.cmdrecebemensalidade.Size = New System.Drawing.Size(150, 24)
+        Me.cmdrecebemensalidade.Size = New System.Drawing.Size(140, 24)
         Me.cmdrecebemensalidade.TabIndex = 2
         Me.cmdrecebemensalidade.Text = "Receber Mensalidade"
         Me.cmdrecebemensalidade.UseVisualStyleBackColor = True
         '
         'chkacessolivre
         '
-        Me.chkacessolivre.AutoSize = True
-        Me.chkacessolivre.Location = New System.Drawing.Point(580, 8)
+        Me.chkacessolivre.Location = New System.Drawing.Point(500, 7)
         Me.chkacessolivre.Name = "chkacessolivre"
+        Me.chkacessolivre.Size = New System.Drawing.Size(120, 20)
+        Me.chkacessolivre.TabIndex = 3
         Me.chkacessolivre.Text = "Acesso Livre"
         Me.chkacessolivre.UseVisualStyleBackColor = True
-        Me.chkacessolivre.TabIndex = 3
         '
         'framemensalista
         '
@@ -1497,7 +1497,7 @@ Partial Class FrmCadClientes
         Me.framemensalista.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.framemensalista.Location = New System.Drawing.Point(6, 46)
         Me.framemensalista.Name = "framemensalista"
-        Me.framemensalista.Size = New System.Drawing.Size(736, 200)
+        Me.framemensalista.Size = New System.Drawing.Size(648, 196)
         Me.framemensalista.TabIndex = 1
         '
         'framedadosmensalista
@@ -1515,7 +1515,7 @@ Partial Class FrmCadClientes
         Me.framedadosmensalista.Controls.Add(Me.comboday)
         Me.framedadosmensalista.Location = New System.Drawing.Point(4, 4)
         Me.framedadosmensalista.Name = "framedadosmensalista"
-        Me.framedadosmensalista.Size = New System.Drawing.Size(726, 146)
+        Me.framedadosmensalista.Size = New System.Drawing.Size(638, 146)
         Me.framedadosmensalista.TabIndex = 0
         '
         'framecodmensalista
@@ -1524,7 +1524,7 @@ Partial Class FrmCadClientes
         Me.framecodmensalista.Controls.Add(Me.lblcodmensalista)
         Me.framecodmensalista.Location = New System.Drawing.Point(0, 0)
         Me.framecodmensalista.Name = "framecodmensalista"
-        Me.framecodmensalista.Size = New System.Drawing.Size(724, 28)
+        Me.framecodmensalista.Size = New System.Drawing.Size(636, 28)
         Me.framecodmensalista.TabIndex = 0
         '
         'Label62
@@ -1564,12 +1564,12 @@ Partial Class FrmCadClientes
         '
         Me.txtnomeservico.Location = New System.Drawing.Point(215, 34)
         Me.txtnomeservico.Name = "txtnomeservico"
-        Me.txtnomeservico.Size = New System.Drawing.Size(350, 20)
+        Me.txtnomeservico.Size = New System.Drawing.Size(300, 20)
         Me.txtnomeservico.TabIndex = 3
         '
         'cmdbuscaservico
         '
-        Me.cmdbuscaservico.Location = New System.Drawing.Point(570, 33)
+        Me.cmdbuscaservico.Location = New System.Drawing.Point(520, 33)
         Me.cmdbuscaservico.Name = "cmdbuscaservico"
         Me.cmdbuscaservico.Size = New System.Drawing.Size(60, 23)
         Me.cmdbuscaservico.TabIndex = 4
@@ -1629,7 +1629,7 @@ Partial Class FrmCadClientes
         '
         'cmdvisualizacadastromensalista
         '
-        Me.cmdvisualizacadastromensalista.Location = New System.Drawing.Point(4, 160)
+        Me.cmdvisualizacadastromensalista.Location = New System.Drawing.Point(4, 158)
         Me.cmdvisualizacadastromensalista.Name = "cmdvisualizacadastromensalista"
         Me.cmdvisualizacadastromensalista.Size = New System.Drawing.Size(220, 26)
         Me.cmdvisualizacadastromensalista.TabIndex = 1
@@ -1638,7 +1638,7 @@ Partial Class FrmCadClientes
         '
         'cmdsalvamensalista
         '
-        Me.cmdsalvamensalista.Location = New System.Drawing.Point(230, 160)
+        Me.cmdsalvamensalista.Location = New System.Drawing.Point(230, 158)
         Me.cmdsalvamensalista.Name = "cmdsalvamensalista"
         Me.cmdsalvamensalista.Size = New System.Drawing.Size(150, 26)
         Me.cmdsalvamensalista.TabIndex = 2
@@ -1661,7 +1661,7 @@ Partial Class FrmCadClientes
         Me.tabenviaemail.Location = New System.Drawing.Point(4, 22)
         Me.tabenviaemail.Name = "tabenviaemail"
         Me.tabenviaemail.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabenviaemail.Size = New System.Drawing.Size(750, 290)
+        Me.tabenviaemail.Size = New System.Drawing.Size(660, 272)
         Me.tabenviaemail.TabIndex = 6
         Me.tabenviaemail.Text = "Enviar E-mail"
         Me.tabenviaemail.UseVisualStyleBackColor = True
@@ -1669,78 +1669,78 @@ Partial Class FrmCadClientes
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(8, 10)
+        Me.Label2.Location = New System.Drawing.Point(8, 8)
         Me.Label2.Name = "Label2"
         Me.Label2.Text = "Enviar para:"
         Me.Label2.TabIndex = 0
         '
         'optemailprincipal0
         '
-        Me.optemailprincipal0.AutoSize = True
         Me.optemailprincipal0.Checked = True
-        Me.optemailprincipal0.Location = New System.Drawing.Point(8, 28)
+        Me.optemailprincipal0.Location = New System.Drawing.Point(8, 26)
         Me.optemailprincipal0.Name = "optemailprincipal0"
+        Me.optemailprincipal0.Size = New System.Drawing.Size(190, 20)
+        Me.optemailprincipal0.TabIndex = 1
         Me.optemailprincipal0.Text = "E-mail Principal"
         Me.optemailprincipal0.UseVisualStyleBackColor = True
-        Me.optemailprincipal0.TabIndex = 1
         '
         'optemailprincipal1
         '
-        Me.optemailprincipal1.AutoSize = True
         Me.optemailprincipal1.Location = New System.Drawing.Point(8, 50)
         Me.optemailprincipal1.Name = "optemailprincipal1"
+        Me.optemailprincipal1.Size = New System.Drawing.Size(190, 20)
+        Me.optemailprincipal1.TabIndex = 2
         Me.optemailprincipal1.Text = "E-mail Responsável"
         Me.optemailprincipal1.UseVisualStyleBackColor = True
-        Me.optemailprincipal1.TabIndex = 2
         '
         'optemailprincipal2
         '
-        Me.optemailprincipal2.AutoSize = True
-        Me.optemailprincipal2.Location = New System.Drawing.Point(8, 72)
+        Me.optemailprincipal2.Location = New System.Drawing.Point(8, 74)
         Me.optemailprincipal2.Name = "optemailprincipal2"
+        Me.optemailprincipal2.Size = New System.Drawing.Size(190, 20)
+        Me.optemailprincipal2.TabIndex = 3
         Me.optemailprincipal2.Text = "E-mail Financeiro"
         Me.optemailprincipal2.UseVisualStyleBackColor = True
-        Me.optemailprincipal2.TabIndex = 3
         '
         'optemailprincipal3
         '
-        Me.optemailprincipal3.AutoSize = True
-        Me.optemailprincipal3.Location = New System.Drawing.Point(8, 94)
+        Me.optemailprincipal3.Location = New System.Drawing.Point(8, 98)
         Me.optemailprincipal3.Name = "optemailprincipal3"
+        Me.optemailprincipal3.Size = New System.Drawing.Size(190, 20)
+        Me.optemailprincipal3.TabIndex = 4
         Me.optemailprincipal3.Text = "Todos os E-mails"
         Me.optemailprincipal3.UseVisualStyleBackColor = True
-        Me.optemailprincipal3.TabIndex = 4
         '
         'optemailprincipal4
         '
-        Me.optemailprincipal4.AutoSize = True
-        Me.optemailprincipal4.Location = New System.Drawing.Point(8, 116)
+        Me.optemailprincipal4.Location = New System.Drawing.Point(8, 122)
         Me.optemailprincipal4.Name = "optemailprincipal4"
+        Me.optemailprincipal4.Size = New System.Drawing.Size(190, 20)
+        Me.optemailprincipal4.TabIndex = 5
         Me.optemailprincipal4.Text = "Outro E-mail:"
         Me.optemailprincipal4.UseVisualStyleBackColor = True
-        Me.optemailprincipal4.TabIndex = 5
         '
         'txtoutroemail
         '
-        Me.txtoutroemail.Location = New System.Drawing.Point(8, 138)
+        Me.txtoutroemail.Location = New System.Drawing.Point(8, 146)
         Me.txtoutroemail.Name = "txtoutroemail"
-        Me.txtoutroemail.Size = New System.Drawing.Size(210, 20)
+        Me.txtoutroemail.Size = New System.Drawing.Size(190, 20)
         Me.txtoutroemail.TabIndex = 6
         '
         'cmdanexar
         '
-        Me.cmdanexar.Location = New System.Drawing.Point(8, 170)
+        Me.cmdanexar.Location = New System.Drawing.Point(8, 176)
         Me.cmdanexar.Name = "cmdanexar"
-        Me.cmdanexar.Size = New System.Drawing.Size(210, 24)
+        Me.cmdanexar.Size = New System.Drawing.Size(190, 24)
         Me.cmdanexar.TabIndex = 7
         Me.cmdanexar.Text = "Anexar Arquivos"
         Me.cmdanexar.UseVisualStyleBackColor = True
         '
         'cmdenviaemail
         '
-        Me.cmdenviaemail.Location = New System.Drawing.Point(8, 200)
+        Me.cmdenviaemail.Location = New System.Drawing.Point(8, 206)
         Me.cmdenviaemail.Name = "cmdenviaemail"
-        Me.cmdenviaemail.Size = New System.Drawing.Size(210, 30)
+        Me.cmdenviaemail.Size = New System.Drawing.Size(190, 30)
         Me.cmdenviaemail.TabIndex = 8
         Me.cmdenviaemail.Text = "Enviar E-mail"
         Me.cmdenviaemail.UseVisualStyleBackColor = True
@@ -1753,9 +1753,9 @@ Partial Class FrmCadClientes
         Me.framemensagem.Controls.Add(Me.txtmensagem)
         Me.framemensagem.Controls.Add(Me.chkcorpohtml)
         Me.framemensagem.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.framemensagem.Location = New System.Drawing.Point(228, 4)
+        Me.framemensagem.Location = New System.Drawing.Point(206, 4)
         Me.framemensagem.Name = "framemensagem"
-        Me.framemensagem.Size = New System.Drawing.Size(514, 180)
+        Me.framemensagem.Size = New System.Drawing.Size(448, 176)
         Me.framemensagem.TabIndex = 9
         '
         'Label5
@@ -1770,7 +1770,7 @@ Partial Class FrmCadClientes
         '
         Me.txtassunto.Location = New System.Drawing.Point(70, 4)
         Me.txtassunto.Name = "txtassunto"
-        Me.txtassunto.Size = New System.Drawing.Size(436, 20)
+        Me.txtassunto.Size = New System.Drawing.Size(370, 20)
         Me.txtassunto.TabIndex = 1
         '
         'Label46
@@ -1785,18 +1785,18 @@ Partial Class FrmCadClientes
         '
         Me.txtmensagem.Location = New System.Drawing.Point(70, 30)
         Me.txtmensagem.Name = "txtmensagem"
-        Me.txtmensagem.Size = New System.Drawing.Size(436, 120)
+        Me.txtmensagem.Size = New System.Drawing.Size(370, 116)
         Me.txtmensagem.TabIndex = 3
         Me.txtmensagem.Text = ""
         '
         'chkcorpohtml
         '
-        Me.chkcorpohtml.AutoSize = True
-        Me.chkcorpohtml.Location = New System.Drawing.Point(70, 154)
+        Me.chkcorpohtml.Location = New System.Drawing.Point(70, 150)
         Me.chkcorpohtml.Name = "chkcorpohtml"
+        Me.chkcorpohtml.Size = New System.Drawing.Size(250, 20)
+        Me.chkcorpohtml.TabIndex = 4
         Me.chkcorpohtml.Text = "Corpo da Mensagem em HTML"
         Me.chkcorpohtml.UseVisualStyleBackColor = True
-        Me.chkcorpohtml.TabIndex = 4
         '
         'frameanexararquivo
         '
@@ -1804,9 +1804,9 @@ Partial Class FrmCadClientes
         Me.frameanexararquivo.Controls.Add(Me.cmdadicionar)
         Me.frameanexararquivo.Controls.Add(Me.cmdremover)
         Me.frameanexararquivo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.frameanexararquivo.Location = New System.Drawing.Point(228, 188)
+        Me.frameanexararquivo.Location = New System.Drawing.Point(206, 184)
         Me.frameanexararquivo.Name = "frameanexararquivo"
-        Me.frameanexararquivo.Size = New System.Drawing.Size(514, 92)
+        Me.frameanexararquivo.Size = New System.Drawing.Size(448, 80)
         Me.frameanexararquivo.TabIndex = 10
         '
         'listaanexos
@@ -1816,7 +1816,7 @@ Partial Class FrmCadClientes
         Me.listaanexos.HideSelection = False
         Me.listaanexos.Location = New System.Drawing.Point(4, 4)
         Me.listaanexos.Name = "listaanexos"
-        Me.listaanexos.Size = New System.Drawing.Size(410, 82)
+        Me.listaanexos.Size = New System.Drawing.Size(346, 70)
         Me.listaanexos.TabIndex = 0
         Me.listaanexos.UseCompatibleStateImageBehavior = False
         Me.listaanexos.View = System.Windows.Forms.View.Details
@@ -1828,18 +1828,18 @@ Partial Class FrmCadClientes
         '
         'cmdadicionar
         '
-        Me.cmdadicionar.Location = New System.Drawing.Point(420, 4)
+        Me.cmdadicionar.Location = New System.Drawing.Point(356, 4)
         Me.cmdadicionar.Name = "cmdadicionar"
-        Me.cmdadicionar.Size = New System.Drawing.Size(88, 24)
+        Me.cmdadicionar.Size = New System.Drawing.Size(86, 24)
         Me.cmdadicionar.TabIndex = 1
         Me.cmdadicionar.Text = "Adicionar"
         Me.cmdadicionar.UseVisualStyleBackColor = True
         '
         'cmdremover
         '
-        Me.cmdremover.Location = New System.Drawing.Point(420, 32)
+        Me.cmdremover.Location = New System.Drawing.Point(356, 32)
         Me.cmdremover.Name = "cmdremover"
-        Me.cmdremover.Size = New System.Drawing.Size(88, 24)
+        Me.cmdremover.Size = New System.Drawing.Size(86, 24)
         Me.cmdremover.TabIndex = 2
         Me.cmdremover.Text = "Remover"
         Me.cmdremover.UseVisualStyleBackColor = True
@@ -1870,7 +1870,7 @@ Partial Class FrmCadClientes
         Me.tabfrete.Location = New System.Drawing.Point(4, 22)
         Me.tabfrete.Name = "tabfrete"
         Me.tabfrete.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabfrete.Size = New System.Drawing.Size(750, 290)
+        Me.tabfrete.Size = New System.Drawing.Size(660, 272)
         Me.tabfrete.TabIndex = 7
         Me.tabfrete.Text = "Frete"
         Me.tabfrete.UseVisualStyleBackColor = True
@@ -1996,30 +1996,30 @@ Partial Class FrmCadClientes
         '
         'chkmaopropria
         '
-        Me.chkmaopropria.AutoSize = True
         Me.chkmaopropria.Location = New System.Drawing.Point(130, 118)
         Me.chkmaopropria.Name = "chkmaopropria"
+        Me.chkmaopropria.Size = New System.Drawing.Size(100, 20)
+        Me.chkmaopropria.TabIndex = 15
         Me.chkmaopropria.Text = "Mão Própria"
         Me.chkmaopropria.UseVisualStyleBackColor = True
-        Me.chkmaopropria.TabIndex = 15
         '
         'chkar
         '
-        Me.chkar.AutoSize = True
-        Me.chkar.Location = New System.Drawing.Point(230, 118)
+        Me.chkar.Location = New System.Drawing.Point(235, 118)
         Me.chkar.Name = "chkar"
+        Me.chkar.Size = New System.Drawing.Size(150, 20)
+        Me.chkar.TabIndex = 16
         Me.chkar.Text = "Aviso de Recebimento"
         Me.chkar.UseVisualStyleBackColor = True
-        Me.chkar.TabIndex = 16
         '
         'chkcartaregistrada
         '
-        Me.chkcartaregistrada.AutoSize = True
         Me.chkcartaregistrada.Location = New System.Drawing.Point(390, 118)
         Me.chkcartaregistrada.Name = "chkcartaregistrada"
+        Me.chkcartaregistrada.Size = New System.Drawing.Size(130, 20)
+        Me.chkcartaregistrada.TabIndex = 17
         Me.chkcartaregistrada.Text = "Carta Registrada"
         Me.chkcartaregistrada.UseVisualStyleBackColor = True
-        Me.chkcartaregistrada.TabIndex = 17
         '
         'cmdcalculafrete
         '
@@ -2057,7 +2057,7 @@ Partial Class FrmCadClientes
         Me.tabferramentas.Location = New System.Drawing.Point(4, 22)
         Me.tabferramentas.Name = "tabferramentas"
         Me.tabferramentas.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabferramentas.Size = New System.Drawing.Size(750, 290)
+        Me.tabferramentas.Size = New System.Drawing.Size(660, 272)
         Me.tabferramentas.TabIndex = 8
         Me.tabferramentas.Text = "Ferramentas"
         Me.tabferramentas.UseVisualStyleBackColor = True
@@ -2130,7 +2130,7 @@ Partial Class FrmCadClientes
         Me.tabobs.Location = New System.Drawing.Point(4, 22)
         Me.tabobs.Name = "tabobs"
         Me.tabobs.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabobs.Size = New System.Drawing.Size(750, 290)
+        Me.tabobs.Size = New System.Drawing.Size(660, 272)
         Me.tabobs.TabIndex = 9
         Me.tabobs.Text = "Observações"
         Me.tabobs.UseVisualStyleBackColor = True
@@ -2147,12 +2147,12 @@ Partial Class FrmCadClientes
         '
         Me.txtsite.Location = New System.Drawing.Point(90, 12)
         Me.txtsite.Name = "txtsite"
-        Me.txtsite.Size = New System.Drawing.Size(400, 20)
+        Me.txtsite.Size = New System.Drawing.Size(330, 20)
         Me.txtsite.TabIndex = 1
         '
         'cmdabresite
         '
-        Me.cmdabresite.Location = New System.Drawing.Point(495, 11)
+        Me.cmdabresite.Location = New System.Drawing.Point(425, 11)
         Me.cmdabresite.Name = "cmdabresite"
         Me.cmdabresite.Size = New System.Drawing.Size(90, 22)
         Me.cmdabresite.TabIndex = 2
@@ -2161,7 +2161,7 @@ Partial Class FrmCadClientes
         '
         'cmdchamaskype
         '
-        Me.cmdchamaskype.Location = New System.Drawing.Point(590, 11)
+        Me.cmdchamaskype.Location = New System.Drawing.Point(520, 11)
         Me.cmdchamaskype.Name = "cmdchamaskype"
         Me.cmdchamaskype.Size = New System.Drawing.Size(90, 22)
         Me.cmdchamaskype.TabIndex = 3
@@ -2181,17 +2181,17 @@ Partial Class FrmCadClientes
         Me.combogrupo.FormattingEnabled = True
         Me.combogrupo.Location = New System.Drawing.Point(90, 38)
         Me.combogrupo.Name = "combogrupo"
-        Me.combogrupo.Size = New System.Drawing.Size(250, 21)
+        Me.combogrupo.Size = New System.Drawing.Size(220, 21)
         Me.combogrupo.TabIndex = 5
         '
         'chkemiterps
         '
-        Me.chkemiterps.AutoSize = True
-        Me.chkemiterps.Location = New System.Drawing.Point(360, 40)
+        Me.chkemiterps.Location = New System.Drawing.Point(330, 39)
         Me.chkemiterps.Name = "chkemiterps"
+        Me.chkemiterps.Size = New System.Drawing.Size(160, 20)
+        Me.chkemiterps.TabIndex = 6
         Me.chkemiterps.Text = "Emitir RPS (NFS-e)"
         Me.chkemiterps.UseVisualStyleBackColor = True
-        Me.chkemiterps.TabIndex = 6
         '
         'Label58
         '
@@ -2207,7 +2207,7 @@ Partial Class FrmCadClientes
         Me.txtobs.Multiline = True
         Me.txtobs.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtobs.Name = "txtobs"
-        Me.txtobs.Size = New System.Drawing.Size(650, 215)
+        Me.txtobs.Size = New System.Drawing.Size(560, 196)
         Me.txtobs.TabIndex = 8
         '
         'Panel2
@@ -2219,85 +2219,85 @@ Partial Class FrmCadClientes
         Me.Panel2.Controls.Add(Me.optativo0)
         Me.Panel2.Controls.Add(Me.optativo1)
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(770, 32)
+        Me.Panel2.Location = New System.Drawing.Point(678, 32)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(182, 250)
+        Me.Panel2.Size = New System.Drawing.Size(178, 240)
         Me.Panel2.TabIndex = 33
         '
         'picfoto
         '
         Me.picfoto.BackColor = System.Drawing.Color.White
         Me.picfoto.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.picfoto.Location = New System.Drawing.Point(30, 4)
+        Me.picfoto.Location = New System.Drawing.Point(29, 4)
         Me.picfoto.Name = "picfoto"
-        Me.picfoto.Size = New System.Drawing.Size(120, 140)
+        Me.picfoto.Size = New System.Drawing.Size(120, 130)
         Me.picfoto.TabIndex = 0
         Me.picfoto.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.picfoto.TabStop = False
         '
         'Piccarregafoto
         '
-        Me.Piccarregafoto.Location = New System.Drawing.Point(4, 148)
+        Me.Piccarregafoto.Location = New System.Drawing.Point(4, 138)
         Me.Piccarregafoto.Name = "Piccarregafoto"
-        Me.Piccarregafoto.Size = New System.Drawing.Size(172, 23)
+        Me.Piccarregafoto.Size = New System.Drawing.Size(168, 22)
         Me.Piccarregafoto.TabIndex = 1
         Me.Piccarregafoto.Text = "Carregar Foto"
         Me.Piccarregafoto.UseVisualStyleBackColor = True
         '
         'Piccapturafoto
         '
-        Me.Piccapturafoto.Location = New System.Drawing.Point(4, 173)
+        Me.Piccapturafoto.Location = New System.Drawing.Point(4, 161)
         Me.Piccapturafoto.Name = "Piccapturafoto"
-        Me.Piccapturafoto.Size = New System.Drawing.Size(172, 23)
+        Me.Piccapturafoto.Size = New System.Drawing.Size(168, 22)
         Me.Piccapturafoto.TabIndex = 2
         Me.Piccapturafoto.Text = "Capturar Foto"
         Me.Piccapturafoto.UseVisualStyleBackColor = True
         '
         'Picexcluifoto
         '
-        Me.Picexcluifoto.Location = New System.Drawing.Point(4, 198)
+        Me.Picexcluifoto.Location = New System.Drawing.Point(4, 184)
         Me.Picexcluifoto.Name = "Picexcluifoto"
-        Me.Picexcluifoto.Size = New System.Drawing.Size(172, 23)
+        Me.Picexcluifoto.Size = New System.Drawing.Size(168, 22)
         Me.Picexcluifoto.TabIndex = 3
         Me.Picexcluifoto.Text = "Excluir Foto"
         Me.Picexcluifoto.UseVisualStyleBackColor = True
         '
         'optativo0
         '
-        Me.optativo0.AutoSize = True
         Me.optativo0.Checked = True
-        Me.optativo0.Location = New System.Drawing.Point(20, 225)
+        Me.optativo0.Location = New System.Drawing.Point(8, 212)
         Me.optativo0.Name = "optativo0"
+        Me.optativo0.Size = New System.Drawing.Size(75, 20)
+        Me.optativo0.TabIndex = 4
         Me.optativo0.Text = "&Ativo"
         Me.optativo0.UseVisualStyleBackColor = True
-        Me.optativo0.TabIndex = 4
         '
         'optativo1
         '
-        Me.optativo1.AutoSize = True
-        Me.optativo1.Location = New System.Drawing.Point(100, 225)
+        Me.optativo1.Location = New System.Drawing.Point(88, 212)
         Me.optativo1.Name = "optativo1"
+        Me.optativo1.Size = New System.Drawing.Size(80, 20)
+        Me.optativo1.TabIndex = 5
         Me.optativo1.Text = "&Inativo"
         Me.optativo1.UseVisualStyleBackColor = True
-        Me.optativo1.TabIndex = 5
         '
         'framecomandos
         '
         Me.framecomandos.Controls.Add(Me.frameproximidade)
         Me.framecomandos.Controls.Add(Me.Frameimpressao)
         Me.framecomandos.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.framecomandos.Location = New System.Drawing.Point(770, 288)
+        Me.framecomandos.Location = New System.Drawing.Point(678, 278)
         Me.framecomandos.Name = "framecomandos"
-        Me.framecomandos.Size = New System.Drawing.Size(182, 246)
+        Me.framecomandos.Size = New System.Drawing.Size(178, 238)
         Me.framecomandos.TabIndex = 34
         '
         'frameproximidade
         '
         Me.frameproximidade.Controls.Add(Me.Label11)
         Me.frameproximidade.Controls.Add(Me.cmdcartaoproximidade)
-        Me.frameproximidade.Location = New System.Drawing.Point(3, 3)
+        Me.frameproximidade.Location = New System.Drawing.Point(2, 2)
         Me.frameproximidade.Name = "frameproximidade"
-        Me.frameproximidade.Size = New System.Drawing.Size(174, 50)
+        Me.frameproximidade.Size = New System.Drawing.Size(172, 48)
         Me.frameproximidade.TabIndex = 0
         '
         'Label11
@@ -2310,9 +2310,9 @@ Partial Class FrmCadClientes
         '
         'cmdcartaoproximidade
         '
-        Me.cmdcartaoproximidade.Location = New System.Drawing.Point(3, 22)
+        Me.cmdcartaoproximidade.Location = New System.Drawing.Point(3, 21)
         Me.cmdcartaoproximidade.Name = "cmdcartaoproximidade"
-        Me.cmdcartaoproximidade.Size = New System.Drawing.Size(166, 23)
+        Me.cmdcartaoproximidade.Size = New System.Drawing.Size(164, 23)
         Me.cmdcartaoproximidade.TabIndex = 1
         Me.cmdcartaoproximidade.Text = "Cadastrar Cartão"
         Me.cmdcartaoproximidade.UseVisualStyleBackColor = True
@@ -2326,9 +2326,9 @@ Partial Class FrmCadClientes
         Me.Frameimpressao.Controls.Add(Me.txtimpressaodigital)
         Me.Frameimpressao.Controls.Add(Me.cmdimpressaodigital)
         Me.Frameimpressao.Controls.Add(Me.listSearchDB)
-        Me.Frameimpressao.Location = New System.Drawing.Point(3, 56)
+        Me.Frameimpressao.Location = New System.Drawing.Point(2, 52)
         Me.Frameimpressao.Name = "Frameimpressao"
-        Me.Frameimpressao.Size = New System.Drawing.Size(174, 184)
+        Me.Frameimpressao.Size = New System.Drawing.Size(172, 182)
         Me.Frameimpressao.TabIndex = 1
         '
         'Label3
@@ -2341,7 +2341,7 @@ Partial Class FrmCadClientes
         '
         'piccapturada
         '
-        Me.piccapturada.Location = New System.Drawing.Point(118, 2)
+        Me.piccapturada.Location = New System.Drawing.Point(116, 2)
         Me.piccapturada.Name = "piccapturada"
         Me.piccapturada.Size = New System.Drawing.Size(16, 16)
         Me.piccapturada.TabIndex = 1
@@ -2350,7 +2350,7 @@ Partial Class FrmCadClientes
         '
         'picnaocapturada
         '
-        Me.picnaocapturada.Location = New System.Drawing.Point(136, 2)
+        Me.picnaocapturada.Location = New System.Drawing.Point(134, 2)
         Me.picnaocapturada.Name = "picnaocapturada"
         Me.picnaocapturada.Size = New System.Drawing.Size(16, 16)
         Me.picnaocapturada.TabIndex = 2
@@ -2359,7 +2359,7 @@ Partial Class FrmCadClientes
         '
         'picexcluiimpressao
         '
-        Me.picexcluiimpressao.Location = New System.Drawing.Point(154, 2)
+        Me.picexcluiimpressao.Location = New System.Drawing.Point(152, 2)
         Me.picexcluiimpressao.Name = "picexcluiimpressao"
         Me.picexcluiimpressao.Size = New System.Drawing.Size(16, 16)
         Me.picexcluiimpressao.TabIndex = 3
@@ -2370,14 +2370,14 @@ Partial Class FrmCadClientes
         '
         Me.txtimpressaodigital.Location = New System.Drawing.Point(3, 22)
         Me.txtimpressaodigital.Name = "txtimpressaodigital"
-        Me.txtimpressaodigital.Size = New System.Drawing.Size(166, 20)
+        Me.txtimpressaodigital.Size = New System.Drawing.Size(164, 20)
         Me.txtimpressaodigital.TabIndex = 4
         '
         'cmdimpressaodigital
         '
         Me.cmdimpressaodigital.Location = New System.Drawing.Point(3, 46)
         Me.cmdimpressaodigital.Name = "cmdimpressaodigital"
-        Me.cmdimpressaodigital.Size = New System.Drawing.Size(166, 23)
+        Me.cmdimpressaodigital.Size = New System.Drawing.Size(164, 23)
         Me.cmdimpressaodigital.TabIndex = 5
         Me.cmdimpressaodigital.Text = "Capturar Impressão Digital"
         Me.cmdimpressaodigital.UseVisualStyleBackColor = True
@@ -2389,7 +2389,7 @@ Partial Class FrmCadClientes
         Me.listSearchDB.HideSelection = False
         Me.listSearchDB.Location = New System.Drawing.Point(3, 73)
         Me.listSearchDB.Name = "listSearchDB"
-        Me.listSearchDB.Size = New System.Drawing.Size(166, 105)
+        Me.listSearchDB.Size = New System.Drawing.Size(164, 104)
         Me.listSearchDB.TabIndex = 6
         Me.listSearchDB.UseCompatibleStateImageBehavior = False
         Me.listSearchDB.View = System.Windows.Forms.View.Details
@@ -2418,7 +2418,7 @@ Partial Class FrmCadClientes
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(960, 540)
+        Me.ClientSize = New System.Drawing.Size(860, 520)
         Me.Controls.Add(Me.frameprincipal)
         Me.Name = "FrmCadClientes"
         Me.Text = "Cadastro de Clientes"
