@@ -490,9 +490,9 @@ Partial Class FrmCadClientes
         '
         'ComboSituacaoICMS
         '
-        Me.ComboSituacaoICMS.Items.AddRange(New Object() {"Não Contribuinte", "Contribuinte ICMS", "Contribuinte Isento"})
         Me.ComboSituacaoICMS.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboSituacaoICMS.FormattingEnabled = True
+        Me.ComboSituacaoICMS.Items.AddRange(New Object() {"Não Contribuinte", "Contribuinte ICMS", "Contribuinte Isento"})
         Me.ComboSituacaoICMS.Location = New System.Drawing.Point(470, 60)
         Me.ComboSituacaoICMS.Name = "ComboSituacaoICMS"
         Me.ComboSituacaoICMS.Size = New System.Drawing.Size(198, 21)
@@ -740,8 +740,8 @@ Partial Class FrmCadClientes
         '
         'comboestado
         '
-        Me.comboestado.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado.FormattingEnabled = True
+        Me.comboestado.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado.Location = New System.Drawing.Point(270, 11)
         Me.comboestado.Name = "comboestado"
         Me.comboestado.Size = New System.Drawing.Size(200, 21)
@@ -890,8 +890,8 @@ Partial Class FrmCadClientes
         '
         'comboestado1
         '
-        Me.comboestado1.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado1.FormattingEnabled = True
+        Me.comboestado1.Items.AddRange(New Object() {"AC - Acre", "AL - Alagoas", "AM - Amazonas", "AP - Amapá", "BA - Bahia", "CE - Ceará", "DF - Distrito Federal", "ES - Espírito Santo", "GO - Goiás", "MA - Maranhão", "MG - Minas Gerais", "MS - Mato Grosso do Sul", "MT - Mato Grosso", "PA - Pará", "PB - Paraíba", "PE - Pernambuco", "PI - Piauí", "PR - Paraná", "RJ - Rio de Janeiro", "RN - Rio Grande do Norte", "RO - Rondônia", "RR - Roraima", "RS - Rio Grande do Sul", "SC - Santa Catarina", "SE - Sergipe", "SP - São Paulo", "TO - Tocantins"})
         Me.comboestado1.Location = New System.Drawing.Point(270, 11)
         Me.comboestado1.Name = "comboestado1"
         Me.comboestado1.Size = New System.Drawing.Size(200, 21)
@@ -1619,9 +1619,9 @@ Partial Class FrmCadClientes
         '
         'comboday
         '
-        Me.comboday.Items.AddRange(New Object() {"01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31"})
         Me.comboday.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.comboday.FormattingEnabled = True
+        Me.comboday.Items.AddRange(New Object() {"01", "02", "03", "04", "05", "06", "07", "08", "09", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31"})
         Me.comboday.Location = New System.Drawing.Point(150, 112)
         Me.comboday.Name = "comboday"
         Me.comboday.Size = New System.Drawing.Size(60, 21)
@@ -1919,8 +1919,8 @@ Partial Class FrmCadClientes
         '
         'comboservicos
         '
-        Me.comboservicos.Items.AddRange(New Object() {"SEDEX", "PAC", "SEDEX 10"})
         Me.comboservicos.FormattingEnabled = True
+        Me.comboservicos.Items.AddRange(New Object() {"SEDEX", "PAC", "SEDEX 10"})
         Me.comboservicos.Location = New System.Drawing.Point(130, 38)
         Me.comboservicos.Name = "comboservicos"
         Me.comboservicos.Size = New System.Drawing.Size(320, 21)
