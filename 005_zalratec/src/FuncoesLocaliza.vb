@@ -14,6 +14,8 @@ Public Class FuncoesLocaliza
     Public Function RealizabuscaeRetornaLista(tipobusca As Integer, modobusca As Integer, strbusca As String, somenteativos As Boolean, tipobasedados As Integer, ConexaoClienteCrypt As String) As List(Of String)
         Dim listadevolver As New List(Of String)
         Select Case tipobusca
+            Case 1
+                listadevolver = New Dadosclientes().Localizarclientes(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt)
             Case 3
                 listadevolver = classebuscausuarios.Localizarusuarios(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt, somenteativos)
             Case 5
