@@ -60,7 +60,7 @@ Partial Class CarbonSubCadastros
         'coldescricao
         '
         Me.coldescricao.Text = "Descrição"
-        Me.coldescricao.Width = 440
+        Me.coldescricao.Width = 380
         '
         'lbltitulo
         '
