@@ -52,7 +52,7 @@ Partial Public Class FrmCadCargaHoraria
         ' highest stored code plus 1. If that result is below 1, nothing is inserted and the flow
         ' falls through to the status check below.
         If IsNumeric(lblcodigoferias.Text) = False Then
-            Dim Ultimocodigocadastradoferias = RetornaMaiorcodigoCadastradoferias(tipobasedados, conexaoclientecrypt)
+            Dim Ultimocodigocadastradoferias = classebuscaferias.RetornaMaiorcodigoCadastradoferias(tipobasedados, conexaoclientecrypt)
             Ultimocodigocadastradoferias = Ultimocodigocadastradoferias + 1
             If Ultimocodigocadastradoferias >= 1 Then
                 objetoferia.codigo = Ultimocodigocadastradoferias
@@ -60,8 +60,8 @@ Partial Public Class FrmCadCargaHoraria
                 ' New records always get today's registration date, replacing the label value set
                 ' above.
                 objetoferia.datacadastro = Format(Now(), "dd/MM/yyyy")
-                Dim nomecriador = Retornadadosusuario(CodigoUsuarioLogado, tipobasedados, conexaoclientecrypt)(1)
-                Dim retornogravar = Gravarferias(objetoferia, tipobasedados, conexaoclientecrypt, CodigoUsuarioLogado, nomecriador)
+                Dim nomecriador = classebuscausuarios.Retornadadosusuario(CodigoUsuarioLogado, tipobasedados, conexaoclientecrypt)(1)
+                Dim retornogravar = classebuscaferias.Gravarferias(objetoferia, tipobasedados, conexaoclientecrypt, CodigoUsuarioLogado, nomecriador)
                 ' Success is signalled by a numeric return. Any other return is error text, shown
                 ' as it is.
                 If IsNumeric(retornogravar) = True Then
@@ -97,7 +97,7 @@ Partial Public Class FrmCadCargaHoraria
         ' fields for editing.
         If Lblstatusferias.Text = "Modificando Registro" Then
             objetoferia.codigo = lblcodigoferias.Text
-            Dim retornoalterado = Atualizarferias(objetoferia, tipobasedados, conexaoclientecrypt)
+            Dim retornoalterado = classebuscaferias.Atualizarferias(objetoferia, tipobasedados, conexaoclientecrypt)
             If IsNumeric(retornoalterado) = True Then
                 Me.Text = "Cadastro de Férias - " + txtnomefuncionario.Text
                 FrmTelaPrincipal.StatusServidor.Text = "Registro de Férias Alterado com Sucesso!"
@@ -139,7 +139,7 @@ Partial Public Class FrmCadCargaHoraria
             Exit Sub
         Else
             Dim retornoexcluir As Boolean
-            retornoexcluir = Excluirferia(lblcodigoferias.Text, tipobasedados, conexaoclientecrypt)
+            retornoexcluir = classebuscaferias.Excluirferia(lblcodigoferias.Text, tipobasedados, conexaoclientecrypt)
             If retornoexcluir = True Then
                 FrmTelaPrincipal.StatusServidor.Text = "Registro Excluído com Sucesso!"
                 ' Execution continues after Close, so the main window call below still runs.
@@ -169,7 +169,7 @@ Partial Public Class FrmCadCargaHoraria
             Return True
         End If
         Dim dadosferia As New List(Of String)
-        dadosferia = Retornadadosferias(codigoaverificar, tipobasedados, conexaoclientecrypt)
+        dadosferia = classebuscaferias.Retornadadosferias(codigoaverificar, tipobasedados, conexaoclientecrypt)
         If dadosferia.Count = 0 Then
             Return False
         End If
@@ -229,7 +229,7 @@ Partial Public Class FrmCadCargaHoraria
 
     Private Sub txtcodfuncionario_TextChanged(sender As Object, e As EventArgs) Handles txtcodfuncionario.TextChanged
         Dim dadosfuncionario As New List(Of String)
-        dadosfuncionario = Retornadadosfuncionarios(txtcodfuncionario.Text, tipobasedados, conexaoclientecrypt, False, False)
+        dadosfuncionario = classebuscafuncionarios.Retornadadosfuncionarios(txtcodfuncionario.Text, tipobasedados, conexaoclientecrypt, False, False)
         ' More than 4 entries counts as found. Index 58 assumes a full employee record of at least
         ' 59 entries. This runs a query on every change to the text, including each keystroke.
         If dadosfuncionario.Count > 4 Then
@@ -255,7 +255,7 @@ Partial Public Class FrmCadCargaHoraria
     End Sub
     Public Sub carregaferiasdofuncionario(codigofuncionario As String)
         Dim listaferiasfunc As New List(Of String)
-        listaferiasfunc = Retornadadosferiasporfuncionario(codigofuncionario, tipobasedados, conexaoclientecrypt)
+        listaferiasfunc = classebuscaferias.Retornadadosferiasporfuncionario(codigofuncionario, tipobasedados, conexaoclientecrypt)
         listaferias.Items.Clear()
         Dim i = 0
         ' Each record takes 7 list entries (code, employee code, start, end, obs1, obs2,
@@ -373,7 +373,7 @@ Partial Public Class FrmCadCargaHoraria
                 Exit Sub
             Else
                 codigointernoferias = listaferias.SelectedItems(0).SubItems(1).Text
-                If Excluirferia(codigointernoferias, tipobasedados, conexaoclientecrypt) = True Then
+                If classebuscaferias.Excluirferia(codigointernoferias, tipobasedados, conexaoclientecrypt) = True Then
                     MsgBox("Período de Férias Excluido com Sucesso!", MsgBoxStyle.Information, nomeaplicativo)
                     carregaferiasdofuncionario(codigofuncexcluido)
                 End If
@@ -393,13 +393,13 @@ Partial Public Class FrmCadCargaHoraria
         ' highest code plus 1.
         If IsNumeric(lblcodigoferiado.Text) = True Then
             objetoferiado.codigo = lblcodigoferiado.Text.Trim
-            Dim attt = Atualizarferiado(objetoferiado, tipobasedados, conexaoclientecrypt)
+            Dim attt = classebuscaferiados.Atualizarferiado(objetoferiado, tipobasedados, conexaoclientecrypt)
             If IsNumeric(attt) Then
                 FrmTelaPrincipal.StatusServidor.Text = "Feriado Alterado com Sucesso!"
                 Exit Sub
             End If
         Else
-            Dim ultimonumero = RetornaMaiorcodigoCadastradoferiados(tipobasedados, conexaoclientecrypt)
+            Dim ultimonumero = classebuscaferiados.RetornaMaiorcodigoCadastradoferiados(tipobasedados, conexaoclientecrypt)
             ultimonumero = ultimonumero + 1
             objetoferiado.codigo = ultimonumero
             Dim resultado = classebuscaferiados.Gravarferiado(objetoferiado, tipobasedados, conexaoclientecrypt)
@@ -453,7 +453,7 @@ Partial Public Class FrmCadCargaHoraria
         frameferiadoscadastrados.Visible = True
         framenovoferiado.Visible = False
         Dim ListaFeriados As New List(Of String)
-        ListaFeriados = Retornadadosferiados("", tipobasedados, conexaoclientecrypt)
+        ListaFeriados = classebuscaferiados.Retornadadosferiados("", tipobasedados, conexaoclientecrypt)
         Listaferiadoscadastrados.Items.Clear()
         ' Holidays come as 4 entries each: code, date, repeat flag, reason. The count must be a
         ' multiple of 4.
@@ -512,7 +512,7 @@ Partial Public Class FrmCadCargaHoraria
             Exit Sub
         Else
             Dim retornoexcluir As Boolean
-            retornoexcluir = Excluirferiado(lblcodigoferiado.Text, tipobasedados, conexaoclientecrypt)
+            retornoexcluir = classebuscaferiados.Excluirferiado(lblcodigoferiado.Text, tipobasedados, conexaoclientecrypt)
             If retornoexcluir = True Then
                 FrmTelaPrincipal.StatusServidor.Text = "Feriado Excluído com Sucesso!"
                 txtferiado.Text = ""
@@ -574,11 +574,11 @@ Partial Public Class FrmCadCargaHoraria
             objetocarga.ativo = False
         End If
         If IsNumeric(lblcodigo.Text) = False Then
-            Dim Ultimocodigocadastrado = RetornaMaiorcodigoCadastradocargahorarias(tipobasedados, conexaoclientecrypt)
+            Dim Ultimocodigocadastrado = classebuscacargahoraria.RetornaMaiorcodigoCadastradocargahorarias(tipobasedados, conexaoclientecrypt)
             Ultimocodigocadastrado = Ultimocodigocadastrado + 1
             If Ultimocodigocadastrado >= 1 Then
                 objetocarga.codigo = Ultimocodigocadastrado
-                Dim retornogravar = Gravarcargahorarias(objetocarga, tipobasedados, conexaoclientecrypt)
+                Dim retornogravar = classebuscacargahoraria.Gravarcargahorarias(objetocarga, tipobasedados, conexaoclientecrypt)
                 If IsNumeric(retornogravar) = True Then
                     Me.Text = "Cadastro de Escala Mensal - " + txtnome.Text
                     lblcodigo.Text = Ultimocodigocadastrado
@@ -599,7 +599,7 @@ Partial Public Class FrmCadCargaHoraria
         End If
         If Lblstatusescala.Text = "Modificando Registro" Then
             objetocarga.codigo = lblcodigo.Text
-            Dim retornoalterado = Atualizarcargahorarias(objetocarga, tipobasedados, conexaoclientecrypt)
+            Dim retornoalterado = classebuscacargahoraria.Atualizarcargahorarias(objetocarga, tipobasedados, conexaoclientecrypt)
             If IsNumeric(retornoalterado) = True Then
                 Me.Text = "Cadastro de Escala Mensal - " + txtnome.Text
                 FrmTelaPrincipal.StatusServidor.Text = "Escala Alterada com Sucesso!"

@@ -47,7 +47,7 @@ Partial Public Class FrmCadUsuarios
     Friend WithEvents Panel8 As System.Windows.Forms.Panel
     Friend WithEvents Panel6 As System.Windows.Forms.Panel
     Friend WithEvents FramePontoGPS As System.Windows.Forms.Panel
-    Friend WithEvents FramePublicyCaixa As System.Windows.Forms.Panel
+    Friend WithEvents FrameBritelixCaixa As System.Windows.Forms.Panel
     Friend WithEvents FrameDRCarbon As System.Windows.Forms.Panel
     Friend WithEvents FrameCasadoEmprego As System.Windows.Forms.Panel
     ''' <summary>

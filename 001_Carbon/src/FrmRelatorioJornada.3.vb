@@ -200,7 +200,7 @@ Partial Public Class FrmRelatorioJornada
 
                 If codigopreassinalado <> 0 Then
                     Dim chrelogiocompleta = Relatorios.Retornachdodianalista(CType(Item.SubItems(2).Text, Date), codigocarga, listachcompletacargashorarias)
-                    Dim resultadobuscahorarios As String() = classebuscahorarios.Retornadadoshorarios(chrelogiocompleta, tipobasedados, ConexaoClienteCrypt, False)
+                    Dim resultadobuscahorarios As List(Of String) = classebuscahorarios.Retornadadoshorarios(chrelogiocompleta, tipobasedados, ConexaoClienteCrypt, False)
                     Dim horarioextra1 = resultadobuscahorarios(5)
                     If horarioextra1 <> "" And horarioextra1 <> ":" And horarioextra1.Replace(":", "").Trim <> "" Then
                         carregalistapreassinaladosgravados(listaintervalos, codigofuncionario, codigopreassinalado)
@@ -362,7 +362,7 @@ Partial Public Class FrmRelatorioJornada
         Next
         ' Restores key order after removals, which the neighbouring-day functions rely on when
         ' they read the first and last items.
-        listview.ListViewItemSorter = New ListViewItemComparer(0, SortOrder.None)
+        listview.ListViewItemSorter = New ListViewItemComparer(0, Windows.Forms.SortOrder.None)
         listview.Sort()
     End Sub
 

@@ -223,7 +223,7 @@ Partial Public Class FrmRelatorioJornada
                 End If
             Next
             ' Assigning the sorter also sorts the items already added.
-            listaapresentacoes.ListViewItemSorter = New ListViewItemComparer(0, SortOrder.Ascending)
+            listaapresentacoes.ListViewItemSorter = New ListViewItemComparer(0, Windows.Forms.SortOrder.Ascending)
 
         Catch ex As Exception
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Preencher Lista de Apresentações de Justificativa ... Verifique sua conexão..."
@@ -415,7 +415,7 @@ Partial Public Class FrmRelatorioJornada
         Preenchecombosubcadastros(5, combosetor, False, False)
         txtcodfuncionario2.Focus()
         listahorasmarcadas.Visible = True
-        listahorasmarcadas.Sorting = SortOrder.Ascending
+        listahorasmarcadas.Sorting = Windows.Forms.SortOrder.Ascending
         listahorasmarcadas.View = View.Details
         CarregaComboEmpresas(comboempresas2)
         chkconsideraferiado.Checked = Configuracoes.Retorna_opcao_padrao("42", App_Path)

@@ -86,13 +86,13 @@ Module FuncoesGerais
             Else
                 caminho = AppDomain.CurrentDomain.BaseDirectory
             End If
-            If Right(caminho, 1) = "\" Then
+            If Strings.Right(caminho, 1) = "\" Then
                 Return caminho
             End If
             Return caminho & "\"
         Catch ex As Exception
             caminho = AppDomain.CurrentDomain.BaseDirectory
-            If Right(caminho, 1) = "\" Then
+            If Strings.Right(caminho, 1) = "\" Then
                 Return caminho
             End If
             Return caminho & "\"
