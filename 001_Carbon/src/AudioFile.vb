@@ -2,7 +2,8 @@ Imports System.Media
 
 ''' <summary>
 ''' Plays the sound file the user chose (alerts, marked punch) in the background until Stop.
-''' A file that can't be opened or played plays nothing, as when the callers find no file.
+''' The file is read before playing starts, so one that can't be read plays nothing and
+''' raises nothing, as when the callers find no file.
 ''' </summary>
 Public Class AudioFile
     Private tocador As SoundPlayer
@@ -13,6 +14,7 @@ Public Class AudioFile
 
     Public Sub Play()
         Try
+            tocador.Load()
             tocador.Play()
         Catch ex As Exception
         End Try

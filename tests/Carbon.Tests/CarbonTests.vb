@@ -1,0 +1,34 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Microsoft.VisualBasic.ApplicationServices
+Imports Carbon
+
+Public Class CarbonTests
+
+    ' Opens the start that the application framework runs before its message loop.
+    Private Class InicioCarbon
+        Inherits Global.Carbon.My.MyApplication
+
+        Public Function JanelaInicial() As Form
+            OnCreateMainForm()
+            Return MainForm
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Inicio_AbreBoasVindasESoEncerraQuandoTodasAsJanelasFecham()
+        Dim inicio As New InicioCarbon
+        Assert.IsType(Of FrmBoasVindas)(inicio.JanelaInicial())
+        ' FrmBoasVindas closes itself when it opens FrmTelaPrincipal, which goes back to it.
+        Assert.Equal(ShutdownMode.AfterAllFormsClose, inicio.ShutdownStyle)
+    End Sub
+
+    <Fact>
+    Public Sub AudioFile_ArquivoQueSumiuNaoTocaNemDerrubaQuemChama()
+        Dim som As New AudioFile(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".wav"))
+        som.Play()
+        ' A failure left to the background player would end the whole process here.
+        Threading.Thread.Sleep(500)
+        som.Stop()
+    End Sub
+End Class
