@@ -13,6 +13,10 @@ Public Class CarbonTests
             OnCreateMainForm()
             Return MainForm
         End Function
+
+        Public Function Encerramento() As ShutdownMode
+            Return ShutdownStyle
+        End Function
     End Class
 
     <Fact>
@@ -20,7 +24,7 @@ Public Class CarbonTests
         Dim inicio As New InicioCarbon
         Assert.IsType(Of FrmBoasVindas)(inicio.JanelaInicial())
         ' FrmBoasVindas closes itself when it opens FrmTelaPrincipal, which goes back to it.
-        Assert.Equal(ShutdownMode.AfterAllFormsClose, inicio.ShutdownStyle)
+        Assert.Equal(ShutdownMode.AfterAllFormsClose, inicio.Encerramento())
     End Sub
 
     <Fact>
