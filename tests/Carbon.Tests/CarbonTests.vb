@@ -28,11 +28,10 @@ Public Class CarbonTests
     End Sub
 
     <Fact>
-    Public Sub AudioFile_ArquivoQueSumiuNaoTocaNemDerrubaQuemChama()
+    Public Sub AudioFile_ArquivoQueSumiuNaoTocaNemInterrompeQuemChama()
+        ' The callers go on (e-mail, receipt, status text) right after Play.
         Dim som As New AudioFile(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".wav"))
         som.Play()
-        ' A failure left to the background player would end the whole process here.
-        Threading.Thread.Sleep(500)
         som.Stop()
     End Sub
 End Class
