@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Windows.Forms
 Imports Microsoft.VisualBasic.ApplicationServices
-Imports Carbon
 
 Public Class CarbonTests
 
