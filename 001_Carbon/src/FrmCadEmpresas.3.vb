@@ -70,7 +70,7 @@ Partial Public Class FrmCadEmpresas
         obj.numero1 = txtnumero1.Text.Trim
         obj.complemento1 = txtcomplemento1.Text.Trim
         obj.bairro1 = txtbairro1.Text.Trim
-        obj.municipio1 = txtmunicipio.Text.Trim
+        obj.municipio1 = txtmunicipio1.Text.Trim
         obj.codmunicipio1 = txtcodmunicipio1.Text.Trim
 
         obj.tel3 = txttel3.Text.Trim
@@ -105,9 +105,7 @@ Partial Public Class FrmCadEmpresas
         obj.obs = txtobs.Text.Trim
 
         obj.cep2 = txtcep2.Text.Trim
-        ' These combos are stored by position, not text, so reordering their items changes the
-        ' meaning of saved values. If nothing is selected, the value stored is -1.
-        obj.estado2 = comboestado2.SelectedIndex
+        obj.estado2 = comboestado2.Text.Trim
         obj.logradouro2 = txtlogradouro2.Text.Trim
         obj.numero2 = txtnumero2.Text.Trim
         obj.complemento2 = txtcomplemento2.Text.Trim
@@ -120,6 +118,8 @@ Partial Public Class FrmCadEmpresas
         obj.tel5 = txttel5.Text.Trim
         obj.email3 = txtemail3.Text.Trim
         obj.cei = txtcei.Text.Trim
+        ' These combos are stored by position, not text, so reordering their items changes the
+        ' meaning of saved values. If nothing is selected, the value stored is -1.
         obj.arqfiscal = comboperfil.SelectedIndex
         obj.atividade = comboatividade.SelectedIndex
 
@@ -226,7 +226,7 @@ Partial Public Class FrmCadEmpresas
 
 
         ''Deletando arquivo de foto
-        If classebuscaempresas.Excluirempresas(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True AndAlso classebuscafotos.Excluirfotos(2, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True Then
+        If classebuscaempresas.Excluirempresas(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True AndAlso classebuscafotos.Excluirfotos(3, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Foto e Registro Excluídos com Sucesso!"
             Close()
 

@@ -54,9 +54,8 @@ Partial Public Class FrmCadEmpresas
     Friend WithEvents Label45 As Label
 
     ''' <summary>
-    ''' These two fields are Private, have no initializer and are not WithEvents. They stay Nothing
-    ''' until assigned, so any member that uses them before that raises a NullReferenceException.
+    ''' These two fields are Private and not WithEvents.
     ''' </summary>
-    Dim classebuscaempresas As Dadosempresas
-    Dim classebuscafotos As DadosFotos
+    Dim classebuscaempresas As New Dadosempresas
+    Dim classebuscafotos As New DadosFotos
 End Class

@@ -75,7 +75,9 @@ Partial Public Class FrmCadFuncionarios
 
         dadosfuncionario.conta = txtconta.Text.Trim
 
-        dadosfuncionario.operacao = txtoperacao.Text.Trim
+        ' Field 23 also carries the schooling chosen in Comboescolaridade, as
+        ' PreenchedadosFuncionarios reads it back.
+        dadosfuncionario.operacao = If(Comboescolaridade.SelectedIndex >= 0, CStr(Comboescolaridade.SelectedIndex), txtoperacao.Text.Trim)
 
         dadosfuncionario.salario = txtsalario.Text.Trim
 
@@ -157,9 +159,11 @@ Partial Public Class FrmCadFuncionarios
             dadosfuncionario.he04 = False
         End If
 
-        dadosfuncionario.iniciohe04 = txtiniciohe04.Text.Trim
+        ' Fields 47 and 48 carry the sex and experience options, as PreenchedadosFuncionarios
+        ' reads them back.
+        dadosfuncionario.iniciohe04 = If(OptSexoF.Checked, "F", If(OptSexoO.Checked, "O", "M"))
 
-        dadosfuncionario.fimhe04 = txtfimhe04.Text.Trim
+        dadosfuncionario.fimhe04 = If(optexperiencia1.Checked, "1", If(optexperiencia2.Checked, "2", If(optexperiencia3.Checked, "3", "0")))
 
         dadosfuncionario.percentual01 = txtpercentual01.Text.Trim
 

@@ -261,7 +261,7 @@ Partial Public Class FrmCadUsuarios
             Exit Sub
         End If
         classebuscausuarios.Excluirusuario(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
-        If classebuscafotos.Excluirfotos(2, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) Then
+        If classebuscafotos.Excluirfotos(9, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) Then
             FrmTelaPrincipal.StatusServidor.Text = "Foto e Registro Excluídos com Sucesso!"
             If FrmTelaPrincipal.JanelaCadastroUsuarios("") = True Then
                 Me.Close()

@@ -232,7 +232,7 @@ Partial Public Class FrmCadUsuarios
         chkopcao51.Checked = retornaacessovialistaacesso(listapermissoes, 51)
         chkopcao52.Checked = retornaacessovialistaacesso(listapermissoes, 52)
         chkopcao53.Checked = retornaacessovialistaacesso(listapermissoes, 53)
-        chkopcao59.Checked = retornaacessovialistaacesso(listapermissoes, 54)
+        chkopcao54.Checked = retornaacessovialistaacesso(listapermissoes, 54)
         chkopcao55.Checked = retornaacessovialistaacesso(listapermissoes, 55)
         chkopcao56.Checked = retornaacessovialistaacesso(listapermissoes, 56)
         chkopcao57.Checked = retornaacessovialistaacesso(listapermissoes, 57)

@@ -58,11 +58,10 @@ Partial Public Class FrmCadUsuarios
 
     ''' <summary>
     ''' Dim at class level declares Private fields, and these three are not WithEvents, so no
-    ''' Handles clause can bind to their events. They hold Nothing until code assigns them. Calling
-    ''' a member on one before that throws NullReferenceException.
+    ''' Handles clause can bind to their events.
     ''' </summary>
-    Dim classebuscausuarios As zalratec.Dadosusuarios
-    Dim classebuscafotos As zalratec.DadosFotos
-    Dim classebuscaempresas As zalratec.Dadosempresas
+    Dim classebuscausuarios As New zalratec.Dadosusuarios
+    Dim classebuscafotos As New zalratec.DadosFotos
+    Dim classebuscaempresas As New zalratec.Dadosempresas
 
 End Class

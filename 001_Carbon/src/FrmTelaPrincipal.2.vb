@@ -357,8 +357,8 @@ Partial Public Class FrmTelaPrincipal
         End If
 
         Dim entidade As New FrmCadFuncionarios
-        ' The form is shown before loading and before it has an MDI parent. On failure it is
-        ' closed; on success it is attached to this window.
+        ' The form is attached to this window and shown before loading. On failure it is closed.
+        entidade.MdiParent = Me
         entidade.Show()
         If Not entidade.Carregadadosfuncionario(codigo) Then
 
@@ -367,7 +367,6 @@ Partial Public Class FrmTelaPrincipal
 
         Else
 
-            entidade.MdiParent = Me
             m_ChildFormNumber += 1
             entidade.Text = "Cadastro de Funcionários"
             entidade.Focus()
@@ -378,7 +377,7 @@ Partial Public Class FrmTelaPrincipal
 
     End Function
 
-    Private Sub FrmTelaPrincipal_Load(sender As Object, e As EventArgs)
+    Private Sub FrmTelaPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' A product name not listed here leaves every menu and toolbar at its designer visibility.
         ' "DNA Carbon" hides both sets, and "Carbon Services" shows both.
@@ -494,13 +493,13 @@ Partial Public Class FrmTelaPrincipal
         End If
 
         Dim janela As New FrmCadUsuarios
-        ' Shown before loading and before MdiParent is set. A failed load returns False without
-        ' closing it, and a successful one calls Show again after parenting.
+        ' Parented and shown before loading. A failed load returns False without closing it, and
+        ' a successful one calls Show again.
+        janela.MdiParent = Me
         janela.Show()
 
         If janela.Carregadadosusuario(codigo) Then
 
-            janela.MdiParent = Me
             m_ChildFormNumber += 1
             janela.Text = "Cadastro de Usuários"
             janela.Show()

@@ -76,7 +76,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
 
     Private Sub PrintPreviewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripButton.Click
-        JanelaFerramentasdoPonto(1, "")
+        JanelaFerramentasdoPonto("", 1)
 
     End Sub
     ''' <summary>
@@ -222,13 +222,13 @@ Partial Public Class FrmTelaPrincipal
                 ChildForm.Text = "Relatório de Dados de Funcionários"
                 ChildForm.frameprincipal.Visible = True
                 ChildForm.frameopcoes01.Visible = True
-                ChildForm.TabERelatorios.SelectedIndex = 3
+                ChildForm.TabERelatorios.SelectedIndex = 4
             Case 4
                 ChildForm.Show()
                 ChildForm.Text = "Relatório de Marcações Ajustadas"
                 ChildForm.frameprincipal.Visible = True
                 ChildForm.frameopcoes01.Visible = True
-                ChildForm.TabERelatorios.SelectedIndex = 4
+                ChildForm.TabERelatorios.SelectedIndex = 3
             ' Shares permission 41 with case 2. It reuses tab 0 but shows frameanalisahe instead
             ' of frameopcoes01.
             Case 5 'Horas extras
@@ -368,7 +368,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
 
     Private Sub ApresentaçãoDeJustificativaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApresentaçãoDeJustificativaToolStripMenuItem.Click
-        JanelaFerramentasdoPonto("", 3)
+        JanelaFerramentasdoPonto("", 2)
 
     End Sub
 
@@ -496,7 +496,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
 
     Private Sub BancoDeHorasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BancoDeHorasToolStripMenuItem.Click
-        Call JanelaFerramentasdoPonto("", 2, Now)
+        Call JanelaFerramentasdoPonto("", 3, Now)
 
     End Sub
 
@@ -709,7 +709,7 @@ Partial Public Class FrmTelaPrincipal
 #End Region
 
     Private Sub DadosDeFuncionáriosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DadosDeFuncionáriosToolStripMenuItem.Click
-        Call JanelaRelatoriosFuncionarios(4)
+        Call JanelaRelatoriosFuncionarios(3)
     End Sub
 
     Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
@@ -751,7 +751,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
 
     Private Sub MnuRelatorioMarcacoesAjustadas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuRelatorioMarcacoesAjustadas.Click
-        Call JanelaRelatoriosFuncionarios(3)
+        Call JanelaRelatoriosFuncionarios(4)
     End Sub
 
     ''' <summary>

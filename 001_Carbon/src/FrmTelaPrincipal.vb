@@ -28,10 +28,9 @@ Partial Public Class FrmTelaPrincipal
     Friend WithEvents RelatórioDetalhadoDeHorasExtrasToolStripMenuItem As ToolStripMenuItem
 
     ''' <summary>
-    ''' Dim at class level makes this field Private. It stays Nothing until code in this class
-    ''' assigns it, so any use before that assignment throws NullReferenceException.
+    ''' Dim at class level makes this field Private.
     ''' </summary>
-    Dim classebuscausuarios As zalratec.Dadosusuarios
+    Dim classebuscausuarios As New zalratec.Dadosusuarios
     ''' <summary>
     ''' Public, so code outside this form can read and change it. It starts False until something
     ''' sets it.
