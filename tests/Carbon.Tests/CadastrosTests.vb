@@ -89,4 +89,240 @@ Public Class CadastrosTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub Janelas_OrganizamEFecham()
+        Sessao.Entrar()
+        Principal.Show()
+        Principal.MnucadastroEmpresas.PerformClick()
+        Principal.MnuUsuariosdosistema.PerformClick()
+        Principal.TileVerticalToolStripMenuItem.PerformClick()
+        Dim filhas = Principal.MdiChildren
+        Assert.Equal(filhas(0).Top, filhas(1).Top)
+        Assert.NotEqual(filhas(0).Left, filhas(1).Left)
+        Principal.CascadeToolStripMenuItem.PerformClick()
+        Assert.NotEqual(filhas(0).Top, filhas(1).Top)
+        Principal.CloseAllToolStripMenuItem.PerformClick()
+        Assert.Empty(Principal.MdiChildren)
+    End Sub
+
+    <Fact>
+    Public Sub Exibir_EscondeEMostraBarraDeFerramentasEDeStatus()
+        Sessao.Entrar()
+        Principal.Show()
+        Principal.ToolBarToolStripMenuItem.PerformClick()
+        Principal.StatusBarToolStripMenuItem.PerformClick()
+        Assert.False(Principal.BarraFerramentasPontoDigital.Visible)
+        Assert.False(Principal.StatusStrip.Visible)
+        Principal.ToolBarToolStripMenuItem.PerformClick()
+        Assert.True(Principal.BarraFerramentasPontoDigital.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ModoOffline_VoltarOnlineRecusadoPelaLicencaVoltaAoInicio()
+        Sessao.Entrar()
+        Dim janela = Principal
+        janela.Show()
+        janela.LblModoOFFLINE.Visible = True
+        janela.LblModoOFFLINE.PerformClick()
+        Application.DoEvents()
+        Assert.True(janela.IsDisposed)
+        Assert.True(Global.Carbon.My.MyProject.Forms.FrmBoasVindas.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub BarraDeStatus_CliqueAbreOCaminhoMostrado()
+        Sessao.Entrar()
+        Dim marca = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim programa = marca & ".sh"
+        File.WriteAllText(programa, "#!/bin/sh" & vbLf & "touch " & marca & vbLf)
+        Process.Start("chmod", "+x " & programa).WaitForExit()
+        Principal.Show()
+        Principal.StatusServidor.Text = "Arquivo Gerado! Caminho: " & programa
+        Principal.StatusServidor.PerformClick()
+        Dim limite = Now.AddSeconds(10)
+        While Not File.Exists(marca) AndAlso Now < limite
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.True(File.Exists(marca))
+        File.Delete(marca)
+        File.Delete(programa)
+    End Sub
+
+    ' Abre a janela principal com a opção 9011 (verificar atualização ao iniciar) dada e o config.ini
+    ' de volta como estava
+    Private Shared Sub AbrePrincipalComOpcao9011(ligada As Boolean)
+        Dim ini = App_Path() & "config.ini"
+        Dim antes As String = If(File.Exists(ini), File.ReadAllText(ini), Nothing)
+        Try
+            Configuracoes.Gravar_opcao_padrao("9011", ligada, App_Path())
+            Principal.Show()
+        Finally
+            If antes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Inicio_AvisaAtualizacaoQuandoAVersaoDoServidorDifere()
+        Sessao.Entrar()
+        AbrePrincipalComOpcao9011(True)
+        ' O servidor de licenças (stand-in) não tem versão: difere da desta cópia
+        Assert.True(Principal.Frameverificaatualizacao.Visible)
+        Assert.Equal("", Principal.lblversaoservidor.Text)
+        Assert.Equal(Global.Carbon.My.MyProject.Forms.FrmSobre.lblversao.Text, Principal.lblversaoatual.Text)
+        Assert.StartsWith("Carbon System - Ponto Digital.net (" & Sessao.CNPJ & ")", Principal.Text)
+        Principal.cmdagoranao.PerformClick()
+        Assert.False(Principal.Frameverificaatualizacao.Visible)
+        Assert.False(Principal.FrameGooglePlay.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Inicio_EmPeriodoDeTestesMostraOAplicativoDePontoGPS()
+        Sessao.Entrar()
+        periodoteste = True
+        Try
+            AbrePrincipalComOpcao9011(False)
+        Finally
+            periodoteste = False
+        End Try
+        Assert.True(Principal.FrameGooglePlay.Visible)
+        Assert.False(Principal.Frameverificaatualizacao.Visible)
+        Principal.Button2.PerformClick()
+        Assert.False(Principal.FrameGooglePlay.Visible)
+    End Sub
+
+    Private Shared Function AbreEmpresas() As FrmCadEmpresas
+        Principal.Show()
+        Principal.MnucadastroEmpresas.PerformClick()
+        Return DirectCast(Principal.ActiveMdiChild, FrmCadEmpresas)
+    End Function
+
+    Private Shared Function FotoGuardada(codigo As String, tipo As Integer, conexao As String) As Boolean
+        Dim foto = New DadosFotos().RetornaFotoServidorAsByte(codigo, tipo, 2, conexao)
+        Return foto IsNot Nothing AndAlso foto.Length > 0
+    End Function
+
+    ' Responde à janela de escolha de arquivo do MelnoRo quando ela abrir
+    Private Shared Sub EscolheArquivoQuandoPedir(arquivo As String)
+        Dim relogio As New Timer With {.Interval = 100}
+        AddHandler relogio.Tick,
+            Sub()
+                Dim dialogo = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = "Selecione o Arquivo de Imagem")
+                If dialogo Is Nothing Then Exit Sub
+                relogio.Stop()
+                dialogo.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
+                dialogo.AcceptButton.PerformClick()
+            End Sub
+        relogio.Start()
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_NovaSalvaOsCamposEModifica()
+        Dim conexao = Sessao.Entrar()
+        Dim empresa = AbreEmpresas()
+        empresa.CmdNovo.PerformClick()
+        empresa.CmdSalvar.PerformClick()
+        Assert.Equal("Preencha Nome ou Razão Social", empresa.epErro.GetError(empresa.txtrazaosocial))
+        empresa.txtrazaosocial.Text = "PADARIA BOM PAO LTDA"
+        empresa.txtfantasia.Text = "BOM-PAO"
+        empresa.txtmunicipio.Text = "NITEROI"
+        empresa.txtmunicipio1.Text = "MARICA"
+        empresa.comboestado2.Text = "RJ"
+        empresa.comboperfil.SelectedIndex = 1
+        empresa.CmdSalvar.PerformClick()
+        Assert.Equal("Empresa Cadastrada com Sucesso!", Principal.StatusServidor.Text)
+        Assert.Equal("2", empresa.lblcodigo.Text)
+        Dim dados = New Dadosempresas().Retornadadosempresas("2", 2, conexao)
+        Assert.Equal({"PADARIA BOM PAO LTDA", "BOMPAO", Sessao.CNPJ, "NITEROI", "MARICA", "RJ", "1"}, {dados(1), dados(5), dados(8), dados(17), dados(25), dados(47), dados(57)})
+
+        empresa.CmdModificar.PerformClick()
+        empresa.txtrazaosocial.Text = "PADARIA BOM PAO EIRELI"
+        empresa.CmdSalvar.PerformClick()
+        Assert.Equal("Registro de Empresa Alterado com Sucesso!", Principal.StatusServidor.Text)
+        Assert.Equal("PADARIA BOM PAO EIRELI", New Dadosempresas().Retornadadosempresas("2", 2, conexao)(1))
+        ' Num registro só de leitura, o primeiro Salvar só libera os campos
+        empresa.CmdSalvar.PerformClick()
+        Assert.Equal("Modificando Registro", empresa.Lblstatus.Text)
+        Assert.False(empresa.txtrazaosocial.ReadOnly)
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_VoltaAvancaELocaliza()
+        Dim conexao = Sessao.Entrar()
+        Call New Dadosempresas().Gravarempresas(New Dadosempresas.empresasObj With {.codigo = 2, .razaosocial = "FILIAL"}, 2, conexao)
+        Dim empresa = AbreEmpresas()
+        empresa.CmdVoltar.PerformClick()
+        Assert.Equal("FILIAL", empresa.txtrazaosocial.Text)
+        empresa.CmdVoltar.PerformClick()
+        empresa.CmdVoltar.PerformClick()
+        Assert.Equal("EMPRESA TESTE LTDA", empresa.txtrazaosocial.Text)
+        Assert.Equal("Primeiro Registro!", Principal.StatusServidor.Text)
+        empresa.CmdAvancar.PerformClick()
+        empresa.CmdAvancar.PerformClick()
+        Assert.Equal("FILIAL", empresa.txtrazaosocial.Text)
+        Assert.Equal("Último Registro!", Principal.StatusServidor.Text)
+        empresa.CmdLocalizar.PerformClick()
+        Dim busca = DirectCast(Principal.ActiveMdiChild, FrmJanelaLocaliza)
+        Assert.Equal(8, busca.tipobusca)
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_ExcluiAEmpresaESuaLogoSoComConfirmacao()
+        Dim conexao = Sessao.Entrar()
+        Call New Dadosempresas().Gravarempresas(New Dadosempresas.empresasObj With {.codigo = 2, .razaosocial = "FILIAL"}, 2, conexao)
+        Call New DadosFotos().GravarfotosviaWEB(3, "2", {1, 2, 3}, 2, conexao)
+        Call New DadosFotos().GravarfotosviaWEB(2, "2", {4, 5, 6}, 2, conexao)
+        Dim empresa = AbreEmpresas()
+        empresa.CmdVoltar.PerformClick()
+        Using m As New Modais(DialogResult.No)
+            empresa.CmdExcluir.PerformClick()
+        End Using
+        Assert.Equal(150, New Dadosempresas().Retornadadosempresas("", 2, conexao).Count)
+        Using m As New Modais(DialogResult.Yes)
+            empresa.CmdExcluir.PerformClick()
+            Assert.Equal({"Deseja Realmente Excluir o Registro 2 ?" & vbCr & "FILIAL"}, m.Textos)
+        End Using
+        Assert.Equal("EMPRESA TESTE LTDA", New Dadosempresas().Retornadadosempresas("", 2, conexao)(1))
+        Assert.Equal(75, New Dadosempresas().Retornadadosempresas("", 2, conexao).Count)
+        Assert.False(FotoGuardada("2", 3, conexao))
+        ' A foto do funcionário de mesmo código fica
+        Assert.True(FotoGuardada("2", 2, conexao))
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_LogoDeArquivoGuardadaEExcluida()
+        Dim conexao = Sessao.Entrar()
+        Dim arquivo = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".jpg")
+        Using imagem As New Drawing.Bitmap(8, 5)
+            imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim empresa = AbreEmpresas()
+        empresa.txtrazaosocial.Text = "LOJA"
+        empresa.Piccapturafoto.PerformClick()
+        Assert.Equal("Dispositivo de Captura não encontrado! Utilize a opção Selecionar Arquivo!", Principal.StatusServidor.Text)
+        Assert.True(empresa.MelnoRo1.Visible)
+        EscolheArquivoQuandoPedir(arquivo)
+        DirectCast(empresa.MelnoRo1.Controls.Find("Piccarregafoto", True)(0), Button).PerformClick()
+        Assert.Equal(New Drawing.Size(8, 5), empresa.picfoto.Image.Size)
+        Assert.True(FotoGuardada("2", 3, conexao))
+        Using m As New Modais(DialogResult.Yes)
+            empresa.Picexcluifoto.PerformClick()
+        End Using
+        Assert.False(FotoGuardada("2", 3, conexao))
+        Assert.False(File.Exists(App_Path() & "Fotos\C32.jpg"))
+        File.Delete(arquivo)
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_CopiaOCNPJEF7TrocaPeloCampoDigitavel()
+        Sessao.Entrar()
+        Dim empresa = AbreEmpresas()
+        empresa.CmdVoltar.PerformClick()
+        empresa.lblcnpj.PerformClick()
+        Assert.Equal("11222333000181", Clipboard.GetText())
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(empresa, {New KeyEventArgs(Keys.F7)})
+        Assert.False(empresa.combocnpj.Visible)
+        Assert.True(empresa.txtcnpj.Visible)
+        Assert.Equal("11222333000181", New String(empresa.txtcnpj.Text.Where(AddressOf Char.IsDigit).ToArray()))
+    End Sub
+
 End Class
