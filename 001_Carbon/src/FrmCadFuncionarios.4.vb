@@ -521,7 +521,7 @@ Partial Public Class FrmCadFuncionarios
 
         Dim DadosFotos As New zalratec.DadosFotos()
 
-        ImageData = DadosFotos.RetornaFotoServidorAsByte(lblcodigo.Text, 1, tipobasedados, ConexaoClienteCrypt)
+        ImageData = DadosFotos.RetornaFotoServidorAsByte(lblcodigo.Text, 2, tipobasedados, ConexaoClienteCrypt)
 
         ' If no photo is returned, or an empty one, the current picture is left unchanged.
         If IsNothing(ImageData) = False Then

@@ -325,4 +325,109 @@ Public Class CadastrosTests
         Assert.Equal("11222333000181", New String(empresa.txtcnpj.Text.Where(AddressOf Char.IsDigit).ToArray()))
     End Sub
 
+    Private Shared Function AbreFuncionarios() As FrmCadFuncionarios
+        Principal.Show()
+        Principal.MnucadastroFuncionarios.PerformClick()
+        Return DirectCast(Principal.ActiveMdiChild, FrmCadFuncionarios)
+    End Function
+
+    Private Shared Function DadosFuncionario(codigo As String, conexao As String) As List(Of String)
+        Return New Dadosfuncionarios().Retornadadosfuncionarios(codigo, 2, conexao, False, False)
+    End Function
+
+    Private Shared Sub GravaFuncionario(codigo As Integer, nome As String, empresa As String, conexao As String)
+        Assert.Equal("1", New Dadosfuncionarios().Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = codigo, .nome = nome, .codempresa = empresa, .barras = CStr(codigo)}, 2, conexao))
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_NovoComOsCamposSalvoEMostradoDeVolta()
+        Dim conexao = Sessao.Entrar()
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdSalvar.PerformClick()
+        Assert.Equal("Digite ao menos o nome do Funcionário para salvar o registro!", ficha.epErro.GetError(ficha.txtnome))
+        ficha.txtnome.Text = "JOANA SILVA"
+        ficha.txtcpf.Text = "12345678909"
+        ficha.txtnascimento.Text = "01021990"
+        ficha.txtcargo.Text = "CAIXA"
+        ficha.txtemail.Text = "joana@exemplo.com"
+        ficha.chkenviaconfirmacao.Checked = True
+        ficha.chkhe01.Checked = True
+        ficha.txtpercentual01.Text = "50"
+        ficha.OptSexoF.Checked = True
+        ficha.optexperiencia2.Checked = True
+        ficha.Comboescolaridade.SelectedIndex = 6
+        ficha.opttiposalario2.Checked = True
+        ficha.txtcodempresa.Text = "1"
+        Assert.Equal("EMPRESA TESTE LTDA", ficha.txtnomeempresa.Text)
+        ficha.CmdSalvar.PerformClick()
+        Assert.Equal("Funcionário Cadastrado com Sucesso!", Principal.StatusServidor.Text)
+        ' Sem PIS nem código de barras, valem o código do funcionário
+        Assert.Equal({"1", "1", "00000000001"}, {ficha.lblcodigo.Text, ficha.txtbarras.Text, ficha.txtPIS.Text})
+
+        ficha.Close()
+        ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        Assert.Equal({"JOANA SILVA", "123.456.789-09", "01/02/1990", "CAIXA", "joana@exemplo.com", "50", "1"},
+                     {ficha.txtnome.Text, ficha.txtcpf.Text, ficha.txtnascimento.Text, ficha.txtcargo.Text, ficha.txtconfirmaemail.Text, ficha.txtpercentual01.Text, ficha.txtcodempresa.Text})
+        Assert.True(ficha.chkhe01.Checked AndAlso ficha.OptSexoF.Checked AndAlso ficha.optexperiencia2.Checked AndAlso ficha.opttiposalario2.Checked)
+        Assert.Equal(6, ficha.Comboescolaridade.SelectedIndex)
+
+        ' O mesmo CPF de novo: pergunta, e o Não deixa sem gravar
+        ficha.CmdNovo.PerformClick()
+        ficha.txtnome.Text = "OUTRA"
+        ficha.txtcpf.Text = "12345678909"
+        Using m As New Modais(DialogResult.No)
+            ficha.CmdSalvar.PerformClick()
+            Assert.Equal({"Existe(m) 1 registro(s) contendo o mesmo CPF!" & vbCrLf & "Deseja Continuar mesmo assim?"}, m.Textos)
+        End Using
+        Assert.Empty(DadosFuncionario("2", conexao))
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_ModificaEExcluiSoComAsPermissoes()
+        Dim conexao = Sessao.Entrar()
+        Dim todas As New List(Of String)(listapermissoesdousuario)
+        GravaFuncionario(1, "ANA", "1", conexao)
+        GravaFuncionario(2, "BRUNO", "2", conexao)
+        Call New DadosFotos().GravarfotosviaWEB(2, "2", {1, 2, 3}, 2, conexao)
+        ' A base offline que o login cria
+        Dim baseoffline = App_Path() & "baseoffline11222333000181.db"
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline("11222333000181", StrConexaoclientesuso(), False))
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        ' Sem a 127, só funcionários da empresa do usuário (1); sem a 60, nenhum
+        RetiraPermissao(127)
+        Using m As New Modais()
+            ficha.CmdModificar.PerformClick()
+            ficha.CmdExcluir.PerformClick()
+            Assert.Equal(2, m.Textos.Count)
+            Assert.All(m.Textos, Sub(texto) Assert.StartsWith("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!" & vbCr & "EMPRESA PERMITIDA", texto))
+        End Using
+        listapermissoesdousuario = New List(Of String)(todas)
+        RetiraPermissao(60)
+        Using m As New Modais()
+            ficha.CmdExcluir.PerformClick()
+            Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
+        End Using
+        Assert.Equal("Somente Leitura", ficha.Lblstatusfunc.Text)
+        listapermissoesdousuario = New List(Of String)(todas)
+
+        ficha.CmdModificar.PerformClick()
+        ficha.txtnome.Text = "BRUNO LIMA"
+        ficha.CmdSalvar.PerformClick()
+        Assert.Equal("BRUNO LIMA", DadosFuncionario("2", conexao)(3))
+        ' A cópia offline do funcionário acompanha
+        Assert.Equal(Drawing.Color.Green, Principal.StatusServidor.ForeColor)
+        Assert.True(New CarbonOffline.DadosLocalDBLite().Verificasecodigofuncionarioexiste(Sessao.CNPJ, "2"))
+        File.Delete(baseoffline)
+
+        Using m As New Modais(DialogResult.Yes)
+            ficha.CmdExcluir.PerformClick()
+        End Using
+        Assert.Empty(DadosFuncionario("2", conexao))
+        Assert.False(FotoGuardada("2", 2, conexao))
+        Assert.Equal("Foto e Registro Excluídos com Sucesso!", Principal.StatusServidor.Text)
+        Assert.Equal("Novo Registro", ficha.lblcodigo.Text)
+    End Sub
+
 End Class
