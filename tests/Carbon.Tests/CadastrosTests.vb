@@ -430,4 +430,117 @@ Public Class CadastrosTests
         Assert.Equal("Novo Registro", ficha.lblcodigo.Text)
     End Sub
 
+    ' Busca na CarbonFind como o usuário: digita, busca e escolhe o primeiro encontrado
+    Private Shared Sub EscolheNaBusca(busca As CarbonFind.CarbonFind, texto As String)
+        busca.Controls.Find("txtbusca", True)(0).Text = texto
+        DirectCast(busca.Controls.Find("cmdbuscar", True)(0), Button).PerformClick()
+        DirectCast(busca.Controls.Find("cmdselecionar", True)(0), Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_VoltaAvancaELocalizaPeloNome()
+        Dim conexao = Sessao.Entrar()
+        GravaFuncionario(1, "ANA", "1", conexao)
+        GravaFuncionario(2, "BRUNO", "1", conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        ficha.CmdVoltar.PerformClick()
+        Assert.Equal("ANA", ficha.txtnome.Text)
+        ficha.CmdVoltar.PerformClick()
+        Assert.Equal("Primeiro Registro!", Principal.StatusServidor.Text)
+        ficha.CmdAvancar.PerformClick()
+        ficha.CmdAvancar.PerformClick()
+        Assert.Equal("BRUNO", ficha.txtnome.Text)
+        Assert.Equal("Último Registro!", Principal.StatusServidor.Text)
+        ficha.CmdLocalizar.PerformClick()
+        EscolheNaBusca(DirectCast(Principal.ActiveMdiChild, FrmJanelaLocaliza).CarbonFind1, "ana")
+        Dim achada = DirectCast(Principal.ActiveMdiChild, FrmCadFuncionarios)
+        Assert.NotSame(ficha, achada)
+        Assert.Equal("ANA", achada.txtnome.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_FotoDaCameraGuardadaRecarregadaEExcluida()
+        Dim conexao = Sessao.Entrar()
+        Dim amostra = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using imagem As New Drawing.Bitmap(12, 9)
+            imagem.Save(amostra, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Environment.SetEnvironmentVariable("CAMERA_SAMPLE", amostra)
+        Dim ficha As FrmCadFuncionarios
+        Try
+            ficha = AbreFuncionarios()
+        Finally
+            Environment.SetEnvironmentVariable("CAMERA_SAMPLE", Nothing)
+        End Try
+        ficha.txtnome.Text = "CARLA"
+        ficha.Piccapturafoto.PerformClick()
+        Assert.True(ficha.MelnoRo1.Visible)
+        DirectCast(ficha.MelnoRo1.Controls.Find("cmdcapturar", True)(0), Button).PerformClick()
+        Assert.False(ficha.MelnoRo1.Visible)
+        Assert.True(FotoGuardada("1", 2, conexao))
+        ficha.picfoto.Image = Nothing
+        ficha.Piccarregafoto.PerformClick()
+        Assert.Equal(New Drawing.Size(12, 9), ficha.picfoto.Image.Size)
+        Using m As New Modais(DialogResult.Yes)
+            ficha.Picexcluifoto.PerformClick()
+        End Using
+        Assert.False(FotoGuardada("1", 2, conexao))
+        File.Delete(amostra)
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_EscalaEscolhidaAbertaEIndividualGerada()
+        Dim conexao = Sessao.Entrar()
+        Call New Dadoscargahorarias().Gravarcargahorarias(New Dadoscargahorarias.cargahorariasObj With {.codigo = 1, .nome = "COMERCIAL", .ativo = True, .datacadastro = "01/01/2024"}, 2, conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.txtnome.Text = "DANIEL"
+        ficha.CmdcontroledeCargaHoraria.PerformClick()
+        ficha.cmdselecionacargahoraria.PerformClick()
+        EscolheNaBusca(ficha.CarbonFind1, "comercial")
+        Assert.Equal("1", DadosFuncionario("1", conexao)(58))
+        Assert.Equal("COMERCIAL", ficha.lbldescricaocarga.Text)
+        ficha.cmdabrircargahoraria.PerformClick()
+        Assert.Equal("COMERCIAL", DirectCast(Principal.ActiveMdiChild, FrmCadCargaHoraria).txtnome.Text)
+        Principal.ActiveMdiChild.Close()
+        ficha.cmdgeracargaindividual.PerformClick()
+        Assert.Equal("2", DadosFuncionario("1", conexao)(58))
+        Assert.Equal("DANIEL", New Dadoscargahorarias().Retornadadoscargahorarias("2", 2, conexao)(2))
+        Assert.Equal("DANIEL", DirectCast(Principal.ActiveMdiChild, FrmCadCargaHoraria).txtnome.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_IntervaloPreAssinaladoEscolhidoEDispensado()
+        Dim conexao = Sessao.Entrar()
+        Call New Dadospreassinalados().Gravarassinalado(New Dadospreassinalados.preassinaladosObj With {.codigo = 3, .descricao = "ALMOCO", .saida = "12:00", .retorno = "13:00"}, 2, conexao)
+        GravaFuncionario(1, "EVA", "1", conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        ficha.tabdados.SelectedIndex = 7
+        ficha.cmdselecionaintervalo.PerformClick()
+        Assert.True(ficha.frameinterva.Visible)
+        ficha.listviewintervalos.Items(0).Selected = True
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ficha.listviewintervalos, {EventArgs.Empty})
+        Assert.Equal("3", DadosFuncionario("1", conexao)(59))
+        Assert.True(ficha.FramePreassinalado.Visible)
+        Assert.Equal({"ALMOCO", "12:00", "13:00"}, {ficha.lbldescricao.Text, ficha.Lblhorariopre0.Text, ficha.Lblhorariopre1.Text})
+        ficha.Cmdnaoutilizapreassinalado.PerformClick()
+        Assert.Equal("0", DadosFuncionario("1", conexao)(59))
+    End Sub
+
+    <Fact>
+    Public Sub Funcionarios_EmpresaPelaBuscaOuPeloCodigo()
+        Dim conexao = Sessao.Entrar()
+        Call New Dadosempresas().Gravarempresas(New Dadosempresas.empresasObj With {.codigo = 2, .razaosocial = "FILIAL CENTRO"}, 2, conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.tabdados.SelectedIndex = 2
+        ficha.cmdbuscar.PerformClick()
+        EscolheNaBusca(ficha.CarbonFind1, "filial")
+        Assert.Equal({"2", "FILIAL CENTRO"}, {ficha.txtcodempresa.Text, ficha.txtnomeempresa.Text})
+        ficha.txtcodempresa.Text = "1"
+        Assert.Equal("EMPRESA TESTE LTDA", ficha.txtnomeempresa.Text)
+        ficha.txtcodempresa.Text = "9"
+        Assert.Equal("SELECIONE A EMPRESA", ficha.txtnomeempresa.Text)
+    End Sub
+
 End Class
