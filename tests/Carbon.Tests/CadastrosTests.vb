@@ -16,11 +16,40 @@ Public Class CadastrosTests
         End Get
     End Property
 
+    Private configantes As String
+    Private configguardado As Boolean
+
+    ' Guarda o config.ini como está, para o Dispose o pôr de volta
+    Private Sub GuardaConfig()
+        Dim ini = App_Path() & "config.ini"
+        configantes = If(File.Exists(ini), File.ReadAllText(ini), Nothing)
+        configguardado = True
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each janela In Application.OpenForms.Cast(Of Form).ToList()
             janela.Close()
         Next
         Application.DoEvents()
+        Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
+        If configguardado Then
+            Dim ini = App_Path() & "config.ini"
+            If configantes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, configantes)
+        End If
+    End Sub
+
+    ' Um clique ou duplo clique num controle que não tem PerformClick
+    Private Shared Sub Dispara(controle As Control, evento As String)
+        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
+    ' Deixa a janela trabalhar (temporizadores, tarefas) até a condição valer ou o tempo acabar
+    Private Shared Sub Aguarda(condicao As Func(Of Boolean))
+        Dim limite = Now.AddSeconds(15)
+        While Not condicao() AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
     End Sub
 
     ' As permissões do usuário 1 menos a de número dado
@@ -148,17 +177,11 @@ Public Class CadastrosTests
         File.Delete(programa)
     End Sub
 
-    ' Abre a janela principal com a opção 9011 (verificar atualização ao iniciar) dada e o config.ini
-    ' de volta como estava
-    Private Shared Sub AbrePrincipalComOpcao9011(ligada As Boolean)
-        Dim ini = App_Path() & "config.ini"
-        Dim antes As String = If(File.Exists(ini), File.ReadAllText(ini), Nothing)
-        Try
-            Configuracoes.Gravar_opcao_padrao("9011", ligada, App_Path())
-            Principal.Show()
-        Finally
-            If antes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, antes)
-        End Try
+    ' Abre a janela principal com a opção 9011 (verificar atualização ao iniciar) dada
+    Private Sub AbrePrincipalComOpcao9011(ligada As Boolean)
+        GuardaConfig()
+        Configuracoes.Gravar_opcao_padrao("9011", ligada, App_Path())
+        Principal.Show()
     End Sub
 
     <Fact>
@@ -391,7 +414,7 @@ Public Class CadastrosTests
         GravaFuncionario(2, "BRUNO", "2", conexao)
         Call New DadosFotos().GravarfotosviaWEB(2, "2", {1, 2, 3}, 2, conexao)
         ' A base offline que o login cria
-        Dim baseoffline = App_Path() & "baseoffline11222333000181.db"
+        Dim baseoffline = App_Path() & "baseoffline11222333000181"
         Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline("11222333000181", StrConexaoclientesuso(), False))
         Dim ficha = AbreFuncionarios()
         ficha.CmdVoltar.PerformClick()
@@ -419,7 +442,8 @@ Public Class CadastrosTests
         ' A cópia offline do funcionário acompanha
         Assert.Equal(Drawing.Color.Green, Principal.StatusServidor.ForeColor)
         Assert.True(New CarbonOffline.DadosLocalDBLite().Verificasecodigofuncionarioexiste(Sessao.CNPJ, "2"))
-        File.Delete(baseoffline)
+        File.Delete(baseoffline & ".db")
+        File.Delete(baseoffline & ".sqlite")
 
         Using m As New Modais(DialogResult.Yes)
             ficha.CmdExcluir.PerformClick()
@@ -520,7 +544,7 @@ Public Class CadastrosTests
         ficha.cmdselecionaintervalo.PerformClick()
         Assert.True(ficha.frameinterva.Visible)
         ficha.listviewintervalos.Items(0).Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ficha.listviewintervalos, {EventArgs.Empty})
+        Dispara(ficha.listviewintervalos, "OnDoubleClick")
         Assert.Equal("3", DadosFuncionario("1", conexao)(59))
         Assert.True(ficha.FramePreassinalado.Visible)
         Assert.Equal({"ALMOCO", "12:00", "13:00"}, {ficha.lbldescricao.Text, ficha.Lblhorariopre0.Text, ficha.Lblhorariopre1.Text})
@@ -541,6 +565,100 @@ Public Class CadastrosTests
         Assert.Equal("EMPRESA TESTE LTDA", ficha.txtnomeempresa.Text)
         ficha.txtcodempresa.Text = "9"
         Assert.Equal("SELECIONE A EMPRESA", ficha.txtnomeempresa.Text)
+    End Sub
+
+    ' O leitor escolhido na opção 02 e um dedo nele; o funcionário 1 aberto na ficha
+    Private Function FichaComLeitor(leitor As Integer, conexao As String) As FrmCadFuncionarios
+        GuardaConfig()
+        Configuracoes.Gravar_opcaoint_padrao("02", CStr(leitor), App_Path())
+        Dim dedo = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        File.WriteAllBytes(dedo, Guid.NewGuid().ToByteArray())
+        Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", dedo)
+        GravaFuncionario(1, "FABIO", "1", conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        Return ficha
+    End Function
+
+    <Fact>
+    Public Sub Digital_Nitgen_CadastradaNaFichaENaBaseLocalEExcluida()
+        Dim conexao = Sessao.Entrar()
+        Dim ficha = FichaComLeitor(1, conexao)
+        Using m As New Modais(DialogResult.Yes)
+            ficha.cmdimpressaodigital.PerformClick()
+            Assert.Empty(m.Textos)
+        End Using
+        Dim modelo = DadosFuncionario("1", conexao)(67)
+        Assert.NotEqual("", modelo)
+        Assert.True(ficha.piccapturada.Visible)
+        ' A base local de impressões Nitgen, na pasta do programa (o código junta mais uma barra)
+        Dim baselocal = App_Path() & "\basenitgenfuncionarios"
+        Assert.StartsWith("1" & vbTab, File.ReadAllText(baselocal & ".ISDB"))
+        Using m As New Modais(DialogResult.Yes)
+            Dispara(ficha.picexcluiimpressao, "OnClick")
+        End Using
+        Assert.Equal("", DadosFuncionario("1", conexao)(67))
+        Assert.Equal("Impressão Digital removida com sucesso!", Principal.StatusServidor.Text)
+        File.Delete(baselocal & ".ISDB")
+        File.Delete(baselocal & ".FID")
+    End Sub
+
+    <Fact>
+    Public Sub Digital_DigitalPersona_CadastradaAoConcluir()
+        Dim conexao = Sessao.Entrar()
+        Dim ficha = FichaComLeitor(2, conexao)
+        ficha.cmdimpressaodigital.PerformClick()
+        Dim captura = Global.Carbon.My.MyProject.Forms.frmcapturadigitalpersona
+        Assert.True(captura.Visible)
+        Dim dedo = EncontraBotao(captura, "Indicador direito")
+        dedo.PerformClick()
+        Dim concluir = EncontraBotao(captura, "&Concluir")
+        Aguarda(Function() concluir.Enabled)
+        concluir.PerformClick()
+        Assert.StartsWith("<", DadosFuncionario("1", conexao)(67))
+        Assert.True(captura.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Digital_IDBio_CadastradaAoCapturar()
+        Dim conexao = Sessao.Entrar()
+        Dim ficha = FichaComLeitor(3, conexao)
+        ficha.cmdimpressaodigital.PerformClick()
+        Dim captura = Global.Carbon.My.MyProject.Forms.frmcapturadigitalpersona
+        Dim capturar = DirectCast(captura.Controls.Find("cmdcapturar", True)(0), Button)
+        Assert.True(capturar.Enabled)
+        capturar.PerformClick()
+        Aguarda(Function() captura.lblinstrucoes.Text.StartsWith("Capturado"))
+        Assert.Equal("Capturado com Sucesso! Código: 1 - FABIO", captura.lblinstrucoes.Text)
+        Assert.StartsWith("SUNSU", DadosFuncionario("1", conexao)(67))
+    End Sub
+
+    Private Shared Function EncontraBotao(onde As Control, texto As String) As Button
+        For Each filho As Control In onde.Controls
+            If TypeOf filho Is Button AndAlso filho.Text = texto Then Return DirectCast(filho, Button)
+            Dim achado = EncontraBotao(filho, texto)
+            If achado IsNot Nothing Then Return achado
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub CartaoDeProximidade_PortaQueNaoAbreEAvisada()
+        ' O leitor na porta da opção 112. Uma porta que não abre é avisada e nada muda. (Um par de
+        ' ptys do socat não serve aqui: o SerialPort do Mono 6.8 não abre um pty num kernel 5.13 ou
+        ' mais novo, que responde ENOTTY ao TIOCMGET.)
+        Dim conexao = Sessao.Entrar()
+        Dim porta = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        GuardaConfig()
+        Configuracoes.Gravar_opcaotexto_padrao("112", porta, App_Path())
+        GravaFuncionario(1, "GABRIEL", "1", conexao)
+        Dim ficha = AbreFuncionarios()
+        ficha.CmdVoltar.PerformClick()
+        ficha.cmdcartaoproximidade.PerformClick()
+        Aguarda(Function() Not ficha.proximidadesegundoplano.IsBusy)
+        Application.DoEvents()
+        Assert.Equal("Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & porta, Principal.StatusServidor.Text)
+        Assert.Equal("1", DadosFuncionario("1", conexao)(2))
     End Sub
 
 End Class
