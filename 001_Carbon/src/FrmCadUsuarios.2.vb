@@ -178,8 +178,8 @@ Partial Public Class FrmCadUsuarios
                                                         tipobasedados, ConexaoClienteCrypt)
                 If IsNumeric(retorno) Then
                     Me.Text = "Cadastro de Usuários - " & txtnome.Text
-                    salvaconfiguracoesacesso()
                     lblcodigo.Text = codigo
+                    salvaconfiguracoesacesso()
                     Lblstatus.Text = "Somente Leitura"
                     TravarTxts(Me)
 

@@ -661,4 +661,156 @@ Public Class CadastrosTests
         Assert.Equal("1", DadosFuncionario("1", conexao)(2))
     End Sub
 
+    Private Shared Function AbreUsuarios() As FrmCadUsuarios
+        Principal.Show()
+        Principal.MnuUsuariosdosistema.PerformClick()
+        Return DirectCast(Principal.ActiveMdiChild, FrmCadUsuarios)
+    End Function
+
+    Private Shared Function DadosUsuario(codigo As String, conexao As String) As List(Of String)
+        Return New Dadosusuarios().Retornadadosusuario(codigo, 2, conexao)
+    End Function
+
+    ' Um usuário 3 da empresa dada, sem permissões gravadas
+    Private Shared Sub GravaUsuario(nome As String, empresa As String, conexao As String)
+        Assert.Equal("1", New Dadosusuarios().Gravarusuario(New Dadosusuarios.usuariosObj With {.codigo = 3, .nome = nome, .ativo = True, .expiracao = empresa}, 2, conexao))
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_NovoComSenha123ModificadoEExcluido()
+        Dim conexao = Sessao.Entrar()
+        Call New DadosFotos().GravarfotosviaWEB(9, "3", {1, 2, 3}, 2, conexao)
+        Call New DadosFotos().GravarfotosviaWEB(2, "3", {4, 5, 6}, 2, conexao)
+        Dim usuario = AbreUsuarios()
+        usuario.txtnome.Text = "MARTA"
+        usuario.ComboEmpresas.SelectedIndex = 0
+        Using m As New Modais()
+            usuario.CmdSalvar.PerformClick()
+            Assert.Equal({"Registro Gravado com Sucesso!" & Chr(13) & "Senha Inicial do Usuário: 123"}, m.Textos)
+        End Using
+        Assert.Equal({"3", "MARTA", "1", "1", "123"}, DadosUsuario("3", conexao).Where(Function(x, i) {0, 1, 3, 7, 8}.Contains(i)))
+        ' As permissões marcadas na tela (nenhuma) gravadas para o usuário novo
+        Assert.Equal(151, New Dadosusuarios().Retornalistapermissoesdousuario("3", 2, conexao).Count \ 2)
+
+        usuario.CmdModificar.PerformClick()
+        usuario.txtnome.Text = "MARTA SOUZA"
+        usuario.CmdSalvar.PerformClick()
+        Assert.Equal("MARTA SOUZA", DadosUsuario("3", conexao)(1))
+
+        Using m As New Modais(DialogResult.Yes)
+            usuario.CmdExcluir.PerformClick()
+        End Using
+        Assert.Empty(DadosUsuario("3", conexao))
+        Assert.False(FotoGuardada("3", 9, conexao))
+        ' A foto do funcionário de mesmo código fica
+        Assert.True(FotoGuardada("3", 2, conexao))
+        Assert.True(usuario.IsDisposed)
+        Assert.IsType(Of FrmCadUsuarios)(Principal.ActiveMdiChild)
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_PermissoesGravadasValemNoProximoLogin()
+        Dim conexao = Sessao.Entrar()
+        GravaUsuario("NINA", "1", conexao)
+        Dim usuario = AbreUsuarios()
+        usuario.CmdVoltar.PerformClick()
+        Assert.Equal("NINA", usuario.txtnome.Text)
+        usuario.cmdpermissoes.PerformClick()
+        Assert.True(usuario.framepermissoes.Visible)
+        ' Sem permissões gravadas, a tela mostra as do usuário logado: desmarca todas
+        usuario.chkmarcachecks.Checked = True
+        usuario.chkmarcachecks.Checked = False
+        usuario.chkopcao2.Checked = True
+        usuario.chkopcao54.Checked = True
+        usuario.cmdsalvaacessos.PerformClick()
+        Assert.False(usuario.framepermissoes.Visible)
+        ' Reabertas e gravadas de novo sem mudança, ficam como estavam
+        usuario.chkopcao54.Checked = False
+        usuario.cmdpermissoes.PerformClick()
+        Assert.True(usuario.chkopcao54.Checked AndAlso usuario.chkopcao2.Checked AndAlso Not usuario.chkopcao59.Checked)
+        usuario.cmdsalvaacessos.PerformClick()
+        usuario.Close()
+
+        ' O próximo login do usuário 3 carrega as permissões dele
+        CodigoUsuarioLogado = "3"
+        listapermissoesdousuario = New Dadosusuarios().Retornalistapermissoesdousuario("3", 2, conexao)
+        Assert.True(verificaseusuariotempermissao(54))
+        Principal.MnucadastroFuncionarios.PerformClick()
+        Assert.IsType(Of FrmCadFuncionarios)(Principal.ActiveMdiChild)
+        Using m As New Modais()
+            Principal.MnuUsuariosdosistema.PerformClick()
+            Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_SenhaAlteradaSoComAPermissao138()
+        Dim conexao = Sessao.Entrar()
+        GravaUsuario("OTAVIO", "1", conexao)
+        Dim usuario = AbreUsuarios()
+        usuario.CmdVoltar.PerformClick()
+        usuario.cmdajustarsenhapasso1.PerformClick()
+        Assert.True(usuario.framesenha.Visible)
+        usuario.txtpass.Text = "s3nh@"
+        Using m As New Modais()
+            usuario.cmdajustasenha.PerformClick()
+            Assert.Equal({"Senha Alterada Com Sucesso!"}, m.Textos)
+        End Using
+        Assert.Equal("s3nh@", DadosUsuario("3", conexao)(8))
+        RetiraPermissao(138)
+        Using m As New Modais()
+            usuario.cmdajustarsenhapasso1.PerformClick()
+            Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
+        End Using
+        Assert.False(usuario.framesenha.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_VoltaAvancaLocalizaEFoto()
+        Dim conexao = Sessao.Entrar()
+        GravaUsuario("PAULO", "1", conexao)
+        Assert.Equal("1", New Dadosusuarios().Gravarusuario(New Dadosusuarios.usuariosObj With {.codigo = 4, .nome = "QUITERIA", .ativo = True, .expiracao = "1"}, 2, conexao))
+        Dim arquivo = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".jpg")
+        Using imagem As New Drawing.Bitmap(7, 4)
+            imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim usuario = AbreUsuarios()
+        usuario.CmdVoltar.PerformClick()
+        Assert.Equal("QUITERIA", usuario.txtnome.Text)
+        usuario.CmdVoltar.PerformClick()
+        Assert.Equal("PAULO", usuario.txtnome.Text)
+        usuario.CmdAvancar.PerformClick()
+        usuario.CmdAvancar.PerformClick()
+        Assert.Equal("QUITERIA", usuario.txtnome.Text)
+        Assert.Equal("Último Registro!", Principal.StatusServidor.Text)
+        usuario.Piccapturafoto.PerformClick()
+        EscolheArquivoQuandoPedir(arquivo)
+        DirectCast(usuario.MelnoRo1.Controls.Find("Piccarregafoto", True)(0), Button).PerformClick()
+        Assert.True(FotoGuardada("4", 9, conexao))
+        usuario.picfoto.Image = Nothing
+        usuario.Piccarregafoto.PerformClick()
+        Assert.Equal(New Drawing.Size(7, 4), usuario.picfoto.Image.Size)
+        usuario.CmdLocalizar.PerformClick()
+        EscolheNaBusca(DirectCast(Principal.ActiveMdiChild, FrmJanelaLocaliza).CarbonFind1, "paulo")
+        Dim achado = DirectCast(Principal.ActiveMdiChild, FrmCadUsuarios)
+        Assert.NotSame(usuario, achado)
+        Assert.Equal("PAULO", achado.txtnome.Text)
+        File.Delete(arquivo)
+    End Sub
+
+    <Fact>
+    Public Sub SubCadastros_SetorIncluidoPeloMenuApareceNaFichaDoFuncionario()
+        Dim conexao = Sessao.Entrar()
+        Principal.Show()
+        Principal.SetoresDaEmpresaToolStripMenuItem.PerformClick()
+        Dim janela = DirectCast(Principal.ActiveMdiChild, FrmSubCadastros)
+        janela.CarbonSubCadastros1.Controls.Find("txtdescricao", True)(0).Text = "EXPEDICAO"
+        DirectCast(janela.CarbonSubCadastros1.Controls.Find("cmdincluir", True)(0), Button).PerformClick()
+        DirectCast(janela.CarbonSubCadastros1.Controls.Find("cmdfechar", True)(0), Button).PerformClick()
+        Assert.True(janela.IsDisposed)
+        Dim ficha = AbreFuncionarios()
+        ficha.tabdados.SelectedIndex = 2
+        Assert.Contains("EXPEDICAO", ficha.combosetor.Items.Cast(Of String))
+    End Sub
+
 End Class
