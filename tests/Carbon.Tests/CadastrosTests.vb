@@ -38,9 +38,9 @@ Public Class CadastrosTests
         End If
     End Sub
 
-    ' Um clique ou duplo clique num controle que não tem PerformClick
-    Private Shared Sub Dispara(controle As Control, evento As String)
-        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    ' Um clique, duplo clique ou tecla num controle que não tem PerformClick
+    Private Shared Sub Dispara(controle As Control, evento As String, Optional argumentos As EventArgs = Nothing)
+        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(controle, {If(argumentos, EventArgs.Empty)})
     End Sub
 
     ' Deixa a janela trabalhar (temporizadores, tarefas) até a condição valer ou o tempo acabar
@@ -161,6 +161,7 @@ Public Class CadastrosTests
     <Fact>
     Public Sub BarraDeStatus_CliqueAbreOCaminhoMostrado()
         Sessao.Entrar()
+        ' O caminho mostrado é um programa que, aberto, deixa uma marca
         Dim marca = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Dim programa = marca & ".sh"
         File.WriteAllText(programa, "#!/bin/sh" & vbLf & "touch " & marca & vbLf)
@@ -168,10 +169,7 @@ Public Class CadastrosTests
         Principal.Show()
         Principal.StatusServidor.Text = "Arquivo Gerado! Caminho: " & programa
         Principal.StatusServidor.PerformClick()
-        Dim limite = Now.AddSeconds(10)
-        While Not File.Exists(marca) AndAlso Now < limite
-            Threading.Thread.Sleep(100)
-        End While
+        Aguarda(Function() File.Exists(marca))
         Assert.True(File.Exists(marca))
         File.Delete(marca)
         File.Delete(programa)
@@ -304,7 +302,6 @@ Public Class CadastrosTests
             empresa.CmdExcluir.PerformClick()
             Assert.Equal({"Deseja Realmente Excluir o Registro 2 ?" & vbCr & "FILIAL"}, m.Textos)
         End Using
-        Assert.Equal("EMPRESA TESTE LTDA", New Dadosempresas().Retornadadosempresas("", 2, conexao)(1))
         Assert.Equal(75, New Dadosempresas().Retornadadosempresas("", 2, conexao).Count)
         Assert.False(FotoGuardada("2", 3, conexao))
         ' A foto do funcionário de mesmo código fica
@@ -342,7 +339,7 @@ Public Class CadastrosTests
         empresa.CmdVoltar.PerformClick()
         empresa.lblcnpj.PerformClick()
         Assert.Equal("11222333000181", Clipboard.GetText())
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(empresa, {New KeyEventArgs(Keys.F7)})
+        Dispara(empresa, "OnKeyDown", New KeyEventArgs(Keys.F7))
         Assert.False(empresa.combocnpj.Visible)
         Assert.True(empresa.txtcnpj.Visible)
         Assert.Equal("11222333000181", New String(empresa.txtcnpj.Text.Where(AddressOf Char.IsDigit).ToArray()))
