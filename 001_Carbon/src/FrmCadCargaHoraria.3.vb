@@ -38,6 +38,8 @@ Partial Public Class FrmCadCargaHoraria
                 calendario2.SelectDate(Now)
                 txtferiado.Focus()
             Case 3
+                ' A loaded leave keeps its own period.
+                If IsNumeric(lblcodigoferias.Text) Then Exit Select
                 Me.Text = "Cadastro de Férias"
                 calendarioinicial.SelectDate(Now)
                 lblperiodoinicialferias.Text = Format(Now, "dd/MM/yyyy")

@@ -48,7 +48,7 @@ Partial Public Class FrmCadCargaHoraria
                 If IsNumeric(codstmp) = True Then
                     Me.Text = "Cadastro de Turno - CH" & " " & txtch.Text
                     lblcodigoch.Text = maiorcod
-                    Lblstatusescala.Text = "Modificando Registro"
+                    LblStatusturnos.Text = "Modificando Registro"
                     TravarTxts(Me)
                     FrmTelaPrincipal.StatusServidor.Text = "Turno Cadastrado com Sucesso!"
                 Else
@@ -59,7 +59,7 @@ Partial Public Class FrmCadCargaHoraria
         End If
         ' The status label text works as the form's edit state. The first click unlocks the fields
         ' and the next click saves them.
-        If Lblstatusescala.Text = "Modificando Registro" Then
+        If LblStatusturnos.Text = "Modificando Registro" Then
             dadoshorarios.codigo = lblcodigoch.Text.Trim
             If txtch.Text = "" Then
                 ' Int requires lblcodigoch to hold a number. It is reformatted the same way as a
@@ -73,13 +73,13 @@ Partial Public Class FrmCadCargaHoraria
             If IsNumeric(codstmp) = True Then
                 Me.Text = "Cadastro de Turno - CH" & " " & txtch.Text
                 FrmTelaPrincipal.StatusServidor.Text = "Turno Alterado com Sucesso!"
-                Lblstatusescala.Text = "Somente Leitura"
+                LblStatusturnos.Text = "Somente Leitura"
                 TravarTxts(Me)
             Else
                 FrmTelaPrincipal.StatusServidor.Text = codstmp
             End If
         Else
-            Lblstatusescala.Text = "Modificando Registro"
+            LblStatusturnos.Text = "Modificando Registro"
             DesTravarTxts(Me)
             txtnome.Focus()
         End If
@@ -275,7 +275,7 @@ Partial Public Class FrmCadCargaHoraria
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Gerar Escala Mensal...Verifique sua conexão..."
 
         End Try
-        If IsNumeric(lblcodigoescalapormes.Text) = False Then lblcodigoescalapormes.Text = Format(calendario.Month, "0#") & Format(calendario.Dates(14), "yyyy")
+        If IsNumeric(lblcodigoescalapormes.Text) = False Then lblcodigoescalapormes.Text = Format(calendario.ActiveMonth.Month, "0#") & Format(calendario.Dates(14), "yyyy")
         Dim messtr, anostr As String
         ' This relies on the key starting with MM followed by a four-digit year.
         messtr = Mid(lblcodigoescalapormes.Text, 1, 2)

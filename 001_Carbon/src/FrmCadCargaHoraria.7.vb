@@ -91,9 +91,9 @@ Partial Public Class FrmCadCargaHoraria
         End If
         minhalista = classebuscacargapormes.Retornadadoscargapormes(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
         Dim contadorescalas As Double
-        ' The code treats every 33 strings returned as one monthly schedule. For example, 66
-        ' strings give 2 schedules. Int drops any remainder.
-        contadorescalas = Int(minhalista.Count / 33)
+        ' Every 35 strings returned are one monthly schedule. For example, 70 strings give 2
+        ' schedules. Int drops any remainder.
+        contadorescalas = Int(minhalista.Count / 35)
         If contadorescalas > 0 Then
             Dim resultado As Integer
             resultado = MsgBox("FORAM ENCONTRADAS " & contadorescalas & " ESCALAS para esta carga horária!" & vbCr & _
@@ -597,7 +597,7 @@ Partial Public Class FrmCadCargaHoraria
 
 
             End If
-            If newdate > datafim Then
+            If newdate >= datafim Then
                 Exit For
             Else
                 ' dia is set to 0 because Next adds 1, so the next month starts at day 1. mes = 0
@@ -739,6 +739,7 @@ Partial Public Class FrmCadCargaHoraria
         resultadooperacao = classebuscacargapormes.Excluircargapormes(lblcodigoescalapormes.Text, tipobasedados, ConexaoClienteCrypt)
         If resultadooperacao = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Escala Excluída com Sucesso!"
+            listaescalapormes = classebuscacargapormes.Retornadadoscargapormes(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
             Dim mesexcluido As String
             Dim anoexcluido As String
             ' The month and year are read from the key layout built by the wizard: MM followed by
