@@ -9,6 +9,9 @@
 -- tables whose INSERT passes codigo itself (apresentacoes, contasapagar, contasareceber,
 -- itensvendas): there it is AUTO_INCREMENT.
 -- fotos has no unique key: a new photo is added beside the old one and readers take the last.
+-- comercio has no key either: Dadoscomercio writes every row with an empty codigo.
+-- vendas.datacadastro, mensalidades.datacadastro and rps.dataemissao are DATETIME, because their
+-- classes send a date there, not text.
 -- acessos has the layout of the program (codigo, codigousuario, permite); parametros the layout of
 -- the local methods of Dadosconfiguracoes (the server layout is in stubs/clientesuso.sql).
 -- The text columns of empresas are VARCHAR(200), so that a row stays under the 64 KB row size of MariaDB.
@@ -644,7 +647,7 @@ CREATE TABLE IF NOT EXISTS codcid (
 );
 
 CREATE TABLE IF NOT EXISTS comercio (
-  codigo INT NOT NULL PRIMARY KEY,
+  codigo VARCHAR(255),
   nacional VARCHAR(255),
   importacao VARCHAR(255),
   NCM VARCHAR(255),
@@ -955,7 +958,7 @@ CREATE TABLE IF NOT EXISTS rps (
 
 CREATE TABLE IF NOT EXISTS vendas (
   codigo INT NOT NULL PRIMARY KEY,
-  datacadastro VARCHAR(255),
+  datacadastro DATETIME,
   codusuario VARCHAR(255),
   nomecliente VARCHAR(255),
   codcliente VARCHAR(255),

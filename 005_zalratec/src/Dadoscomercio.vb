@@ -225,18 +225,30 @@ Public Class Dadoscomercio
                 Dim data2 As New DataSet
                 'ALTERAÇÃO PARA CORRIGIR PEQUENOS ERROS
                 strInstrucao = "Select * from codcid where municipio like  @cidade"
-                Cmd.CommandText = strInstrucao
-                Cmd.Connection = Conn
-                ' Cmd already holds @cidade from the exact query on the SQL Server path, and
-                ' adding it twice would fail.
-                Cmd.Parameters.Clear()
-                ' Wraps the name for a contains match, e.g. "Campinas" becomes "%Campinas%".
-                Cmd.Parameters.AddWithValue("@cidade", "%" & cidade & "%")
-                Conn.Open()
-                Dim mydatadapter2 As New SqlDataAdapter(Cmd)
-                mydatadapter2.Fill(data2)
-                dataTable2 = data2.Tables(0)
-                Conn.Close()
+                ' The MySQL path runs the partial match through its own command, as the exact one.
+                If tipobase = "2" Then
+                    Cmdmysql.CommandText = strInstrucao
+                    Cmdmysql.Parameters.Clear()
+                    Cmdmysql.Parameters.AddWithValue("@cidade", "%" & cidade & "%")
+                    Connmysql.Open()
+                    Dim mydatadaptermysql2 As New MySqlDataAdapter(Cmdmysql)
+                    mydatadaptermysql2.Fill(data2)
+                    dataTable2 = data2.Tables(0)
+                    Connmysql.Close()
+                Else
+                    Cmd.CommandText = strInstrucao
+                    Cmd.Connection = Conn
+                    ' Cmd already holds @cidade from the exact query on the SQL Server path, and
+                    ' adding it twice would fail.
+                    Cmd.Parameters.Clear()
+                    ' Wraps the name for a contains match, e.g. "Campinas" becomes "%Campinas%".
+                    Cmd.Parameters.AddWithValue("@cidade", "%" & cidade & "%")
+                    Conn.Open()
+                    Dim mydatadapter2 As New SqlDataAdapter(Cmd)
+                    mydatadapter2.Fill(data2)
+                    dataTable2 = data2.Tables(0)
+                    Conn.Close()
+                End If
 
 
                 ' Only the first partial-match row decides the result: its codigo if the UF

@@ -32,6 +32,26 @@ Public Class Dadosnfe
                 mysqlcmd.CommandText = strInstrucao
                 mysqlcmd.Connection = mysqlconexao
                 mysqlcmd.Parameters.AddWithValue("@codigo", nfe.codigo)
+                mysqlcmd.Parameters.AddWithValue("@datacadastro", nfe.datacadastro)
+                mysqlcmd.Parameters.AddWithValue("@codusuario", nfe.codusuario)
+                mysqlcmd.Parameters.AddWithValue("@nomecliente", nfe.nomecliente)
+                mysqlcmd.Parameters.AddWithValue("@codcliente", nfe.codcliente)
+                mysqlcmd.Parameters.AddWithValue("@codrevendedor", nfe.codrevendedor)
+                mysqlcmd.Parameters.AddWithValue("@valorfinal", nfe.valorfinal)
+                mysqlcmd.Parameters.AddWithValue("@valordesconto", nfe.valordesconto)
+                mysqlcmd.Parameters.AddWithValue("@condicaopagamento", nfe.condicaopagamento)
+                mysqlcmd.Parameters.AddWithValue("@parcelado", nfe.parcelado)
+                mysqlcmd.Parameters.AddWithValue("@valoravista", nfe.valoravista)
+                mysqlcmd.Parameters.AddWithValue("@formaavista", nfe.formaavista)
+                mysqlcmd.Parameters.AddWithValue("@fechado", nfe.fechado)
+                mysqlcmd.Parameters.AddWithValue("@numos", nfe.numos)
+                mysqlcmd.Parameters.AddWithValue("@codnfe", nfe.codnfe)
+                mysqlcmd.Parameters.AddWithValue("@codrps", nfe.codrps)
+                mysqlcmd.Parameters.AddWithValue("@codcoo", nfe.codcoo)
+                mysqlcmd.Parameters.AddWithValue("@placa", nfe.placa)
+                mysqlcmd.Parameters.AddWithValue("@cnpjcliente", nfe.cnpjcliente)
+                mysqlcmd.Parameters.AddWithValue("@aberto", nfe.aberto)
+                mysqlcmd.Parameters.AddWithValue("@totalitens", nfe.totalitens)
                 mysqlconexao.Open()
                 mysqlcmd.ExecuteNonQuery()
                 mysqlconexao.Close()
@@ -39,6 +59,26 @@ Public Class Dadosnfe
                 cmd.CommandText = strInstrucao
                 cmd.Connection = conn
                 cmd.Parameters.AddWithValue("@codigo", nfe.codigo)
+                cmd.Parameters.AddWithValue("@datacadastro", nfe.datacadastro)
+                cmd.Parameters.AddWithValue("@codusuario", nfe.codusuario)
+                cmd.Parameters.AddWithValue("@nomecliente", nfe.nomecliente)
+                cmd.Parameters.AddWithValue("@codcliente", nfe.codcliente)
+                cmd.Parameters.AddWithValue("@codrevendedor", nfe.codrevendedor)
+                cmd.Parameters.AddWithValue("@valorfinal", nfe.valorfinal)
+                cmd.Parameters.AddWithValue("@valordesconto", nfe.valordesconto)
+                cmd.Parameters.AddWithValue("@condicaopagamento", nfe.condicaopagamento)
+                cmd.Parameters.AddWithValue("@parcelado", nfe.parcelado)
+                cmd.Parameters.AddWithValue("@valoravista", nfe.valoravista)
+                cmd.Parameters.AddWithValue("@formaavista", nfe.formaavista)
+                cmd.Parameters.AddWithValue("@fechado", nfe.fechado)
+                cmd.Parameters.AddWithValue("@numos", nfe.numos)
+                cmd.Parameters.AddWithValue("@codnfe", nfe.codnfe)
+                cmd.Parameters.AddWithValue("@codrps", nfe.codrps)
+                cmd.Parameters.AddWithValue("@codcoo", nfe.codcoo)
+                cmd.Parameters.AddWithValue("@placa", nfe.placa)
+                cmd.Parameters.AddWithValue("@cnpjcliente", nfe.cnpjcliente)
+                cmd.Parameters.AddWithValue("@aberto", nfe.aberto)
+                cmd.Parameters.AddWithValue("@totalitens", nfe.totalitens)
                 conn.Open()
                 cmd.ExecuteNonQuery()
                 conn.Close()
@@ -221,6 +261,26 @@ Public Class Dadosnfe
                 mysqlcmd.CommandText = strInstrucao
                 mysqlcmd.Connection = mysqlconexao
                 mysqlcmd.Parameters.AddWithValue("@codigo", nfe.codigo)
+                mysqlcmd.Parameters.AddWithValue("@datacadastro", nfe.datacadastro)
+                mysqlcmd.Parameters.AddWithValue("@codusuario", nfe.codusuario)
+                mysqlcmd.Parameters.AddWithValue("@nomecliente", nfe.nomecliente)
+                mysqlcmd.Parameters.AddWithValue("@codcliente", nfe.codcliente)
+                mysqlcmd.Parameters.AddWithValue("@codrevendedor", nfe.codrevendedor)
+                mysqlcmd.Parameters.AddWithValue("@valorfinal", nfe.valorfinal)
+                mysqlcmd.Parameters.AddWithValue("@valordesconto", nfe.valordesconto)
+                mysqlcmd.Parameters.AddWithValue("@condicaopagamento", nfe.condicaopagamento)
+                mysqlcmd.Parameters.AddWithValue("@parcelado", nfe.parcelado)
+                mysqlcmd.Parameters.AddWithValue("@valoravista", nfe.valoravista)
+                mysqlcmd.Parameters.AddWithValue("@formaavista", nfe.formaavista)
+                mysqlcmd.Parameters.AddWithValue("@fechado", nfe.fechado)
+                mysqlcmd.Parameters.AddWithValue("@numos", nfe.numos)
+                mysqlcmd.Parameters.AddWithValue("@codnfe", nfe.codnfe)
+                mysqlcmd.Parameters.AddWithValue("@codrps", nfe.codrps)
+                mysqlcmd.Parameters.AddWithValue("@codcoo", nfe.codcoo)
+                mysqlcmd.Parameters.AddWithValue("@placa", nfe.placa)
+                mysqlcmd.Parameters.AddWithValue("@cnpjcliente", nfe.cnpjcliente)
+                mysqlcmd.Parameters.AddWithValue("@aberto", nfe.aberto)
+                mysqlcmd.Parameters.AddWithValue("@totalitens", nfe.totalitens)
 
                 mysqlconexao.Open()
                 mysqlcmd.ExecuteNonQuery()
@@ -231,6 +291,26 @@ Public Class Dadosnfe
                 cmd.CommandText = strInstrucao
                 cmd.Connection = conn
                 cmd.Parameters.AddWithValue("@codigo", nfe.codigo)
+                cmd.Parameters.AddWithValue("@datacadastro", nfe.datacadastro)
+                cmd.Parameters.AddWithValue("@codusuario", nfe.codusuario)
+                cmd.Parameters.AddWithValue("@nomecliente", nfe.nomecliente)
+                cmd.Parameters.AddWithValue("@codcliente", nfe.codcliente)
+                cmd.Parameters.AddWithValue("@codrevendedor", nfe.codrevendedor)
+                cmd.Parameters.AddWithValue("@valorfinal", nfe.valorfinal)
+                cmd.Parameters.AddWithValue("@valordesconto", nfe.valordesconto)
+                cmd.Parameters.AddWithValue("@condicaopagamento", nfe.condicaopagamento)
+                cmd.Parameters.AddWithValue("@parcelado", nfe.parcelado)
+                cmd.Parameters.AddWithValue("@valoravista", nfe.valoravista)
+                cmd.Parameters.AddWithValue("@formaavista", nfe.formaavista)
+                cmd.Parameters.AddWithValue("@fechado", nfe.fechado)
+                cmd.Parameters.AddWithValue("@numos", nfe.numos)
+                cmd.Parameters.AddWithValue("@codnfe", nfe.codnfe)
+                cmd.Parameters.AddWithValue("@codrps", nfe.codrps)
+                cmd.Parameters.AddWithValue("@codcoo", nfe.codcoo)
+                cmd.Parameters.AddWithValue("@placa", nfe.placa)
+                cmd.Parameters.AddWithValue("@cnpjcliente", nfe.cnpjcliente)
+                cmd.Parameters.AddWithValue("@aberto", nfe.aberto)
+                cmd.Parameters.AddWithValue("@totalitens", nfe.totalitens)
                 conn.Open()
                 cmd.ExecuteNonQuery()
                 conn.Close()
@@ -951,10 +1031,29 @@ Public Class Dadosnfe
 
     ''' <summary>
     ''' This is a plain holder for one invoice. Fields default to empty text, except codigo,
-    ''' presenca and statusvenda (0), frete (1), and tipodoc and notaimportacao (False).
+    ''' presenca and statusvenda (0), frete (1), aberto (True), and parcelado, fechado, tipodoc and
+    ''' notaimportacao (False). Gravarnfe and AtualizarNFE write the nfe columns: codigo,
+    ''' datacadastro to totalitens, codusuario, nomecliente and cnpjcliente.
     ''' </summary>
     Public Class nfeObj
         Public codigo As Integer = 0
+        Public datacadastro As String = String.Empty
+        Public codcliente As String = String.Empty
+        Public codrevendedor As String = String.Empty
+        Public valorfinal As String = String.Empty
+        Public valordesconto As String = String.Empty
+        Public condicaopagamento As String = String.Empty
+        Public parcelado As Boolean
+        Public valoravista As String = String.Empty
+        Public formaavista As String = String.Empty
+        Public fechado As Boolean
+        Public numos As String = String.Empty
+        Public codnfe As String = String.Empty
+        Public codrps As String = String.Empty
+        Public codcoo As String = String.Empty
+        Public placa As String = String.Empty
+        Public aberto As Boolean = True
+        Public totalitens As String = String.Empty
         Public dataemissao As String = String.Empty
         Public codigonfe As String = String.Empty
         Public codigovenda As String = String.Empty
