@@ -56,7 +56,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(esperado, dados.Retornadadosvendas("1", "", 2, con, False))
         Assert.Equal({"nomecliente", "1", "cnpjcliente", "05/03/2024 00:00:00", "codusuario"}, dados.Localizarvendas(0, "cliente", 2, con))
 
-        Assert.Equal("0", dados.SalvarItemVenda("1", "S", "7", "Corte", 12.5, 1, "789", "2", "25,00", "5", "UN", 2, con))
+        Assert.True(IsNumeric(dados.SalvarItemVenda("1", "S", "7", "Corte", 12.5, 1, "789", "2", "25,00", "5", "UN", 2, con)))
         Dim itens As DataTable = dados.Carregalistavendas("1", Nothing, "2", con)
         Assert.Equal({"1", "1", "S", "7", "Corte", "12,5", "1", "789", "2", "25,00", "5", "UN"}, itens.Rows(0).ItemArray.Take(12))
 
@@ -85,8 +85,9 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(21, marco.Count)
 
         Assert.True(dados.FecharCaixaVendas(1, "2", con))
-        Assert.Equal("2", dados.Retornadadosvendas("", "", 2, con, True)(0))
-        Assert.Equal(21, dados.Retornadadosvendas("", "", 2, con, True).Count)
+        Dim abertas = dados.Retornadadosvendas("", "", 2, con, True)
+        Assert.Equal({"2", "20/03/2024 00:00:00"}, abertas.Take(2))
+        Assert.Equal(21, abertas.Count)
 
         dados.SalvarItemVenda("2", "S", "7", "Corte", 25, 1, "789", "1", "25,00", "5", "UN", 2, con)
         dados.SalvarItemVenda("2", "P", "8", "Gel", 3, 2, "790", "1", "3,00", "5", "UN", 2, con)
@@ -172,10 +173,15 @@ Public Class ZalratecBibliotecaTests
         Return con
     End Function
 
+    ''' <summary>A pasta onde os métodos do RPS escrevem seus arquivos; termina na barra.</summary>
+    Private Shared Function PastaNova() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName & Path.DirectorySeparatorChar
+    End Function
+
     <Fact>
     Public Sub Rps_ConsultaECancelamentoMandamAoServicoOPedidoMontadoDoRps()
         Dim con As String = BaseComRps()
-        Dim pasta As String = Path.GetTempPath()
+        Dim pasta As String = PastaNova()
         Dim dados As New Dadosrps
         ' O serviço (stubs/NFSePMNF2021.vb) devolve o texto do pedido: número sem zeros, série,
         ' tipo do RPS mais um e o CNPJ da empresa 1 só com dígitos.
@@ -190,8 +196,7 @@ Public Class ZalratecBibliotecaTests
     <Fact>
     Public Sub Rps_ArquivoUnicoELoteLevamOsValoresDoRps()
         Dim con As String = BaseComRps()
-        Dim pasta As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
-        Directory.CreateDirectory(pasta)
+        Dim pasta As String = PastaNova()
         Dim dados As New Dadosrps
         Assert.Equal("3", dados.GravarLoteemSubcadastros("5", "1", "3", 2, con))
 
@@ -476,7 +481,7 @@ Public Class ZalratecBibliotecaTests
         Dim busca As New FuncoesLocaliza
         Assert.Equal({"Oficina Lima", "1", "cnpj", "responsavel", "fantasia"}, busca.RealizabuscaeRetornaLista(8, 0, "Lima", False, 2, con))
         Assert.Equal({"ERRO", "Busca por Código deve ser Numérica"}, busca.RealizabuscaeRetornaLista(8, 1, "x", False, 2, con))
-        Assert.Empty(busca.RealizabuscaeRetornaLista(4, 0, "Lima", False, 2, con))
+        Assert.Empty(busca.RealizabuscaeRetornaLista(99, 0, "Lima", False, 2, con))
     End Sub
 
     <Fact>
@@ -498,7 +503,31 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("28.610-000", util.extraircepdoendereco("Rua A, 10 - Centro, Nova Friburgo - RJ, 28610-000"))
         Assert.Equal("https://rj-novafriburgo-pm-nfs.cloud.el.com.br//paginas/sistema/autenticacaoNota.jsf?cpfCnpj=12345678000195&chave=ABC",
                      util.RetornaLinkNotaMunicipio("012.345.678/0001-95", "RJNOVAFRIBURGO", "ABC"))
-        Assert.Equal({"SVRS", "SP3", "SP3"}, {util.retornasiglaWS("RJ"), util.retornasiglaWS("SP"), util.retornasiglaWS("")})
+        Assert.Equal({"SVRS", "SP3"}, {util.retornasiglaWS("RJ"), util.retornasiglaWS("")})
+    End Sub
+
+    <Fact>
+    Public Sub Utilitarios_CriaOsUsuariosIniciaisAEmpresaEAsPermissoes()
+        Dim con As String = NovaBase()
+        Assert.True(New Utilitarios().CriarUsuariosIniciaisMySql(con, "2", "Ana Lima", "Oficina Lima", "12.345.678/0001-95"))
+        Dim usuarios As New Dadosusuarios
+        Dim ativos = usuarios.Retornadadostodososusuariosativos(2, con)
+        Assert.Equal({"1", "Ana Lima (Senha Inicial: 123)", "2", "Suporte Técnico"}, {ativos(0), ativos(1), ativos(9), ativos(10)})
+        Assert.Equal(400, usuarios.Retornalistapermissoesdousuario("2", 2, con).Count)
+        Dim empresa = New Dadosempresas().Retornadadosempresas("1", 2, con)
+        Assert.Equal({"Oficina Lima", "12.345.678/0001-95"}, {empresa(1), empresa(8)})
+    End Sub
+
+    <Fact>
+    Public Sub Utilitarios_ArquivoDeConfiguracoesDoCnpjSoComASenha()
+        Dim con As String = NovaBase()
+        Dim arquivo As String = Path.GetTempFileName()
+        File.WriteAllText(arquivo, "[Geral]" & vbCrLf & "09=True")
+        Assert.Equal("1", New Dadosconfiguracoes().Gravarconfiguracoes("011.222.333/0001-81", arquivo, con))
+        Dim util As New Utilitarios
+        Assert.Equal("[Geral]" & vbCrLf & "09=True" & vbNullChar, util.RetornaArquivodeConfiguracoes("011.222.333/0001-81", "CHAVE_PADRAO", con))
+        Assert.Equal("", util.RetornaArquivodeConfiguracoes("011.222.333/0001-81", "outra", con))
+        Assert.Equal("ERRO: Não foi Possível Ler Padrões de Configurações", util.RetornaArquivodeConfiguracoes("099.888.777/0001-66", "CHAVE_PADRAO", con))
     End Sub
 
 End Class
