@@ -499,6 +499,18 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("SERVIÇO NÃO ENCONTRADO CÓD: 9", util.Retornanomeserviconalista("9", lista))
         Assert.Equal("Corte", util.RetornanomeserviconalistaComNomeeCodigo("2", {"1", "nome", "2", "Corte"}.ToList()))
 
+        Dim empresas As New Dadosempresas
+        Dim empresa = Preenchido(Of Dadosempresas.empresasObj)()
+        empresas.Gravarempresas(empresa, 2, con)
+        empresa.codigo = 2
+        empresas.Gravarempresas(empresa, 2, con)
+        Dim logo As String = Path.GetTempFileName()
+        File.WriteAllBytes(logo, {1, 2})
+        Call New DadosFotos().Gravarfotos("3", "2", logo, 2, con)
+        Dim fotos = util.Retornalistafotosempresas(empresas.Retornadadostodososempresasativos(2, con), "2", con)
+        Assert.Equal({"1", "", "2", "AQIA"}, fotos)
+        Assert.Equal("AQIA", util.RetornaSTRHTMLimagemempresanalista("2", fotos))
+
         Assert.Equal(New Byte() {10, 255, 16}, util.ConvertHexToBytes("0AFF10"))
         Assert.Equal("28.610-000", util.extraircepdoendereco("Rua A, 10 - Centro, Nova Friburgo - RJ, 28610-000"))
         Assert.Equal("https://rj-novafriburgo-pm-nfs.cloud.el.com.br//paginas/sistema/autenticacaoNota.jsf?cpfCnpj=12345678000195&chave=ABC",
