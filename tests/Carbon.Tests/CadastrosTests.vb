@@ -27,15 +27,15 @@ Public Class CadastrosTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
-            janela.Close()
-        Next
-        Application.DoEvents()
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
         If configguardado Then
             Dim ini = App_Path() & "config.ini"
             If configantes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, configantes)
         End If
+        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
+            janela.Close()
+        Next
+        Application.DoEvents()
     End Sub
 
     ' Um clique, duplo clique ou tecla num controle que não tem PerformClick
