@@ -31,14 +31,13 @@ Partial Public Class FrmCadClientes
     Friend WithEvents LblCNPJ As System.Windows.Forms.Label
 
     ''' <summary>
-    ''' Declared with Dim at class level, so this field is Private and starts as Nothing. Any member
-    ''' call before an instance is assigned throws NullReferenceException. Without WithEvents, no
-    ''' Handles clause can bind to its events.
+    ''' Declared with Dim at class level, so this field is Private. Without WithEvents, no Handles
+    ''' clause can bind to its events.
     ''' </summary>
-    Dim classebuscaclientes As Dadosclientes
+    Dim classebuscaclientes As New Dadosclientes
     ''' <summary>
-    ''' Same rule as the field above: Private, and Nothing until an instance is assigned.
+    ''' Same rule as the field above: Private.
     ''' </summary>
-    Dim classebuscafotos As DadosFotos
+    Dim classebuscafotos As New DadosFotos
 
 End Class

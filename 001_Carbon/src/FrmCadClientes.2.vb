@@ -409,7 +409,7 @@ CmdLocalizar.Click
         Else
             ' AndAlso attempts the photo removal only after Excluirclientes returns True. Both
             ' branches close the form, and only the message differs.
-            If classebuscaclientes.Excluirclientes(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) AndAlso classebuscafotos.Excluirfotos(2, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) Then
+            If classebuscaclientes.Excluirclientes(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) AndAlso classebuscafotos.Excluirfotos(1, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) Then
                 FrmTelaPrincipal.StatusServidor.Text = "Foto e Registro Excluídos com Sucesso!"
                 Me.Close()
                 FrmTelaPrincipal.JanelaCarregadadoscliente("")
@@ -434,7 +434,7 @@ CmdLocalizar.Click
             Me.Close()
         End If
     End Sub
-    Private Sub FrmCadClientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmCadClientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mudastatus(lblstatus, 1)
         lbldatacadastro.Text = Format(Now, "dd/MM/yyyy")
         opttipopessoa1.Checked = True

@@ -263,7 +263,7 @@ Public Class FrmCadServicos
 
     Private Sub CmdLocalizar_Click(sender As Object, e As EventArgs) Handles CmdLocalizar.Click
 
-        Call FrmTelaPrincipal.ChamJanelaLocalizacao(3, Me, 0, False)
+        Call FrmTelaPrincipal.ChamJanelaLocalizacao(4, Me, 0, False)
 
     End Sub
 

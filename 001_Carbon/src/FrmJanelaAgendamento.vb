@@ -211,7 +211,7 @@ Public Class FrmJanelaAgendamento
         End If
         Classebuscaagendamentos.Excluiragendamentos(CInt(lblcodigo.Text), FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
         FrmTelaPrincipal.StatusServidor.Text = "Registro Excluído com Sucesso!"
-        If FrmTelaPrincipal.JanelaCarregadadosFuncionario("") Then Me.Close()
+        If FrmTelaPrincipal.JanelaAgendamento(Now(), "") Then Me.Close()
     End Sub
 
     Private Sub CmdFechar_Click(sender As Object, e As EventArgs) Handles CmdFechar.Click

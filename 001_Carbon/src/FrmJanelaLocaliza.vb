@@ -122,6 +122,28 @@ Public Class FrmJanelaLocaliza
 
                     End If
 
+                Case LCase("FrmCadEmpresas"), LCase("FrmCadClientes"), LCase("FrmCadServicos"), LCase("FrmCadTurmas"), LCase("FrmJanelaAgendamento")
+
+                    If posdestino = CStr(0) Then
+                        Dim aberta As Boolean
+                        Select Case tipobusca
+                            Case 1 'CADASTRO DO CLIENTE
+                                aberta = FrmTelaPrincipal.JanelaCarregadadoscliente(IDselecionado)
+                            Case 4 'CADASTRO DO SERVIÇO
+                                aberta = FrmTelaPrincipal.JanelaCarregadadosservico(IDselecionado)
+                            Case 5 'CADASTRO DO FUNCIONÁRIO
+                                aberta = FrmTelaPrincipal.JanelaCarregadadosFuncionario(IDselecionado)
+                            Case 8 'CADASTRO DA EMPRESA
+                                aberta = FrmTelaPrincipal.JanelaCadastroEmpresas(IDselecionado, False)
+                            Case 19 'CADASTRO DA TURMA
+                                aberta = FrmTelaPrincipal.JanelaCadastroTurmas(IDselecionado)
+                        End Select
+                        If aberta Then
+                            Me.Close()
+                            Exit Sub
+                        End If
+                    End If
+
             End Select
 
             Exit Sub

@@ -29,7 +29,7 @@ Public Class FrmRelatoriosGerais
         With Doc2
             ' A new PrintDocument is built on every click, so this handler is attached once per
             ' document and never stacks.
-            AddHandler Doc2.PrintPage, AddressOf RelatorioAgendamentos
+            AddHandler Doc2.PrintPage, Sub(s, pagina) RelatorioAgendamentos(listahorarios, pagina)
             Dim p As New PrintDialog() With {
                 .Document = Doc2,
                 .AllowSelection = True,

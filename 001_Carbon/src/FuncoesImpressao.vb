@@ -7,7 +7,7 @@ Imports System.Drawing.Printing
 ''' </summary>
 Module FuncoesImpressao
 
-    Private configuracoes As zalratec.Dadosconfiguracoes
+    Private configuracoes As New zalratec.Dadosconfiguracoes
     ''' <summary>
     ''' Index of the item this page starts from. It persists across PrintPage calls and resets to 0
     ''' after the last item, so the next print job starts over.
@@ -20,7 +20,7 @@ Module FuncoesImpressao
     Dim classebuscafotos As New zalratec.DadosFotos()
     Dim classebuscaempresas As New zalratec.Dadosempresas()
 
-    Public Sub RelatorioAgendamentos(sender As Object, Relatorio As PrintPageEventArgs)
+    Public Sub RelatorioAgendamentos(listahorarios As ListView, Relatorio As PrintPageEventArgs)
 
         Dim Lado_Esquerdo As Single = Relatorio.MarginBounds.Left
         Dim Lado_Superior As Single = Relatorio.MarginBounds.Top
@@ -31,13 +31,13 @@ Module FuncoesImpressao
 
         Dim listavendas As New ListViewItem()
         ' The list must have at least one item, or Items(posicao) throws before anything is drawn.
-        listavendas = FrmRelatoriosGerais.listahorarios.Items(posicao)
+        listavendas = listahorarios.Items(posicao)
 
         Dim texto, documento As String
         Dim espacamentohg As Integer
         Dim imprimirdata As Boolean
 
-        Dim Quantidade_Itens As Integer = FrmRelatoriosGerais.listahorarios.Items.Count
+        Dim Quantidade_Itens As Integer = listahorarios.Items.Count
 
         texto = listavendas.Text
         documento = listavendas.SubItems(1).Text
@@ -112,7 +112,7 @@ Module FuncoesImpressao
         ' Each row is 10 units lower than the last.
         For x = posicao To Quantidade_Itens - 1
             Dim listavendas2 As New ListViewItem()
-            listavendas2 = FrmRelatoriosGerais.listahorarios.Items(x)
+            listavendas2 = listahorarios.Items(x)
             listaagendamentos = listavendas2.SubItems(1).Text & listavendas2.SubItems(1).Text
             Dim valorcor As String = listavendas2.SubItems(1).Text
             Dim cor2 As Brush = Brushes.Black
@@ -145,7 +145,6 @@ Module FuncoesImpressao
         posicao = posicao + 1
 
         If posicao >= Quantidade_Itens Then
-            Relatorio.Graphics.Dispose()
             Relatorio.HasMorePages = False
             posicao = 0
             paginaAtual = 1

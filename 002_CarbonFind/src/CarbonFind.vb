@@ -35,6 +35,9 @@ Public Class CarbonFind
             Case 3
                 lbltitulo.Text = "Localizar Usuários"
                 campos = {"Nome", "Código", "CPF"}
+            Case 4
+                lbltitulo.Text = "Localizar Serviços"
+                campos = {"Nome", "Código", "Código de Barras"}
             Case 5
                 lbltitulo.Text = "Localizar Funcionários"
                 campos = {"Nome", "Código", "Telefone", "CPF", "PIS", "Código de Barras", "Banco"}

@@ -30,8 +30,10 @@ Public Class FuncoesLocaliza
                 listadevolver = classebuscaapresentacoes.Localizarapresentacoes(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt)
             Case 31
                 listadevolver = classebuscaferias.Localizarferias(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt, somenteativos)
+            Case 19
+                listadevolver = New Dadosturmas().Localizarturmas(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt)
             Case 4
-
+                listadevolver = New Dadosservicos().Localizarservicos(modobusca, strbusca, tipobasedados, ConexaoClienteCrypt)
             Case 7
 
         End Select

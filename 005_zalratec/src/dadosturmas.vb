@@ -670,6 +670,59 @@ Public Class Dadosturmas
         End Try
     End Function
 
+    ''' <summary>
+    ''' Returns pairs of entries per row (descricao, then codigo): tipobusca 0 searches the
+    ''' descricao, 1 the codigo. There is no Try, so database errors reach the caller.
+    ''' </summary>
+    Public Function Localizarturmas(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
+        Dim dtbTABELA As New DataTable
+        Dim ds As New DataSet
+        Dim conSQLSERVER As System.Data.SqlClient.SqlConnection = New System.Data.SqlClient.SqlConnection(strConexao)
+        Dim cmdSQLSERVER As New System.Data.SqlClient.SqlCommand(strInstrucao, conSQLSERVER)
+        Dim conMYSQL As MySqlConnector.MySqlConnection = New MySqlConnector.MySqlConnection(strConexao)
+        Dim cmdMYSQL As New MySqlConnector.MySqlCommand(strInstrucao, conMYSQL)
+        Dim listadados As New List(Of String)
+        Dim valorbusca As String = "%" & strbusca & "%"
+
+        strInstrucao = "SELECT * FROM turmas where descricao like @busca" 'busca pela descrição
+        If tipobusca = 1 Then
+            If Not IsNumeric(strbusca) Then
+                listadados.Add("ERRO") : listadados.Add("Busca por Código deve ser Numérica") : Return listadados
+            End If
+            strInstrucao = "SELECT * FROM turmas where codigo = @busca" 'busca pelo código
+            valorbusca = strbusca
+        End If
+
+        If tipobase = "2" Then
+
+            cmdMYSQL.CommandText = strInstrucao
+            cmdMYSQL.Connection = conMYSQL
+            cmdMYSQL.Parameters.AddWithValue("@busca", valorbusca)
+            conMYSQL.Open()
+            Dim daTADATA = New MySqlConnector.MySqlDataAdapter(cmdMYSQL)
+            daTADATA.Fill(ds)
+            dtbTABELA = ds.Tables(0)
+            conMYSQL.Close()
+        Else
+
+            cmdSQLSERVER.CommandText = strInstrucao
+            cmdSQLSERVER.Connection = conSQLSERVER
+            cmdSQLSERVER.Parameters.AddWithValue("@busca", valorbusca)
+            conSQLSERVER.Open()
+            Dim daTADATA = New System.Data.SqlClient.SqlDataAdapter(cmdSQLSERVER)
+            daTADATA.Fill(ds)
+            dtbTABELA = ds.Tables(0)
+            conSQLSERVER.Close()
+        End If
+
+        For Each dwTABELA As DataRow In dtbTABELA.Rows
+            listadados.Add(dwTABELA("descricao").ToString())
+            listadados.Add(dwTABELA("codigo").ToString())
+        Next
+
+        Return listadados
+    End Function
+
 
 #End Region
 
