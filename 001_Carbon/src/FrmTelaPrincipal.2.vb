@@ -521,18 +521,20 @@ Partial Public Class FrmTelaPrincipal
     Public Function JanelaCarregadadoscliente(ByVal codigo As String) As Boolean
 
         Dim janela As New FrmCadClientes
+        ' Parented and shown before loading, so the form's Load runs before the record fills it.
+        janela.MdiParent = Me
+        janela.Show()
 
         If janela.Carregadadoscliente(codigo) Then
 
-            janela.MdiParent = Me
             m_ChildFormNumber += 1
             janela.Text = "Cadastro de Clientes"
-            janela.Show()
             janela.Focus()
             Return True
 
         Else
 
+            janela.Close()
             Return False
 
         End If
@@ -548,19 +550,21 @@ Partial Public Class FrmTelaPrincipal
     Public Function JanelaCarregadadosservico(ByVal codigo As String) As Boolean
 
         Dim servicos As New FrmCadServicos
+        ' Parented and shown before loading: the form's Load fills the combos the record selects.
+        servicos.MdiParent = Me
+        servicos.Show()
 
         If servicos.Carregadadosservico(codigo) Then
 
-            servicos.MdiParent = Me
             m_ChildFormNumber += 1
             servicos.Text = "Cadastro de Serviços"
-            servicos.Show()
             servicos.Focus()
 
             Return True
 
         Else
 
+            servicos.Close()
             Return False
 
         End If
