@@ -1464,17 +1464,17 @@ Module FuncoesGerais
         Return linha2 & ":00"
 
     End Function
-    Public Sub Verificamarcacoesrealizadasoffline()  'verifica se existem marcações salvas no banco temporario sqlite
+    Public Function Verificamarcacoesrealizadasoffline() As Integer  'verifica se existem marcações salvas no banco temporario sqlite
         Dim ContadorDeMarcacoes As Integer = 0
         Dim listaofflinetemporaria As New List(Of String)
         Dim Dadostmpoffline As New DadosInseridosOffline
         listaofflinetemporaria = Dadostmpoffline.RetornadadosinseridosOFFLINE(FuncoesGerais.ConexaoClienteCNPJ, "")
         If listaofflinetemporaria.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Não foram encontrados registros temporários"
-            Exit Sub
+            Return 0
         ElseIf listaofflinetemporaria.Item(0) = "ERRO" Then
             FrmTelaPrincipal.StatusServidor.Text = "ERRO EM PONTO TEMPORÁRIO: " & listaofflinetemporaria.Item(1) & " " & listaofflinetemporaria.Item(2)
-            Exit Sub
+            Return 0
         End If
         ' Each offline punch occupies 6 consecutive items: 0 local code, 1 date, 2 time, 3
         ' employee code, 4 reason, 5 origin.
@@ -1518,8 +1518,8 @@ Module FuncoesGerais
                 End If
             End If
         Next
-       
-    End Sub
+        Return ContadorDeMarcacoes
+    End Function
     ''' <summary>
     ''' Always saves as PNG, whatever the format of the image in the box. The box must hold an
     ''' image.

@@ -212,6 +212,7 @@ Public Class RecepcaoBiometrica
                     framebiometrico.Visible = True
                     FrmTelaPrincipal.StatusServidor.Text = "Leitor IDBio Iniciado com Sucesso!"
                     lblstatus.Text = "Coloque o dedo no leitor"
+                    temporeiniciaBIOID.Start()
                 Else
                     lblleitor.Text = 0
                     FrmTelaPrincipal.StatusServidor.Text = "Erro ao Inicializar Leitor Biométrico "
@@ -1329,6 +1330,16 @@ Public Class RecepcaoBiometrica
     End Sub
 
     ''' <summary>
+    ''' Clicking (or Enter, the AcceptButton) during the countdown drops the mark: nothing is
+    ''' written and the screen goes back to waiting.
+    ''' </summary>
+    Private Sub cmdcancela_Click(sender As Object, e As EventArgs) Handles cmdcancela.Click
+        tempoconfirma.Stop()
+        cmdcancela.Visible = False
+        limpatela()
+    End Sub
+
+    ''' <summary>
     ''' This writes the mark held by the hidden labels when the countdown ends. A failed write is
     ''' only reported; there is no offline fallback on this path.
     ''' </summary>
@@ -1725,7 +1736,7 @@ Public Class RecepcaoBiometrica
     End Sub
 
     Private Sub BackgroundPontoOffline_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundPontoOffline.DoWork
-        Verificamarcacoesrealizadasoffline()
+        contador = Verificamarcacoesrealizadasoffline()
         BackgroundPontoOffline.CancelAsync()
     End Sub
     Private Sub BackgroundPontoOffline_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundPontoOffline.RunWorkerCompleted

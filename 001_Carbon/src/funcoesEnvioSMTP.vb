@@ -32,7 +32,7 @@ Module funcoesEnvioSMTP
 
         'descriptografar a senha
 
-        senha = zalratec.Criptografia.Crypto.Decrypt(senha, "CHAVE_CRIPTOGRAFIA_PLACEHOLDER")
+        senha = zalratec.Criptografia.Crypto.Decrypt(senha, "CHAVE_CRIPTOGRAFIA")
 
         'porta padrão do google = 587
         If porta.Trim() = "" Then porta = "587"

@@ -25,7 +25,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
         If senhaemail = "" Then
             Return "ERRO: Campo Senha Vazia!"
         Else
-            senhaemail = Crypto.Decrypt(senhaemail, "CHAVE_PADRAO")
+            senhaemail = Crypto.Decrypt(senhaemail, "CHAVE_CRIPTOGRAFIA")
         End If
 
         If portassmtp.Trim = "" Then
@@ -1293,7 +1293,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
             enderecoresponder = listaretorno(7)
         End If
-        senhaemail = Crypto.Decrypt(senhaemail, "CHAVE_PADRAO")
+        senhaemail = Crypto.Decrypt(senhaemail, "CHAVE_CRIPTOGRAFIA")
 
         Dim SmtpClient As New SmtpClient
         Dim mail As New MailMessage
