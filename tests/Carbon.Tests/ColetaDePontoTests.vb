@@ -151,18 +151,15 @@ Public Class ColetaDePontoTests
         Return caixa
     End Function
 
-    Private Shared Function Mensagens(caixa As String) As List(Of Mail.MailMessage)
-        Dim lidas As New List(Of Mail.MailMessage)
+    ' Cada mensagem recebida: o cabeçalho e o corpo (já decodificado quando veio em base64).
+    Private Shared Function Mensagens(caixa As String) As List(Of Tuple(Of String, String))
+        Dim lidas As New List(Of Tuple(Of String, String))
         If Not Directory.Exists(caixa) Then Return lidas
         For Each arquivo In Directory.GetFiles(caixa, "*", SearchOption.AllDirectories)
-            Dim texto = File.ReadAllText(arquivo)
-            Dim cabecalho = texto.Substring(0, texto.IndexOf(vbLf & vbLf))
-            Dim corpo = texto.Substring(cabecalho.Length + 2)
-            Dim campo = Function(nome As String) cabecalho.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith(nome & ": ")).Substring(nome.Length + 2).Trim()
-            If campo("Content-Transfer-Encoding") = "base64" Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
-            Dim assunto = campo("Subject")
-            If assunto.StartsWith("=?utf-8?B?") Then assunto = Text.Encoding.UTF8.GetString(Convert.FromBase64String(assunto.Substring(10, assunto.Length - 12)))
-            lidas.Add(New Mail.MailMessage(campo("From"), campo("To"), assunto, corpo))
+            Dim partes = File.ReadAllText(arquivo).Split({vbLf & vbLf}, 2, StringSplitOptions.None)
+            Dim corpo = partes(1)
+            If partes(0).Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
+            lidas.Add(Tuple.Create(partes(0), corpo))
         Next
         Return lidas
     End Function
@@ -170,7 +167,7 @@ Public Class ColetaDePontoTests
     ' O certificado da empresa no repositório X509 do usuário (My), autoassinado, com o CNPJ no assunto.
     ' Sob o Mono a chave privada de um certificado do repositório fica no contêiner de chaves cujo nome é
     ' o hash do certificado; Mono.Security (do mono-complete) monta o certificado.
-    Private Function CertificadoDaEmpresa(cnpj As String) As RSA
+    Private Function CertificadoDaEmpresa(cnpj As String) As RSACryptoServiceProvider
         Dim monoseguranca = Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
         Dim par As New RSACryptoServiceProvider(1024)
         Dim construtor As Object = Activator.CreateInstance(monoseguranca.GetType("Mono.Security.X509.X509CertificateBuilder"), CByte(3))
@@ -252,6 +249,209 @@ Public Class ColetaDePontoTests
         Assert.True(tela.chkproximidade.Checked)
         Assert.True(Espera(Function() tela.lblstatus.Text = "ERRO SENSOR PROXIMIDADE"))
         Assert.Equal("Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & porta, Principal.StatusServidor.Text)
+    End Sub
+
+    ' ---------- 67: a marcação e suas regras ----------
+
+    <Fact>
+    Public Sub Marcacao_IntervaloMinimoEntreMarcacoesDaOpcao10()
+        Funcionario(7, "ANA LIMA", "1234")
+        If Now.Second > 55 Then Threading.Thread.Sleep(6000)
+        Abrir()
+        Digitar("1234")
+        Assert.Equal(6, Marcacoes().Count)
+        ' 0 (em branco): só recusa outra marcação no mesmo minuto
+        Digitar("1234")
+        Assert.Equal("Ponto Já Marcado!", tela.lblstatus.Text)
+        ' acima de 1: os minutos que faltam desde a última marcação
+        Configuracoes.Gravar_opcaoint_padrao("10", 5, App_Path)
+        Digitar("1234")
+        Assert.Matches("^Ponto Já Marcado! Aguarde [45] minutos$", tela.lblstatus.Text)
+        ' 1: não verifica
+        Configuracoes.Gravar_opcaoint_padrao("10", 1, App_Path)
+        Digitar("1234")
+        Assert.Equal(12, Marcacoes().Count)
+    End Sub
+
+    <Fact>
+    Public Sub Marcacao_SetorForaDaListaEFuncionarioInativadoSaoRecusados()
+        Funcionario(7, "ANA LIMA", "1234", setor:="VENDAS")
+        Funcionario(8, "BRUNO COSTA", "5678", ModeloDoDedo(1, {8, 8}), setor:="PRODUCAO 2")
+        ' a lista de setores permitidos (setores.dat), gravada pela função do programa
+        Dim setores = App_Path() & "/setores.dat"
+        Dim pastasetores = Path.GetDirectoryName(setores)
+        If Not Directory.Exists(pastasetores) Then
+            Directory.CreateDirectory(pastasetores)
+            limpezas.Add(Sub() Directory.Delete(pastasetores, True))
+        End If
+        limpezas.Add(Sub() File.Delete(setores))
+        Dim lista As New ListView
+        lista.Items.Add("PRODUCAO")
+        salvarlistasetores(lista)
+        Configuracoes.Gravar_opcao_padrao("154", True, App_Path)
+        Configuracoes.Gravar_opcao_padrao("03", True, App_Path)
+        Configuracoes.Gravar_opcaoint_padrao("02", 1, App_Path)
+        Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", dedo)
+        Abrir()
+        Digitar("1234")
+        Assert.Equal("Setor NÃO PERMITIDO!(VENDAS)", tela.lblstatus.Text)
+        ' inativado com a coleta aberta: a leitura Nitgen relê o cadastro
+        Executa("UPDATE funcionarios SET ativo = 0 WHERE codigo = @p0", 8)
+        File.WriteAllBytes(dedo, {8, 8})
+        Assert.True(Espera(Function() tela.lblstatus.Text = "Cadastro INATIVADO!(8)"))
+        Assert.Empty(Marcacoes())
+    End Sub
+
+    <Fact>
+    Public Sub Marcacao_ConfirmacaoDaOpcao51GravaNoFimDaContagemECancelarNaoGrava()
+        Funcionario(7, "ANA LIMA", "1234")
+        Funcionario(8, "BRUNO COSTA", "5678")
+        Configuracoes.Gravar_opcao_padrao("51", True, App_Path)
+        Configuracoes.Gravar_opcaoint_padrao("03", 2, App_Path)
+        Abrir()
+        Digitar("1234")
+        Assert.Equal("CLIQUE PARA CANCELAR (02)", tela.cmdcancela.Text)
+        Assert.Empty(Marcacoes())
+        Assert.True(Espera(Function() Marcacoes().Count = 6, 10))
+        Assert.Equal("7", Marcacoes()(3))
+        Digitar("5678")
+        Assert.True(tela.cmdcancela.Visible)
+        tela.cmdcancela.PerformClick()
+        Assert.Equal("Aguardando Identificação...", tela.lblstatus.Text)
+        Espera(Function() False, 3)
+        Assert.Equal(6, Marcacoes().Count)
+    End Sub
+
+    <Fact>
+    Public Sub HoraDoServidor_SemAPaginaDeHoraAColetaAbreOfflineEMarcaComAHoraLocal()
+        Funcionario(7, "ANA LIMA", "1234")
+        Funcionario(8, "BRUNO COSTA", "5678")
+        ' a base offline do CNPJ, como o login a cria; a primeira abertura a enche com os funcionários
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        Abrir().Close()
+        Configuracoes.Gravar_opcao_padrao("11", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("129", "UTC -3  (Brasilia)", App_Path)
+        Abrir()
+        Assert.Equal("MODO OFFLINE ATIVO", tela.LblIP.Text)
+        Digitar("1234")
+        Dim marcacao = Marcacoes()
+        Assert.Equal("7", marcacao(3))
+        Assert.InRange(CDate(marcacao(1) & " " & marcacao(2)), Now.AddMinutes(-1), Now)
+        ' um fuso de outra versão nas posições 5 e 6 da opção 129: avisa e fica online com a hora local
+        tela.Close()
+        Configuracoes.Gravar_opcaotexto_padrao("129", "GMT", App_Path)
+        Abrir()
+        Assert.Equal("Conflito de Configuração de Versões - UTC. Restaure configurações padrões de fábrica.", tela.lblstatus.Text)
+        Assert.NotEqual("MODO OFFLINE ATIVO", tela.LblIP.Text)
+        Digitar("5678")
+        Assert.Equal(12, Marcacoes().Count)
+    End Sub
+
+    ' ---------- 68: o que segue a marcação ----------
+
+    <Fact>
+    Public Sub AposMarcar_ComprovanteAssinadoPorEmailImpressoraESom()
+        Funcionario(7, "ANA LIMA", "1234", email:="ana@empresa.example")
+        Dim caixa = ServidorSmtp()
+        Dim chave = CertificadoDaEmpresa("11222333000181")
+        Dim som = Path.Combine(Path.GetTempPath(), "semsom" & Guid.NewGuid().ToString("N") & ".wav")
+        Dim pdf = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim impressos = If(Directory.Exists(pdf), Directory.GetFiles(pdf), {})
+        Dim novos = Function() If(Directory.Exists(pdf), Directory.GetFiles(pdf).Except(impressos).ToList(), New List(Of String))
+        limpezas.Add(Sub() novos().ForEach(AddressOf File.Delete))
+        Configuracoes.Gravar_opcao_padrao("28", True, App_Path)
+        Configuracoes.Gravar_opcao_padrao("22", True, App_Path)
+        Configuracoes.Gravar_opcao_padrao("23", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("02", som, App_Path)
+        Abrir()
+        Digitar("1234")
+        Assert.Contains("Arquivo de Som Não Encontrado : " & som, status)
+        Assert.Contains("E-mail de Confirmação enviado com sucesso! (ana@empresa.example)", status)
+        Dim mensagem = Mensagens(caixa).Single()
+        Assert.Contains("To: ana@empresa.example", mensagem.Item1)
+        Assert.Contains("Subject: (ANA LIMA) - PONTO REGISTRADO", mensagem.Item1)
+        ' o comprovante e, colados a ele, os 100 primeiros caracteres da assinatura com a chave da empresa
+        Dim comprovante = mensagem.Item2.Substring(0, mensagem.Item2.LastIndexOf("0x"))
+        Assert.Contains("NSR: 000000001", comprovante)
+        Dim assinatura = chave.SignHash(New SHA1Managed().ComputeHash(Text.Encoding.Unicode.GetBytes(comprovante)), CryptoConfig.MapNameToOID("SHA1"))
+        Assert.Equal(Left("0x" & String.Concat(assinatura.Select(Function(b) b.ToString())), 100), mensagem.Item2.Substring(comprovante.Length))
+        ' impresso na impressora padrão (CUPS com cups-pdf, que grava em ~/PDF)
+        Assert.True(Espera(Function() novos().Any(), 30))
+    End Sub
+
+    <Fact>
+    Public Sub Atraso_AvisoNaTelaEEmailParaAEmpresaOuEscalaNaoSelecionada()
+        Funcionario(7, "ANA LIMA", "1234", cargahoraria:="1")
+        Funcionario(8, "BRUNO COSTA", "5678")
+        ' a escala do mês dá hoje o horário 0001, de entrada às 00:00
+        Executa("INSERT INTO horarios (codigo, CH, cor, entrada01, saida01, entrada02, saida02) VALUES (1, '0001', '', '00:00', '12:00', '13:00', '23:59')")
+        Executa($"INSERT INTO cargapormes (d{Now.Day:00}, mes, ano, cargahoraria, codigogerado) VALUES ('0001', @p0, @p1, 1, '1')", Now.Month, Now.Year)
+        Executa("UPDATE empresas SET email = @p0 WHERE codigo = 1", "rh@empresa.example")
+        Dim caixa = ServidorSmtp()
+        Configuracoes.Gravar_opcao_padrao("162", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("97", "0", App_Path)
+        Configuracoes.Gravar_opcao_padrao("209", True, App_Path)
+        Abrir()
+        Digitar("1234")
+        Assert.Equal("Você está atrasado(a)!", tela.LblMensagemAtraso.Text)
+        Dim mensagem = Mensagens(caixa).Single()
+        Assert.Contains("To: rh@empresa.example", mensagem.Item1)
+        Assert.Contains("Subject: FUNCIONARIO ATRASADO (7) ANA LIMA", mensagem.Item1)
+        Assert.Contains("AVISO DE FUNCIONÁRIO ATRASADO", mensagem.Item2)
+        Digitar("5678")
+        Assert.Equal("Carga Horária(Escala) não selecionada!", tela.LblMensagemAtraso.Text)
+    End Sub
+
+    ' ---------- 69: marcações offline ----------
+
+    <Fact>
+    Public Sub Offline_MarcacaoGuardadaSemOBancoSobeNaAberturaSeguinteEDuplicadaEDescartada()
+        Funcionario(7, "ANA LIMA", "1234")
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        ' uma marcação guardada offline que outra estação já subiu
+        Dim offline As New CarbonOffline.DadosInseridosOffline
+        Assert.True(New Dadosinseridos().GravarPontoInserido(1, "10/03/2025", "08:00", 1, "7", "OUTRA ESTACAO", 1, 2, base))
+        Assert.True(offline.GravarPontoInseridoOffline("10/03/2025", "08:00", 1, "7", "OFFLINE - Local: X", 1, ConexaoClienteCNPJ))
+        Abrir()
+        Assert.True(Espera(Function() offline.RetornadadosinseridosOFFLINE(ConexaoClienteCNPJ, "").Count = 0))
+        Assert.Equal(6, Marcacoes().Count)
+        ' o banco fica fora do ar com a coleta aberta
+        ConexaoClienteCrypt = "server=banco-fora-do-ar.invalid;user id=carbon;password=carbon;database=carbon"
+        Digitar("1234")
+        Assert.Contains(status, Function(t) t.StartsWith("Ponto OFFLINE Marcado! Cód:7"))
+        Assert.Equal({"7", "1"}, offline.RetornadadosinseridosOFFLINE(ConexaoClienteCNPJ, "").Where(Function(c, i) i = 3 OrElse i = 5))
+        ' volta: a abertura seguinte sobe a marcação; a sincronização diária com hora inválida é avisada
+        tela.Close()
+        ConexaoClienteCrypt = base
+        Configuracoes.Gravar_opcao_padrao("208", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("132", "25:99", App_Path)
+        Abrir()
+        Assert.Contains("Horário de Sincronização inválido:25:99:00", status)
+        Assert.True(Espera(Function() tela.Lblpressioneesc.Text = "Marcações OFFLINE INCLUÍDAS com sucesso! Total: 01"))
+        Assert.Empty(offline.RetornadadosinseridosOFFLINE(ConexaoClienteCNPJ, ""))
+        Dim gravadas = Marcacoes()
+        Assert.Equal(12, gravadas.Count)
+        Assert.Equal({"7", "OFFLINE - Local: " & Dns.GetHostName()}, {gravadas(9), gravadas(10)})
+    End Sub
+
+    ' ---------- 70: bandeja, sair e detectar sensor ----------
+
+    <Fact>
+    Public Sub Bandeja_EscEscondeIconeMostraSairFechaEDetectarSensorAbreOPainel()
+        Abrir()
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela, {New KeyEventArgs(Keys.Escape)})
+        Assert.False(tela.Visible)
+        Assert.True(tela.NotifyIcon1.Visible)
+        GetType(NotifyIcon).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.NotifyIcon1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        Assert.True(tela.Visible)
+        Assert.False(tela.modooculto)
+        tela.cmdsair.PerformClick()
+        Assert.True(tela.IsDisposed)
+        Abrir()
+        Assert.True(tela.CmdDetectaSensor.Visible)
+        tela.CmdDetectaSensor.PerformClick()
+        Assert.True(tela.IsDisposed)
+        Assert.True(Application.OpenForms.OfType(Of FrmMensagens)().Single().FrameSensor.Visible)
     End Sub
 
 End Class
