@@ -32,22 +32,30 @@ Public Class ColetaDePontoTests
         End Get
     End Property
 
+    ' Cada teste parte das opções padrão (sem config.ini).
+    Public Sub New()
+        File.Delete(configuracao)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
-        If tela IsNot Nothing AndAlso Not tela.IsDisposed Then tela.Close()
-        For Each janela In Application.OpenForms.OfType(Of FrmMensagens)().ToList()
-            janela.Close()
-        Next
-        Principal.Close()
-        For Each limpeza In limpezas
-            limpeza()
-        Next
-        ModoOffline = False
-        ConexaoClienteCrypt = base
-        If configuracaoanterior Is Nothing Then File.Delete(configuracao) Else File.WriteAllBytes(configuracao, configuracaoanterior)
-        For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a.StartsWith(App_Path()) AndAlso a <> configuracao)
-            File.Delete(arquivo)
-        Next
+        Try
+            If tela IsNot Nothing AndAlso Not tela.IsDisposed Then tela.Close()
+            For Each janela In Application.OpenForms.OfType(Of FrmMensagens)().ToList()
+                janela.Close()
+            Next
+            Principal.Close()
+        Finally
+            For Each limpeza In limpezas
+                limpeza()
+            Next
+            ModoOffline = False
+            ConexaoClienteCrypt = base
+            If configuracaoanterior Is Nothing Then File.Delete(configuracao) Else File.WriteAllBytes(configuracao, configuracaoanterior)
+            For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a.StartsWith(App_Path()) AndAlso a <> configuracao)
+                File.Delete(arquivo)
+            Next
+        End Try
     End Sub
 
     ' ---------- como o usuário chega à coleta e a usa ----------
