@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.IO.Ports
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
@@ -315,10 +314,10 @@ Public Class ColetaDePontoTests
         Funcionario(7, "ANA LIMA", "1234")
         Funcionario(8, "BRUNO COSTA", "5678")
         Configuracoes.Gravar_opcao_padrao("51", True, App_Path)
-        Configuracoes.Gravar_opcaoint_padrao("03", 2, App_Path)
+        Configuracoes.Gravar_opcaoint_padrao("03", 1, App_Path)
         Abrir()
         Digitar("1234")
-        Assert.Equal("CLIQUE PARA CANCELAR (02)", tela.cmdcancela.Text)
+        Assert.Equal("CLIQUE PARA CANCELAR (01)", tela.cmdcancela.Text)
         Assert.Empty(Marcacoes())
         Assert.True(Espera(Function() Marcacoes().Count = 6, 10))
         Assert.Equal("7", Marcacoes()(3))
@@ -326,7 +325,7 @@ Public Class ColetaDePontoTests
         Assert.True(tela.cmdcancela.Visible)
         tela.cmdcancela.PerformClick()
         Assert.Equal("Aguardando Identificação...", tela.lblstatus.Text)
-        Espera(Function() False, 3)
+        Espera(Function() False, 2)
         Assert.Equal(6, Marcacoes().Count)
     End Sub
 
