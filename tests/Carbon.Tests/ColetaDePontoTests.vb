@@ -54,6 +54,7 @@ Public Class ColetaDePontoTests
             For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a.StartsWith(App_Path()) AndAlso a <> configuracao)
                 File.Delete(arquivo)
             Next
+            MySqlConnection.ClearAllPools()
         End Try
     End Sub
 
