@@ -271,14 +271,21 @@ Public Class AgendaTests
         janela.CmdModificar.PerformClick()
         janela.optstatus1.Checked = True
         janela.CmdSalvar.PerformClick()
-        janela.Cmdatualizar.PerformClick()
+        ClicaDia(janela.calendarioinicial, Today.AddDays(1))
+        Assert.Equal({Format(Today.AddDays(1), "dd/MM/yyyy"), "0"}, {janela.lbldataconsulta.Text, CStr(janela.listahorarios.Items.Count)})
+        ClicaDia(janela.calendarioinicial, Today)
         Dim linha = janela.listahorarios.Items.Cast(Of ListViewItem).Single()
         Assert.Equal({"1", "14:30:00", "5", "ANA", "42", "MARIA", "Realizada", "3"}, linha.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Take(8).Select(Function(s) s.Text))
 
+        ' Um agendamento em branco vai ao marcado pela lista do dia e pelo avançar
         janela.CmdNovo.PerformClick()
         Dim outra = Aberta(Of FrmJanelaAgendamento)()
-        outra.CmdAvancar.PerformClick()
+        outra.Cmdatualizar.PerformClick()
+        outra.listahorarios.Items(0).Selected = True
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(outra.listahorarios, {EventArgs.Empty})
         Assert.Equal({"1", "ANA", "Somente Leitura"}, {outra.lblcodigo.Text, outra.txtnomecliente.Text, outra.lblstatus.Text})
+        outra.CmdAvancar.PerformClick()
+        Assert.Equal("Último Registro!", Status())
         Using m As New Modais(DialogResult.Yes)
             outra.CmdExcluir.PerformClick()
         End Using
@@ -286,6 +293,15 @@ Public Class AgendaTests
         ' Depois de excluir abre um agendamento em branco
         Assert.Equal("Controle de Agendamentos", Aberta(Of FrmJanelaAgendamento)().Text)
         Assert.Empty(Application.OpenForms.OfType(Of FrmCadFuncionarios)())
+    End Sub
+
+    ' Clica no dia como o usuário: no meio da célula do dia na grade do calendário
+    Private Shared Sub ClicaDia(calendario As Pabo.Calendar.MonthCalendar, dia As Date)
+        calendario.SelectDate(dia)
+        Dim tipo As Type = calendario.GetType()
+        Dim celula = DirectCast(tipo.GetMethod("AreaCelula", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendario, {Array.IndexOf(calendario.Dates, dia.Date)}), Rectangle)
+        Dim clique As New MouseEventArgs(MouseButtons.Left, 1, celula.X + celula.Width \ 2, celula.Y + celula.Height \ 2, 0)
+        tipo.GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendario, {clique})
     End Sub
 
     ' O texto do PDF que a impressora cups-pdf escreve em ~/PDF, esperado até achar o texto dado
