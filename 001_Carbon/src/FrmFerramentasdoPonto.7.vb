@@ -279,6 +279,7 @@ Partial Public Class FrmFerramentasdoPonto
         End If
 
         FrmTelaPrincipal.StatusServidor.Text = "Análise de Banco de horas iniciada..."
+        cancelaemissaorelatorio = False
         Verificausatolerancia()
 
         ' The tools tab stays disabled until the result list has been filled.
@@ -628,7 +629,7 @@ Partial Public Class FrmFerramentasdoPonto
             Exit Sub
         End If
 
-        If Not Me.chktodososfuncionarios.Checked Then
+        If Not Me.Chkeventoparatodos.Checked Then
 
             ' A numeric return from the save counts as success. The fields are then locked and the
             ' analysis runs again, so the totals include the new event.
@@ -659,7 +660,7 @@ Partial Public Class FrmFerramentasdoPonto
             For i As Integer = 0 To ListadeTodososFuncionarios.Count - 1
 
                 Dim refunc As String = ListadeTodososFuncionarios(i)
-                If SalvarRegistroBancodeHoras("Novo registro", Me.Txtcodfuncionario3.Text, Me.txthoras.Text, Me.Txtdescricaobanco.Text, Me.optsaldopositivo.Checked, Me.TxtDatadoevento.Text) Then
+                If SalvarRegistroBancodeHoras("Novo registro", refunc, Me.txthoras.Text, Me.Txtdescricaobanco.Text, Me.optsaldopositivo.Checked, Me.TxtDatadoevento.Text) Then
 
                 End If
 

@@ -432,6 +432,7 @@ Partial Public Class FrmFerramentasdoPonto
     Private Sub GerarBancodehorasparatodos_Click(sender As Object, e As EventArgs) Handles GerarBancodehorasparatodos.Click
 
         epErro.Clear()
+        cancelaemissaorelatorio = False
 
         If Chklancainicial.Checked = True Then
             If IsDate(Txtdataeventonicial.Text) = False Then
@@ -498,7 +499,7 @@ Partial Public Class FrmFerramentasdoPonto
         listadadoshorarios = classebuscahorarios.Retornadadoshorarios("", tipobasedados, ConexaoClienteCrypt, False)
 
         Dim listadebancodehoras As New List(Of String)
-        listadebancodehoras = classebuscabancodehoras.RetornadadosbancodehorasporFuncionario(Txtcodfuncionario3.Text, tipobasedados, ConexaoClienteCrypt)
+        listadebancodehoras = classebuscabancodehoras.Retornadadosbancodehoras("", tipobasedados, ConexaoClienteCrypt)
 
         ' The cancel flag is checked here once and again after each employee's analysis. The
         ' DoEvents calls are what let Escape be handled during the run.

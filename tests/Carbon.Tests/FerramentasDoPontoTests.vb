@@ -14,12 +14,12 @@ Public Class FerramentasDoPontoTests
     Private conexao As String
     Private ReadOnly Principal As FrmTelaPrincipal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
 
-    ''' <summary>Empresa 1, os funcionários 1 (ANA) e 2 (BRUNO), ativos, da empresa 1.</summary>
+    ''' <summary>Empresa 1, os funcionários 1 (ANA) e 2 (BRUNO), ativos, da empresa 1, na escala 1.</summary>
     Private Sub Base()
         conexao = Sessao.Entrar()
         Dim funcionarios As New Dadosfuncionarios
-        funcionarios.Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 1, .nome = "ANA", .codempresa = "1"}, 2, conexao)
-        funcionarios.Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 2, .nome = "BRUNO", .codempresa = "1"}, 2, conexao)
+        funcionarios.Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 1, .nome = "ANA", .codempresa = "1", .cargahoraria = "1", .datacadastro = "01/01/2024"}, 2, conexao)
+        funcionarios.Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 2, .nome = "BRUNO", .codempresa = "1", .cargahoraria = "1", .datacadastro = "01/01/2024"}, 2, conexao)
         Principal.Show()
     End Sub
 
@@ -27,21 +27,61 @@ Public Class FerramentasDoPontoTests
         Return Principal.MdiChildren.OfType(Of FrmFerramentasdoPonto)().Last()
     End Function
 
-    ''' <summary>CH 0001 (08-12, 13-17) em todos os dias do mês de dia, escala 1 do funcionário 1.</summary>
-    Private Sub Escala(dia As Date)
+    ''' <summary>A escala 1: CH 0001 (08-12, 13-17) em todos os dias dos meses de inicio a fim.</summary>
+    Private Sub Escala(inicio As Date, Optional fim As Date = Nothing)
         Call New Dadoshorarios().Gravarhorario(New Dadoshorarios.horariosObj With {.codigo = 1, .CH = "0001", .cor = "#00FF00", .entrada01 = "08:00", .saida01 = "12:00", .entrada02 = "13:00", .saida02 = "17:00"}, 2, conexao)
-        Dim escala As New Dadoscargapormes.cargapormesObj With {.mes = CStr(dia.Month), .ano = CStr(dia.Year), .cargahoraria = 1, .codigogerado = Format(dia, "MMyyyy") & "1"}
-        For d = 1 To 31
-            escala.GetType().GetField("d" & Format(d, "00")).SetValue(escala, "0001")
-        Next
-        Call New Dadoscargapormes().Gravarcargaporms(escala, 2, conexao)
-        Call New Dadosfuncionarios().Atualizarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 1, .nome = "ANA", .codempresa = "1", .cargahoraria = "1"}, 2, conexao)
+        Dim mes As New Date(inicio.Year, inicio.Month, 1)
+        Do
+            Dim escala As New Dadoscargapormes.cargapormesObj With {.mes = CStr(mes.Month), .ano = CStr(mes.Year), .cargahoraria = 1, .codigogerado = Format(mes, "MMyyyy") & "1"}
+            For d = 1 To 31
+                escala.GetType().GetField("d" & Format(d, "00")).SetValue(escala, "0001")
+            Next
+            Call New Dadoscargapormes().Gravarcargaporms(escala, 2, conexao)
+            mes = mes.AddMonths(1)
+        Loop While mes <= fim
     End Sub
 
-    Private Sub Marca(dia As Date, hora As String, origem As String)
+    Private Sub Marca(dia As Date, hora As String, origem As String, Optional funcionario As String = "1")
         Dim inseridos As New Dadosinseridos
-        Assert.True(inseridos.GravarPontoInserido(1, Format(dia, "dd/MM/yyyy"), hora, inseridos.RetornaMaiorcodigoCadastradoinseridos(2, conexao) + 1, "1", "", origem, 2, conexao))
+        Assert.True(inseridos.GravarPontoInserido(1, Format(dia, "dd/MM/yyyy"), hora, inseridos.RetornaMaiorcodigoCadastradoinseridos(2, conexao) + 1, funcionario, "", origem, 2, conexao))
     End Sub
+
+    Private Sub Jornada(dia As Date, funcionario As String, ParamArray horas() As String)
+        For Each hora In horas
+            Marca(dia, hora, "2", funcionario)
+        Next
+    End Sub
+
+    ''' <summary>Devolve o que põe config.ini como estava (os testes gravam as opções 08-11 e 99).</summary>
+    Private Shared Function GuardaConfig() As Action
+        Dim config = App_Path() & "config.ini"
+        Dim original As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
+        Return Sub()
+                   If original Is Nothing Then File.Delete(config) Else File.WriteAllText(config, original)
+               End Sub
+    End Function
+
+    ''' <summary>Os eventos do funcionário na tabela: descrição|tempo|data|tipo.</summary>
+    Private Function Eventos(funcionario As String) As List(Of String)
+        Dim lista = New Dadosbancodehoras().RetornadadosbancodehorasporFuncionario(funcionario, 2, conexao)
+        Return Enumerable.Range(0, lista.Count \ 9).Select(Function(i) lista(i * 9 + 3) & "|" & lista(i * 9 + 4) & "|" & lista(i * 9 + 5) & "|" & lista(i * 9 + 7)).ToList
+    End Function
+
+    Private Shared Function Banco(j As FrmFerramentasdoPonto) As String()
+        Return j.listabancodehoras.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text & " " & Split(i.SubItems(4).Text, " (")(0) & " " & i.SubItems(5).Text & i.SubItems(6).Text).ToArray
+    End Function
+
+    ''' <summary>O Banco de Horas aberto, o funcionário digitado e a data inicial alterada pelo botão.</summary>
+    Private Function BancoDeHoras(funcionario As String, inicio As Date) As FrmFerramentasdoPonto
+        Principal.JanelaFerramentasdoPonto("", 3)
+        Dim j = Janela()
+        j.Txtcodfuncionario3.Text = funcionario
+        ' OK: o InputBox só devolve o texto com OK, e a pergunta (Sim/Não) só para com Não.
+        Using m As New Modais(DialogResult.OK) With {.TextoDigitado = Format(inicio, "dd/MM/yyyy")}
+            j.Cmdalteradatainicial.PerformClick()
+        End Using
+        Return j
+    End Function
 
     ''' <summary>O que o mouse faz: On&lt;evento&gt; do controle.</summary>
     Private Shared Sub Dispara(controle As Control, evento As String, Optional args As EventArgs = Nothing)
@@ -99,8 +139,7 @@ Public Class FerramentasDoPontoTests
     ''' Devolve o que desfaz tudo.
     ''' </summary>
     Private Function ServidorSmtp(caixa As String) As Action
-        Dim config = App_Path() & "config.ini"
-        Dim original As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
+        Dim restaura = GuardaConfig()
         Dim ouvinte As New TcpListener(IPAddress.Loopback, 0)
         ouvinte.Start()
         Dim porta = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
@@ -123,8 +162,16 @@ Public Class FerramentasDoPontoTests
                    servidor.Kill()
                    servidor.WaitForExit()
                    If Directory.Exists(caixa) Then Directory.Delete(caixa, True)
-                   If original Is Nothing Then File.Delete(config) Else File.WriteAllText(config, original)
+                   restaura()
                End Sub
+    End Function
+
+    Private Shared Function Interno(Of T As Control)(controle As Control, nome As String) As T
+        Return DirectCast(controle.Controls.Find(nome, True)(0), T)
+    End Function
+
+    Private Function Apresentacoes() As List(Of String)
+        Return New Dadosapresentacoes().Retornadadosapresentacoes("", 2, conexao)
     End Function
 
     Private Sub Fecha()
@@ -284,6 +331,183 @@ Public Class FerramentasDoPontoTests
         Dim arquivo = App_Path() & "MarcaçõesdePontoemTempoReal111_111.html"
         Assert.Contains("ANA", File.ReadAllText(arquivo))
         File.Delete(arquivo)
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub Justificativa_DeUmFuncionarioNumDia_ListaAbreModificaLocalizaEExclui()
+        Base()
+        Dim dia As Date = Today.AddDays(-3)
+        Principal.JanelaFerramentasdoPonto("", 2)
+        Dim j = Janela()
+        Assert.Equal(2, j.TabFerramentas.SelectedIndex)
+        j.txtcodfuncionario2.Text = "1"
+        Assert.Equal("ANA", j.Txtnomefuncionario2.Text)
+        j.optopcaoatestado7.Checked = True
+        j.Txtmotivo.Text = "CONSULTA MEDICA"
+        j.txtdataapresentacao.Text = Format(dia, "dd/MM/yyyy")
+        j.chkabonadia.Checked = True
+        j.CmdSalvar.PerformClick()
+        Assert.Equal("Justificativa Cadastrada com Sucesso! ", Principal.StatusServidor.Text)
+        Dim d = Format(dia, "dd/MM/yyyy")
+        Assert.Equal({"1", "1", "CONSULTA MEDICA", "0", "7", "", d, d, "1", "1"}, Apresentacoes().Skip(1).Take(10).Where(Function(x, i) i <> 0).Prepend("1"))
+
+        j.txtcodfuncionario2.Text = "1"
+        j.Cmdexibejustificativas.PerformClick()
+        Assert.True(j.framelocalizaapresentacao.Visible)
+        Assert.Equal({"1", d, d, "CONSULTA MEDICA", "Atestado"}, j.listaapresentacoes.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Take(5).Select(Function(x) x.Text))
+        Emite(j.cmdimprimir)
+        Dim arquivo = App_Path() & "ApresentaçõesdeJustificativaporFuncionário111_111.html"
+        Assert.Contains("CONSULTA&nbsp;MEDICA", File.ReadAllText(arquivo))
+        File.Delete(arquivo)
+
+        j.listaapresentacoes.Items(0).Selected = True
+        j.cmdbreapresentacao.PerformClick()
+        Assert.Equal({"1", "Somente Leitura", "CONSULTA MEDICA", d}, {j.lblcodigo.Text, j.LblStatus.Text, j.Txtmotivo.Text, j.txtdataapresentacao.Text})
+        j.CmdModificar.PerformClick()
+        j.Txtmotivo.Text = "EXAME"
+        Using m As New Modais(DialogResult.Yes)
+            j.CmdSalvar.PerformClick()
+            Assert.Contains("Já existe Apresentação para este funcionário, para esta data!", String.Join("|", m.Textos))
+        End Using
+        Assert.Equal("Justificativa Alterada com Sucesso!", Principal.StatusServidor.Text)
+        Assert.Equal("EXAME", Apresentacoes()(3))
+
+        j.CmdNovo.PerformClick()
+        j.CmdLocalizarApresentacao.PerformClick()
+        Interno(Of TextBox)(j.CarbonFind4, "txtbusca").Text = "EXA"
+        j.CarbonFind4.Buscar()
+        Interno(Of Button)(j.CarbonFind4, "cmdselecionar").PerformClick()
+        Assert.Equal({"1", "EXAME"}, {j.lblcodigo.Text, j.Txtmotivo.Text})
+        Using m As New Modais(DialogResult.Yes)
+            j.CmdExcluir.PerformClick()
+        End Using
+        Assert.Equal("Apresentação Excluída com Sucesso!", Principal.StatusServidor.Text)
+        Assert.Empty(Apresentacoes())
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub Justificativa_DeTodosOsFuncionariosNumPeriodo()
+        Base()
+        Principal.JanelaFerramentasdoPonto("", 2)
+        Dim j = Janela()
+        j.chktodososfuncionarios.Checked = True
+        j.cmdverlista.PerformClick()
+        j.comboempresas.SelectedItem = "TODAS AS EMPRESAS"
+        Assert.Equal({"1", "2"}, j.listafuncionarios.CheckedItems.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(x) x))
+        j.Cmdvolta01.PerformClick()
+        j.optperiodo.Checked = True
+        j.optopcaoatestado9.Checked = True
+        j.Txtmotivo.Text = "GREVE"
+        j.combodia.Text = "03" : j.combomes.SelectedIndex = 1 : j.comboano.Text = "2024"
+        j.combodia1.Text = "05" : j.combomes1.SelectedIndex = 1 : j.comboano1.Text = "2024"
+        j.CmdSalvar.PerformClick()
+        Assert.Equal("Justificativas para Funcionários Selecionados Realizadas com Sucesso! ", Principal.StatusServidor.Text)
+        Dim linhas = Apresentacoes()
+        Assert.Equal({"1|GREVE|1|9|03/02/2024|05/02/2024", "2|GREVE|1|9|03/02/2024|05/02/2024"},
+                     Enumerable.Range(0, linhas.Count \ 11).Select(Function(i) String.Join("|", {2, 3, 4, 5, 7, 8}.Select(Function(k) linhas(i * 11 + k)))).OrderBy(Function(x) x))
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub BancoDeHoras_DataInicialAnaliseDoSaldoEImpressao()
+        Base()
+        Dim inicio As Date = Today.AddDays(-3)
+        Escala(inicio, Today)
+        Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:30")
+        Jornada(inicio.AddDays(1), "1", "08:00", "12:00", "13:00", "16:00")
+        Dim j = BancoDeHoras("1", inicio)
+        Dim d = Function(n As Integer) Format(inicio.AddDays(n), "dd/MM/yyyy")
+        Assert.Equal({"INICIO CONTAGEM BANCO DE HORAS|00:00:00|" & d(0) & "|1"}, Eventos("1"))
+        j.Cmdanalisar.PerformClick()
+        Assert.Equal({d(0) & " HORAS EXTRAS +00:30:00", d(0) & " INICIO CONTAGEM BANCO DE HORAS +00:00:00", d(1) & " HORAS DEVEDORAS -01:00:00", d(2) & " FALTA -08:00:00"}, Banco(j))
+        Assert.Equal({"00:30:00", "09:00:00", "-08:30", "Negativo"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text, j.lblstatussaldo.Text})
+        Emite(j.Cmdimprimebancodehoras)
+        Dim arquivo = App_Path() & "BancodeHoras111_111.html"
+        Assert.Contains("SALDO FINAL :-08:30 (Negativo)", File.ReadAllText(arquivo))
+        File.Delete(arquivo)
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub BancoDeHoras_EventoIncluidoEExcluidoEFaltaLancadaComoCompensacao()
+        Base()
+        Dim restaura = GuardaConfig()
+        Try
+            Dim inicio As Date = Today.AddDays(-2)
+            Escala(inicio, Today)
+            Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:00")
+            Dim j = BancoDeHoras("1", inicio)
+            Dim ontem = Format(inicio.AddDays(1), "dd/MM/yyyy")
+            j.chkfaltabanco.Checked = True
+            j.Cmdanalisar.PerformClick()
+            j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text.StartsWith("FALTA - NÃO DESCONTADO")).Selected = True
+            Dispara(j.listabancodehoras, "Click")
+            j.Cmdlancafalta.PerformClick()
+            Assert.Contains("COMPENSAÇÃO EM BANCO DE HORAS|08:00:00|" & ontem & "|0", Eventos("1"))
+            Assert.Equal({"00:00:00", "08:00:00", "-08:00"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text})
+
+            j.Cmdinserenovoevento.PerformClick()
+            Assert.Equal(1, j.TabBancodehoras.SelectedIndex)
+            j.TxtDatadoevento.Text = ontem
+            j.txthoras.Text = "02:00:00"
+            j.Txtdescricaobanco.Text = "HORAS DOADAS"
+            j.cmdincluibancodehoras.PerformClick()
+            Assert.Contains("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
+            Assert.Equal({"02:00:00", "08:00:00", "-06:00"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text})
+
+            j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text = "HORAS DOADAS").Selected = True
+            Dispara(j.listabancodehoras, "DoubleClick")
+            Using m As New Modais(DialogResult.Yes)
+                j.cmdexcluirbancodehoras.PerformClick()
+            End Using
+            Assert.Equal("Evento Excluído com Sucesso!", Principal.StatusServidor.Text)
+            Assert.DoesNotContain("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
+        Finally
+            restaura()
+            Fecha()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BancoDeHoras_DataInicialEventoEBancoParaTodosOsFuncionarios()
+        Base()
+        Dim inicio As Date = Today.AddDays(-2)
+        Dim d0 = Format(inicio, "dd/MM/yyyy")
+        Escala(inicio, Today)
+        Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:00")
+        Jornada(inicio, "2", "08:00", "12:00", "13:00", "18:00")
+        Principal.JanelaFerramentasdoPonto("", 3)
+        Dim j = Janela()
+        j.Txtcodfuncionario3.Text = "1"
+        j.Chkeventoparatodos.Checked = True
+        Using m As New Modais(DialogResult.OK) With {.TextoDigitado = d0}
+            j.Cmdalteradatainicial.PerformClick()
+        End Using
+        j.Cmdinserenovoevento.PerformClick()
+        j.TxtDatadoevento.Text = d0
+        j.txthoras.Text = "01:00:00"
+        j.Txtdescricaobanco.Text = "PONTE"
+        Using m As New Modais(DialogResult.Yes)
+            j.cmdincluibancodehoras.PerformClick()
+        End Using
+        For Each funcionario In {"1", "2"}
+            Assert.Equal({"INICIO CONTAGEM BANCO DE HORAS|00:00:00|" & d0 & "|1", "PONTE|01:00:00|" & d0 & "|1"}, Eventos(funcionario))
+        Next
+
+        ' Um Esc antes (ele cancela a emissão em curso) não cancela a próxima.
+        Dispara(j, "KeyDown", New KeyEventArgs(Keys.Escape))
+        j.TabBancodehoras.SelectedIndex = 2
+        Dim prefixo = App_Path() & "BancodeHorasGeral"
+        Emite(j.GerarBancodehorasparatodos)
+        Dim arquivo = Directory.GetFiles(Path.GetDirectoryName(prefixo), Path.GetFileName(prefixo) & "*.html").Single
+        Dim html = File.ReadAllText(arquivo)
+        File.Delete(arquivo)
+        ' Cada um com a sua data inicial e os seus eventos: ANA -8:00 +1:00, BRUNO +1:00 -8:00 +1:00.
+        Assert.Equal({"Funcionário: 1 - ANA", "SALDO FINAL :-07:00 (Negativo)", "Funcionário: 2 - BRUNO", "SALDO FINAL :-06:00 (Negativo)"},
+                     Text.RegularExpressions.Regex.Matches(html, "(Funcionário: \d - \w+|SALDO FINAL :[^<]*)").Cast(Of Text.RegularExpressions.Match).Select(Function(x) x.Value))
+        Assert.Equal(2, html.Split({"PONTE"}, StringSplitOptions.None).Length - 1)
         Fecha()
     End Sub
 
