@@ -181,17 +181,53 @@ Public Class FerramentasDoPontoTests
         Principal.Close()
     End Sub
 
+    Private Shared Function TempoReal(j As FrmFerramentasdoPonto) As String()
+        Return j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToArray
+    End Function
+
     <Fact>
-    Public Sub TempoReal_PresentesEAusentesDeHoje()
+    Public Sub TempoReal_PresentesEAusentesDeHojePorEmpresaEOFuncionarioAberto()
         Base()
-        Dim hoje As String = Format(Now, "dd/MM/yyyy")
-        Assert.True(New Dadosinseridos().GravarPontoInserido(1, hoje, "08:00", "1", "1", "", "2", 2, conexao))
+        Call New Dadosfuncionarios().Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 3, .nome = "CAIO", .codempresa = "2"}, 2, conexao)
+        Marca(Today, "08:00", "2")
         Principal.OptionsToolStripMenuItem.PerformClick()
         Dim j = Janela()
         j.Cmdatualizarinformacoes.PerformClick()
-        Dim linhas = j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToList
-        Assert.Equal({"1 ANA 08:00", "2 BRUNO AUSENTE"}, linhas)
+        Assert.Equal({"1 ANA 08:00", "2 BRUNO AUSENTE", "3 CAIO AUSENTE"}, TempoReal(j))
+        Dispara(j.comboempresas2, "Click")
+        j.comboempresas2.SelectedItem = j.comboempresas2.Items.Cast(Of String).Single(Function(x) x.EndsWith(" - 1"))
+        j.Cmdatualizarinformacoes.PerformClick()
+        Assert.Equal({"1 ANA 08:00", "2 BRUNO AUSENTE"}, TempoReal(j))
+        j.listatemporeal.Items(0).Selected = True
+        Dispara(j.listatemporeal, "DoubleClick")
+        Assert.StartsWith("Cadastro de Funcionário Carregado com Sucesso", Principal.StatusServidor.Text)
+        Assert.Single(Principal.MdiChildren.OfType(Of FrmCadFuncionarios))
         Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub TempoReal_SemServidorLeABaseOffline()
+        Base()
+        Dim pasta = AppDomain.CurrentDomain.BaseDirectory
+        Dim existiam = Directory.GetFiles(pasta, "*baseoffline*")
+        Try
+            ' o que a coleta de ponto guarda quando perde o servidor
+            Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+            Assert.True(AtualizaInformacaoFuncionarionaBaseOffline("1"))
+            Assert.True(New CarbonOffline.DadosInseridosOffline().GravarPontoInseridoOffline(Format(Today, "dd/MM/yyyy"), "07:55", 1, "1", "OFFLINE", 20, ConexaoClienteCNPJ))
+            ModoOffline = True
+            Principal.OptionsToolStripMenuItem.PerformClick()
+            Dim j = Janela()
+            j.Cmdatualizarinformacoes.PerformClick()
+            Assert.True(j.LBLMODOOFFLINE.Visible)
+            Assert.Equal({"1 ANA 07:55"}, TempoReal(j))
+        Finally
+            ModoOffline = False
+            For Each arquivo In Directory.GetFiles(pasta, "*baseoffline*").Except(existiam)
+                File.Delete(arquivo)
+            Next
+            Fecha()
+        End Try
     End Sub
 
     <Fact>
@@ -214,6 +250,8 @@ Public Class FerramentasDoPontoTests
         Base()
         Dim dia As Date = Today.AddDays(-3)
         Marca(dia, "08:00", "2")
+        ' um motivo de ajuste de ponto (sub-cadastro 17)
+        Call New Dadossubcadastros().Gravarsubcadastros(New Dadossubcadastros.subcadastrosObj With {.codigo = 1, .tipo = 17, .descricao = "ESQUECEU"}, 2, conexao)
         Dim j = AjusteDoDia(dia)
         j.cmdincluimarcacao.PerformClick()
         Assert.True(j.frameincluimarcacao.Visible)
@@ -221,7 +259,8 @@ Public Class FerramentasDoPontoTests
         j.txthoraincluir02.Text = "13:00"
         j.Txthoraincluir3.Text = ""
         j.Txthoraincluir4.Text = ""
-        j.combootivoinclui.Text = "ESQUECEU"
+        Dispara(j.combootivoinclui, "GotFocus")
+        j.combootivoinclui.SelectedItem = "ESQUECEU"
         Using m As New Modais(DialogResult.Yes)
             j.cmdincluir.PerformClick()
         End Using
@@ -508,6 +547,139 @@ Public Class FerramentasDoPontoTests
         Assert.Equal({"Funcionário: 1 - ANA", "SALDO FINAL :-07:00 (Negativo)", "Funcionário: 2 - BRUNO", "SALDO FINAL :-06:00 (Negativo)"},
                      Text.RegularExpressions.Regex.Matches(html, "(Funcionário: \d - \w+|SALDO FINAL :[^<]*)").Cast(Of Text.RegularExpressions.Match).Select(Function(x) x.Value))
         Assert.Equal(2, html.Split({"PONTE"}, StringSplitOptions.None).Length - 1)
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub Permissoes_CadaAbaPedeASua()
+        Base()
+        ' sem as funções 39 (tempo real), 15 (ajuste), 80 (justificativas) e 136 (banco de horas)
+        For cont = 0 To listapermissoesdousuario.Count - 1 Step 2
+            If {"39", "15", "80", "136"}.Contains(listapermissoesdousuario(cont)) Then listapermissoesdousuario(cont + 1) = "0"
+        Next
+        Using m As New Modais(DialogResult.OK)
+            For Each aba In {"0", "1", "2", "3"}
+                Assert.False(Principal.JanelaFerramentasdoPonto("", aba))
+            Next
+            Assert.Equal(Enumerable.Repeat("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", 4), m.Textos)
+        End Using
+        ' A barra de ferramentas abre a janela; cada aba ainda pede a sua função.
+        Principal.PrintPreviewToolStripButton.PerformClick()
+        Dim j = Janela()
+        Assert.False(j.frameajusteprincipal.Visible Or j.frameprincipal.Visible)
+        j.Cmdatualizarinformacoes.PerformClick()
+        Assert.Equal("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO: TEMPO REAL", Principal.StatusServidor.Text)
+        Assert.Empty(j.listatemporeal.Items)
+        j.TabFerramentas.SelectedIndex = 3
+        Using m As New Modais(DialogResult.OK)
+            j.Txtcodfuncionario3.Text = "1"
+            j.Cmdanalisar.PerformClick()
+            Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
+        End Using
+        Assert.Empty(j.listabancodehoras.Items)
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDePonto_FuncionarioHoraEMarcacaoInvalidos()
+        Base()
+        Dim dia As Date = Today.AddDays(-3)
+        Marca(dia, "08:00", "2")
+        Dim j = AjusteDoDia(dia)
+        j.txtcodfuncionario.Text = "99"
+        Assert.Equal("SELECIONE O FUNCIONÁRIO", j.txtnomefuncionario.Text)
+        Assert.False(j.cmdincluimarcacao.Enabled Or j.cmddesconsiderar.Enabled)
+        j.txtcodfuncionario.Text = "1"
+        j.cmdincluimarcacao.PerformClick()
+        j.txthoraincluir.Text = "25:00"
+        j.cmdincluir.PerformClick()
+        Assert.Equal("Digite um Valor de Hora Válido", j.epErro.GetError(j.txthoraincluir))
+        j.txthoraincluir.Text = "08:00"
+        j.txthoraincluir02.Text = "" : j.Txthoraincluir3.Text = "" : j.Txthoraincluir4.Text = ""
+        Using m As New Modais(DialogResult.Yes)
+            j.cmdincluir.PerformClick()
+            Assert.StartsWith("ATENÇÃO: Já existe marcação para este funcionário", m.Textos(1))
+        End Using
+        Assert.Equal("1:Motivo não informado", New Dadosinseridos().Retornalistainseridosporfuncionario("1", 2, conexao)(10))
+
+        j.cmdexcluiselecionado.Enabled = True
+        j.listamarcacoes.SelectedItems.Clear()
+        j.cmdexcluiselecionado.PerformClick()
+        Assert.Equal("Selecione um Horário na Lista", j.epErro.GetError(j.listamarcacoes))
+        j.cmddesconsiderar.PerformClick()
+        j.cmddesconsideraponto.PerformClick()
+        Assert.Equal("Selecione Marcação a ser Desconsiderada na lista", j.epErro.GetError(j.listadesconsiderar))
+        j.cmdmanual.PerformClick()
+        j.txtdesconsidera.Text = "08:00"
+        j.cmddesconsideraponto.PerformClick()
+        Assert.Equal("Digite o Motivo pelo qual deseja DESCONSIDERAR a Marcação", j.epErro.GetError(j.combomotivodesconsidera))
+        j.combomotivodesconsidera.Text = "DUPLICADA"
+        Using m As New Modais(DialogResult.Yes)
+            j.cmddesconsideraponto.PerformClick()
+            j.cmddesconsiderar.PerformClick()
+            j.cmdmanual.PerformClick()
+            j.txtdesconsidera.Text = "08:00"
+            j.cmddesconsideraponto.PerformClick()
+            Assert.Equal("Esta Marcação ja Foi Desconsiderada!", Split(m.Textos.Last, vbCr)(0))
+        End Using
+        Assert.Equal(7, New Dadosdesconsiderados().Retornalistadesconsideradosporfuncionario("1", 2, conexao).Count)
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub Justificativa_CamposInvalidosENavegacao()
+        Base()
+        Principal.JanelaFerramentasdoPonto("", 2)
+        Dim j = Janela()
+        j.CmdSalvar.PerformClick()
+        Assert.Equal("Selecione um Funcionário Válido", Principal.StatusServidor.Text)
+        j.txtcodfuncionario2.Text = "1"
+        j.txtdataapresentacao.Text = "31/02/2024"
+        j.CmdSalvar.PerformClick()
+        Assert.Equal("Data Inválida!", j.epErro.GetError(j.txtdataapresentacao))
+        j.CmdExcluir.PerformClick()
+        Assert.Equal("Não é possível excluir novo cadastro!", j.epErro.GetError(j.lblcodigo))
+        j.CmdVoltaapresentacao.PerformClick()
+        Assert.Equal("Cadastros de Justificativa Não Localizados!", Principal.StatusServidor.Text)
+        Assert.Empty(Apresentacoes())
+
+        For Each dia In {"01/03/2024", "02/03/2024"}
+            j.txtcodfuncionario2.Text = "1"
+            j.Txtmotivo.Text = "FALTA " & dia
+            j.txtdataapresentacao.Text = dia
+            j.CmdSalvar.PerformClick()
+        Next
+        j.CmdVoltaapresentacao.PerformClick()
+        Assert.Equal({"2", "FALTA 02/03/2024"}, {j.lblcodigo.Text, j.Txtmotivo.Text})
+        j.CmdVoltaapresentacao.PerformClick()
+        Assert.Equal({"1", "FALTA 01/03/2024"}, {j.lblcodigo.Text, j.Txtmotivo.Text})
+        j.Cmdavancaapresentacao.PerformClick()
+        Assert.Equal("2", j.lblcodigo.Text)
+        j.Cmdavancaapresentacao.PerformClick()
+        Assert.Equal({"2", "Último Registro!"}, {j.lblcodigo.Text, Principal.StatusServidor.Text})
+        Fecha()
+    End Sub
+
+    <Fact>
+    Public Sub BancoDeHoras_FuncionarioEEventoInvalidos()
+        Base()
+        Principal.JanelaFerramentasdoPonto("", 3)
+        Dim j = Janela()
+        j.Cmdanalisar.PerformClick()
+        Assert.Equal("Selecione um funcionário cadastrado", j.epErro.GetError(j.Txtcodfuncionario3))
+        j.Txtcodfuncionario3.Text = "99"
+        Assert.Equal({"SELECIONE UM FUNCIONÁRIO", "00/00/0000"}, {j.Txtnomefuncionario3.Text, j.Lbldataadmissao.Text})
+        Assert.False(j.TabBancodehoras.Enabled)
+        j.Txtcodfuncionario3.Text = "1"
+        Assert.Equal({"ANA", "01/01/2024", "* Utilizando data de cadastro do funcionário"}, {j.Txtnomefuncionario3.Text, j.Lbldataadmissao.Text, j.Lblutilizandodatacadastro.Text})
+        j.txtcodeventoabre.Text = "7"
+        j.Cmdabreevento.PerformClick()
+        Assert.Equal("Não foi possível Localizar evento de banco de horas com o código:7", Principal.StatusServidor.Text)
+        j.Cmdinserenovoevento.PerformClick()
+        j.TxtDatadoevento.Text = "31/02/2024"
+        j.cmdincluibancodehoras.PerformClick()
+        Assert.Equal("Data Inválida!", j.epErro.GetError(j.TxtDatadoevento))
+        Assert.Empty(Eventos("1"))
         Fecha()
     End Sub
 
