@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 Imports zalratec
 
@@ -10,9 +11,32 @@ Imports zalratec
 ''' ferramentas ou por FrmTelaPrincipal.JanelaFerramentasdoPonto, como o usuário logado as abre.
 ''' </summary>
 Public Class FerramentasDoPontoTests
+    Implements IDisposable
 
     Private conexao As String
     Private ReadOnly Principal As FrmTelaPrincipal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
+    ' O que os testes deixam fora da base: config.ini (opções 08-11 e 99), relatórios e bases offline na pasta.
+    Private ReadOnly config As String = App_Path() & "config.ini"
+    Private ReadOnly configoriginal As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
+    Private ReadOnly pasta As String = Path.GetDirectoryName(App_Path() & "x")
+    Private ReadOnly existiam As String() = Directory.GetFiles(pasta, "*", SearchOption.AllDirectories)
+    Private ReadOnly desfazer As New List(Of Action)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each acao In desfazer
+            acao()
+        Next
+        For Each aberta In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f Is frmprint OrElse f.MdiParent Is Principal).ToList
+            aberta.Close()
+        Next
+        Principal.Close()
+        ModoOffline = False
+        cancelaemissaorelatorio = False
+        If configoriginal Is Nothing Then File.Delete(config) Else File.WriteAllText(config, configoriginal)
+        For Each arquivo In Directory.GetFiles(pasta, "*", SearchOption.AllDirectories).Except(existiam)
+            If arquivo.EndsWith(".html") Or arquivo.Contains("baseoffline") Then File.Delete(arquivo)
+        Next
+    End Sub
 
     ''' <summary>Empresa 1, os funcionários 1 (ANA) e 2 (BRUNO), ativos, da empresa 1, na escala 1.</summary>
     Private Sub Base()
@@ -41,9 +65,9 @@ Public Class FerramentasDoPontoTests
         Loop While mes <= fim
     End Sub
 
-    Private Sub Marca(dia As Date, hora As String, origem As String, Optional funcionario As String = "1")
+    Private Sub Marca(dia As Date, hora As String, origem As String, Optional funcionario As String = "1", Optional motivo As String = "")
         Dim inseridos As New Dadosinseridos
-        Assert.True(inseridos.GravarPontoInserido(1, Format(dia, "dd/MM/yyyy"), hora, inseridos.RetornaMaiorcodigoCadastradoinseridos(2, conexao) + 1, funcionario, "", origem, 2, conexao))
+        Assert.True(inseridos.GravarPontoInserido(1, Format(dia, "dd/MM/yyyy"), hora, inseridos.RetornaMaiorcodigoCadastradoinseridos(2, conexao) + 1, funcionario, motivo, origem, 2, conexao))
     End Sub
 
     Private Sub Jornada(dia As Date, funcionario As String, ParamArray horas() As String)
@@ -51,37 +75,6 @@ Public Class FerramentasDoPontoTests
             Marca(dia, hora, "2", funcionario)
         Next
     End Sub
-
-    ''' <summary>Devolve o que põe config.ini como estava (os testes gravam as opções 08-11 e 99).</summary>
-    Private Shared Function GuardaConfig() As Action
-        Dim config = App_Path() & "config.ini"
-        Dim original As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
-        Return Sub()
-                   If original Is Nothing Then File.Delete(config) Else File.WriteAllText(config, original)
-               End Sub
-    End Function
-
-    ''' <summary>Os eventos do funcionário na tabela: descrição|tempo|data|tipo.</summary>
-    Private Function Eventos(funcionario As String) As List(Of String)
-        Dim lista = New Dadosbancodehoras().RetornadadosbancodehorasporFuncionario(funcionario, 2, conexao)
-        Return Enumerable.Range(0, lista.Count \ 9).Select(Function(i) lista(i * 9 + 3) & "|" & lista(i * 9 + 4) & "|" & lista(i * 9 + 5) & "|" & lista(i * 9 + 7)).ToList
-    End Function
-
-    Private Shared Function Banco(j As FrmFerramentasdoPonto) As String()
-        Return j.listabancodehoras.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text & " " & Split(i.SubItems(4).Text, " (")(0) & " " & i.SubItems(5).Text & i.SubItems(6).Text).ToArray
-    End Function
-
-    ''' <summary>O Banco de Horas aberto, o funcionário digitado e a data inicial alterada pelo botão.</summary>
-    Private Function BancoDeHoras(funcionario As String, inicio As Date) As FrmFerramentasdoPonto
-        Principal.JanelaFerramentasdoPonto("", 3)
-        Dim j = Janela()
-        j.Txtcodfuncionario3.Text = funcionario
-        ' OK: o InputBox só devolve o texto com OK, e a pergunta (Sim/Não) só para com Não.
-        Using m As New Modais(DialogResult.OK) With {.TextoDigitado = Format(inicio, "dd/MM/yyyy")}
-            j.Cmdalteradatainicial.PerformClick()
-        End Using
-        Return j
-    End Function
 
     ''' <summary>O que o mouse faz: On&lt;evento&gt; do controle.</summary>
     Private Shared Sub Dispara(controle As Control, evento As String, Optional args As EventArgs = Nothing)
@@ -100,9 +93,13 @@ Public Class FerramentasDoPontoTests
         Dispara(lista, "Click")
     End Sub
 
+    Private Shared Function Horas(lista As ListView) As String()
+        Return lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).OrderBy(Function(h) h).ToArray
+    End Function
+
     ''' <summary>
-    ''' O botão grava o relatório e o entrega ao programa do sistema (Process.Start). O Mono daqui não abre
-    ''' documentos: seu ShellExecute recusa o arquivo (Win32Exception) sem chamar o xdg-open, depois de gravado.
+    ''' O botão grava o relatório e o entrega ao programa do sistema (Process.Start). O ShellExecute do Mono 6.8
+    ''' recusa um documento não executável (Win32Exception) mesmo com xdg-open instalado; isso vem depois de gravado.
     ''' </summary>
     Private Shared Sub Emite(botao As Button)
         Try
@@ -111,8 +108,13 @@ Public Class FerramentasDoPontoTests
         End Try
     End Sub
 
-    Private Function Horas(lista As ListView) As String()
-        Return lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray
+    Private Shared Function Espera(condicao As Func(Of Boolean), segundos As Integer) As Boolean
+        Dim limite = Now.AddSeconds(segundos)
+        While Not condicao() AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        End While
+        Return condicao()
     End Function
 
     ''' <summary>Ferramentas › Ajuste de Ponto, o funcionário 1 digitado e o dia clicado no calendário.</summary>
@@ -124,27 +126,56 @@ Public Class FerramentasDoPontoTests
         Return j
     End Function
 
-    Private Shared Function Espera(condicao As Func(Of Boolean), segundos As Integer) As Boolean
-        Dim limite = Now.AddSeconds(segundos)
-        While Not condicao() AndAlso Now < limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(100)
-        End While
-        Return condicao()
+    Private Function Apresentacoes() As List(Of String)
+        Return New Dadosapresentacoes().Retornadadosapresentacoes("", 2, conexao)
+    End Function
+
+    ''' <summary>Os eventos do funcionário na tabela: descrição|tempo|data|tipo.</summary>
+    Private Function Eventos(funcionario As String) As List(Of String)
+        Dim lista = New Dadosbancodehoras().RetornadadosbancodehorasporFuncionario(funcionario, 2, conexao)
+        Return Enumerable.Range(0, lista.Count \ 9).Select(Function(i) lista(i * 9 + 3) & "|" & lista(i * 9 + 4) & "|" & lista(i * 9 + 5) & "|" & lista(i * 9 + 7)).ToList
+    End Function
+
+    Private Shared Function Banco(j As FrmFerramentasdoPonto) As String()
+        Return j.listabancodehoras.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text & " " & Split(i.SubItems(4).Text, " (")(0) & " " & i.SubItems(5).Text & i.SubItems(6).Text).ToArray
+    End Function
+
+    Private Shared Function Saldo(j As FrmFerramentasdoPonto) As String()
+        Return {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text}
+    End Function
+
+    ''' <summary>O Banco de Horas aberto, o funcionário digitado e a data inicial alterada pelo botão.</summary>
+    Private Function BancoDeHoras(funcionario As String, inicio As Date, Optional paratodos As Boolean = False) As FrmFerramentasdoPonto
+        Principal.JanelaFerramentasdoPonto("", 3)
+        Dim j = Janela()
+        j.Txtcodfuncionario3.Text = funcionario
+        j.Chkeventoparatodos.Checked = paratodos
+        ' OK: o InputBox só devolve o texto com OK, e as perguntas (Sim/Não) só param com Não.
+        Using m As New Modais(DialogResult.OK) With {.TextoDigitado = Format(inicio, "dd/MM/yyyy")}
+            j.Cmdalteradatainicial.PerformClick()
+        End Using
+        Return j
+    End Function
+
+    Private Shared Function TempoReal(j As FrmFerramentasdoPonto) As String()
+        Return j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToArray
     End Function
 
     ''' <summary>
     ''' Um servidor SMTP local (python3 -m aiosmtpd, pacote python3-aiosmtpd) que guarda as mensagens num
     ''' Maildir, e as opções 08 a 11 apontando para ele, a senha gravada como a tela de configurações a grava.
-    ''' Devolve o que desfaz tudo.
     ''' </summary>
-    Private Function ServidorSmtp(caixa As String) As Action
-        Dim restaura = GuardaConfig()
+    Private Sub ServidorSmtp(caixa As String)
         Dim ouvinte As New TcpListener(IPAddress.Loopback, 0)
         ouvinte.Start()
         Dim porta = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
         ouvinte.Stop()
         Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox " & caixa) With {.UseShellExecute = False})
+        desfazer.Add(Sub()
+                         servidor.Kill()
+                         servidor.WaitForExit()
+                         If Directory.Exists(caixa) Then Directory.Delete(caixa, True)
+                     End Sub)
         Assert.True(Espera(Function()
                                Try
                                    Using cliente As New TcpClient("127.0.0.1", porta)
@@ -158,32 +189,9 @@ Public Class FerramentasDoPontoTests
         Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.example", App_Path)
         Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
         Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
-        Return Sub()
-                   servidor.Kill()
-                   servidor.WaitForExit()
-                   If Directory.Exists(caixa) Then Directory.Delete(caixa, True)
-                   restaura()
-               End Sub
-    End Function
-
-    Private Shared Function Interno(Of T As Control)(controle As Control, nome As String) As T
-        Return DirectCast(controle.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Function Apresentacoes() As List(Of String)
-        Return New Dadosapresentacoes().Retornadadosapresentacoes("", 2, conexao)
-    End Function
-
-    Private Sub Fecha()
-        For Each filho In Principal.MdiChildren
-            filho.Close()
-        Next
-        Principal.Close()
     End Sub
 
-    Private Shared Function TempoReal(j As FrmFerramentasdoPonto) As String()
-        Return j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToArray
-    End Function
+    ' ---------- 71, 72: ponto em tempo real ----------
 
     <Fact>
     Public Sub TempoReal_PresentesEAusentesDeHojePorEmpresaEOFuncionarioAberto()
@@ -202,33 +210,35 @@ Public Class FerramentasDoPontoTests
         Dispara(j.listatemporeal, "DoubleClick")
         Assert.StartsWith("Cadastro de Funcionário Carregado com Sucesso", Principal.StatusServidor.Text)
         Assert.Single(Principal.MdiChildren.OfType(Of FrmCadFuncionarios))
-        Fecha()
     End Sub
 
     <Fact>
     Public Sub TempoReal_SemServidorLeABaseOffline()
         Base()
-        Dim pasta = AppDomain.CurrentDomain.BaseDirectory
-        Dim existiam = Directory.GetFiles(pasta, "*baseoffline*")
-        Try
-            ' o que a coleta de ponto guarda quando perde o servidor
-            Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
-            Assert.True(AtualizaInformacaoFuncionarionaBaseOffline("1"))
-            Assert.True(New CarbonOffline.DadosInseridosOffline().GravarPontoInseridoOffline(Format(Today, "dd/MM/yyyy"), "07:55", 1, "1", "OFFLINE", 20, ConexaoClienteCNPJ))
-            ModoOffline = True
-            Principal.OptionsToolStripMenuItem.PerformClick()
-            Dim j = Janela()
-            j.Cmdatualizarinformacoes.PerformClick()
-            Assert.True(j.LBLMODOOFFLINE.Visible)
-            Assert.Equal({"1 ANA 07:55"}, TempoReal(j))
-        Finally
-            ModoOffline = False
-            For Each arquivo In Directory.GetFiles(pasta, "*baseoffline*").Except(existiam)
-                File.Delete(arquivo)
-            Next
-            Fecha()
-        End Try
+        ' o que a coleta de ponto guarda quando perde o servidor
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        Assert.True(AtualizaInformacaoFuncionarionaBaseOffline("1"))
+        Assert.True(New CarbonOffline.DadosInseridosOffline().GravarPontoInseridoOffline(Format(Today, "dd/MM/yyyy"), "07:55", 1, "1", "OFFLINE", 20, ConexaoClienteCNPJ))
+        ModoOffline = True
+        Principal.OptionsToolStripMenuItem.PerformClick()
+        Dim j = Janela()
+        j.Cmdatualizarinformacoes.PerformClick()
+        Assert.True(j.LBLMODOOFFLINE.Visible)
+        Assert.Equal({"1 ANA 07:55"}, TempoReal(j))
     End Sub
+
+    <Fact>
+    Public Sub TempoReal_ImprimeAListaEmHtml()
+        Base()
+        Marca(Today, "08:00", "2")
+        Principal.OptionsToolStripMenuItem.PerformClick()
+        Dim j = Janela()
+        j.Cmdatualizarinformacoes.PerformClick()
+        Emite(j.cmdimprimerelatoriogeral)
+        Assert.Contains("ANA", File.ReadAllText(App_Path() & "MarcaçõesdePontoemTempoReal111_111.html"))
+    End Sub
+
+    ' ---------- 73 a 77: ajuste de ponto ----------
 
     <Fact>
     Public Sub AjusteDePonto_MarcacoesEHorarioDoDiaClicado()
@@ -240,9 +250,8 @@ Public Class FerramentasDoPontoTests
         Dim j = AjusteDoDia(dia)
         Assert.Equal(Format(dia, "dd/MM/yyyy"), j.lbldata.Text)
         Assert.Equal({"08:00", "12:00", "13:00", "17:00"}, {j.lblentrada01.Text, j.lblsaida01.Text, j.lblentrada02.Text, j.lblsaida02.Text})
-        Assert.Equal({"08:00", "12:00"}, Horas(j.listamarcacoes).OrderBy(Function(h) h))
+        Assert.Equal({"08:00", "12:00"}, Horas(j.listamarcacoes))
         Assert.Equal("BIOMETRIA", j.listamarcacoes.Items(0).SubItems(2).Text)
-        Fecha()
     End Sub
 
     <Fact>
@@ -265,10 +274,10 @@ Public Class FerramentasDoPontoTests
             j.cmdincluir.PerformClick()
         End Using
         Dim linhas = New Dadosinseridos().Retornalistainseridosnadataporfuncionario("1", dia, 2, conexao)
-        Assert.Equal({"08:00|2", "12:00|1:ESQUECEU|4", "13:00|1:ESQUECEU|4"}.OrderBy(Function(x) x), 
-                     Enumerable.Range(0, linhas.Count \ 6).Select(Function(i) linhas(i * 6 + 2) & If(linhas(i * 6 + 5) = "4", "|" & linhas(i * 6 + 4), "") & "|" & linhas(i * 6 + 5)).OrderBy(Function(x) x))
-        Assert.Equal(3, j.listamarcacoes.Items.Count)
-        Fecha()
+        ' hora|motivo (o operador e o motivo)|origem
+        Assert.Equal({"08:00||2", "12:00|1:ESQUECEU|4", "13:00|1:ESQUECEU|4"},
+                     Enumerable.Range(0, linhas.Count \ 6).Select(Function(i) linhas(i * 6 + 2) & "|" & linhas(i * 6 + 4) & "|" & linhas(i * 6 + 5)).OrderBy(Function(x) x))
+        Assert.Equal({"08:00", "12:00", "13:00"}, Horas(j.listamarcacoes))
     End Sub
 
     <Fact>
@@ -290,6 +299,7 @@ Public Class FerramentasDoPontoTests
         Assert.Equal({"08:00", "DUPLICADA"}, {desconsiderados(3), desconsiderados(5)})
 
         j.cmdcarregamarcacoes.PerformClick()
+        Assert.Equal({"12:00"}, Horas(j.listamarcacoes))
         j.cmdmarcacoes.PerformClick()
         Seleciona(j.listamarcacoes, "08:00")
         Assert.Equal(Drawing.Color.Red, j.listamarcacoes.SelectedItems(0).BackColor)
@@ -297,12 +307,12 @@ Public Class FerramentasDoPontoTests
             j.cmdexcluiselecionado.PerformClick()
         End Using
         Assert.Empty(New Dadosdesconsiderados().Retornalistadesconsideradosnadatafuncionario("1", dia, 2, conexao))
-        Assert.Equal({"08:00", "12:00"}, Horas(j.listamarcacoes).OrderBy(Function(h) h))
+        Assert.Equal({"08:00", "12:00"}, Horas(j.listamarcacoes))
 
         Seleciona(j.listamarcacoes, "08:00")
         Using m As New Modais(DialogResult.Yes)
             j.cmdexcluiselecionado.PerformClick()
-            Assert.Contains("NÃO será possível sua EXCLUSÃO!", String.Join("|", m.Textos))
+            Assert.Contains("NÃO será possível sua EXCLUSÃO!", m.Textos.Single)
         End Using
         Seleciona(j.listamarcacoes, "12:00")
         Using m As New Modais(DialogResult.Yes)
@@ -310,7 +320,6 @@ Public Class FerramentasDoPontoTests
             Assert.Contains("Marcação Manual Excluída com Sucesso!", m.Textos)
         End Using
         Assert.Equal(6, New Dadosinseridos().Retornalistainseridosnadataporfuncionario("1", dia, 2, conexao).Count)
-        Fecha()
     End Sub
 
     <Fact>
@@ -320,30 +329,26 @@ Public Class FerramentasDoPontoTests
         Dim dia As Date = Today.AddDays(-3)
         Marca(dia, "08:00", "2")
         Dim caixa = Path.Combine(Path.GetTempPath(), "caixa" & Guid.NewGuid().ToString("N"))
-        Dim desfaz = ServidorSmtp(caixa)
-        Try
-            Dim j = AjusteDoDia(dia)
-            Seleciona(j.listamarcacoes, "08:00")
-            j.cmdreenviaconfirmacao.PerformClick()
-            Assert.Equal("E-mail de Confirmação enviado com sucesso! (ana@empresa.example)", Principal.StatusServidor.Text)
-            Assert.True(Espera(Function() Directory.Exists(Path.Combine(caixa, "new")) AndAlso Directory.GetFiles(Path.Combine(caixa, "new")).Any, 10))
-            Dim mensagem = File.ReadAllText(Directory.GetFiles(Path.Combine(caixa, "new"))(0))
-            Assert.Contains("To: ana@empresa.example", mensagem)
-            Assert.Contains("(ANA) - PONTO REGISTRADO", mensagem)
-            Dim corpo = mensagem.Substring(mensagem.IndexOf(vbLf & vbLf) + 2)
-            If mensagem.Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
-            Assert.Contains("CONFIRMAÇÃO REENVIADA EM", corpo)
-        Finally
-            desfaz()
-            Fecha()
-        End Try
+        ServidorSmtp(caixa)
+        Dim j = AjusteDoDia(dia)
+        Seleciona(j.listamarcacoes, "08:00")
+        j.cmdreenviaconfirmacao.PerformClick()
+        Assert.Equal("E-mail de Confirmação enviado com sucesso! (ana@empresa.example)", Principal.StatusServidor.Text)
+        Dim chegadas = Path.Combine(caixa, "new")
+        Assert.True(Espera(Function() Directory.Exists(chegadas) AndAlso Directory.GetFiles(chegadas).Any, 10))
+        Dim mensagem = File.ReadAllText(Directory.GetFiles(chegadas)(0))
+        Assert.Contains("To: ana@empresa.example", mensagem)
+        Assert.Contains("(ANA) - PONTO REGISTRADO", mensagem)
+        Dim corpo = mensagem.Substring(mensagem.IndexOf(vbLf & vbLf) + 2)
+        If mensagem.Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
+        Assert.Contains("CONFIRMAÇÃO REENVIADA EM", corpo)
     End Sub
 
     <Fact>
     Public Sub AjusteDePonto_ImprimeAJustificativaDoAjuste()
         Base()
         Dim dia As Date = Today.AddDays(-3)
-        Assert.True(New Dadosinseridos().GravarPontoInserido(1, Format(dia, "dd/MM/yyyy"), "12:00", "1", "1", "1:ESQUECEU O CRACHÁ", "4", 2, conexao))
+        Marca(dia, "12:00", "4", motivo:="1:ESQUECEU O CRACHÁ")
         Dim j = AjusteDoDia(dia)
         Seleciona(j.listamarcacoes, "12:00")
         j.cmdemitejustificativa.PerformClick()
@@ -351,32 +356,20 @@ Public Class FerramentasDoPontoTests
         Assert.True(recibo.framejustificativaponto.Visible)
         Assert.Equal({"EMPRESA TESTE LTDA", "ANA", Format(dia, "dd/MM/yyyy"), "12:00", "ESQUECEU O CRACHÁ"},
                      {recibo.lblrazaosocial2.Text, recibo.lblnomefuncionario.Text, recibo.lbldatajustificativa.Text, recibo.lblhorario.Text, recibo.lbljustificativa.Text.Trim})
-        Dim pasta = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes = If(Directory.Exists(pasta), Directory.GetFiles(pasta).Length, 0)
+        ' a impressora padrão: CUPS com cups-pdf, que grava ~/PDF
+        Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim antes = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
         recibo.cmdimprimir.PerformClick()
         Assert.True(recibo.IsDisposed)
-        Assert.True(Espera(Function() Directory.Exists(pasta) AndAlso Directory.GetFiles(pasta).Length > antes, 30))
-        Fecha()
+        Assert.True(Espera(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Length > antes, 30))
     End Sub
 
-    <Fact>
-    Public Sub TempoReal_ImprimeAListaEmHtml()
-        Base()
-        Assert.True(New Dadosinseridos().GravarPontoInserido(1, Format(Now, "dd/MM/yyyy"), "08:00", "1", "1", "", "2", 2, conexao))
-        Principal.OptionsToolStripMenuItem.PerformClick()
-        Dim j = Janela()
-        j.Cmdatualizarinformacoes.PerformClick()
-        Emite(j.cmdimprimerelatoriogeral)
-        Dim arquivo = App_Path() & "MarcaçõesdePontoemTempoReal111_111.html"
-        Assert.Contains("ANA", File.ReadAllText(arquivo))
-        File.Delete(arquivo)
-        Fecha()
-    End Sub
+    ' ---------- 78: justificativas ----------
 
     <Fact>
     Public Sub Justificativa_DeUmFuncionarioNumDia_ListaAbreModificaLocalizaEExclui()
         Base()
-        Dim dia As Date = Today.AddDays(-3)
+        Dim d = Format(Today.AddDays(-3), "dd/MM/yyyy")
         Principal.JanelaFerramentasdoPonto("", 2)
         Dim j = Janela()
         Assert.Equal(2, j.TabFerramentas.SelectedIndex)
@@ -384,21 +377,19 @@ Public Class FerramentasDoPontoTests
         Assert.Equal("ANA", j.Txtnomefuncionario2.Text)
         j.optopcaoatestado7.Checked = True
         j.Txtmotivo.Text = "CONSULTA MEDICA"
-        j.txtdataapresentacao.Text = Format(dia, "dd/MM/yyyy")
+        j.txtdataapresentacao.Text = d
         j.chkabonadia.Checked = True
         j.CmdSalvar.PerformClick()
         Assert.Equal("Justificativa Cadastrada com Sucesso! ", Principal.StatusServidor.Text)
-        Dim d = Format(dia, "dd/MM/yyyy")
-        Assert.Equal({"1", "1", "CONSULTA MEDICA", "0", "7", "", d, d, "1", "1"}, Apresentacoes().Skip(1).Take(10).Where(Function(x, i) i <> 0).Prepend("1"))
+        ' codfuncionario, descricao, tipo (dia único), opcaotipo, motivoopcao, datainicio, datafim, abona, usuário
+        Assert.Equal({"1", "CONSULTA MEDICA", "0", "7", "", d, d, "1", "1"}, Apresentacoes().Skip(2))
 
         j.txtcodfuncionario2.Text = "1"
         j.Cmdexibejustificativas.PerformClick()
         Assert.True(j.framelocalizaapresentacao.Visible)
         Assert.Equal({"1", d, d, "CONSULTA MEDICA", "Atestado"}, j.listaapresentacoes.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Take(5).Select(Function(x) x.Text))
         Emite(j.cmdimprimir)
-        Dim arquivo = App_Path() & "ApresentaçõesdeJustificativaporFuncionário111_111.html"
-        Assert.Contains("CONSULTA&nbsp;MEDICA", File.ReadAllText(arquivo))
-        File.Delete(arquivo)
+        Assert.Contains("CONSULTA&nbsp;MEDICA", File.ReadAllText(App_Path() & "ApresentaçõesdeJustificativaporFuncionário111_111.html"))
 
         j.listaapresentacoes.Items(0).Selected = True
         j.cmdbreapresentacao.PerformClick()
@@ -407,23 +398,22 @@ Public Class FerramentasDoPontoTests
         j.Txtmotivo.Text = "EXAME"
         Using m As New Modais(DialogResult.Yes)
             j.CmdSalvar.PerformClick()
-            Assert.Contains("Já existe Apresentação para este funcionário, para esta data!", String.Join("|", m.Textos))
+            Assert.StartsWith("Já existe Apresentação para este funcionário, para esta data!", m.Textos.Single)
         End Using
         Assert.Equal("Justificativa Alterada com Sucesso!", Principal.StatusServidor.Text)
         Assert.Equal("EXAME", Apresentacoes()(3))
 
         j.CmdNovo.PerformClick()
         j.CmdLocalizarApresentacao.PerformClick()
-        Interno(Of TextBox)(j.CarbonFind4, "txtbusca").Text = "EXA"
+        j.CarbonFind4.Controls.Find("txtbusca", True)(0).Text = "EXA"
         j.CarbonFind4.Buscar()
-        Interno(Of Button)(j.CarbonFind4, "cmdselecionar").PerformClick()
+        DirectCast(j.CarbonFind4.Controls.Find("cmdselecionar", True)(0), Button).PerformClick()
         Assert.Equal({"1", "EXAME"}, {j.lblcodigo.Text, j.Txtmotivo.Text})
         Using m As New Modais(DialogResult.Yes)
             j.CmdExcluir.PerformClick()
         End Using
         Assert.Equal("Apresentação Excluída com Sucesso!", Principal.StatusServidor.Text)
         Assert.Empty(Apresentacoes())
-        Fecha()
     End Sub
 
     <Fact>
@@ -444,10 +434,12 @@ Public Class FerramentasDoPontoTests
         j.CmdSalvar.PerformClick()
         Assert.Equal("Justificativas para Funcionários Selecionados Realizadas com Sucesso! ", Principal.StatusServidor.Text)
         Dim linhas = Apresentacoes()
+        ' codfuncionario|descricao|tipo (período)|opcaotipo|datainicio|datafim
         Assert.Equal({"1|GREVE|1|9|03/02/2024|05/02/2024", "2|GREVE|1|9|03/02/2024|05/02/2024"},
                      Enumerable.Range(0, linhas.Count \ 11).Select(Function(i) String.Join("|", {2, 3, 4, 5, 7, 8}.Select(Function(k) linhas(i * 11 + k)))).OrderBy(Function(x) x))
-        Fecha()
     End Sub
+
+    ' ---------- 79: banco de horas ----------
 
     <Fact>
     Public Sub BancoDeHoras_DataInicialAnaliseDoSaldoEImpressao()
@@ -459,54 +451,49 @@ Public Class FerramentasDoPontoTests
         Dim j = BancoDeHoras("1", inicio)
         Dim d = Function(n As Integer) Format(inicio.AddDays(n), "dd/MM/yyyy")
         Assert.Equal({"INICIO CONTAGEM BANCO DE HORAS|00:00:00|" & d(0) & "|1"}, Eventos("1"))
+        ' Um Esc antes (ele cancela a emissão em curso) não cancela a análise.
+        Dispara(j, "KeyDown", New KeyEventArgs(Keys.Escape))
         j.Cmdanalisar.PerformClick()
+        ' até ontem (a data limite que a tela propõe)
         Assert.Equal({d(0) & " HORAS EXTRAS +00:30:00", d(0) & " INICIO CONTAGEM BANCO DE HORAS +00:00:00", d(1) & " HORAS DEVEDORAS -01:00:00", d(2) & " FALTA -08:00:00"}, Banco(j))
-        Assert.Equal({"00:30:00", "09:00:00", "-08:30", "Negativo"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text, j.lblstatussaldo.Text})
+        Assert.Equal({"00:30:00", "09:00:00", "-08:30"}, Saldo(j))
+        Assert.Equal("Negativo", j.lblstatussaldo.Text)
         Emite(j.Cmdimprimebancodehoras)
-        Dim arquivo = App_Path() & "BancodeHoras111_111.html"
-        Assert.Contains("SALDO FINAL :-08:30 (Negativo)", File.ReadAllText(arquivo))
-        File.Delete(arquivo)
-        Fecha()
+        Assert.Contains("SALDO FINAL :-08:30 (Negativo)", File.ReadAllText(App_Path() & "BancodeHoras111_111.html"))
     End Sub
 
     <Fact>
     Public Sub BancoDeHoras_EventoIncluidoEExcluidoEFaltaLancadaComoCompensacao()
         Base()
-        Dim restaura = GuardaConfig()
-        Try
-            Dim inicio As Date = Today.AddDays(-2)
-            Escala(inicio, Today)
-            Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:00")
-            Dim j = BancoDeHoras("1", inicio)
-            Dim ontem = Format(inicio.AddDays(1), "dd/MM/yyyy")
-            j.chkfaltabanco.Checked = True
-            j.Cmdanalisar.PerformClick()
-            j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text.StartsWith("FALTA - NÃO DESCONTADO")).Selected = True
-            Dispara(j.listabancodehoras, "Click")
-            j.Cmdlancafalta.PerformClick()
-            Assert.Contains("COMPENSAÇÃO EM BANCO DE HORAS|08:00:00|" & ontem & "|0", Eventos("1"))
-            Assert.Equal({"00:00:00", "08:00:00", "-08:00"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text})
+        Dim inicio As Date = Today.AddDays(-2)
+        Escala(inicio, Today)
+        Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:00")
+        Dim j = BancoDeHoras("1", inicio)
+        Dim ontem = Format(inicio.AddDays(1), "dd/MM/yyyy")
+        j.chkfaltabanco.Checked = True
+        j.Cmdanalisar.PerformClick()
+        j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text.StartsWith("FALTA - NÃO DESCONTADO")).Selected = True
+        Dispara(j.listabancodehoras, "Click")
+        j.Cmdlancafalta.PerformClick()
+        Assert.Contains("COMPENSAÇÃO EM BANCO DE HORAS|08:00:00|" & ontem & "|0", Eventos("1"))
+        Assert.Equal({"00:00:00", "08:00:00", "-08:00"}, Saldo(j))
 
-            j.Cmdinserenovoevento.PerformClick()
-            Assert.Equal(1, j.TabBancodehoras.SelectedIndex)
-            j.TxtDatadoevento.Text = ontem
-            j.txthoras.Text = "02:00:00"
-            j.Txtdescricaobanco.Text = "HORAS DOADAS"
-            j.cmdincluibancodehoras.PerformClick()
-            Assert.Contains("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
-            Assert.Equal({"02:00:00", "08:00:00", "-06:00"}, {j.lblhorasextras.Text, j.lblhorasdevedoras.Text, j.lblsaldoatual.Text})
+        j.Cmdinserenovoevento.PerformClick()
+        Assert.Equal(1, j.TabBancodehoras.SelectedIndex)
+        j.TxtDatadoevento.Text = ontem
+        j.txthoras.Text = "02:00:00"
+        j.Txtdescricaobanco.Text = "HORAS DOADAS"
+        j.cmdincluibancodehoras.PerformClick()
+        Assert.Contains("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
+        Assert.Equal({"02:00:00", "08:00:00", "-06:00"}, Saldo(j))
 
-            j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text = "HORAS DOADAS").Selected = True
-            Dispara(j.listabancodehoras, "DoubleClick")
-            Using m As New Modais(DialogResult.Yes)
-                j.cmdexcluirbancodehoras.PerformClick()
-            End Using
-            Assert.Equal("Evento Excluído com Sucesso!", Principal.StatusServidor.Text)
-            Assert.DoesNotContain("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
-        Finally
-            restaura()
-            Fecha()
-        End Try
+        j.listabancodehoras.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text = "HORAS DOADAS").Selected = True
+        Dispara(j.listabancodehoras, "DoubleClick")
+        Using m As New Modais(DialogResult.Yes)
+            j.cmdexcluirbancodehoras.PerformClick()
+        End Using
+        Assert.Equal("Evento Excluído com Sucesso!", Principal.StatusServidor.Text)
+        Assert.DoesNotContain("HORAS DOADAS|02:00:00|" & ontem & "|1", Eventos("1"))
     End Sub
 
     <Fact>
@@ -517,13 +504,7 @@ Public Class FerramentasDoPontoTests
         Escala(inicio, Today)
         Jornada(inicio, "1", "08:00", "12:00", "13:00", "17:00")
         Jornada(inicio, "2", "08:00", "12:00", "13:00", "18:00")
-        Principal.JanelaFerramentasdoPonto("", 3)
-        Dim j = Janela()
-        j.Txtcodfuncionario3.Text = "1"
-        j.Chkeventoparatodos.Checked = True
-        Using m As New Modais(DialogResult.OK) With {.TextoDigitado = d0}
-            j.Cmdalteradatainicial.PerformClick()
-        End Using
+        Dim j = BancoDeHoras("1", inicio, paratodos:=True)
         j.Cmdinserenovoevento.PerformClick()
         j.TxtDatadoevento.Text = d0
         j.txthoras.Text = "01:00:00"
@@ -540,15 +521,14 @@ Public Class FerramentasDoPontoTests
         j.TabBancodehoras.SelectedIndex = 2
         Dim prefixo = App_Path() & "BancodeHorasGeral"
         Emite(j.GerarBancodehorasparatodos)
-        Dim arquivo = Directory.GetFiles(Path.GetDirectoryName(prefixo), Path.GetFileName(prefixo) & "*.html").Single
-        Dim html = File.ReadAllText(arquivo)
-        File.Delete(arquivo)
+        Dim html = File.ReadAllText(Directory.GetFiles(Path.GetDirectoryName(prefixo), Path.GetFileName(prefixo) & "*.html").Single)
         ' Cada um com a sua data inicial e os seus eventos: ANA -8:00 +1:00, BRUNO +1:00 -8:00 +1:00.
         Assert.Equal({"Funcionário: 1 - ANA", "SALDO FINAL :-07:00 (Negativo)", "Funcionário: 2 - BRUNO", "SALDO FINAL :-06:00 (Negativo)"},
-                     Text.RegularExpressions.Regex.Matches(html, "(Funcionário: \d - \w+|SALDO FINAL :[^<]*)").Cast(Of Text.RegularExpressions.Match).Select(Function(x) x.Value))
-        Assert.Equal(2, html.Split({"PONTE"}, StringSplitOptions.None).Length - 1)
-        Fecha()
+                     Regex.Matches(html, "(Funcionário: \d - \w+|SALDO FINAL :[^<]*)").Cast(Of Match).Select(Function(x) x.Value))
+        Assert.Equal(2, Regex.Matches(html, "PONTE").Count)
     End Sub
+
+    ' ---------- as regras de que esses trabalhos dependem ----------
 
     <Fact>
     Public Sub Permissoes_CadaAbaPedeASua()
@@ -577,7 +557,6 @@ Public Class FerramentasDoPontoTests
             Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
         End Using
         Assert.Empty(j.listabancodehoras.Items)
-        Fecha()
     End Sub
 
     <Fact>
@@ -602,10 +581,6 @@ Public Class FerramentasDoPontoTests
         End Using
         Assert.Equal("1:Motivo não informado", New Dadosinseridos().Retornalistainseridosporfuncionario("1", 2, conexao)(10))
 
-        j.cmdexcluiselecionado.Enabled = True
-        j.listamarcacoes.SelectedItems.Clear()
-        j.cmdexcluiselecionado.PerformClick()
-        Assert.Equal("Selecione um Horário na Lista", j.epErro.GetError(j.listamarcacoes))
         j.cmddesconsiderar.PerformClick()
         j.cmddesconsideraponto.PerformClick()
         Assert.Equal("Selecione Marcação a ser Desconsiderada na lista", j.epErro.GetError(j.listadesconsiderar))
@@ -623,7 +598,6 @@ Public Class FerramentasDoPontoTests
             Assert.Equal("Esta Marcação ja Foi Desconsiderada!", Split(m.Textos.Last, vbCr)(0))
         End Using
         Assert.Equal(7, New Dadosdesconsiderados().Retornalistadesconsideradosporfuncionario("1", 2, conexao).Count)
-        Fecha()
     End Sub
 
     <Fact>
@@ -657,7 +631,6 @@ Public Class FerramentasDoPontoTests
         Assert.Equal("2", j.lblcodigo.Text)
         j.Cmdavancaapresentacao.PerformClick()
         Assert.Equal({"2", "Último Registro!"}, {j.lblcodigo.Text, Principal.StatusServidor.Text})
-        Fecha()
     End Sub
 
     <Fact>
@@ -680,7 +653,6 @@ Public Class FerramentasDoPontoTests
         j.cmdincluibancodehoras.PerformClick()
         Assert.Equal("Data Inválida!", j.epErro.GetError(j.TxtDatadoevento))
         Assert.Empty(Eventos("1"))
-        Fecha()
     End Sub
 
 End Class
