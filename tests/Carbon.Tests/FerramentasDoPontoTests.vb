@@ -36,6 +36,8 @@ Public Class FerramentasDoPontoTests
         For Each arquivo In Directory.GetFiles(pasta, "*", SearchOption.AllDirectories).Except(existiam)
             If arquivo.EndsWith(".html") Or arquivo.Contains("baseoffline") Then File.Delete(arquivo)
         Next
+        ' cada teste tem a sua base; as conexões que o pool guardaria esgotariam o servidor
+        MySqlConnector.MySqlConnection.ClearAllPools()
     End Sub
 
     ''' <summary>Empresa 1, os funcionários 1 (ANA) e 2 (BRUNO), ativos, da empresa 1, na escala 1.</summary>
