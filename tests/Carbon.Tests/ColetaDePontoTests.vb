@@ -259,6 +259,26 @@ Public Class ColetaDePontoTests
         Assert.Equal("Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & porta, Principal.StatusServidor.Text)
     End Sub
 
+    <Fact>
+    Public Sub Proximidade_CartaoLidoNaPortaSerialMarcaOPonto()
+        ' A porta é um par pty do socat (com ptymodem.so no LD_PRELOAD): o leitor escreve os três bytes do cartão.
+        Dim leitor = Path.Combine(Path.GetTempPath(), "leitor" & Guid.NewGuid().ToString("N"))
+        Dim socat = Process.Start("socat", "pty,raw,echo=0,link=" & leitor & "A pty,raw,echo=0,link=" & leitor & "B")
+        limpezas.Add(Sub() socat.Kill())
+        Assert.True(Espera(Function() File.Exists(leitor & "B")))
+        Funcionario(8, "RUI COSTA", "4771")
+        Configuracoes.Gravar_opcao_padrao("138", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("112", leitor & "A", App_Path)
+        Abrir()
+        Threading.Thread.Sleep(1000)
+        Using cartao = File.OpenWrite(leitor & "B")
+            cartao.Write({&H1, &H2A, &H3}, 0, 3)
+        End Using
+        Assert.True(Espera(Function() Marcacoes().Count = 6))
+        Assert.Equal("8", Marcacoes()(3))
+        Assert.StartsWith("CARTÃO DE PROXIMIDADE", Marcacoes()(4))
+    End Sub
+
     ' ---------- 67: a marcação e suas regras ----------
 
     <Fact>
