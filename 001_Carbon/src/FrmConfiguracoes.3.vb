@@ -9,23 +9,22 @@ Partial Public Class FrmConfiguracoes
 
     Private Sub salvaconfiguracoes(ByVal mensagem As Boolean)
 
-        ' Registry key and value names are case-insensitive. That lets the load handler find
-        ' "Carbonservices" and "CaminhoPadrao" although they are written here as "CarbonServices"
-        ' and "Caminhopadrao".
+        ' Registry key names are case-insensitive, so the load handler finds "Carbonservices". Value
+        ' names are written as App_Path and the load handler read them ("CaminhoPadrao").
         If ChkUtilizarCaminhopadrao.Checked = True Then
             Dim Key As Microsoft.Win32.RegistryKey
             ' CreateSubKey opens the key if it exists and creates it otherwise, so the first save
             ' works on a clean profile.
             Key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True).CreateSubKey("CarbonServices")
             Key.SetValue("UtilizaCaminho", "True")
-            Key.SetValue("Caminhopadrao", txtcaminhopadrao.Text)
+            Key.SetValue("CaminhoPadrao", txtcaminhopadrao.Text)
         Else
             Dim Key As Microsoft.Win32.RegistryKey
             Key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True).CreateSubKey("CarbonServices")
             ' When the option is off, the stored path is cleared, so a later load shows an empty
             ' path.
             Key.SetValue("UtilizaCaminho", "False")
-            Key.SetValue("Caminhopadrao", "")
+            Key.SetValue("CaminhoPadrao", "")
         End If
 
         If Txttolerancia.Text.Trim = "" Or IsNumeric(Txttolerancia.Text) = False Then
@@ -317,7 +316,7 @@ Partial Public Class FrmConfiguracoes
     ''' </summary>
     Sub AdicionarAplicacaoAoIniciar(ByVal caminho As String)
         Try
-            Using ProgRunKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            Using ProgRunKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
                 ProgRunKey.SetValue(caminho, """" & Application.ExecutablePath & """")
             End Using
         Catch
@@ -326,7 +325,7 @@ Partial Public Class FrmConfiguracoes
     End Sub
     Sub RemoverAplicacaoAoIniciar(ByVal caminho As String)
         Try
-            Using ProgRunKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            Using ProgRunKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
                 ' With False, deleting an entry that is absent does not throw, so unchecking is
                 ' harmless when nothing was registered.
                 ProgRunKey.DeleteValue(caminho, False)

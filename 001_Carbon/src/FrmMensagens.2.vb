@@ -86,10 +86,6 @@ Partial Public Class FrmMensagens
         f = ofd.Filter
         ofd.Title = "Selecionar Arquivo Fonte de Dados (AFD)"
         If ofd.ShowDialog() = DialogResult.OK Then
-            arquivoorignal = ofd.FileName
-            If chkselecionapis.Checked And txtpis.Text.Trim <> "" Then
-                arquivoorignal = modificaarquivoselecionandopis(arquivoorignal, txtpis.Text)
-            End If
             gravacaocancelada = False
             Dim dtinicio As String
             Dim dtfinal As String
@@ -116,12 +112,19 @@ Partial Public Class FrmMensagens
                     combodia.Focus()
                     Exit Sub
                 End If
-                arquivoorignal = modificaarquivoselecionandoperiodo(arquivoorignal, CDate(dtinicio), CDate(dtfinal))
             End If
 
-            ' An error on one file is reported and the loop goes on to the next.
+            ' An error on one file is reported and the loop goes on to the next. Each file gets the
+            ' filters on its own.
             For Each arquivo In ofd.FileNames
                 Try
+                    arquivoorignal = arquivo
+                    If chkselecionapis.Checked And txtpis.Text.Trim <> "" Then
+                        arquivoorignal = modificaarquivoselecionandopis(arquivoorignal, txtpis.Text)
+                    End If
+                    If chkselecionaperiodo.Checked Then
+                        arquivoorignal = modificaarquivoselecionandoperiodo(arquivoorignal, CDate(dtinicio), CDate(dtfinal))
+                    End If
                     If importaarquivofontededados(arquivoorignal) Then
                         resultados.Visible = True
                         frameinicial.Visible = False

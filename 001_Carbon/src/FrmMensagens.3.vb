@@ -80,7 +80,7 @@ Partial Public Class FrmMensagens
         resultados.Nodes.Add("PASSO 1 - IMPORTANDO REGISTROS DO ARQUIVO FONTE DE DADOS")
         FuncoesGerais.DoEvents()
         Try
-            If FuncoesGerais.Configuracoes.Retorna_opcaoint_padrao("5", FuncoesGerais.App_Path) = 3 Then
+            If FuncoesGerais.Configuracoes.Retorna_opcaoint_padrao("05", FuncoesGerais.App_Path) = 3 Then
                 'Caso o REP seja da Control ID, houve um formato diferente. As últimas 4 linhas não podem ser consideradas pois contem apenas numeros do PIS + Data/hora.
                 Quantidaderegistros = Quantidaderegistros - 1
             End If

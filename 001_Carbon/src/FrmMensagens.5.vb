@@ -297,8 +297,8 @@ Partial Public Class FrmMensagens
                     totalminutos = FuncoesGerais.horasemminutos(totalminutos)
                     Dim linha07 As String = "07" + linhadefuncionario08 + "3"
                     linha07 = linha07 + FuncoesGerais.Espacoaesquerda(inex, 10, "0") + FuncoesGerais.Espacoaesquerda(totalminutos, 12, "0")
-                    ' "+" is written as 1 and any other sign as 2.
-                    If bancoporperiodo(cx35 + 7) = "+" Then
+                    ' tipo 1 (a positive balance) is written as 1 and any other as 2.
+                    If bancoporperiodo(cx35 + 7) = "1" Then
                         linha07 = linha07 + "1"
                     Else
                         linha07 = linha07 + "2"

@@ -65,7 +65,7 @@ Module FuncoesGerais
         Return "server=" & servidor & ";user id=" & usuario & ";password=" & senha & ";database=" & banco
     End Function
     ''' <summary>
-    ''' Uses CaminhoPadrao from HKCU\Software\Melvivex only when UtilizaCaminho is "True" and the
+    ''' Uses CaminhoPadrao from HKCU\Software\CarbonServices (written by FrmConfiguracoes) only when UtilizaCaminho is "True" and the
     ''' path is not empty. Otherwise, and on any exception, it uses the application base directory.
     ''' The result always ends in "\", so callers append file names directly, as in App_Path &amp;
     ''' "config.ini".
@@ -74,7 +74,7 @@ Module FuncoesGerais
         Dim caminho As String
         Try
             Dim chave As RegistryKey = Registry.CurrentUser
-            chave = chave.OpenSubKey("Software\Melvivex")
+            chave = chave.OpenSubKey("Software\CarbonServices")
             If IsNothing(chave) = False Then
                 Dim utilizacaminho As Object = chave.GetValue("UtilizaCaminho")
                 Dim caminhopadrao As Object = chave.GetValue("CaminhoPadrao")
@@ -219,7 +219,7 @@ Module FuncoesGerais
     End Sub
     ''' <summary>
     ''' Converts minutes to an "hh:mm" string with at least two hour digits: 125 gives "02:05" and
-    ''' 605 gives "10:05". horasemminutos below is identical.
+    ''' 605 gives "10:05". horasemminutos below goes the other way.
     ''' </summary>
     Function minutosemhoras(ByVal minutos As Integer) As String
         Dim horastotal As Integer
@@ -228,12 +228,12 @@ Module FuncoesGerais
         minutostotal = Int(minutos Mod 60)
         Return Format(horastotal, "#0#") & ":" & Format(minutostotal, "00")
     End Function
-    Function horasemminutos(ByVal minutos As Integer) As String
-        Dim horastotal As Integer
-        Dim minutostotal As Integer
-        horastotal = Int(minutos / 60)
-        minutostotal = Int(minutos Mod 60)
-        Return Format(horastotal, "#0#") & ":" & Format(minutostotal, "00")
+    ''' <summary>
+    ''' Converts an "hh:mm[:ss]" time to its total of whole minutes: "02:30:00" gives "150".
+    ''' </summary>
+    Function horasemminutos(ByVal horas As String) As String
+        Dim partes() As String = horas.Split(":"c)
+        Return CStr(CInt(partes(0)) * 60 + CInt(partes(1)))
     End Function
     Sub SelecionatudoMask(ByVal caixatexto As MaskedTextBox)
         caixatexto.SelectAll()

@@ -627,10 +627,10 @@ Public Class Dadosbancodehoras
             Dim datadtinicial As String = datainicio.Year & "-" & datainicio.Month.ToString("0#") & "-" & datainicio.Day.ToString("0#") & " " & "00:00:00"
             Dim datadeFinal As String = datafim.Year & "-" & datafim.Month.ToString("0#") & "-" & datafim.Day.ToString("0#") & " " & "23:59:59"
 
-            ' STR_TO_DATE with '%d/%m/%Y' reads the data column as day/month/year text. A
+            ' STR_TO_DATE with '%d/%m/%Y' reads the datainicio column (the event's date) as day/month/year text. A
             ' value in another layout yields NULL, so that row is not returned. The bounds are
             ' built from Date values, so they hold only digits, dashes, spaces and colons.
-            strInstrucao &= " WHERE STR_TO_DATE(data, '%d/%m/%Y') between '" & datadtinicial & "' and '" & datadeFinal & "'"
+            strInstrucao &= " WHERE STR_TO_DATE(datainicio, '%d/%m/%Y') between '" & datadtinicial & "' and '" & datadeFinal & "'"
 
             ' Executar comando SQL
             If tipobase = 2 Then
