@@ -364,7 +364,7 @@ Partial Public Class FrmMensagens
     Private Sub cmdexecutafuncao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdexecutafuncao.Click
         Dim classedadosjustificativas As New zalratec.Dadosapresentacoes
         Dim classedadosusuario As New zalratec.Dadosusuarios
-        If Me.txtcodusuario.Text.Trim = "" Or Not classedadosusuario.verificasecodigousuariosexiste(Me.txtcodusuario.Text, tipobasedados, ConexaoClienteCrypt) Then
+        If Me.txtcodusuario.Text.Trim = "" Or classedadosusuario.verificasecodigousuariosexiste(Me.txtcodusuario.Text, tipobasedados, ConexaoClienteCrypt) <> "1" Then
             MsgBox("Selecione um Usuário Válido", vbInformation, nomeaplicativo)
             Me.txtcodusuario.Focus()
             Return

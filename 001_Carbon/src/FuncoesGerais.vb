@@ -579,7 +579,7 @@ Module FuncoesGerais
     ''' </summary>
     Sub Carregalistasetores(ByVal listview As List(Of String))
         listview.Clear()
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         If ArquivoExiste(Arquivo) = False Then
             FrmTelaPrincipal.StatusServidor.Text = "Não há lista de setores permitidos!"
             Exit Sub
@@ -1227,7 +1227,7 @@ Module FuncoesGerais
         Return "REGISTRO DE FUNCIONÁRIO NÃO ENCONTRADO! Código:" & codigofuncionario
     End Function
     Sub salvarlistasetores(ByVal listview As ListView)
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         ' The file is deleted first because OpenOrCreate below does not truncate. Writing a
         ' shorter list over the old file would leave old lines at its end.
         If ArquivoExiste(Arquivo) = True Then
@@ -1256,7 +1256,7 @@ Module FuncoesGerais
     End Sub
     Sub abrelistasetores(ByVal listview As ListView)
         listview.Items.Clear()
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         ' The list was just cleared, so this condition reduces to "the file is missing".
         If ArquivoExiste(Arquivo) = False = True And listview.Items.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Não foi possível localizar Setores Permitidos!"
