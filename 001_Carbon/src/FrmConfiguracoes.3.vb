@@ -10,7 +10,8 @@ Partial Public Class FrmConfiguracoes
     Private Sub salvaconfiguracoes(ByVal mensagem As Boolean)
 
         ' Registry key names are case-insensitive, so the load handler finds "Carbonservices". Value
-        ' names are written as App_Path and the load handler read them ("CaminhoPadrao").
+        ' names are written as App_Path and the load handler read them ("CaminhoPadrao"), since
+        ' Mono's registry tells value names apart by case.
         If ChkUtilizarCaminhopadrao.Checked = True Then
             Dim Key As Microsoft.Win32.RegistryKey
             ' CreateSubKey opens the key if it exists and creates it otherwise, so the first save

@@ -65,8 +65,8 @@ Module FuncoesGerais
         Return "server=" & servidor & ";user id=" & usuario & ";password=" & senha & ";database=" & banco
     End Function
     ''' <summary>
-    ''' Uses CaminhoPadrao from HKCU\Software\CarbonServices (written by FrmConfiguracoes) only when UtilizaCaminho is "True" and the
-    ''' path is not empty. Otherwise, and on any exception, it uses the application base directory.
+    ''' Uses CaminhoPadrao from HKCU\Software\CarbonServices (where FrmConfiguracoes writes it) only
+    ''' when UtilizaCaminho is "True" and the path is not empty. Otherwise, and on any exception, it uses the application base directory.
     ''' The result always ends in "\", so callers append file names directly, as in App_Path &amp;
     ''' "config.ini".
     ''' </summary>

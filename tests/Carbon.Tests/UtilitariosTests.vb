@@ -766,6 +766,43 @@ Public Class UtilitariosTests
         Assert.Equal(base, Criptografia.Crypto.Decrypt(Configuracoes.Ler_INI("STRCON", "01", App_Path), "vakb"))
     End Sub
 
+    ' 106: sem cópia no servidor do fornecedor não há o que restaurar; a cópia de config.ini vai para a tabela
+    ' configuracoes do servidor (o stand-in a guarda; o teste a apaga no fim), é trocada numa segunda cópia e
+    ' volta por cima do config.ini local.
+    <Fact>
+    Public Sub CopiaDasConfiguracoesNoServidor_GravadaERestaurada()
+        Dim servidor = FuncoesGerais.StrConexaoclientesuso()
+        Dim apaga = Sub()
+                        Using conexao As New MySqlConnection(servidor), comando As New MySqlCommand("DELETE FROM configuracoes WHERE cnpj = @cnpj", conexao)
+                            comando.Parameters.AddWithValue("@cnpj", Sessao.CNPJ)
+                            conexao.Open()
+                            comando.ExecuteNonQuery()
+                        End Using
+                    End Sub
+        apaga()
+        limpezas.Add(apaga)
+        Dim tela = Configuracoesdoponto()
+        Using d As New Dialogos(DialogResult.Yes)
+            tela.cmdresturaconfiguracoes.PerformClick()
+            Assert.Equal({"Não foram encontradas configurações gravadas no servidor!" & vbCr & "Não será possível restaurar."}, d.Textos)
+        End Using
+        tela.Chkocultacaracter.Checked = True
+        For Each resposta In {"Configurações Gravadas Com Sucesso no Servidor!", "Configurações Alteradas Com Sucesso no Servidor!"}
+            Using d As New Dialogos(DialogResult.Yes)
+                tela.Cmdgravaconfiguracoesservidor.PerformClick()
+                Assert.Equal({"Confirma a Gravação de configurações no servidor?", resposta}, d.Textos)
+            End Using
+        Next
+        File.Delete(configuracao)
+        Using d As New Dialogos(DialogResult.Yes)
+            tela.cmdresturaconfiguracoes.PerformClick()
+            Assert.Equal({"Existem Configurações gravadas no Servidor!" & vbCr & "Deseja Restaura-las do servidor?", "Configurações Restauradas do Servidor com Sucesso!"}, d.Textos)
+        End Using
+        Assert.True(Configuracoes.Retorna_opcao_padrao("04", App_Path))
+        Assert.True(tela.IsDisposed)
+        Assert.True(Principal.MdiChildren.OfType(Of FrmConfiguracoes)().Last().Chkocultacaracter.Checked)
+    End Sub
+
     ' ==================== P. Controlador de alertas (AlertadePonto) ====================
 
     Private Shared Function Alertas() As AlertadePonto
@@ -832,7 +869,8 @@ Public Class UtilitariosTests
     ' 109: ativar grava a opção 555 e liga o relógio de alertas da tela principal; desativar desliga os dois.
     <Fact>
     Public Sub Alertas_AtivarEDesativar()
-        File.WriteAllLines(App_Path() & "alertas.dat", {"23:59"})
+        ' um alerta longe de agora, para que não dispare durante o teste
+        File.WriteAllLines(App_Path() & "alertas.dat", {Format(Now.AddHours(12), "HH:mm")})
         Dim tela = Alertas()
         tela.chkhabilitar.PerformClick()
         Assert.Equal("DESATIVAR", tela.chkhabilitar.Text)
