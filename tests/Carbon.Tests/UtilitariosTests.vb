@@ -25,6 +25,8 @@ Public Class UtilitariosTests
     Private ReadOnly existiam As String() = Directory.GetFiles(pasta)
     Private ReadOnly temporaria As String = Path.Combine(Path.GetTempPath(), "utilitarios" & Guid.NewGuid().ToString("N"))
     Private ReadOnly limpezas As New List(Of Action)
+    ' a pasta de dados que a tela de configurações grava no registro a cada gravação
+    Private ReadOnly semchave As Boolean = Registry.CurrentUser.OpenSubKey("Software\CarbonServices") Is Nothing
     Private Const CNPJ As String = "11222333000181"
 
     Private Shared ReadOnly Property Principal As FrmTelaPrincipal
@@ -50,6 +52,7 @@ Public Class UtilitariosTests
             For Each limpeza In limpezas
                 limpeza()
             Next
+            If semchave Then Registry.CurrentUser.OpenSubKey("Software", True).DeleteSubKeyTree("CarbonServices", False)
             If configuracaoanterior Is Nothing Then File.Delete(configuracao) Else File.WriteAllBytes(configuracao, configuracaoanterior)
             For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a <> configuracao)
                 File.Delete(arquivo)
@@ -668,10 +671,7 @@ Public Class UtilitariosTests
         Dim dados = Path.Combine(temporaria, "dados")
         Dim run = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
         Dim nome = App_Path()
-        limpezas.Insert(0, Sub()
-                               Registry.CurrentUser.CreateSubKey(run).DeleteValue(dados & "\", False)
-                               Registry.CurrentUser.OpenSubKey("Software", True).DeleteSubKeyTree("CarbonServices", False)
-                           End Sub)
+        limpezas.Add(Sub() Registry.CurrentUser.CreateSubKey(run).DeleteValue(dados & "\", False))
         Dim tela = Configuracoesdoponto()
         tela.Chkiniciacomwindows.Checked = True
         tela.ChkUtilizarCaminhopadrao.Checked = True
