@@ -41,10 +41,10 @@ Module FuncoesImpressao
 
         texto = listavendas.Text
         documento = listavendas.SubItems(1).Text
-        ' Option "10" decides whether the logo is loaded, and option "9" decides whether the page
+        ' Option "10" decides whether the logo is loaded, and option "09" decides whether the page
         ' number is printed.
         Dim imprimirdados As Boolean = configuracoes.Retorna_opcao_padrao("10", App_Path)
-        imprimirdata = configuracoes.Retorna_opcao_padrao("9", App_Path)
+        imprimirdata = configuracoes.Retorna_opcao_padrao("09", App_Path)
         Fonte10 = New Font("Verdana", 15, FontStyle.Bold)
         FonteDef = New Font("Verdana", 8)
         Fonte12 = New Font("Verdana", 10)
