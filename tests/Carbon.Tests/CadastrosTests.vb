@@ -640,22 +640,45 @@ Public Class CadastrosTests
     End Function
 
     <Fact>
-    Public Sub CartaoDeProximidade_PortaQueNaoAbreEAvisada()
-        ' O leitor na porta da opção 112. Uma porta que não abre é avisada e nada muda. (Um par de
-        ' ptys do socat não serve aqui: o SerialPort do Mono 6.8 não abre um pty num kernel 5.13 ou
-        ' mais novo, que responde ENOTTY ao TIOCMGET.)
+    Public Sub CartaoDeProximidade_LidoDaPortaSerialViraCodigoDeBarras()
+        ' O leitor é um par pty do socat (com ptymodem.so no LD_PRELOAD) na porta da opção 112: o
+        ' teste escreve na outra ponta os três bytes do cartão 1A 2B 3C, que a ficha lê em decimal
         Dim conexao = Sessao.Entrar()
-        Dim porta = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        GuardaConfig()
-        Configuracoes.Gravar_opcaotexto_padrao("112", porta, App_Path())
-        GravaFuncionario(1, "GABRIEL", "1", conexao)
-        Dim ficha = AbreFuncionarios()
-        ficha.CmdVoltar.PerformClick()
-        ficha.cmdcartaoproximidade.PerformClick()
-        Aguarda(Function() Not ficha.proximidadesegundoplano.IsBusy)
-        Application.DoEvents()
-        Assert.Equal("Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & porta, Principal.StatusServidor.Text)
-        Assert.Equal("1", DadosFuncionario("1", conexao)(2))
+        Dim leitor = Path.Combine(Path.GetTempPath(), "leitor" & Guid.NewGuid().ToString("N"))
+        Dim socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & leitor & "A pty,raw,echo=0,link=" & leitor & "B") With {.UseShellExecute = False})
+        Try
+            Aguarda(Function() File.Exists(leitor & "A") AndAlso File.Exists(leitor & "B"))
+            GuardaConfig()
+            Configuracoes.Gravar_opcaotexto_padrao("112", leitor & "A", App_Path())
+            GravaFuncionario(1, "GABRIEL", "1", conexao)
+            GravaFuncionario(2, "HELENA", "1", conexao)
+            Dim ficha = AbreFuncionarios()
+            ficha.CmdVoltar.PerformClick()
+            Dim aproxima = Sub(m As Modais)
+                               ficha.cmdcartaoproximidade.PerformClick()
+                               Threading.Thread.Sleep(500)
+                               Using cartao = File.OpenWrite(leitor & "B")
+                                   cartao.Write({&H1A, &H2B, &H3C}, 0, 3)
+                               End Using
+                               Aguarda(Function() m.Textos.Count > 0)
+                           End Sub
+            ' A ficha já tem código de barras: pergunta antes de trocar
+            Using m As New Modais(DialogResult.Yes)
+                aproxima(m)
+                Assert.StartsWith("Deseja alterar o Código de Barras Atual", m.Textos.Single())
+            End Using
+            Assert.Equal("1715004", DadosFuncionario("2", conexao)(2))
+            ' O mesmo cartão em outro funcionário é recusado
+            ficha.CmdVoltar.PerformClick()
+            Using m As New Modais()
+                aproxima(m)
+                Assert.StartsWith("Este Cartão pertence ao Funcionário Abaixo:" & vbCr & "Código:2", m.Textos.Single())
+            End Using
+            Assert.Equal("1", DadosFuncionario("1", conexao)(2))
+        Finally
+            socat.Kill()
+            socat.WaitForExit()
+        End Try
     End Sub
 
     Private Shared Function AbreUsuarios() As FrmCadUsuarios
