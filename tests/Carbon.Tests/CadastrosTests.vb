@@ -26,16 +26,37 @@ Public Class CadastrosTests
         configguardado = True
     End Sub
 
+    ' A base offline do CNPJ da sessão: a ficha do funcionário a atualiza (e o SQLite a cria vazia)
+    ' a cada registro modificado
+    Private Shared ReadOnly baseoffline As String = App_Path() & "baseoffline11222333000181"
+    Private ReadOnly baseofflineexistia As Boolean = File.Exists(baseoffline & ".db")
+
+    ' Cada teste começa e termina sem janelas abertas, e com uma janela principal nova (uma janela
+    ' recusada fica filha dela, sem ter sido mostrada)
+    Public Sub New()
+        FechaJanelas()
+    End Sub
+
+    Private Shared Sub FechaJanelas()
+        Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal = Nothing
+        Application.DoEvents()
+        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
+            janela.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
         If configguardado Then
             Dim ini = App_Path() & "config.ini"
             If configantes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, configantes)
         End If
-        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
-            janela.Close()
-        Next
-        Application.DoEvents()
+        FechaJanelas()
+        If Not baseofflineexistia Then
+            File.Delete(baseoffline & ".db")
+            File.Delete(baseoffline & ".sqlite")
+        End If
     End Sub
 
     ' Um clique, duplo clique ou tecla num controle que não tem PerformClick
@@ -70,8 +91,9 @@ Public Class CadastrosTests
         Return String.Join("|", partes)
     End Function
 
+    ' (No Mono, a filha de uma janela principal descartada fica na lista, descartada.)
     Private Shared Function JanelasAbertas() As List(Of Form)
-        Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f IsNot Principal).ToList()
+        Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso Not f.IsDisposed AndAlso f IsNot Principal).ToList()
     End Function
 
     <Fact>
@@ -97,7 +119,7 @@ Public Class CadastrosTests
             (p.IndexToolStripMenuItem, "|Atualizar o Sistema", 0), (p.SearchToolStripMenuItem, "|Contactar o Suporte", 0),
             (p.LeitoresBiométricosCompatíveisToolStripMenuItem, "|Leitores Compatíveis", 0), (p.ContentsToolStripMenuItem, "|Sobre o Sistema", 0),
             (p.NewToolStripButton, "Cadastro de Funcionários", 2), (p.OpenToolStripButton, "Coleta de Ponto", 9),
-            (p.PrintToolStripButton, "Escala Mensal", 10), (p.PrintPreviewToolStripButton, "|Ajuste de Ponto", 15),
+            (p.PrintToolStripButton, "Escala Mensal", 10), (p.PrintPreviewToolStripButton, "Ferramentas do Ponto", 0),
             (p.Cmrelatoriodeponto, "Relatório Espelho de Ponto Eletrônico", 40)}
         Dim todas As New List(Of String)(listapermissoesdousuario)
         For Each caso In casos
@@ -411,7 +433,6 @@ Public Class CadastrosTests
         GravaFuncionario(2, "BRUNO", "2", conexao)
         Call New DadosFotos().GravarfotosviaWEB(2, "2", {1, 2, 3}, 2, conexao)
         ' A base offline que o login cria
-        Dim baseoffline = App_Path() & "baseoffline11222333000181"
         Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline("11222333000181", StrConexaoclientesuso(), False))
         Dim ficha = AbreFuncionarios()
         ficha.CmdVoltar.PerformClick()
@@ -439,8 +460,6 @@ Public Class CadastrosTests
         ' A cópia offline do funcionário acompanha
         Assert.Equal(Drawing.Color.Green, Principal.StatusServidor.ForeColor)
         Assert.True(New CarbonOffline.DadosLocalDBLite().Verificasecodigofuncionarioexiste(Sessao.CNPJ, "2"))
-        File.Delete(baseoffline & ".db")
-        File.Delete(baseoffline & ".sqlite")
 
         Using m As New Modais(DialogResult.Yes)
             ficha.CmdExcluir.PerformClick()
