@@ -576,7 +576,8 @@ Public Class FrmBoasVindas
             Case "NAOENCONTRADO"
 
                 If codigo = "0000" Then 'USUÁRIO MASTER
-                    Dim senhausuariomaster As String = classebuscaclienteuso.retornadadosclienteusoservidorVIACNPJ(ConexaoClienteCNPJ, StrConexaoclientesuso).Item(7)
+                    Dim dadosmaster As List(Of String) = classebuscaclienteuso.retornadadosclienteusoservidorVIACNPJ(ConexaoClienteCNPJ, StrConexaoclientesuso)
+                    Dim senhausuariomaster As String = If(dadosmaster.Count > 7, dadosmaster.Item(7), "") 'INEXISTENTE OU ERRO: SEM SENHA
 
                     If Txtsenha.Text <> "" And senhausuariomaster <> "" Then
                         senhausuariomaster = Crypto.Decrypt(senhausuariomaster, "CHAVE_CRIPTOGRAFIA_AQUI")

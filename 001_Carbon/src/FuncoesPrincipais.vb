@@ -113,7 +113,7 @@ Module FuncoesPrincipais
             ' All three INI values go under key "01". The connection string is written encrypted,
             ' not as plain text.
             classeconfiguracoes.Escreve_INI("CNPJUSO", "01", novocnpj, App_Path)
-            Dim strconexao As String = zalratec.Criptografia.Crypto.Encrypt(strConexaoClienteCrypt, "SUA_CHAVE_AQUI")
+            Dim strconexao As String = zalratec.Criptografia.Crypto.Encrypt(strConexaoClienteCrypt, "CHAVE_CRIPTOGRAFIA_AQUI")
             classeconfiguracoes.Escreve_INI("STRCON", "01", strconexao, App_Path)
 
             classeconfiguracoes.Escreve_INI("TIPOBASE", "01", tipobasedados, App_Path)

@@ -1404,7 +1404,7 @@ Public Class DadosLocalDBLite
                 Dim pass As String = row("pass").ToString ' 8 password '
 
                 If pass <> "" Then
-                    retorno.Add(Criptografia.Crypto.Decrypt(pass, "vakb"))
+                    retorno.Add(Criptografia.Crypto.Decrypt(pass, "CHAVE_CRIPTOGRAFIA"))
                 Else
                     retorno.Add("123")
                 End If

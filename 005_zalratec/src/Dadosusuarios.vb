@@ -575,6 +575,11 @@ Public Class Dadosusuarios
 
             strVetor = New List(Of String)
 
+            If DT.Rows.Count = 0 Then
+                strVetor.Add("NAOENCONTRADO")
+                strVetor.Add(codigousuario)
+            End If
+
             For Each myrow As DataRow In DT.Rows
 
                 strVetor.Add(myrow.Item("codigo").ToString)

@@ -66,7 +66,7 @@ Public Class CarbonOfflineTests
         Assert.Equal("1", base.AtualizarFuncionarioOffline(cnpj, online, "5"))
         confere(online)
 
-        Dim usuarios As New List(Of String) From {"3", "Ana", "01/01/2024", "1", "", "", "111.222.333-44", "", zalratec.Criptografia.Crypto.Encrypt("segredo", "vakb"),
+        Dim usuarios As New List(Of String) From {"3", "Ana", "01/01/2024", "1", "", "", "111.222.333-44", "", zalratec.Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"),
                                                   "4", "Bia", "01/01/2024", "1", "", "", "555.666.777-88", "", ""}
         Assert.Equal("1", base.AtualizarListadeusuariosOffline("2", "", cnpj, usuarios))
         Dim hoje As String = Format(Now, "dd/MM/yyyy")
