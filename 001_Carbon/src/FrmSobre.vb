@@ -198,12 +198,12 @@ Public Class FrmSobre
                     Dim retornoverificasearquivoconfiguracoesexiste As String = gravarconfiguracoesnovamente.Verificasearquivoconfiguracoesexiste(ConexaoClienteCNPJ, ConexaoClienteCrypt)
                     If IsNumeric(retornoverificasearquivoconfiguracoesexiste) Then
                         If retornoverificasearquivoconfiguracoesexiste = "0" Then
-                            If gravarconfiguracoesnovamente.Gravarconfiguracoes(ConexaoClienteCNPJ, App_Path, ConexaoClienteCrypt) Then
+                            If gravarconfiguracoesnovamente.Gravarconfiguracoes(ConexaoClienteCNPJ, strcaminhoarquivoconfiguracao, ConexaoClienteCrypt) Then
                                 FrmTelaPrincipal.StatusServidor.Text = "Configurações Gravadas Com Sucesso no Servidor!"
 
                             End If
                         Else
-                            If gravarconfiguracoesnovamente.Atualizarconfiguracoes(ConexaoClienteCNPJ, App_Path, ConexaoClienteCrypt) Then
+                            If gravarconfiguracoesnovamente.Atualizarconfiguracoes(ConexaoClienteCNPJ, strcaminhoarquivoconfiguracao, ConexaoClienteCrypt) Then
                                 FrmTelaPrincipal.StatusServidor.Text = "Configurações Alteradas Com Sucesso no Servidor!"
                             End If
                         End If

@@ -250,7 +250,7 @@ Module FuncoesGerais
             Return False
         End If
         For cont As Integer = 0 To listapermissoesdousuario.Count - 1 Step 2
-            If listapermissoesdousuario.Item(cont) = numerofuncao Then
+            If listapermissoesdousuario.Item(cont) = CStr(numerofuncao) Then
                 Dim str As String = listapermissoesdousuario.Item(cont + 1)
                 If str = "True" Or str = "1" Or str = "-1" Then
                     Return True

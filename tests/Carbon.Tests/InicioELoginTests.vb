@@ -49,6 +49,7 @@ Public Class InicioELoginTests
     ''' é uma pasta, para que nada seja gravado no substituto do servidor.
     ''' </summary>
     Private Function Ativa(Optional conexaogravada As String = Nothing) As String
+        ' conexaogravada: a conexão que fica no config.ini; a cópia offline dos usuários vem da base em uso.
         Dim conexao As String = Sessao.Entrar()
         Assert.Equal("1", New Dadosusuarios().AlteraSenhaUsuario("2", "segredo", 2, conexao))
         Directory.CreateDirectory(App_Path())
@@ -57,6 +58,9 @@ Public Class InicioELoginTests
         listapermissoesdousuario = New List(Of String)
         Return conexao
     End Function
+
+    ' Nenhum servidor atende em 127.0.0.2 (o MariaDB daqui escuta só 127.0.0.1).
+    Private Const ForaDoAr As String = "server=127.0.0.2;user id=carbon;password=carbon;database=carbon"
 
     ''' <summary>Abre a janela de entrada como o programa abre (Load) e a deixa como a verificação aprovada deixaria.</summary>
     Private Function AbreAprovada() As FrmBoasVindas
@@ -121,6 +125,241 @@ Public Class InicioELoginTests
         Assert.Equal(2, Entrada.combousuarios.SelectedIndex)
         Assert.Equal("segredo", Entrada.Txtsenha.Text)
         Assert.True(Entrada.Chklembrarsenha.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub Login_MasterSemSenhaNoServidorEUsuarioSemAcessos_RecusadosSemExcecao()
+        Dim conexao = Ativa()
+        Dim janela = AbreAprovada()
+        janela.combousuarios.SelectedIndex = 1
+        janela.Txtsenha.Text = "qualquer"
+        janela.cmdentrar.PerformClick()
+        Assert.Equal("USUÁRIO NÃO ENCONTRADO: 0000", janela.LblStatus.Text)
+        Assert.Empty(listapermissoesdousuario)
+
+        Assert.True(New Dadosusuarios().Excluiracessos(New Dadosusuarios.acessosObj With {.codigousuario = "2"}, "2", conexao))
+        janela.combousuarios.SelectedIndex = 2
+        janela.Txtsenha.Text = "segredo"
+        janela.cmdentrar.PerformClick()
+        Assert.Equal("2", CodigoUsuarioLogado)
+        Assert.False(verificaseusuariotempermissao(9))
+    End Sub
+
+    <Fact>
+    Public Sub Offline_BaseForaDoAr_EntraPelaCopiaLocal()
+        Ativa(ForaDoAr)
+        Entrada.Show()
+        Assert.Equal("MODO OFFLINE ATIVO", Entrada.LblStatus.Text)
+        Assert.True(Entrada.CmdColetadePontoOFFLINE.Visible)
+        Assert.Equal("Suporte Técnico - 2", Entrada.combousuarios.Items(2))
+
+        Entrada.combousuarios.SelectedIndex = 2
+        Entrada.Txtsenha.Text = "segredo"
+        Entrada.cmdentrar.PerformClick()
+        Dim principal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
+        Assert.True(principal.LblModoOFFLINE.Visible)
+        Assert.False(principal.BarraFerramentasPontoDigital.Items(0).Enabled)
+        Assert.Equal("2", CodigoUsuarioLogado)
+        Assert.Empty(listapermissoesdousuario)
+    End Sub
+
+    <Fact>
+    Public Sub Offline_Opcao207_PerguntaEFicaOffline()
+        Ativa()
+        Configuracoes.Gravar_opcao_padrao("207", True, App_Path)
+        Entrada.Show()
+        Assert.True(ModoOffline)
+        Entrada.combousuarios.SelectedIndex = 2
+        Entrada.Txtsenha.Text = "segredo"
+        Using modal As New Modais(DialogResult.No)
+            Entrada.cmdentrar.PerformClick()
+            Assert.Equal({"O modo OFFLINE está ativo!" & vbCr & "Deseja alternar para o modo ONLINE?"}, modal.Textos)
+        End Using
+        Assert.True(Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal.LblModoOFFLINE.Visible)
+        Assert.Equal("2", CodigoUsuarioLogado)
+        Assert.Empty(listapermissoesdousuario)
+    End Sub
+
+    <Fact>
+    Public Sub ColetaOffline_SemSenhaAbreARecepcaoComoUsuario9999()
+        Ativa(ForaDoAr)
+        Entrada.Show()
+        Entrada.CmdColetadePontoOFFLINE.PerformClick()
+        Assert.True(Global.Carbon.My.MyProject.Forms.RecepcaoBiometrica.Visible)
+        Assert.False(Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal.Visible)
+        Assert.Equal("9999", CodigoUsuarioLogado)
+        Assert.True(coletaauto)
+        coletaauto = False
+    End Sub
+
+    <Fact>
+    Public Sub ColetaAutomatica_Opcao13_ContaESeCancelaComEsc()
+        Ativa()
+        Configuracoes.Gravar_opcao_padrao("13", True, App_Path)
+        Entrada.Show()
+        Assert.True(Entrada.framecoletaauto.Visible)
+        Assert.False(Entrada.Frameusuarios.Visible)
+        Dim fim = Now.AddSeconds(5)
+        While Entrada.lbltempo.Text = "9" And Now < fim
+            Application.DoEvents()
+        End While
+        Assert.Equal("8", Entrada.lbltempo.Text)
+
+        Tecla(Entrada, Keys.Escape)
+        Assert.False(Entrada.tempocoletaauto.Enabled)
+        Assert.False(Entrada.framecoletaauto.Visible)
+        Assert.True(Entrada.Frameusuarios.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioPorCPF_Opcao97_EspelhoDoPeriodoEmHtml()
+        Dim conexao = Ativa()
+        Using banco As New MySqlConnector.MySqlConnection(conexao), comando As New MySqlConnector.MySqlCommand("INSERT INTO funcionarios (codigo, nome, cpf, ativo, codempresa) VALUES (7, @nome, @cpf, 1, '1')", banco)
+            comando.Parameters.AddWithValue("@nome", "ANA PAULA")
+            comando.Parameters.AddWithValue("@cpf", "123.456.789-01")
+            banco.Open()
+            comando.ExecuteNonQuery()
+        End Using
+        Configuracoes.Gravar_opcao_padrao("97", True, App_Path)
+        Entrada.Show()
+        Assert.True(Entrada.frameemiterelatorioponto.Visible)
+        Entrada.txtcpf.Text = "999.999.999-99"
+        Assert.Equal("FUNCIONÁRIO NÃO LOCALIZADO", Entrada.lblnomefuncionario.Text)
+        Entrada.txtcpf.Text = "123.456.789-01"
+        Assert.Equal("ANA PAULA", Entrada.lblnomefuncionario.Text)
+
+        Entrada.comboano.Text = "2024" : Entrada.combomes.SelectedIndex = 2 : Entrada.combodia.Text = "01"
+        Entrada.comboano1.Text = "2024" : Entrada.combomes1.SelectedIndex = 2 : Entrada.combodia1.Text = "31"
+        ' Mono não entrega um documento ao navegador (Process.Start dele dá Win32Exception): o arquivo fica escrito.
+        Dim erro = Record.Exception(Sub() Entrada.cmdemiterelatoriodeponto.PerformClick())
+        Assert.True(erro Is Nothing OrElse TypeOf erro Is System.ComponentModel.Win32Exception, erro?.ToString())
+        Dim espelho = File.ReadAllText(App_Path() & "relatorioconvencional132024_3132024.html")
+        Assert.Contains("ANA PAULA", espelho)
+        Assert.Contains("31/03/2024", espelho)
+    End Sub
+
+    <Fact>
+    Public Sub F4_ListaAsEmpresasDestePC()
+        Ativa()
+        Entrada.Show()
+        Tecla(Entrada, Keys.F4)
+        Assert.True(Entrada.Frameselecionarempresa.Visible)
+        Assert.Contains(Sessao.CNPJ & " | EMPRESA TESTE LTDA", Entrada.comboempresacnpjcodigo.Items.Cast(Of String))
+        Entrada.CmdCancelar.PerformClick()
+        Assert.True(Entrada.Frameusuarios.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub F3_CopiaOsUsuariosAtivosParaABaseOffline()
+        Dim conexao = Ativa()
+        Assert.Equal("1", New Dadosusuarios().Gravarusuario(New Dadosusuarios.usuariosObj With {.codigo = 3, .nome = "Carla"}, 2, conexao))
+        Entrada.Show()
+        Tecla(Entrada, Keys.F3)
+        Assert.Equal("Usuários Atualizados com Sucesso!", Entrada.LblStatus.Text)
+        Assert.Contains("Carla - 3", Entrada.combousuarios.Items.Cast(Of String))
+
+        ConexaoClienteCrypt = ""
+        Tecla(Entrada, Keys.F3)
+        Assert.Equal("Erro ao atualizar dados de Usuários!", Entrada.LblStatus.Text)
+    End Sub
+
+    <Fact>
+    Public Sub F6_PerguntaAntesDeApagarAConfiguracao()
+        Ativa()
+        Entrada.Show()
+        Using modal As New Modais(DialogResult.No)
+            Tecla(Entrada, Keys.F6)
+            Assert.Equal({"Deseja RESTAURAR a configuração padrão do sistema?"}, modal.Textos)
+        End Using
+        Assert.True(File.Exists(config))
+    End Sub
+
+    <Fact>
+    Public Sub Sobre_VersaoOpcao9011EAtualizacaoQueGuardaAConfiguracaoNaBase()
+        Dim conexao = Ativa()
+        Entrada.Show()
+        Tecla(Entrada, Keys.F1)
+        Dim sobre = Global.Carbon.My.MyProject.Forms.FrmSobre
+        Assert.True(sobre.Visible)
+        Assert.Equal("10.2.2.1", sobre.lblversaoatual.Text)
+        ' O servidor não tem versão a oferecer.
+        Assert.Equal("", sobre.lblversaoservidor.Text)
+        Assert.True(sobre.Chkverificatualizacao.Checked)
+        sobre.Chkverificatualizacao.Checked = False
+        Assert.False(Configuracoes.Retorna_opcao_padrao("9011", App_Path))
+
+        Tecla(Entrada, Keys.F5)
+        Assert.Equal(1, sobre.Tabopcoesajuda.SelectedIndex)
+        sobre.chkgravarestauraconfiguracoes.Checked = True
+        Using modal As New Modais()
+            sobre.cmdatualiza.PerformClick()
+            Assert.StartsWith("Será Baixado o Pacote mais recente", modal.Textos.Single())
+        End Using
+        Assert.Equal("1", New Dadosconfiguracoes().Verificasearquivoconfiguracoesexiste(Sessao.CNPJ, conexao))
+        Assert.StartsWith("Erro ao Realizar Atualização. Pacote:  ", Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal.StatusServidor.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Suporte_PeloMenuPreencheOContatoEPedeAMensagem()
+        Dim conexao = Sessao.Entrar()
+        Using banco As New MySqlConnector.MySqlConnection(conexao), comando As New MySqlConnector.MySqlCommand("UPDATE empresas SET email = @email WHERE codigo = 1", banco)
+            comando.Parameters.AddWithValue("@email", "rh@empresa.test")
+            banco.Open()
+            comando.ExecuteNonQuery()
+        End Using
+        Dim principal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
+        principal.Show()
+        principal.SearchToolStripMenuItem.PerformClick()
+        Dim sobre = Global.Carbon.My.MyProject.Forms.FrmSobre
+        Assert.Equal(2, sobre.Tabopcoesajuda.SelectedIndex)
+        Assert.Equal("rh@empresa.test", sobre.Txtemail.Text)
+        sobre.Cmdenviamensagem.PerformClick()
+        Assert.Equal("Digite a Mensagem a ser enviada", sobre.epErro.GetError(sobre.Txtmensagem))
+    End Sub
+
+    <Fact>
+    Public Sub Teste_ConfereOsCamposEOCodigoRecebido()
+        Entrada.Show()
+        Using New Modais()
+            Tecla(Entrada, Keys.F9)
+        End Using
+        Dim ativacao = Global.Carbon.My.MyProject.Forms.FrmAtivarUso
+        ' Começa atrás da consulta do CNPJ na internet, que aqui não se alcança.
+        ativacao.FramedadosCNPJ.Visible = True
+        ativacao.CMDCOntinuaativacao.PerformClick()
+        Assert.Equal("Obrigatório Inserir E-mail", ativacao.epErro.GetError(ativacao.txtemail))
+        Assert.Equal("Obrigatório Inserir RAZÃO SOCIAL", ativacao.epErro.GetError(ativacao.txtrazaosocial))
+
+        ' E atrás do e-mail com o código.
+        ativacao.FramePagina01.Visible = False
+        ativacao.Framecontinua02.Visible = True
+        ativacao.Txtcodigoconfirma.Text = "00000"
+        Using modal As New Modais()
+            ativacao.CMdconcluir.PerformClick()
+            Assert.Equal({"Você possui 2 Tentativas!"}, modal.Textos)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InstanciaUnica_Opcao92_AvisaQuandoOutraCopiaRoda()
+        Configuracoes.Gravar_opcao_padrao("92", True, App_Path)
+        ' Outra cópia: um processo com o mesmo nome deste (o /bin/sleep copiado com esse nome).
+        Dim copia = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), Process.GetCurrentProcess().ProcessName)
+        Directory.CreateDirectory(Path.GetDirectoryName(copia))
+        File.Copy("/bin/sleep", copia)
+        Dim outra = Process.Start(copia, "60")
+        Try
+            Using modal As New Modais()
+                Entrada.Show()
+                Assert.StartsWith("ATENÇÃO: O APLICATIVO JÁ ESTÁ EM EXECUÇÃO!", modal.Textos.Single())
+            End Using
+        Finally
+            ' Application.Exit deixou na fila a mensagem de encerrar, que fecharia a próxima janela modal.
+            Application.DoEvents()
+            outra.Kill()
+            outra.WaitForExit()
+            Directory.Delete(Path.GetDirectoryName(copia), True)
+        End Try
     End Sub
 
 End Class
