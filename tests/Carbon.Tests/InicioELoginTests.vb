@@ -14,14 +14,17 @@ Public Class InicioELoginTests
     ' App_Path é a pasta dos testes seguida de "\", que no Linux faz parte do nome: os arquivos do programa ficam
     ' ao lado da pasta, com nomes que começam por ela.
     Private ReadOnly config As String = App_Path() & "config.ini"
-    Private ReadOnly existiam As String() = ArquivosDoPrograma()
+    Private ReadOnly guardado As String = Path.GetTempFileName()
+    Private ReadOnly existiam As String()
 
     Private Shared Function ArquivosDoPrograma() As String()
         Return Directory.GetFiles(Path.GetDirectoryName(App_Path())).Where(Function(arquivo) arquivo.StartsWith(App_Path())).ToArray()
     End Function
 
+    ' Cada teste começa sem config.ini, como num PC novo; um que já houvesse volta no fim.
     Public Sub New()
-        Assert.False(File.Exists(config))
+        If File.Exists(config) Then File.Copy(config, guardado, True) : File.Delete(config) Else File.Delete(guardado)
+        existiam = ArquivosDoPrograma()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -32,6 +35,7 @@ Public Class InicioELoginTests
             File.Delete(arquivo)
         Next
         If Directory.Exists(App_Path()) Then Directory.Delete(App_Path())
+        If File.Exists(guardado) Then File.Move(guardado, config)
         ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : ModoOffline = False : nomeaplicativo = "Carbon System"
         CodigoUsuarioLogado = "" : NomeUsuarioLogado = "" : EmpresaUsuarioLogado = "" : listapermissoesdousuario = New List(Of String)
     End Sub
