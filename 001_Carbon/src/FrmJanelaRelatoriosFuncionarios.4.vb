@@ -209,8 +209,8 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         classeopcao.imprimelogo = imprimelogo
         classeopcao.bancodehoras = Chkbancodehoras.Checked
         classeopcao.apresentacao = chkapresentacao.Checked
-        classeopcao.incluisetor = modohorasextras50100
-        classeopcao.incluicargo = incluisetor
+        classeopcao.incluisetor = incluisetor
+        classeopcao.incluicargo = incluicargo
         classeopcao.opcaoch = opcaoch
         classeopcao.exibesomadiaria = exibesomadiaria
         classeopcao.atribuifolgaferiado = atribuifolgaferiado

@@ -431,7 +431,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
                         End If
 
                         Dim ferias2 As List(Of String) = New List(Of String)
-                        ferias2 = FuncoesGerais.Relatorios.Retornadadosdasferiasnalista(ferias2, codfuncionario, datadolaco)
+                        ferias2 = FuncoesGerais.Relatorios.Retornadadosdasferiasnalista(listadeFeriasdosfuncionarios, codfuncionario, datadolaco)
                         If ferias2.Count > 1 Then
                             ' Index 3 holds the type: 0 is vacation, 1 is leave, 2 is another
                             ' absence. For type 2, the description at index 4 is cut to six

@@ -770,7 +770,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
                 Dim codigocampo As String
 
                 codigocampo = horariostotais(indice + 5)
-                itemlistainseridos.SubItems.Add(horariostotais(codigocampo))
+                itemlistainseridos.SubItems.Add(codigocampo)
 
                 itemlistainseridos.SubItems.Add(Relatorios.Retornatipomarcacaodescrito(codigocampo))
 
