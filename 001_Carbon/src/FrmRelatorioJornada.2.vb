@@ -95,7 +95,7 @@ Partial Public Class FrmRelatorioJornada
             DoEvents()
             For qq = 0 To listadecodigosativosparapesquisategeralfuncionario.Count - 1
                 Dim codigo As String
-                codigo = listadecodigosativosparapesquisategeralfuncionario.Item(qq)
+                codigo = CStr(Int(listadecodigosativosparapesquisategeralfuncionario.Item(qq)))
                 Dim listabuscardadosfuncionariorapida As New List(Of String)
                 listabuscardadosfuncionariorapida = Relatorios.Retornadadosfuncionarionalista(codigo, listabasefuncionarios)
                 ' chkjuntatempos is set from field 64 of each employee's record before that

@@ -411,9 +411,6 @@ Partial Public Class FrmRelatorioJornada
         Relatorio.Graphics.DrawLine(canetapincel, margemesquerda + 140, SomaY, margemdireita - 140, SomaY)
         SomaY = SomaY + 10
         Relatorio.Graphics.DrawString(strnomefuncionario & " CPF: " & listadados(4), fontelinha4, Brushes.Black, margemesquerda + 160, SomaY, New StringFormat())
-        ' The page Graphics is disposed here, so nothing may be drawn after this line in this
-        ' handler.
-        Relatorio.Graphics.Dispose()
         ' Resets the form field contador. The contador declared in the justification block is a
         ' separate local.
         contador = 0

@@ -11,6 +11,7 @@ Partial Public Class FrmRelatorioJornada
     End Sub
 
     Private Sub cmdimprimeresumo_Click(sender As Object, e As EventArgs) Handles cmdimprimeresumo.Click
+        impressaomodosimples = False
         gerarrelatorioresumodehorasfuncionarios(False) 'IMPRESSÃO EM PREVIEW.   
         frmfolhaderelatorio.Show()
     End Sub
@@ -203,7 +204,6 @@ Partial Public Class FrmRelatorioJornada
         ' The run ends only when the last row is reached and novox is still above zero. If the
         ' branch above zeroed novox, one more page is requested.
         If itematual + 1 >= totalitens And novox > 0 Then
-            Relatorio.Graphics.Dispose()
             itematual = 0
             posicao_y = 0
             novox = 0
@@ -253,7 +253,11 @@ Partial Public Class FrmRelatorioJornada
         dlg.InitialDirectory = "C:\MelviVex"
         dlg.FileName = "PONTO.txt"
         dlg.Filter = "Arquivos Tipo Texto (*.txt)|*.txt"
-        dlg.ShowDialog()
+        If dlg.ShowDialog() = DialogResult.OK Then
+            ' The events file: the period's analysed totals, a header line and one line per employee of the summary, columns separated by ";".
+            IO.File.WriteAllLines(dlg.FileName, {String.Join(";", listaresumofuncionarios.Columns.Cast(Of ColumnHeader).Select(Function(coluna) coluna.Text))}.Concat(listaresumofuncionarios.Items.Cast(Of ListViewItem).Select(Function(item) String.Join(";", item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(coluna) coluna.Text)))))
+            arquivogerado = True
+        End If
         arquivo = dlg.FileName
         datainicio = combodia6.Text.Trim & "/" & Format(combomes6.SelectedIndex + 1, "0#").Trim & "/" & comboano6.Text.Trim
         datafinal = combodia7.Text.Trim & "/" & Format(combomes7.SelectedIndex + 1, "0#").Trim & "/" & comboano7.Text.Trim

@@ -114,10 +114,13 @@ Public Class RelatoriosTelasTests
 
         Private Sub Relogio_Tick(sender As Object, e As EventArgs) Handles Relogio.Tick
             For Each janela As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not janela.Modal OrElse janela.IsDisposed Then Continue For
+                ' A janela de andamento da impressão fecha sozinha.
+                If Not janela.Modal OrElse janela.IsDisposed OrElse janela.GetType().Name = "PrintingDialog" Then Continue For
                 Dim dono As Object = Campo(janela, "owner")
                 If TypeOf dono Is FileDialog Then
+                    ' O nome escolhido, e o fechamento que não desfaz a escolha (como o botão Abrir/Salvar).
                     DirectCast(dono, FileDialog).FileName = caminho
+                    GetType(FileDialog).GetField("disable_form_closed_event", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(dono, True)
                     janela.DialogResult = DialogResult.OK
                 ElseIf TypeOf dono Is FolderBrowserDialog Then
                     DirectCast(dono, FolderBrowserDialog).SelectedPath = caminho
@@ -143,6 +146,8 @@ Public Class RelatoriosTelasTests
         Next
         Principal.Close()
         Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio.Close()
+        impressaomodosimples = True
+        ajustenoturnoiniciado = False
         For Each novo In Directory.GetFiles(saida).Except(arquivosantes).Concat(Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(pasta) & "*"))
             File.Delete(novo)
         Next
@@ -296,6 +301,236 @@ Public Class RelatoriosTelasTests
         Assert.Equal({"1 Gestor (Senha Inicial: 123) 06/03/2024 08:00 1 ANA 1:ESQUECEU O CRACHA 4 INSERIDA MANUALMENTE"}, Linhas(relatorios.listainseridos, 1, 2, 3, 4, 5, 6, 7, 8, 9))
         Navegador(AddressOf relatorios.Button4.PerformClick)
         Assert.Contains("ESQUECEU", File.ReadAllText(App_Path() & "RelatóriodeAjustedePonto132024_3132024.html"))
+    End Sub
+
+    Private Function Jornada() As FrmRelatorioJornada
+        Principal.MnuRelatorioJornada.PerformClick()
+        Dim analise = Janela(Of FrmRelatorioJornada)()
+        Data(analise.combodia6, analise.combomes6, analise.comboano6, #3/4/2024#)
+        Data(analise.combodia7, analise.combomes7, analise.comboano7, #3/8/2024#)
+        Return analise
+    End Function
+
+    <Fact>
+    Public Sub Jornada_OPeriodoDeUmFuncionarioEAjusteDoDiaMarcado()
+        Base()
+        Dim analise = Jornada()
+        analise.txtcodfuncionario2.Text = "1"
+        Assert.Equal("ANA", analise.txtnomefuncionario2.Text)
+        analise.cmdanalisaperiodo.PerformClick()
+        Assert.Equal({"04/03/2024 04:00 0001", "04/03/2024 04:30 0001", "05/03/2024 04:00 0001", "05/03/2024 04:00 0001"}, Linhas(analise.listaresumo, 2, 3, 5))
+        ' Trabalhado, a trabalhar, devedoras, dias e tempo em falta (06, 07 e 08/03).
+        Assert.Equal({"16:30:00", "40:00:00", "23:30:00", "03", "24:00:00"},
+                     {analise.lbltotaltrabalhado.Text, analise.lbltempoasertrabalhado.Text, analise.lbltotalhorasdevedoras.Text, analise.lbldiasemfalta.Text, analise.lbltempodiafalta.Text})
+
+        analise.tabdetalhes.SelectedIndex = 0
+        analise.listahorasmarcadas.Items(4).Selected = True
+        analise.cmdajustadata.PerformClick()
+        Dim ajuste = Janela(Of FrmFerramentasdoPonto)()
+        Assert.Equal("1", ajuste.txtcodfuncionario.Text)
+        Assert.Equal("05/03/2024", ajuste.lbldata.Text)
+    End Sub
+
+    ''' <summary>Os PDFs que a impressora PDF (CUPS com cups-pdf) escreveu, em ~/PDF, até 60 s depois da impressão.</summary>
+    Private Shared Function Impressos(antes As String()) As String()
+        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim relogio = Stopwatch.StartNew()
+        Do
+            Dim novos = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(antes).ToArray(), {})
+            If novos.Length > 0 OrElse relogio.Elapsed.TotalSeconds > 60 Then Return novos
+            Threading.Thread.Sleep(500)
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' O PrintPreviewControl do Mono deixa no documento o controlador da prévia depois de desenhá-la (o do .NET
+    ''' devolve o anterior), e a impressão seguinte iria para a prévia: o teste devolve o controlador padrão.
+    ''' </summary>
+    Private Shared Sub DepoisDaPrevia(folha As frmfolhaderelatorio)
+        folha.PrintPreviewControl1.Refresh()
+        Application.DoEvents()
+        folha.PrintPreviewControl1.Document.PrintController = New Drawing.Printing.StandardPrintController()
+    End Sub
+
+    Private Shared Function PdfsAntes() As String()
+        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Return If(Directory.Exists(pdfs), Directory.GetFiles(pdfs), {})
+    End Function
+
+    <Fact>
+    Public Sub Jornada_DetalhadoNaFolhaImpressoESalvoEmArquivo()
+        Base()
+        Dim analise = Jornada()
+        analise.txtcodfuncionario2.Text = "1"
+        analise.cmdanalisaperiodo.PerformClick()
+        analise.cmdimprimenoturno.PerformClick()
+        Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
+        Assert.True(folha.Visible)
+        Assert.Equal("Relatório Detalhado de Jornada de Trabalho (1)", folha.PrintPreviewControl1.Document.DocumentName)
+
+        Dim antes = PdfsAntes()
+        Using New Dialogos(pasta & ".pdf")
+            DepoisDaPrevia(folha)
+            folha.cmdimprimir.PerformClick()
+            folha.cmdsalvar.PerformClick()
+        End Using
+        Assert.NotEmpty(Impressos(antes))
+        ' Impresso em arquivo, o relatório sai em PostScript, seja qual for o nome.
+        Assert.StartsWith("%!PS", File.ReadAllText(pasta & ".pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub Folha_ZoomEdicaoEEmailDoTexto()
+        Base()
+        Dim analise = Jornada()
+        analise.txtcodfuncionario2.Text = "1"
+        analise.cmdanalisaperiodo.PerformClick()
+        analise.cmdimprimenoturno.PerformClick()
+        Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
+        Dim zoom As Double = folha.PrintPreviewControl1.Zoom
+        folha.cmdnavega0.PerformClick()
+        Assert.Equal(zoom + 1, folha.PrintPreviewControl1.Zoom)
+        folha.cmdeditar.PerformClick()
+        Assert.False(folha.txtrelatorio.ReadOnly)
+        folha.txtrelatorio.Text = "Jornada conferida."
+        Using correio As New Correio(), respostas As New Dialogos(pasta, digitado:="gerente@empresa.teste")
+            folha.cmdenviaemail.PerformClick()
+            Dim mensagem As String = correio.Recebido()
+            Assert.Contains("To: gerente@empresa.teste", mensagem)
+            Assert.Contains("Jornada conferida.", mensagem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Jornada_TodosOsFuncionariosEResumoDeHorasImpresso()
+        Base()
+        Dim analise = Jornada()
+        analise.chkgeratodosfuncionarios.Checked = True
+        analise.cmdanalisaperiodo.PerformClick()
+        ' Para o grupo, o tempo das faltas sai do total a trabalhar (40 - 24 h): ANA faz 30 min de extras.
+        Assert.Equal({"ANA 1 16:30:00 00:30:00 00:00:00 03", "BRUNO 2 00:00:00 00:00:00 16:00:00 03"}, Linhas(analise.listaresumofuncionarios, 0, 1, 2, 3, 4, 7))
+
+        Dim antes = PdfsAntes()
+        analise.cmdimprimeresumo.PerformClick()
+        Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
+        Assert.Equal("Resumo de Horas Trabalhadas", folha.PrintPreviewControl1.Document.DocumentName)
+        Using New Dialogos(pasta)
+            DepoisDaPrevia(folha)
+            folha.cmdimprimir.PerformClick()
+        End Using
+        Assert.NotEmpty(Impressos(antes))
+    End Sub
+
+    ''' <summary>
+    ''' O servidor SMTP local (python3-aiosmtpd) nas opções 08-11 de e-mail, como a tela de configurações as grava;
+    ''' Recebido devolve as mensagens que ele recebeu.
+    ''' </summary>
+    Private Class Correio
+        Implements IDisposable
+
+        Private ReadOnly servidor As Process
+        Private ReadOnly mensagens As New Text.StringBuilder
+
+        Public Sub New()
+            Dim livre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            livre.Start()
+            Dim porta As Integer = CType(livre.LocalEndpoint, Net.IPEndPoint).Port
+            livre.Stop()
+            servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            AddHandler servidor.OutputDataReceived, Sub(origem, linha)
+                                                        SyncLock mensagens
+                                                            mensagens.AppendLine(linha.Data)
+                                                        End SyncLock
+                                                    End Sub
+            servidor.BeginOutputReadLine()
+            Dim relogio = Stopwatch.StartNew()
+            Do
+                Try
+                    Using New Net.Sockets.TcpClient("127.0.0.1", porta)
+                    End Using
+                    Exit Do
+                Catch ex As Net.Sockets.SocketException When relogio.Elapsed.TotalSeconds < 20
+                    Threading.Thread.Sleep(200)
+                End Try
+            Loop
+            Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
+            Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.teste", App_Path)
+            Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
+            ' Cifrada com a chave com que EnviarEmailSMTP a decifra.
+            Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA_PLACEHOLDER"), App_Path)
+        End Sub
+
+        Public Function Recebido() As String
+            Dim relogio = Stopwatch.StartNew()
+            Do
+                SyncLock mensagens
+                    If mensagens.ToString.Contains("END MESSAGE") OrElse relogio.Elapsed.TotalSeconds > 10 Then Return mensagens.ToString
+                End SyncLock
+                Threading.Thread.Sleep(200)
+            Loop
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            servidor.Kill()
+            servidor.WaitForExit()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub Jornada_ArquivoDeEventosEnviadoAContabilidade()
+        Base()
+        Using comando As New MySqlConnector.MySqlCommand("UPDATE empresas SET email3 = @email WHERE codigo = 1", New MySqlConnector.MySqlConnection(conexao))
+            comando.Parameters.AddWithValue("@email", "contador@escritorio.teste")
+            comando.Connection.Open()
+            comando.ExecuteNonQuery()
+            comando.Connection.Close()
+        End Using
+        Dim analise = Jornada()
+        analise.chkgeratodosfuncionarios.Checked = True
+        analise.cmdanalisaperiodo.PerformClick()
+        Using correio As New Correio(), respostas As New Dialogos(pasta & ".txt", DialogResult.Yes)
+            analise.cmdexportaarquivoeventos.PerformClick()
+            Dim mensagem As String = correio.Recebido()
+            Assert.Contains("To: contador@escritorio.teste", mensagem)
+            Assert.Contains("Subject: =?utf-8?Q?ARQUIVO=20DE=20EVENTOS=20POR=20PER", mensagem)
+            Assert.Contains("attachment; filename=" & Path.GetFileName(pasta) & ".txt", mensagem)
+        End Using
+        ' Uma linha por funcionário do resumo, com os totais analisados.
+        Dim eventos As String() = File.ReadAllLines(pasta & ".txt")
+        Assert.StartsWith("Nome;Código;", eventos(0))
+        Assert.Equal({"ANA;1;16:30:00;00:30:00", "BRUNO;2;00:00:00;00:00:00"}, eventos.Skip(1).Select(Function(linha) String.Join(";", linha.Split(";"c).Take(4))).OrderBy(Function(linha) linha))
+        Assert.Equal("E-mail enviado com sucesso para contabilidade! (contador@escritorio.teste)", Principal.StatusServidor.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EnganosDoUsuario_DitosComoOCodigoDiz()
+        Base()
+        Dim relatorios = Espelho()
+        relatorios.cmdvisuallizatela.PerformClick()
+        Assert.Equal("Selecione ao menos 1 funcionário na lista!", relatorios.epErro.GetError(relatorios.listafuncionarios))
+        Data(relatorios.combodia1, relatorios.combomes1, relatorios.comboano1, #3/1/2024#)
+        relatorios.cmdvisuallizatela.PerformClick()
+        Assert.Equal("Data de Início MAIOR que a data final!", relatorios.epErro.GetError(relatorios.comboano0))
+        relatorios.Close()
+
+        Principal.DadosDeFuncionáriosToolStripMenuItem.PerformClick()
+        relatorios = Janela(Of FrmJanelaRelatoriosFuncionarios)()
+        relatorios.Optopcaorelatoriodados2.Checked = True
+        relatorios.Txtcodfuncionario.Text = "99"
+        relatorios.Cmdrelatoriodedados.PerformClick()
+        Assert.Equal("Selecione um funcionário válido!", relatorios.epErro.GetError(relatorios.Txtcodfuncionario))
+
+        Dim analise = Jornada()
+        Using respostas As New Dialogos(pasta)
+            analise.cmdanalisaperiodo.PerformClick()
+            Assert.Equal({"Selecione um funcionário válido!"}, respostas.Textos)
+        End Using
+        analise.txtcodfuncionario2.Text = "99"
+        Assert.Equal("SELECIONE O FUNCIONÁRIO", analise.txtnomefuncionario2.Text)
+        analise.cmdanalisaperiodo.PerformClick()
+        Assert.Equal("Dados do Funcionário indisponíveis! Verifique se o mesmo existe e está ATIVO!", Principal.StatusServidor.Text)
+        analise.cmdajustadata.PerformClick()
+        Assert.Equal("Selecione uma marcação na Lista!", Principal.StatusServidor.Text)
     End Sub
 
 End Class
