@@ -331,13 +331,13 @@ Public Class RelatoriosTelasTests
         Assert.Equal("05/03/2024", ajuste.lbldata.Text)
     End Sub
 
-    ''' <summary>Os PDFs que a impressora PDF (CUPS com cups-pdf) escreveu, em ~/PDF, até 60 s depois da impressão.</summary>
-    Private Shared Function Impressos(antes As String()) As String()
+    ''' <summary>Os PDFs novos que a impressora PDF (CUPS com cups-pdf) escreveu em ~/PDF, esperados por até 60 s.</summary>
+    Private Shared Function Impressos(antes As String(), Optional quantos As Integer = 1) As String()
         Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim relogio = Stopwatch.StartNew()
         Do
             Dim novos = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(antes).ToArray(), {})
-            If novos.Length > 0 OrElse relogio.Elapsed.TotalSeconds > 60 Then Return novos
+            If novos.Length >= quantos OrElse relogio.Elapsed.TotalSeconds > 60 Then Return novos
             Threading.Thread.Sleep(500)
         Loop
     End Function
@@ -406,11 +406,16 @@ Public Class RelatoriosTelasTests
         Base()
         Dim analise = Jornada()
         analise.chkgeratodosfuncionarios.Checked = True
+        ' O detalhado de cada um vai direto para a impressora escolhida.
+        analise.chkgeraimpressao.Checked = True
+        Assert.Equal("PDF", analise.ComboImpressoras.Text)
+        Dim antes = PdfsAntes()
         analise.cmdanalisaperiodo.PerformClick()
+        Assert.Equal(2, Impressos(antes, 2).Length)
         ' Para o grupo, o tempo das faltas sai do total a trabalhar (40 - 24 h): ANA faz 30 min de extras.
         Assert.Equal({"ANA 1 16:30:00 00:30:00 00:00:00 03", "BRUNO 2 00:00:00 00:00:00 16:00:00 03"}, Linhas(analise.listaresumofuncionarios, 0, 1, 2, 3, 4, 7))
 
-        Dim antes = PdfsAntes()
+        antes = PdfsAntes()
         analise.cmdimprimeresumo.PerformClick()
         Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
         Assert.Equal("Resumo de Horas Trabalhadas", folha.PrintPreviewControl1.Document.DocumentName)
