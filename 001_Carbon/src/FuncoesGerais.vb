@@ -65,8 +65,8 @@ Module FuncoesGerais
         Return "server=" & servidor & ";user id=" & usuario & ";password=" & senha & ";database=" & banco
     End Function
     ''' <summary>
-    ''' Uses CaminhoPadrao from HKCU\Software\Melvivex only when UtilizaCaminho is "True" and the
-    ''' path is not empty. Otherwise, and on any exception, it uses the application base directory.
+    ''' Uses CaminhoPadrao from HKCU\Software\CarbonServices (where FrmConfiguracoes writes it) only
+    ''' when UtilizaCaminho is "True" and the path is not empty. Otherwise, and on any exception, it uses the application base directory.
     ''' The result always ends in "\", so callers append file names directly, as in App_Path &amp;
     ''' "config.ini".
     ''' </summary>
@@ -74,7 +74,7 @@ Module FuncoesGerais
         Dim caminho As String
         Try
             Dim chave As RegistryKey = Registry.CurrentUser
-            chave = chave.OpenSubKey("Software\Melvivex")
+            chave = chave.OpenSubKey("Software\CarbonServices")
             If IsNothing(chave) = False Then
                 Dim utilizacaminho As Object = chave.GetValue("UtilizaCaminho")
                 Dim caminhopadrao As Object = chave.GetValue("CaminhoPadrao")
@@ -219,7 +219,7 @@ Module FuncoesGerais
     End Sub
     ''' <summary>
     ''' Converts minutes to an "hh:mm" string with at least two hour digits: 125 gives "02:05" and
-    ''' 605 gives "10:05". horasemminutos below is identical.
+    ''' 605 gives "10:05". horasemminutos below goes the other way.
     ''' </summary>
     Function minutosemhoras(ByVal minutos As Integer) As String
         Dim horastotal As Integer
@@ -228,12 +228,12 @@ Module FuncoesGerais
         minutostotal = Int(minutos Mod 60)
         Return Format(horastotal, "#0#") & ":" & Format(minutostotal, "00")
     End Function
-    Function horasemminutos(ByVal minutos As Integer) As String
-        Dim horastotal As Integer
-        Dim minutostotal As Integer
-        horastotal = Int(minutos / 60)
-        minutostotal = Int(minutos Mod 60)
-        Return Format(horastotal, "#0#") & ":" & Format(minutostotal, "00")
+    ''' <summary>
+    ''' Converts an "hh:mm[:ss]" time to its total of whole minutes: "02:30:00" gives "150".
+    ''' </summary>
+    Function horasemminutos(ByVal horas As String) As String
+        Dim partes() As String = horas.Split(":"c)
+        Return CStr(CInt(partes(0)) * 60 + CInt(partes(1)))
     End Function
     Sub SelecionatudoMask(ByVal caixatexto As MaskedTextBox)
         caixatexto.SelectAll()
@@ -579,7 +579,7 @@ Module FuncoesGerais
     ''' </summary>
     Sub Carregalistasetores(ByVal listview As List(Of String))
         listview.Clear()
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         If ArquivoExiste(Arquivo) = False Then
             FrmTelaPrincipal.StatusServidor.Text = "Não há lista de setores permitidos!"
             Exit Sub
@@ -1227,7 +1227,7 @@ Module FuncoesGerais
         Return "REGISTRO DE FUNCIONÁRIO NÃO ENCONTRADO! Código:" & codigofuncionario
     End Function
     Sub salvarlistasetores(ByVal listview As ListView)
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         ' The file is deleted first because OpenOrCreate below does not truncate. Writing a
         ' shorter list over the old file would leave old lines at its end.
         If ArquivoExiste(Arquivo) = True Then
@@ -1256,7 +1256,7 @@ Module FuncoesGerais
     End Sub
     Sub abrelistasetores(ByVal listview As ListView)
         listview.Items.Clear()
-        Dim Arquivo As String = FuncoesGerais.App_Path & "/setores.dat"
+        Dim Arquivo As String = FuncoesGerais.App_Path & "setores.dat"
         ' The list was just cleared, so this condition reduces to "the file is missing".
         If ArquivoExiste(Arquivo) = False = True And listview.Items.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Não foi possível localizar Setores Permitidos!"
@@ -1464,17 +1464,17 @@ Module FuncoesGerais
         Return linha2 & ":00"
 
     End Function
-    Public Sub Verificamarcacoesrealizadasoffline()  'verifica se existem marcações salvas no banco temporario sqlite
+    Public Function Verificamarcacoesrealizadasoffline() As Integer  'verifica se existem marcações salvas no banco temporario sqlite
         Dim ContadorDeMarcacoes As Integer = 0
         Dim listaofflinetemporaria As New List(Of String)
         Dim Dadostmpoffline As New DadosInseridosOffline
         listaofflinetemporaria = Dadostmpoffline.RetornadadosinseridosOFFLINE(FuncoesGerais.ConexaoClienteCNPJ, "")
         If listaofflinetemporaria.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Não foram encontrados registros temporários"
-            Exit Sub
+            Return 0
         ElseIf listaofflinetemporaria.Item(0) = "ERRO" Then
             FrmTelaPrincipal.StatusServidor.Text = "ERRO EM PONTO TEMPORÁRIO: " & listaofflinetemporaria.Item(1) & " " & listaofflinetemporaria.Item(2)
-            Exit Sub
+            Return 0
         End If
         ' Each offline punch occupies 6 consecutive items: 0 local code, 1 date, 2 time, 3
         ' employee code, 4 reason, 5 origin.
@@ -1518,8 +1518,8 @@ Module FuncoesGerais
                 End If
             End If
         Next
-       
-    End Sub
+        Return ContadorDeMarcacoes
+    End Function
     ''' <summary>
     ''' Always saves as PNG, whatever the format of the image in the box. The box must hold an
     ''' image.
