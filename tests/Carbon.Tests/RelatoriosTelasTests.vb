@@ -461,8 +461,7 @@ Public Class RelatoriosTelasTests
             Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
             Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.teste", App_Path)
             Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
-            ' Cifrada com a chave com que EnviarEmailSMTP a decifra.
-            Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA_PLACEHOLDER"), App_Path)
+            Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
         End Sub
 
         Public Function Recebido() As String
