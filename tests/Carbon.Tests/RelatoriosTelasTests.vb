@@ -200,7 +200,6 @@ Public Class RelatoriosTelasTests
         ' O nome como o programa o monta: a pasta, "\", o nome sem espaços, o código e as duas datas.
         For Each pdf In {pasta & "\ANA10403202408032024.pdf", pasta & "\BRUNO20403202408032024.pdf"}
             Dim texto As String = File.ReadAllText(pdf)
-            File.Delete(pdf)
             Assert.StartsWith("%PDF", texto)
             Assert.Contains("ESPELHO DE PONTO", texto)
         Next
@@ -209,16 +208,15 @@ Public Class RelatoriosTelasTests
     <Fact>
     Public Sub Espelho_ImpressoDiretoSemAcentos()
         Base()
-        ' A pasta em que caem os arquivos de App_Path() (sem MONO_IOMAP, o "\" de App_Path fica no nome).
         Dim relatorios = Espelho()
         relatorios.listafuncionarios.Items.Cast(Of ListViewItem).First(Function(item) item.Text = "1").Checked = True
+        ' Sem MONO_IOMAP a pasta App_Path() não existe, e o programa avisa isso ao apagar as cópias antigas.
         Using New Modais()
             relatorios.CmdEnviaImpressao.PerformClick()
         End Using
+        ' A cópia que vai para o PrintHtml.exe (que não vem com o programa), sem acentos.
         Dim impresso As String = Directory.GetFiles(saida, "*printtmp*.html").Single()
-        Dim texto As String = File.ReadAllText(impresso)
-        File.Delete(impresso)
-        Assert.Contains("Funcionario: 1 - ANA", texto)
+        Assert.Contains("Funcionario: 1 - ANA", File.ReadAllText(impresso))
         Assert.Equal("Arquivo Impresso com Sucesso!", Principal.StatusServidor.Text)
     End Sub
 
