@@ -12,12 +12,6 @@ Imports zalratec
 Public Class AgendaTests
     Implements IDisposable
 
-    Private Shared ReadOnly Property Principal As FrmTelaPrincipal
-        Get
-            Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-        End Get
-    End Property
-
     ' A sessão da Agenda Online com a janela principal aberta e o menu e a barra da agenda à vista,
     ' como FrmTelaPrincipal_Load deixa para esse produto
     Private Shared Function Entra() As String
@@ -29,9 +23,7 @@ Public Class AgendaTests
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
-            janela.Close()
-        Next
+        FechaJanelas()
         Application.DoEvents()
         MySqlConnector.MySqlConnection.ClearAllPools()
     End Sub
@@ -110,20 +102,6 @@ Public Class AgendaTests
         Assert.Null(New DadosFotos().RetornaFotoServidorAsByte("1", 1, 2, conexao))
         Assert.NotNull(New DadosFotos().RetornaFotoServidorAsByte("1", 2, 2, conexao))
         Assert.Equal("Cadastro de Clientes", Aberta(Of FrmCadClientes)().Text)
-    End Sub
-
-    ' Responde à janela de escolha de arquivo quando ela abrir, escolhendo o arquivo dado
-    Private Shared Sub EscolheArquivo(arquivo As String)
-        Dim relogio As New Timer With {.Interval = 100}
-        AddHandler relogio.Tick,
-            Sub()
-                Dim dialogo = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = "Selecione o Arquivo de Imagem")
-                If dialogo Is Nothing Then Exit Sub
-                relogio.Stop()
-                dialogo.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
-                dialogo.AcceptButton.PerformClick()
-            End Sub
-        relogio.Start()
     End Sub
 
     <Fact>
@@ -282,7 +260,7 @@ Public Class AgendaTests
         Dim outra = Aberta(Of FrmJanelaAgendamento)()
         outra.Cmdatualizar.PerformClick()
         outra.listahorarios.Items(0).Selected = True
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(outra.listahorarios, {EventArgs.Empty})
+        Clica(outra.listahorarios)
         Assert.Equal({"1", "ANA", "Somente Leitura"}, {outra.lblcodigo.Text, outra.txtnomecliente.Text, outra.lblstatus.Text})
         outra.CmdAvancar.PerformClick()
         Assert.Equal("Último Registro!", Status())
@@ -293,15 +271,6 @@ Public Class AgendaTests
         ' Depois de excluir abre um agendamento em branco
         Assert.Equal("Controle de Agendamentos", Aberta(Of FrmJanelaAgendamento)().Text)
         Assert.Empty(Application.OpenForms.OfType(Of FrmCadFuncionarios)())
-    End Sub
-
-    ' Clica no dia como o usuário: no meio da célula do dia na grade do calendário
-    Private Shared Sub ClicaDia(calendario As Pabo.Calendar.MonthCalendar, dia As Date)
-        calendario.SelectDate(dia)
-        Dim tipo As Type = calendario.GetType()
-        Dim celula = DirectCast(tipo.GetMethod("AreaCelula", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendario, {Array.IndexOf(calendario.Dates, dia.Date)}), Rectangle)
-        Dim clique As New MouseEventArgs(MouseButtons.Left, 1, celula.X + celula.Width \ 2, celula.Y + celula.Height \ 2, 0)
-        tipo.GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(calendario, {clique})
     End Sub
 
     ' O texto do PDF que a impressora cups-pdf escreve em ~/PDF, esperado até achar o texto dado
@@ -361,8 +330,7 @@ Public Class AgendaTests
     <Fact>
     Public Sub ConfiguracoesDaAgenda_HorariosDosTurnosVaoParaOsServicos()
         Entra()
-        Dim ini As String = FuncoesGerais.App_Path() & "config.ini"
-        Dim antes As Byte() = If(File.Exists(ini), File.ReadAllBytes(ini), Nothing)
+        Dim restaura = GuardaPasta()
         ' A chave Run que o Windows sempre tem, onde a gravação tira o início automático
         Dim run As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
         Dim criada As Boolean = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(run) Is Nothing
@@ -383,7 +351,7 @@ Public Class AgendaTests
             Dim servicos = Aberta(Of FrmCadServicos)()
             Assert.Equal({"06:00", "22:00"}, {servicos.lblhoraentradaturno1.Text, servicos.lblhorafimturno3.Text})
         Finally
-            If antes Is Nothing Then File.Delete(ini) Else File.WriteAllBytes(ini, antes)
+            restaura()
             If criada Then Microsoft.Win32.Registry.CurrentUser.DeleteSubKey(run)
         End Try
     End Sub

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports zalratec
 
 ''' <summary>
@@ -8,21 +7,6 @@ Imports zalratec
 ''' Integer 2, de modo que uma coluna fora de ordem aparece no lugar errado da lista lida.
 ''' </summary>
 Public Class BancoDeDadosTests
-
-    Private Shared Function Preenchido(Of T As New)() As T
-        Dim obj As New T
-        For Each campo As FieldInfo In GetType(T).GetFields()
-            If campo.FieldType Is GetType(String) Then campo.SetValue(obj, campo.Name)
-            If campo.FieldType Is GetType(Boolean) Then campo.SetValue(obj, True)
-            If campo.FieldType Is GetType(Integer) Then campo.SetValue(obj, 2)
-        Next
-        GetType(T).GetField("codigo")?.SetValue(obj, 1)
-        Return obj
-    End Function
-
-    Private Shared Function Campos(texto As String) As List(Of String)
-        Return texto.Split(" "c).ToList()
-    End Function
 
     <Fact>
     Public Sub Usuarios_GravaELe()

@@ -1,22 +1,18 @@
-Imports System.IO
 Imports CarbonOffline
 
 ' Each test makes the offline base of its own CNPJ in App_Path (the tests' folder) and deletes the files it made.
 Public Class CarbonOfflineTests
     Implements IDisposable
 
-    Private ReadOnly pasta As String = AppDomain.CurrentDomain.BaseDirectory
     Private ReadOnly cnpj As String = "99." & Guid.NewGuid().GetHashCode().ToString("X8") & "/0001-90"
-    Private ReadOnly existiam As String() = Directory.GetFiles(pasta, "*baseoffline*")
+    Private ReadOnly restaura As Action = GuardaPasta(Function(a) a.Contains("baseoffline"))
 
     Public Sub New()
         Assert.True(New DadosLocalDBLite().CriarBasedeDadosOffline(cnpj, "", False))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each arquivo In Directory.GetFiles(pasta, "*baseoffline*").Except(existiam)
-            File.Delete(arquivo)
-        Next
+        restaura()
     End Sub
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports zalratec
 
@@ -8,39 +7,11 @@ Imports zalratec
 ''' </summary>
 Public Class CargaHorariaTests
 
-    Private Shared ReadOnly Property Principal As FrmTelaPrincipal
-        Get
-            Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-        End Get
-    End Property
-
     Private Shared Function Abre(item As ToolStripItem) As FrmCadCargaHoraria
         Principal.Show()
         item.PerformClick()
         Return Principal.MdiChildren.OfType(Of FrmCadCargaHoraria)().Last()
     End Function
-
-    Private Shared Sub Fecha()
-        For Each janela In Principal.MdiChildren
-            janela.Close()
-        Next
-        Principal.Close()
-    End Sub
-
-    ' Um clique (ou dois) do mouse no controle, pelo evento que o próprio controle dispara.
-    Private Shared Sub Clica(controle As Control, Optional duplo As Boolean = False)
-        Dim evento As String = If(duplo, "OnDoubleClick", "OnClick")
-        GetType(Control).GetMethod(evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
-    End Sub
-
-    ' Clica no dia como o usuário: no meio da célula do dia na grade do calendário.
-    Private Shared Sub ClicaDia(calendario As Pabo.Calendar.MonthCalendar, dia As Date)
-        calendario.SelectDate(dia)
-        Dim tipo As Type = calendario.GetType()
-        Dim celula = DirectCast(tipo.GetMethod("AreaCelula", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(calendario, {Array.IndexOf(calendario.Dates, dia.Date)}), Drawing.Rectangle)
-        Dim clique As New MouseEventArgs(MouseButtons.Left, 1, celula.X + celula.Width \ 2, celula.Y + celula.Height \ 2, 0)
-        tipo.GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(calendario, {clique})
-    End Sub
 
     Private Shared Sub GravaTurno(base As String)
         Dim turno As New Dadoshorarios.horariosObj With {.codigo = 1, .CH = "0001", .cor = "Green", .entrada01 = "08:00", .saida01 = "12:00", .entrada02 = "13:00", .saida02 = "17:00"}
@@ -91,7 +62,7 @@ Public Class CargaHorariaTests
             End Using
             Assert.Empty(New Dadoshorarios().Retornadadoshorarios("", 2, base, False))
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -123,7 +94,7 @@ Public Class CargaHorariaTests
                 Assert.StartsWith("Tempo Total a Ser Trabalhado: 08:00:00", m.Textos(1))
             End Using
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -166,7 +137,7 @@ Public Class CargaHorariaTests
             Assert.Equal({"0320241", "0420241", "0520241"}, Meses(base))
             Assert.Equal({"0001", "0001", "0000", "0001", "0000"}, {Dia(base, "0520241", 1), Dia(base, "0520241", 2), Dia(base, "0520241", 3), Dia(base, "0520241", 4), Dia(base, "0520241", 30)})
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -203,7 +174,7 @@ Public Class CargaHorariaTests
             Assert.Empty(Meses(base))
             Assert.Empty(New Dadoscargahorarias().Retornadadoscargahorarias("", 2, base))
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -230,7 +201,7 @@ Public Class CargaHorariaTests
             End Using
             Assert.Empty(New Dadosferiados().Retornadadosferiados("", 2, base))
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -274,7 +245,7 @@ Public Class CargaHorariaTests
             End Using
             Assert.Empty(New Dadosferias().Retornadadosferias("", 2, base))
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -299,7 +270,7 @@ Public Class CargaHorariaTests
             ' The last leave written opens in a new window.
             Assert.Equal("2", Principal.MdiChildren.OfType(Of FrmCadCargaHoraria)().Single().lblcodigoferias.Text)
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -328,7 +299,7 @@ Public Class CargaHorariaTests
             Assert.Empty(New Dadospreassinalados().Retornadadopreassinalados("", 2, base))
             Assert.Empty(tela.listviewintervalos.Items)
         Finally
-            Fecha()
+            FechaJanelas()
         End Try
     End Sub
 
@@ -347,7 +318,7 @@ Public Class CargaHorariaTests
             End Using
             Assert.DoesNotContain(Principal.MdiChildren, Function(janela) janela.Visible)
         Finally
-            Fecha()
+            FechaJanelas()
             listapermissoesdousuario = Nothing
         End Try
     End Sub

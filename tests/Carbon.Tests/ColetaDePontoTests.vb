@@ -1,11 +1,8 @@
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Security.Cryptography
-Imports System.Security.Cryptography.X509Certificates
 Imports System.Windows.Forms
-Imports MySqlConnector
 Imports zalratec
 
 ''' <summary>
@@ -17,44 +14,27 @@ Public Class ColetaDePontoTests
     Implements IDisposable
 
     Private ReadOnly base As String = Sessao.Entrar()
-    Private ReadOnly configuracao As String = App_Path() & "config.ini"
-    Private ReadOnly configuracaoanterior As Byte() = If(File.Exists(configuracao), File.ReadAllBytes(configuracao), Nothing)
-    Private ReadOnly pasta As String = Path.GetDirectoryName(App_Path() & "x")
-    Private ReadOnly existiam As String() = Directory.GetFiles(pasta)
+    Private ReadOnly restaura As Action = GuardaPasta(Function(a) a.StartsWith(App_Path()))
     Private ReadOnly status As New List(Of String)
     Private ReadOnly limpezas As New List(Of Action)
     Private tela As RecepcaoBiometrica
 
-    Private Shared ReadOnly Property Principal As FrmTelaPrincipal
-        Get
-            Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-        End Get
-    End Property
-
     ' Cada teste parte das opções padrão (sem config.ini).
     Public Sub New()
-        File.Delete(configuracao)
+        File.Delete(App_Path() & "config.ini")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
         Try
-            If tela IsNot Nothing AndAlso Not tela.IsDisposed Then tela.Close()
-            For Each janela In Application.OpenForms.OfType(Of FrmMensagens)().ToList()
-                janela.Close()
-            Next
-            Principal.Close()
+            FechaJanelas()
         Finally
             For Each limpeza In limpezas
                 limpeza()
             Next
             ModoOffline = False
             ConexaoClienteCrypt = base
-            If configuracaoanterior Is Nothing Then File.Delete(configuracao) Else File.WriteAllBytes(configuracao, configuracaoanterior)
-            For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a.StartsWith(App_Path()) AndAlso a <> configuracao)
-                File.Delete(arquivo)
-            Next
-            MySqlConnection.ClearAllPools()
+            restaura()
         End Try
     End Sub
 
@@ -71,18 +51,8 @@ Public Class ColetaDePontoTests
     ' O crachá digitado ou lido pelo leitor de código de barras, seguido de Enter.
     Private Sub Digitar(codigo As String)
         tela.txtcodigodebarras.Text = codigo
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.txtcodigodebarras, {New KeyPressEventArgs(ChrW(13))})
+        Dispara(tela.txtcodigodebarras, "KeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
-
-    Private Shared Function Espera(condicao As Func(Of Boolean), Optional segundos As Integer = 15) As Boolean
-        Dim limite = Now.AddSeconds(segundos)
-        Do
-            Application.DoEvents()
-            If condicao() Then Return True
-            Threading.Thread.Sleep(50)
-        Loop While Now < limite
-        Return False
-    End Function
 
     ' ---------- dados ----------
 
@@ -98,17 +68,7 @@ Public Class ColetaDePontoTests
         Return New Dadosinseridos().Retornadadosinseridos("", 2, base)
     End Function
 
-    Private Sub Executa(sql As String, ParamArray valores() As Object)
-        Using conexao As New MySqlConnection(base), comando As New MySqlCommand(sql, conexao)
-            For i = 0 To valores.Length - 1
-                comando.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            conexao.Open()
-            comando.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    ' ---------- o que fica fora do programa: dedo, porta serial, servidor SMTP, certificado ----------
+    ' ---------- o que fica fora do programa: o dedo ----------
 
     ' O dedo que os leitores simulados leem: o arquivo que FINGERPRINT_SAMPLE indica; o modelo é o SHA-256.
     Private ReadOnly dedo As String = Path.Combine(Path.GetTempPath(), "dedo" & Guid.NewGuid().ToString("N"))
@@ -122,86 +82,6 @@ Public Class ColetaDePontoTests
             Case 2 : Return "<?xml version=""1.0"" encoding=""UTF-8""?><Fid><Bytes>" & Convert.ToBase64String(modelo) & "</Bytes><Format>1769473</Format><Version>1.0.0</Version></Fid>"
             Case Else : Return "SUNSU" & hexa
         End Select
-    End Function
-
-    Private Shared Function PortaLivre() As Integer
-        Dim ouvinte As New TcpListener(IPAddress.Loopback, 0)
-        ouvinte.Start()
-        Dim porta = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
-        ouvinte.Stop()
-        Return porta
-    End Function
-
-    ' Um servidor SMTP local (aiosmtpd, do pacote python3-aiosmtpd) que guarda cada mensagem num Maildir.
-    Private Function ServidorSmtp() As String
-        Dim caixa = Path.Combine(Path.GetTempPath(), "caixa" & Guid.NewGuid().ToString("N"))
-        Dim porta = PortaLivre()
-        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m aiosmtpd -n -l 127.0.0.1:{porta} -c aiosmtpd.handlers.Mailbox {caixa}") With {.UseShellExecute = False})
-        limpezas.Add(Sub()
-                         servidor.Kill()
-                         servidor.WaitForExit()
-                         If Directory.Exists(caixa) Then Directory.Delete(caixa, True)
-                     End Sub)
-        Assert.True(Espera(Function()
-                               Try
-                                   Using cliente As New TcpClient("127.0.0.1", porta)
-                                       Return True
-                                   End Using
-                               Catch ex As SocketException
-                                   Return False
-                               End Try
-                           End Function, 10))
-        Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.example", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
-        ' como a tela de configurações grava a senha
-        Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
-        Return caixa
-    End Function
-
-    ' Cada mensagem recebida: o cabeçalho e o corpo (já decodificado quando veio em base64).
-    Private Shared Function Mensagens(caixa As String) As List(Of Tuple(Of String, String))
-        Dim lidas As New List(Of Tuple(Of String, String))
-        If Not Directory.Exists(caixa) Then Return lidas
-        For Each arquivo In Directory.GetFiles(caixa, "*", SearchOption.AllDirectories)
-            Dim partes = File.ReadAllText(arquivo).Split({vbLf & vbLf}, 2, StringSplitOptions.None)
-            Dim corpo = partes(1)
-            If partes(0).Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
-            lidas.Add(Tuple.Create(partes(0), corpo))
-        Next
-        Return lidas
-    End Function
-
-    ' O certificado da empresa no repositório X509 do usuário (My), autoassinado, com o CNPJ no assunto.
-    ' Sob o Mono a chave privada de um certificado do repositório fica no contêiner de chaves cujo nome é
-    ' o hash do certificado; Mono.Security (do mono-complete) monta o certificado.
-    Private Function CertificadoDaEmpresa(cnpj As String) As RSACryptoServiceProvider
-        Dim monoseguranca = Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
-        Dim par As New RSACryptoServiceProvider(1024)
-        Dim construtor As Object = Activator.CreateInstance(monoseguranca.GetType("Mono.Security.X509.X509CertificateBuilder"), CByte(3))
-        construtor.SerialNumber = Guid.NewGuid().ToByteArray()
-        construtor.IssuerName = "CN=EMPRESA TESTE LTDA:" & cnpj
-        construtor.SubjectName = "CN=EMPRESA TESTE LTDA:" & cnpj
-        construtor.NotBefore = Now.AddDays(-1)
-        construtor.NotAfter = Now.AddDays(1)
-        construtor.SubjectPublicKey = par
-        construtor.Hash = "SHA1"
-        Dim bruto As Byte() = construtor.Sign(par)
-        Dim certificadomono As Object = Activator.CreateInstance(monoseguranca.GetType("Mono.Security.X509.X509Certificate"), bruto)
-        Dim chave As New RSACryptoServiceProvider(New CspParameters With {.KeyContainerName = BitConverter.ToString(certificadomono.Hash).Replace("-", "")})
-        chave.ImportParameters(par.ExportParameters(True))
-        chave.PersistKeyInCsp = True
-        Dim certificado As New X509Certificate2(bruto)
-        Dim repositorio As New X509Store(StoreName.My, StoreLocation.CurrentUser)
-        repositorio.Open(OpenFlags.ReadWrite)
-        repositorio.Add(certificado)
-        limpezas.Add(Sub()
-                         repositorio.Remove(certificado)
-                         repositorio.Close()
-                         chave.PersistKeyInCsp = False
-                         chave.Clear()
-                     End Sub)
-        Return par
     End Function
 
     ' ---------- 64: digital, com cada um dos três leitores (opção 02) ----------
@@ -324,7 +204,7 @@ Public Class ColetaDePontoTests
         Digitar("1234")
         Assert.Equal("Setor NÃO PERMITIDO!(VENDAS)", tela.lblstatus.Text)
         ' inativado com a coleta aberta: a leitura Nitgen relê o cadastro
-        Executa("UPDATE funcionarios SET ativo = 0 WHERE codigo = @p0", 8)
+        Executa(base, "UPDATE funcionarios SET ativo = 0 WHERE codigo = @p0", 8)
         File.WriteAllBytes(dedo, {8, 8})
         Assert.True(Espera(Function() tela.lblstatus.Text = "Cadastro INATIVADO!(8)"))
         Assert.Empty(Marcacoes())
@@ -380,13 +260,11 @@ Public Class ColetaDePontoTests
     <Fact>
     Public Sub AposMarcar_ComprovanteAssinadoPorEmailImpressoraESom()
         Funcionario(7, "ANA LIMA", "1234", email:="ana@empresa.example")
-        Dim caixa = ServidorSmtp()
-        Dim chave = CertificadoDaEmpresa("11222333000181")
+        Dim caixa = ServidorSmtp(limpezas)
+        Dim chave = CertificadoDaEmpresa(limpezas)
         Dim som = Path.Combine(Path.GetTempPath(), "semsom" & Guid.NewGuid().ToString("N") & ".wav")
-        Dim pdf = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim impressos = If(Directory.Exists(pdf), Directory.GetFiles(pdf), {})
-        Dim novos = Function() If(Directory.Exists(pdf), Directory.GetFiles(pdf).Except(impressos).ToList(), New List(Of String))
-        limpezas.Add(Sub() novos().ForEach(AddressOf File.Delete))
+        Dim novos = NovosPdfs()
+        limpezas.Add(Sub() Array.ForEach(novos(), AddressOf File.Delete))
         Configuracoes.Gravar_opcao_padrao("28", True, App_Path)
         Configuracoes.Gravar_opcao_padrao("22", True, App_Path)
         Configuracoes.Gravar_opcao_padrao("23", True, App_Path)
@@ -412,10 +290,10 @@ Public Class ColetaDePontoTests
         Funcionario(7, "ANA LIMA", "1234", cargahoraria:="1")
         Funcionario(8, "BRUNO COSTA", "5678")
         ' a escala do mês dá hoje o horário 0001, de entrada às 00:00
-        Executa("INSERT INTO horarios (codigo, CH, cor, entrada01, saida01, entrada02, saida02) VALUES (1, '0001', '', '00:00', '12:00', '13:00', '23:59')")
-        Executa($"INSERT INTO cargapormes (d{Now.Day:00}, mes, ano, cargahoraria, codigogerado) VALUES ('0001', @p0, @p1, 1, '1')", Now.Month, Now.Year)
-        Executa("UPDATE empresas SET email = @p0 WHERE codigo = 1", "rh@empresa.example")
-        Dim caixa = ServidorSmtp()
+        Executa(base, "INSERT INTO horarios (codigo, CH, cor, entrada01, saida01, entrada02, saida02) VALUES (1, '0001', '', '00:00', '12:00', '13:00', '23:59')")
+        Executa(base, $"INSERT INTO cargapormes (d{Now.Day:00}, mes, ano, cargahoraria, codigogerado) VALUES ('0001', @p0, @p1, 1, '1')", Now.Month, Now.Year)
+        Executa(base, "UPDATE empresas SET email = @p0 WHERE codigo = 1", "rh@empresa.example")
+        Dim caixa = ServidorSmtp(limpezas)
         Configuracoes.Gravar_opcao_padrao("162", True, App_Path)
         Configuracoes.Gravar_opcaotexto_padrao("97", "0", App_Path)
         Configuracoes.Gravar_opcao_padrao("209", True, App_Path)
@@ -467,7 +345,7 @@ Public Class ColetaDePontoTests
     <Fact>
     Public Sub Bandeja_EscEscondeIconeMostraSairFechaEDetectarSensorAbreOPainel()
         Abrir()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela, {New KeyEventArgs(Keys.Escape)})
+        Dispara(tela, "KeyDown", New KeyEventArgs(Keys.Escape))
         Assert.False(tela.Visible)
         Assert.True(tela.NotifyIcon1.Visible)
         GetType(NotifyIcon).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.NotifyIcon1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})

@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 Imports zalratec
@@ -14,30 +11,18 @@ Public Class FerramentasDoPontoTests
     Implements IDisposable
 
     Private conexao As String
-    Private ReadOnly Principal As FrmTelaPrincipal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
     ' O que os testes deixam fora da base: config.ini (opções 08-11 e 99), relatórios e bases offline na pasta.
-    Private ReadOnly config As String = App_Path() & "config.ini"
-    Private ReadOnly configoriginal As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
-    Private ReadOnly pasta As String = Path.GetDirectoryName(App_Path() & "x")
-    Private ReadOnly existiam As String() = Directory.GetFiles(pasta, "*", SearchOption.AllDirectories)
+    Private ReadOnly restaura As Action = GuardaPasta(Function(a) a.EndsWith(".html") Or a.Contains("baseoffline"))
     Private ReadOnly desfazer As New List(Of Action)
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each acao In desfazer
             acao()
         Next
-        For Each aberta In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f Is frmprint OrElse f.MdiParent Is Principal).ToList
-            aberta.Close()
-        Next
-        Principal.Close()
+        FechaJanelas()
         ModoOffline = False
         cancelaemissaorelatorio = False
-        If configoriginal Is Nothing Then File.Delete(config) Else File.WriteAllText(config, configoriginal)
-        For Each arquivo In Directory.GetFiles(pasta, "*", SearchOption.AllDirectories).Except(existiam)
-            If arquivo.EndsWith(".html") Or arquivo.Contains("baseoffline") Then File.Delete(arquivo)
-        Next
-        ' cada teste tem a sua base; as conexões que o pool guardaria esgotariam o servidor
-        MySqlConnector.MySqlConnection.ClearAllPools()
+        restaura()
     End Sub
 
     ''' <summary>Empresa 1, os funcionários 1 (ANA) e 2 (BRUNO), ativos, da empresa 1, na escala 1.</summary>
@@ -78,17 +63,6 @@ Public Class FerramentasDoPontoTests
         Next
     End Sub
 
-    ''' <summary>O que o mouse faz: On&lt;evento&gt; do controle.</summary>
-    Private Shared Sub Dispara(controle As Control, evento As String, Optional args As EventArgs = Nothing)
-        controle.GetType().GetMethod("On" & evento, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {If(args, EventArgs.Empty).GetType()}, Nothing).Invoke(controle, {If(args, EventArgs.Empty)})
-    End Sub
-
-    Private Shared Sub ClicaDia(calendario As Pabo.Calendar.MonthCalendar, dia As Date)
-        calendario.SelectDate(dia)
-        Dim celula = DirectCast(calendario.GetType().GetMethod("AreaCelula", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(calendario, {Array.IndexOf(calendario.Dates, dia.Date)}), Drawing.Rectangle)
-        Dispara(calendario, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, celula.X + 2, celula.Y + 2, 0))
-    End Sub
-
     Private Shared Sub Seleciona(lista As ListView, hora As String)
         lista.SelectedItems.Clear()
         lista.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = hora).Selected = True
@@ -109,15 +83,6 @@ Public Class FerramentasDoPontoTests
         Catch ex As System.ComponentModel.Win32Exception When ex.StackTrace.Contains("Process.Start")
         End Try
     End Sub
-
-    Private Shared Function Espera(condicao As Func(Of Boolean), segundos As Integer) As Boolean
-        Dim limite = Now.AddSeconds(segundos)
-        While Not condicao() AndAlso Now < limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(100)
-        End While
-        Return condicao()
-    End Function
 
     ''' <summary>Ferramentas › Ajuste de Ponto, o funcionário 1 digitado e o dia clicado no calendário.</summary>
     Private Function AjusteDoDia(dia As Date) As FrmFerramentasdoPonto
@@ -162,36 +127,6 @@ Public Class FerramentasDoPontoTests
     Private Shared Function TempoReal(j As FrmFerramentasdoPonto) As String()
         Return j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToArray
     End Function
-
-    ''' <summary>
-    ''' Um servidor SMTP local (python3 -m aiosmtpd, pacote python3-aiosmtpd) que guarda as mensagens num
-    ''' Maildir, e as opções 08 a 11 apontando para ele, a senha gravada como a tela de configurações a grava.
-    ''' </summary>
-    Private Sub ServidorSmtp(caixa As String)
-        Dim ouvinte As New TcpListener(IPAddress.Loopback, 0)
-        ouvinte.Start()
-        Dim porta = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
-        ouvinte.Stop()
-        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox " & caixa) With {.UseShellExecute = False})
-        desfazer.Add(Sub()
-                         servidor.Kill()
-                         servidor.WaitForExit()
-                         If Directory.Exists(caixa) Then Directory.Delete(caixa, True)
-                     End Sub)
-        Assert.True(Espera(Function()
-                               Try
-                                   Using cliente As New TcpClient("127.0.0.1", porta)
-                                       Return True
-                                   End Using
-                               Catch ex As SocketException
-                                   Return False
-                               End Try
-                           End Function, 10))
-        Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.example", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
-    End Sub
 
     ' ---------- 71, 72: ponto em tempo real ----------
 
@@ -330,20 +265,16 @@ Public Class FerramentasDoPontoTests
         Call New Dadosfuncionarios().Atualizarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 1, .nome = "ANA", .codempresa = "1", .email = "ana@empresa.example"}, 2, conexao)
         Dim dia As Date = Today.AddDays(-3)
         Marca(dia, "08:00", "2")
-        Dim caixa = Path.Combine(Path.GetTempPath(), "caixa" & Guid.NewGuid().ToString("N"))
-        ServidorSmtp(caixa)
+        Dim caixa = ServidorSmtp(desfazer)
         Dim j = AjusteDoDia(dia)
         Seleciona(j.listamarcacoes, "08:00")
         j.cmdreenviaconfirmacao.PerformClick()
         Assert.Equal("E-mail de Confirmação enviado com sucesso! (ana@empresa.example)", Principal.StatusServidor.Text)
-        Dim chegadas = Path.Combine(caixa, "new")
-        Assert.True(Espera(Function() Directory.Exists(chegadas) AndAlso Directory.GetFiles(chegadas).Any, 10))
-        Dim mensagem = File.ReadAllText(Directory.GetFiles(chegadas)(0))
-        Assert.Contains("To: ana@empresa.example", mensagem)
-        Assert.Contains("(ANA) - PONTO REGISTRADO", mensagem)
-        Dim corpo = mensagem.Substring(mensagem.IndexOf(vbLf & vbLf) + 2)
-        If mensagem.Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
-        Assert.Contains("CONFIRMAÇÃO REENVIADA EM", corpo)
+        Assert.True(Espera(Function() Mensagens(caixa).Any, 10))
+        Dim mensagem = Mensagens(caixa)(0)
+        Assert.Contains("To: ana@empresa.example", mensagem.Item1)
+        Assert.Contains("(ANA) - PONTO REGISTRADO", mensagem.Item1)
+        Assert.Contains("CONFIRMAÇÃO REENVIADA EM", mensagem.Item2)
     End Sub
 
     <Fact>
@@ -359,11 +290,10 @@ Public Class FerramentasDoPontoTests
         Assert.Equal({"EMPRESA TESTE LTDA", "ANA", Format(dia, "dd/MM/yyyy"), "12:00", "ESQUECEU O CRACHÁ"},
                      {recibo.lblrazaosocial2.Text, recibo.lblnomefuncionario.Text, recibo.lbldatajustificativa.Text, recibo.lblhorario.Text, recibo.lbljustificativa.Text.Trim})
         ' a impressora padrão: CUPS com cups-pdf, que grava ~/PDF
-        Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        Dim novos = NovosPdfs()
         recibo.cmdimprimir.PerformClick()
         Assert.True(recibo.IsDisposed)
-        Assert.True(Espera(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Length > antes, 30))
+        Assert.True(Espera(Function() novos().Any, 30))
     End Sub
 
     ' ---------- 78: justificativas ----------

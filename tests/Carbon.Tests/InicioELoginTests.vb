@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports zalratec
 
@@ -14,28 +13,19 @@ Public Class InicioELoginTests
     ' App_Path é a pasta dos testes seguida de "\", que no Linux faz parte do nome: os arquivos do programa ficam
     ' ao lado da pasta, com nomes que começam por ela.
     Private ReadOnly config As String = App_Path() & "config.ini"
-    Private ReadOnly guardado As String = Path.GetTempFileName()
-    Private ReadOnly existiam As String()
-
-    Private Shared Function ArquivosDoPrograma() As String()
-        Return Directory.GetFiles(Path.GetDirectoryName(App_Path())).Where(Function(arquivo) arquivo.StartsWith(App_Path())).ToArray()
-    End Function
+    Private ReadOnly restaura As Action = GuardaPasta(Function(arquivo) arquivo.StartsWith(App_Path()))
 
     ' Cada teste começa sem config.ini, como num PC novo; um que já houvesse volta no fim.
     Public Sub New()
-        If File.Exists(config) Then File.Copy(config, guardado, True) : File.Delete(config) Else File.Delete(guardado)
-        existiam = ArquivosDoPrograma()
+        File.Delete(config)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each janela In Application.OpenForms.Cast(Of Form).ToList()
             janela.Dispose()
         Next
-        For Each arquivo In ArquivosDoPrograma().Except(existiam)
-            File.Delete(arquivo)
-        Next
+        restaura()
         If Directory.Exists(App_Path()) Then Directory.Delete(App_Path())
-        If File.Exists(guardado) Then File.Move(guardado, config)
         ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : ModoOffline = False : nomeaplicativo = "Carbon System"
         CodigoUsuarioLogado = "" : NomeUsuarioLogado = "" : EmpresaUsuarioLogado = "" : listapermissoesdousuario = New List(Of String)
     End Sub
@@ -76,7 +66,7 @@ Public Class InicioELoginTests
     End Function
 
     Private Shared Sub Tecla(janela As Form, tecla As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(janela, {New KeyEventArgs(tecla)})
+        Dispara(janela, "KeyDown", New KeyEventArgs(tecla))
     End Sub
 
     <Fact>

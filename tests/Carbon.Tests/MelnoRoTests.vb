@@ -25,24 +25,6 @@ Public Class MelnoRoTests
         CType(foto.Controls.Find(botao, True)(0), Button).PerformClick()
     End Sub
 
-    ' Responde à janela de escolha de arquivo quando ela abrir: escolhe o arquivo, ou cancela com Nothing
-    Private Sub RespondeJanelaArquivo(arquivo As String)
-        Dim relogio As New Timer With {.Interval = 100}
-        AddHandler relogio.Tick,
-            Sub()
-                Dim dialogo = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = "Selecione o Arquivo de Imagem")
-                If dialogo Is Nothing Then Exit Sub
-                relogio.Stop()
-                If arquivo Is Nothing Then
-                    dialogo.Close()
-                    Exit Sub
-                End If
-                dialogo.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
-                dialogo.AcceptButton.PerformClick()
-            End Sub
-        relogio.Start()
-    End Sub
-
     <Fact>
     Public Sub SemCamera_ArquivoEscolhidoVaiParaFotosENaPasta()
         Dim conexao = BancoDeTeste.NovaBase()
@@ -54,7 +36,7 @@ Public Class MelnoRoTests
 
         Assert.False(foto.IniciaComponentecapturafoto(3, "7", "2", conexao))
         Assert.Equal(1, CType(foto.Controls.Find("Taborigemfoto", True)(0), TabControl).SelectedIndex)
-        RespondeJanelaArquivo(arquivo)
+        EscolheArquivo(arquivo)
         Clica(foto, "Piccarregafoto")
 
         Assert.Equal("OK", foto.Text)
@@ -92,7 +74,7 @@ Public Class MelnoRoTests
         Dim foto = AbreControle(Nothing)
         foto.IniciaComponentecapturafoto(9, "5", "2", conexao)
 
-        RespondeJanelaArquivo(Nothing)
+        EscolheArquivo(Nothing)
         Clica(foto, "Piccarregafoto")
         Assert.Equal("", foto.Text)
         Assert.Null(New zalratec.DadosFotos().RetornaFotoServidorAsByte("5", 9, 2, conexao))

@@ -12,13 +12,9 @@ Public Class RelatoriosTelasTests
 
     Private conexao As String
     Private marcacoes As Integer
-    Private ReadOnly Principal As FrmTelaPrincipal = Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-    Private ReadOnly configuracao As String = App_Path() & "config.ini"
-    Private ReadOnly configuracaoantes As String = If(File.Exists(configuracao), File.ReadAllText(configuracao), Nothing)
+    Private ReadOnly restaura As Action = GuardaPasta()
+    Private ReadOnly limpezas As New List(Of Action)
     Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-    ''' <summary>A pasta em que caem os arquivos de App_Path(): sem MONO_IOMAP, o "\" de App_Path fica no nome.</summary>
-    Private ReadOnly saida As String = Path.GetDirectoryName(App_Path() & "x")
-    Private ReadOnly arquivosantes As String() = Directory.GetFiles(saida)
 
     ''' <summary>
     ''' Empresa 1; a escala 1 de março de 2024 (CH 0001, 08-12 13-17, nos dias úteis; folga nos fins de semana);
@@ -59,11 +55,6 @@ Public Class RelatoriosTelasTests
         dia.Text = Format(valor, "dd")
         mes.SelectedIndex = valor.Month - 1
         ano.Text = CStr(valor.Year)
-    End Sub
-
-    ''' <summary>O clique (OnClick) ou o duplo clique (OnDoubleClick) do usuário numa lista.</summary>
-    Private Shared Sub Clica(lista As ListView, evento As String)
-        GetType(ListView).GetMethod(evento, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(lista, {EventArgs.Empty})
     End Sub
 
     Private Shared Function Linhas(lista As ListView, ParamArray colunas() As Integer) As List(Of String)
@@ -141,18 +132,18 @@ Public Class RelatoriosTelasTests
     End Class
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each filho In Principal.MdiChildren
-            filho.Close()
-        Next
-        Principal.Close()
+        FechaJanelas()
         Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio.Close()
         impressaomodosimples = True
         ajustenoturnoiniciado = False
-        For Each novo In Directory.GetFiles(saida).Except(arquivosantes).Concat(Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(pasta) & "*"))
+        For Each limpeza In limpezas
+            limpeza()
+        Next
+        For Each novo In Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(pasta) & "*")
             File.Delete(novo)
         Next
         If Directory.Exists(pasta) Then Directory.Delete(pasta, True)
-        If configuracaoantes IsNot Nothing Then File.WriteAllText(configuracao, configuracaoantes)
+        restaura()
     End Sub
 
     Private Function Espelho() As FrmJanelaRelatoriosFuncionarios
@@ -215,7 +206,7 @@ Public Class RelatoriosTelasTests
             relatorios.CmdEnviaImpressao.PerformClick()
         End Using
         ' A cópia que vai para o PrintHtml.exe (que não vem com o programa), sem acentos.
-        Dim impresso As String = Directory.GetFiles(saida, "*printtmp*.html").Single()
+        Dim impresso As String = Directory.GetFiles(Path.GetDirectoryName(App_Path() & "x"), "*printtmp*.html").Single()
         Assert.Contains("Funcionario: 1 - ANA", File.ReadAllText(impresso))
         Assert.Equal("Arquivo Impresso com Sucesso!", Principal.StatusServidor.Text)
     End Sub
@@ -239,7 +230,7 @@ Public Class RelatoriosTelasTests
         Assert.Contains("LICENC", File.ReadAllText(App_Path() & "RelatórioGeraldeMarcaçõesdePonto432024_632024.html"))
 
         relatorios.ListaFuncionariosgeral.Items(2).Selected = True
-        Clica(relatorios.ListaFuncionariosgeral, "OnClick")
+        Clica(relatorios.ListaFuncionariosgeral)
         relatorios.CmdAjustaPonto.PerformClick()
         Dim ajuste = Janela(Of FrmFerramentasdoPonto)()
         Assert.Equal(1, ajuste.TabFerramentas.SelectedIndex)
@@ -260,7 +251,7 @@ Public Class RelatoriosTelasTests
         Assert.Contains("BRUNO", File.ReadAllText(App_Path() & "RelatóriodeFériasLicençasporPeríodo132024_3132024.html"))
 
         relatorios.listaferias.Items(0).Selected = True
-        Clica(relatorios.listaferias, "OnDoubleClick")
+        Clica(relatorios.listaferias, duplo:=True)
         Assert.NotEmpty(Principal.MdiChildren.OfType(Of FrmCadCargaHoraria)())
     End Sub
 
@@ -329,17 +320,6 @@ Public Class RelatoriosTelasTests
         Assert.Equal("05/03/2024", ajuste.lbldata.Text)
     End Sub
 
-    ''' <summary>Os PDFs novos que a impressora PDF (CUPS com cups-pdf) escreveu em ~/PDF, esperados por até 60 s.</summary>
-    Private Shared Function Impressos(antes As String(), Optional quantos As Integer = 1) As String()
-        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim relogio = Stopwatch.StartNew()
-        Do
-            Dim novos = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Except(antes).ToArray(), {})
-            If novos.Length >= quantos OrElse relogio.Elapsed.TotalSeconds > 60 Then Return novos
-            Threading.Thread.Sleep(500)
-        Loop
-    End Function
-
     ''' <summary>
     ''' O PrintPreviewControl do Mono deixa no documento o controlador da prévia depois de desenhá-la (o do .NET
     ''' devolve o anterior), e a impressão seguinte iria para a prévia: o teste devolve o controlador padrão.
@@ -349,11 +329,6 @@ Public Class RelatoriosTelasTests
         Application.DoEvents()
         folha.PrintPreviewControl1.Document.PrintController = New Drawing.Printing.StandardPrintController()
     End Sub
-
-    Private Shared Function PdfsAntes() As String()
-        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Return If(Directory.Exists(pdfs), Directory.GetFiles(pdfs), {})
-    End Function
 
     <Fact>
     Public Sub Jornada_DetalhadoNaFolhaImpressoESalvoEmArquivo()
@@ -366,13 +341,13 @@ Public Class RelatoriosTelasTests
         Assert.True(folha.Visible)
         Assert.Equal("Relatório Detalhado de Jornada de Trabalho (1)", folha.PrintPreviewControl1.Document.DocumentName)
 
-        Dim antes = PdfsAntes()
+        Dim novos = NovosPdfs()
         Using New Dialogos(pasta & ".pdf")
             DepoisDaPrevia(folha)
             folha.cmdimprimir.PerformClick()
             folha.cmdsalvar.PerformClick()
         End Using
-        Assert.NotEmpty(Impressos(antes))
+        Assert.True(Espera(Function() novos().Any, 60))
         ' Impresso em arquivo, o relatório sai em PostScript, seja qual for o nome.
         Assert.StartsWith("%!PS", File.ReadAllText(pasta & ".pdf"))
     End Sub
@@ -391,11 +366,12 @@ Public Class RelatoriosTelasTests
         folha.cmdeditar.PerformClick()
         Assert.False(folha.txtrelatorio.ReadOnly)
         folha.txtrelatorio.Text = "Jornada conferida."
-        Using correio As New Correio(), respostas As New Dialogos(pasta, digitado:="gerente@empresa.teste")
+        Dim caixa = ServidorSmtp(limpezas)
+        Using respostas As New Dialogos(pasta, digitado:="gerente@empresa.teste")
             folha.cmdenviaemail.PerformClick()
-            Dim mensagem As String = correio.Recebido()
-            Assert.Contains("To: gerente@empresa.teste", mensagem)
-            Assert.Contains("Jornada conferida.", mensagem)
+            Assert.True(Espera(Function() Mensagens(caixa).Any, 10))
+            Assert.Contains("To: gerente@empresa.teste", Mensagens(caixa)(0).Item1)
+            Assert.Contains("Jornada conferida.", Mensagens(caixa)(0).Item2)
         End Using
     End Sub
 
@@ -407,13 +383,14 @@ Public Class RelatoriosTelasTests
         ' O detalhado de cada um vai direto para a impressora escolhida.
         analise.chkgeraimpressao.Checked = True
         Assert.Equal("PDF", analise.ComboImpressoras.Text)
-        Dim antes = PdfsAntes()
+        Dim novos = NovosPdfs()
         analise.cmdanalisaperiodo.PerformClick()
-        Assert.Equal(2, Impressos(antes, 2).Length)
+        Espera(Function() novos().Length >= 2, 60)
+        Assert.Equal(2, novos().Length)
         ' Para o grupo, o tempo das faltas sai do total a trabalhar (40 - 24 h): ANA faz 30 min de extras.
         Assert.Equal({"ANA 1 16:30:00 00:30:00 00:00:00 03", "BRUNO 2 00:00:00 00:00:00 16:00:00 03"}, Linhas(analise.listaresumofuncionarios, 0, 1, 2, 3, 4, 7))
 
-        antes = PdfsAntes()
+        novos = NovosPdfs()
         analise.cmdimprimeresumo.PerformClick()
         Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
         Assert.Equal("Resumo de Horas Trabalhadas", folha.PrintPreviewControl1.Document.DocumentName)
@@ -421,81 +398,24 @@ Public Class RelatoriosTelasTests
             DepoisDaPrevia(folha)
             folha.cmdimprimir.PerformClick()
         End Using
-        Assert.NotEmpty(Impressos(antes))
+        Assert.True(Espera(Function() novos().Any, 60))
     End Sub
-
-    ''' <summary>
-    ''' O servidor SMTP local (python3-aiosmtpd) nas opções 08-11 de e-mail, como a tela de configurações as grava;
-    ''' Recebido devolve as mensagens que ele recebeu.
-    ''' </summary>
-    Private Class Correio
-        Implements IDisposable
-
-        Private ReadOnly servidor As Process
-        Private ReadOnly mensagens As New Text.StringBuilder
-
-        Public Sub New()
-            Dim livre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            livre.Start()
-            Dim porta As Integer = CType(livre.LocalEndpoint, Net.IPEndPoint).Port
-            livre.Stop()
-            servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            AddHandler servidor.OutputDataReceived, Sub(origem, linha)
-                                                        SyncLock mensagens
-                                                            mensagens.AppendLine(linha.Data)
-                                                        End SyncLock
-                                                    End Sub
-            servidor.BeginOutputReadLine()
-            Dim relogio = Stopwatch.StartNew()
-            Do
-                Try
-                    Using New Net.Sockets.TcpClient("127.0.0.1", porta)
-                    End Using
-                    Exit Do
-                Catch ex As Net.Sockets.SocketException When relogio.Elapsed.TotalSeconds < 20
-                    Threading.Thread.Sleep(200)
-                End Try
-            Loop
-            Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
-            Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.teste", App_Path)
-            Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
-            Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
-        End Sub
-
-        Public Function Recebido() As String
-            Dim relogio = Stopwatch.StartNew()
-            Do
-                SyncLock mensagens
-                    If mensagens.ToString.Contains("END MESSAGE") OrElse relogio.Elapsed.TotalSeconds > 10 Then Return mensagens.ToString
-                End SyncLock
-                Threading.Thread.Sleep(200)
-            Loop
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            servidor.Kill()
-            servidor.WaitForExit()
-        End Sub
-    End Class
 
     <Fact>
     Public Sub Jornada_ArquivoDeEventosEnviadoAContabilidade()
         Base()
-        Using comando As New MySqlConnector.MySqlCommand("UPDATE empresas SET email3 = @email WHERE codigo = 1", New MySqlConnector.MySqlConnection(conexao))
-            comando.Parameters.AddWithValue("@email", "contador@escritorio.teste")
-            comando.Connection.Open()
-            comando.ExecuteNonQuery()
-            comando.Connection.Close()
-        End Using
+        Executa(conexao, "UPDATE empresas SET email3 = @p0 WHERE codigo = 1", "contador@escritorio.teste")
         Dim analise = Jornada()
         analise.chkgeratodosfuncionarios.Checked = True
         analise.cmdanalisaperiodo.PerformClick()
-        Using correio As New Correio(), respostas As New Dialogos(pasta & ".txt", DialogResult.Yes)
+        Dim caixa = ServidorSmtp(limpezas)
+        Using respostas As New Dialogos(pasta & ".txt", DialogResult.Yes)
             analise.cmdexportaarquivoeventos.PerformClick()
-            Dim mensagem As String = correio.Recebido()
-            Assert.Contains("To: contador@escritorio.teste", mensagem)
-            Assert.Contains("Subject: =?utf-8?Q?ARQUIVO=20DE=20EVENTOS=20POR=20PER", mensagem)
-            Assert.Contains("attachment; filename=" & Path.GetFileName(pasta) & ".txt", mensagem)
+            Assert.True(Espera(Function() Mensagens(caixa).Any, 10))
+            Dim mensagem = Mensagens(caixa)(0)
+            Assert.Contains("To: contador@escritorio.teste", mensagem.Item1)
+            Assert.Contains("Subject: =?utf-8?Q?ARQUIVO=20DE=20EVENTOS=20POR=20PER", mensagem.Item1)
+            Assert.Contains("attachment; filename=" & Path.GetFileName(pasta) & ".txt", mensagem.Item2)
         End Using
         ' Uma linha por funcionário do resumo, com os totais analisados.
         Dim eventos As String() = File.ReadAllLines(pasta & ".txt")

@@ -1,9 +1,6 @@
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Security.Cryptography
-Imports System.Security.Cryptography.X509Certificates
 Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports MySqlConnector
@@ -20,20 +17,12 @@ Public Class UtilitariosTests
 
     Private ReadOnly base As String = Sessao.Entrar()
     Private ReadOnly configuracao As String = App_Path() & "config.ini"
-    Private ReadOnly configuracaoanterior As Byte() = If(File.Exists(configuracao), File.ReadAllBytes(configuracao), Nothing)
-    Private ReadOnly pasta As String = Path.GetDirectoryName(App_Path() & "x")
-    Private ReadOnly existiam As String() = Directory.GetFiles(pasta)
+    Private ReadOnly restaura As Action = GuardaPasta()
     Private ReadOnly temporaria As String = Path.Combine(Path.GetTempPath(), "utilitarios" & Guid.NewGuid().ToString("N"))
     Private ReadOnly limpezas As New List(Of Action)
     ' a pasta de dados que a tela de configurações grava no registro a cada gravação
     Private ReadOnly semchave As Boolean = Registry.CurrentUser.OpenSubKey("Software\CarbonServices") Is Nothing
     Private Const CNPJ As String = "11222333000181"
-
-    Private Shared ReadOnly Property Principal As FrmTelaPrincipal
-        Get
-            Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-        End Get
-    End Property
 
     Public Sub New()
         File.Delete(configuracao)
@@ -44,21 +33,14 @@ Public Class UtilitariosTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
         Try
-            For Each janela In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Principal).ToList()
-                janela.Close()
-            Next
-            Principal.Close()
+            FechaJanelas()
         Finally
             For Each limpeza In limpezas
                 limpeza()
             Next
             If semchave Then Registry.CurrentUser.OpenSubKey("Software", True).DeleteSubKeyTree("CarbonServices", False)
-            If configuracaoanterior Is Nothing Then File.Delete(configuracao) Else File.WriteAllBytes(configuracao, configuracaoanterior)
-            For Each arquivo In Directory.GetFiles(pasta).Except(existiam).Where(Function(a) a <> configuracao)
-                File.Delete(arquivo)
-            Next
+            restaura()
             Directory.Delete(temporaria, True)
-            MySqlConnection.ClearAllPools()
         End Try
     End Sub
 
@@ -121,16 +103,6 @@ Public Class UtilitariosTests
         Return String.Join(" ", caminhos.Select(Function(c) """" & c & """"))
     End Function
 
-    Private Shared Function Espera(condicao As Func(Of Boolean), Optional segundos As Integer = 15) As Boolean
-        Dim limite = Now.AddSeconds(segundos)
-        Do
-            Application.DoEvents()
-            If condicao() Then Return True
-            Threading.Thread.Sleep(20)
-        Loop While Now < limite
-        Return False
-    End Function
-
     Private Shared Function Utilitarios() As FrmMensagens
         Return Principal.MdiChildren.OfType(Of FrmMensagens)().Last()
     End Function
@@ -154,16 +126,6 @@ Public Class UtilitariosTests
         Dim lista = New Dadosinseridos().Retornadadosinseridos("", 2, base)
         Return Enumerable.Range(0, lista.Count \ 6).Select(Function(i) lista.Skip(i * 6).Take(6).ToArray()).ToList()
     End Function
-
-    Private Sub Executa(sql As String, ParamArray valores() As Object)
-        Using conexao As New MySqlConnection(base), comando As New MySqlCommand(sql, conexao)
-            For i = 0 To valores.Length - 1
-                comando.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            conexao.Open()
-            comando.ExecuteNonQuery()
-        End Using
-    End Sub
 
     ' As justificativas que ficaram: data do cadastro e usuário que lançou.
     Private Function Apresentacoes() As List(Of String)
@@ -193,48 +155,7 @@ Public Class UtilitariosTests
         Return Format(nsr, "000000000") & "3" & data.Replace("/", "") & hora.Replace(":", "") & pis.PadLeft(12, "0"c)
     End Function
 
-    ' ---------- o que fica fora do programa: porta serial, servidor SMTP, certificado ----------
-
-    Private Shared Function PortaLivre() As Integer
-        Dim ouvinte As New TcpListener(IPAddress.Loopback, 0)
-        ouvinte.Start()
-        Dim porta = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
-        ouvinte.Stop()
-        Return porta
-    End Function
-
-    ' Um servidor SMTP local (aiosmtpd, do pacote python3-aiosmtpd) que guarda cada mensagem num Maildir.
-    Private Function ServidorSmtp(porta As Integer) As String
-        Dim caixa = Path.Combine(temporaria, "caixa")
-        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m aiosmtpd -n -l 127.0.0.1:{porta} -c aiosmtpd.handlers.Mailbox {caixa}") With {.UseShellExecute = False})
-        limpezas.Insert(0, Sub()
-                               servidor.Kill()
-                               servidor.WaitForExit()
-                           End Sub)
-        Assert.True(Espera(Function()
-                               Try
-                                   Using cliente As New TcpClient("127.0.0.1", porta)
-                                       Return True
-                                   End Using
-                               Catch ex As SocketException
-                                   Return False
-                               End Try
-                           End Function, 10))
-        Return caixa
-    End Function
-
-    ' Cada mensagem recebida: o cabeçalho e o corpo (já decodificado quando veio em base64).
-    Private Shared Function Mensagens(caixa As String) As List(Of Tuple(Of String, String))
-        Dim lidas As New List(Of Tuple(Of String, String))
-        If Not Directory.Exists(caixa) Then Return lidas
-        For Each arquivo In Directory.GetFiles(caixa, "*", SearchOption.AllDirectories)
-            Dim partes = File.ReadAllText(arquivo).Split({vbLf & vbLf}, 2, StringSplitOptions.None)
-            Dim corpo = partes(1)
-            If partes(0).Contains("Content-Transfer-Encoding: base64") Then corpo = Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo))
-            lidas.Add(Tuple.Create(partes(0), corpo))
-        Next
-        Return lidas
-    End Function
+    ' ---------- o que fica fora do programa: porta serial, certificado ----------
 
     ' Um par de portas seriais ligadas (socat): o programa abre a primeira, o teste lê e escreve na segunda.
     Private Function PortasSeriais() As Tuple(Of String, FileStream)
@@ -263,38 +184,6 @@ Public Class UtilitariosTests
             total += leitura.Result
         End While
         Return lidos
-    End Function
-
-    ' O certificado da empresa no repositório X509 do usuário (My), autoassinado, com o CNPJ no assunto.
-    ' Sob o Mono a chave privada de um certificado do repositório fica no contêiner de chaves cujo nome é
-    ' o hash do certificado; Mono.Security (do mono-complete) monta o certificado.
-    Private Function CertificadoDaEmpresa() As RSACryptoServiceProvider
-        Dim monoseguranca = Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
-        Dim par As New RSACryptoServiceProvider(1024)
-        Dim construtor As Object = Activator.CreateInstance(monoseguranca.GetType("Mono.Security.X509.X509CertificateBuilder"), CByte(3))
-        construtor.SerialNumber = Guid.NewGuid().ToByteArray()
-        construtor.IssuerName = "CN=EMPRESA TESTE LTDA:" & CNPJ
-        construtor.SubjectName = "CN=EMPRESA TESTE LTDA:" & CNPJ
-        construtor.NotBefore = Now.AddDays(-1)
-        construtor.NotAfter = Now.AddDays(1)
-        construtor.SubjectPublicKey = par
-        construtor.Hash = "SHA1"
-        Dim bruto As Byte() = construtor.Sign(par)
-        Dim certificadomono As Object = Activator.CreateInstance(monoseguranca.GetType("Mono.Security.X509.X509Certificate"), bruto)
-        Dim chave As New RSACryptoServiceProvider(New CspParameters With {.KeyContainerName = BitConverter.ToString(certificadomono.Hash).Replace("-", "")})
-        chave.ImportParameters(par.ExportParameters(True))
-        chave.PersistKeyInCsp = True
-        Dim certificado As New X509Certificate2(bruto)
-        Dim repositorio As New X509Store(StoreName.My, StoreLocation.CurrentUser)
-        repositorio.Open(OpenFlags.ReadWrite)
-        repositorio.Add(certificado)
-        limpezas.Add(Sub()
-                         repositorio.Remove(certificado)
-                         repositorio.Close()
-                         chave.PersistKeyInCsp = False
-                         chave.Clear()
-                     End Sub)
-        Return par
     End Function
 
     ' A assinatura como o programa a escreve: "0x" e os bytes em decimal, cortada em 100 caracteres.
@@ -397,12 +286,7 @@ Public Class UtilitariosTests
     <Fact>
     Public Sub ImportarAFD_Opcao195_ConfirmacaoPorEmail()
         Funcionario(1, "ANA LIMA", "123.45678.90-1", email:="ana@empresa.example")
-        Dim porta = PortaLivre()
-        Dim caixa = ServidorSmtp(porta)
-        Configuracoes.Gravar_opcaotexto_padrao("08", "127.0.0.1", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("09", "ponto@empresa.example", App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("10", CStr(porta), App_Path)
-        Configuracoes.Gravar_opcaotexto_padrao("11", Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"), App_Path)
+        Dim caixa = ServidorSmtp(limpezas)
         Configuracoes.Gravar_opcao_padrao("195", True, App_Path)
         Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "08:00", "12345678901"), Ponto(3, "04/03/2024", "12:00", "12345678901"))
         Principal.Mnuimportaafd.PerformClick()
@@ -418,14 +302,14 @@ Public Class UtilitariosTests
     ' horas, trailer com as contagens, assinado com o certificado do CNPJ.
     <Fact>
     Public Sub GerarAEJ_EmpresaEPeriodo_AssinadoComOCertificado()
-        Dim par = CertificadoDaEmpresa()
+        Dim par = CertificadoDaEmpresa(limpezas)
         Assert.Equal("1", New Dadoshorarios().Gravarhorario(New Dadoshorarios.horariosObj With {.codigo = 1, .CH = "0001", .entrada01 = "08:00", .saida01 = "12:00", .entrada02 = "13:00", .saida02 = "17:00"}, 2, base))
         Funcionario(1, "ANA LIMA", "123.45678.90-1", cargahoraria:="1", cpf:="123.456.789-01")
         For Each hora In {"08:00", "12:00", "13:00", "17:30"}
             Assert.True(New Dadosinseridos().GravarPontoInserido(1, "04/03/2024", hora, CStr(Marcacoes().Count + 1), "1", "", "2", 2, base))
         Next
-        Executa("INSERT INTO bancodehoras VALUES(1, '04/03/2024', '1', 'HORAS EXTRAS', 1, '02:30:00', 0, '04/03/2024', '04/03/2024', '1')")
-        Executa("INSERT INTO bancodehoras VALUES(2, '04/03/2024', '1', 'FALTA', 0, '01:00:00', 0, '20/04/2024', '20/04/2024', '1')")
+        Executa(base, "INSERT INTO bancodehoras VALUES(1, '04/03/2024', '1', 'HORAS EXTRAS', 1, '02:30:00', 0, '04/03/2024', '04/03/2024', '1')")
+        Executa(base, "INSERT INTO bancodehoras VALUES(2, '04/03/2024', '1', 'FALTA', 0, '01:00:00', 0, '20/04/2024', '20/04/2024', '1')")
         Dim destino = Path.Combine(temporaria, "aej.txt")
         Principal.MnuGerarArquivoEJ.PerformClick()
         Dim tela = Utilitarios()
@@ -493,7 +377,7 @@ Public Class UtilitariosTests
     Public Sub BaseOffline_AtualizadaEMarcacoesOfflineEnviadas()
         Funcionario(1, "ANA LIMA", "123.45678.90-1")
         ' usuários sem senha: a chave da senha na base offline é assunto do login
-        Executa("UPDATE usuarios SET pass = ''")
+        Executa(base, "UPDATE usuarios SET pass = ''")
         Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(Sessao.CNPJ, "", False))
         Principal.mnuutilitarios.PerformClick()
         Dim tela = Utilitarios()
@@ -539,7 +423,7 @@ Public Class UtilitariosTests
     ' 96: a assinatura do comprovante feita com o certificado do CNPJ é validada; outra não.
     <Fact>
     Public Sub ValidarComprovante_AssinaturaDoCertificado()
-        Dim par = CertificadoDaEmpresa()
+        Dim par = CertificadoDaEmpresa(limpezas)
         Funcionario(1, "ANA LIMA", "123.45678.90-1")
         Assert.True(New Dadosinseridos().GravarPontoInserido(1, "04/03/2024", "08:00", "1", "1", "", "2", 2, base))
         Dim colada = Assinatura(par, FuncoesGerais.RetornaCorpoComprovante(1, False))
@@ -563,7 +447,7 @@ Public Class UtilitariosTests
     <Fact>
     Public Sub ExcluirJustificativas_DoUsuarioNaData()
         For Each registro In {({"04/03/2024", "1"}), ({"04/03/2024", "1"}), ({"04/03/2024", "2"}), ({"05/03/2024", "1"})}
-            Executa("INSERT INTO apresentacoes (datacadastro, codfuncionario, funcionariologado) VALUES (@p0, '1', @p1)", registro(0), registro(1))
+            Executa(base, "INSERT INTO apresentacoes (datacadastro, codfuncionario, funcionariologado) VALUES (@p0, '1', @p1)", registro(0), registro(1))
         Next
         Principal.mnuutilitarios.PerformClick()
         Dim tela = Utilitarios()
@@ -643,7 +527,7 @@ Public Class UtilitariosTests
     <Fact>
     Public Sub Smtp_SenhaCifradaEEmailEnviado()
         Dim porta = PortaLivre()
-        Dim caixa = ServidorSmtp(porta)
+        Dim caixa = ServidorSmtp(limpezas, porta, opcoes:=False)
         Dim tela = Configuracoesdoponto()
         tela.txtservidorsmtp.Text = "127.0.0.1"
         tela.txtusuariosmtp.Text = "ponto@empresa.example"
@@ -704,7 +588,7 @@ Public Class UtilitariosTests
     ' 103: os setores permitidos escolhidos nos subcadastros vão para setores.dat; um setor em branco é recusado.
     <Fact>
     Public Sub SetoresPermitidos_EmSetoresDat()
-        Executa("INSERT INTO subcadastros (codigo, tipo, descricao) VALUES (1, 5, 'PRODUCAO'), (2, 5, 'EXPEDICAO')")
+        Executa(base, "INSERT INTO subcadastros (codigo, tipo, descricao) VALUES (1, 5, 'PRODUCAO'), (2, 5, 'EXPEDICAO')")
         Dim tela = Configuracoesdoponto()
         tela.TabControl1.SelectedTab = tela.TabPage5
         tela.chkgeralistasetores.Checked = True
@@ -720,7 +604,7 @@ Public Class UtilitariosTests
         Dim arquivo = App_Path() & "setores.dat"
         Assert.Equal({"EXPEDICAO", "PRODUCAO"}, File.ReadAllLines(arquivo))
         tela.listasetores.Items(0).Selected = True
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.listasetores, {EventArgs.Empty})
+        Clica(tela.listasetores)
         tela.cmdremovesetorlista.PerformClick()
         Assert.Equal({"PRODUCAO"}, File.ReadAllLines(arquivo))
         Assert.Equal("Lista de Setores Atualizada com Sucesso!", Principal.StatusServidor.Text)
@@ -772,13 +656,7 @@ Public Class UtilitariosTests
     <Fact>
     Public Sub CopiaDasConfiguracoesNoServidor_GravadaERestaurada()
         Dim servidor = FuncoesGerais.StrConexaoclientesuso()
-        Dim apaga = Sub()
-                        Using conexao As New MySqlConnection(servidor), comando As New MySqlCommand("DELETE FROM configuracoes WHERE cnpj = @cnpj", conexao)
-                            comando.Parameters.AddWithValue("@cnpj", Sessao.CNPJ)
-                            conexao.Open()
-                            comando.ExecuteNonQuery()
-                        End Using
-                    End Sub
+        Dim apaga = Sub() Executa(servidor, "DELETE FROM configuracoes WHERE cnpj = @p0", Sessao.CNPJ)
         apaga()
         limpezas.Add(apaga)
         Dim tela = Configuracoesdoponto()
@@ -834,7 +712,7 @@ Public Class UtilitariosTests
             tela.cmdvoltanovohorario.PerformClick()
         Next
         tela.listahorarios.Items(0).Selected = True
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.listahorarios, {EventArgs.Empty})
+        Clica(tela.listahorarios)
         Using d As New Dialogos(DialogResult.Yes)
             tela.cmdremovehorario.PerformClick()
         End Using
