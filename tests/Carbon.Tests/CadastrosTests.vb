@@ -10,67 +10,17 @@ Imports zalratec
 Public Class CadastrosTests
     Implements IDisposable
 
-    Private Shared ReadOnly Property Principal As FrmTelaPrincipal
-        Get
-            Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
-        End Get
-    End Property
+    ' A pasta do programa (config.ini, fotos, base offline, base Nitgen) volta como estava
+    Private ReadOnly limpeza As Action = GuardaPasta()
 
-    Private configantes As String
-    Private configguardado As Boolean
-
-    ' Guarda o config.ini como está, para o Dispose o pôr de volta
-    Private Sub GuardaConfig()
-        Dim ini = App_Path() & "config.ini"
-        configantes = If(File.Exists(ini), File.ReadAllText(ini), Nothing)
-        configguardado = True
-    End Sub
-
-    ' A base offline do CNPJ da sessão: a ficha do funcionário a atualiza (e o SQLite a cria vazia)
-    ' a cada registro modificado
-    Private Shared ReadOnly baseoffline As String = App_Path() & "baseoffline11222333000181"
-    Private ReadOnly baseofflineexistia As Boolean = File.Exists(baseoffline & ".db")
-
-    ' Cada teste começa e termina sem janelas abertas, e com uma janela principal nova (uma janela
-    ' recusada fica filha dela, sem ter sido mostrada)
     Public Sub New()
         FechaJanelas()
     End Sub
 
-    Private Shared Sub FechaJanelas()
-        Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal = Nothing
-        Application.DoEvents()
-        For Each janela In Application.OpenForms.Cast(Of Form).ToList()
-            janela.Close()
-        Next
-        Application.DoEvents()
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", Nothing)
-        If configguardado Then
-            Dim ini = App_Path() & "config.ini"
-            If configantes Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, configantes)
-        End If
         FechaJanelas()
-        If Not baseofflineexistia Then
-            File.Delete(baseoffline & ".db")
-            File.Delete(baseoffline & ".sqlite")
-        End If
-    End Sub
-
-    ' Um clique, duplo clique ou tecla num controle que não tem PerformClick
-    Private Shared Sub Dispara(controle As Control, evento As String, Optional argumentos As EventArgs = Nothing)
-        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(controle, {If(argumentos, EventArgs.Empty)})
-    End Sub
-
-    ' Deixa a janela trabalhar (temporizadores, tarefas) até a condição valer ou o tempo acabar
-    Private Shared Sub Aguarda(condicao As Func(Of Boolean))
-        Dim limite = Now.AddSeconds(15)
-        While Not condicao() AndAlso Now < limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        limpeza()
     End Sub
 
     ' As permissões do usuário 1 menos a de número dado
@@ -191,7 +141,7 @@ Public Class CadastrosTests
         Principal.Show()
         Principal.StatusServidor.Text = "Arquivo Gerado! Caminho: " & programa
         Principal.StatusServidor.PerformClick()
-        Aguarda(Function() File.Exists(marca))
+        Espera(Function() File.Exists(marca))
         Assert.True(File.Exists(marca))
         File.Delete(marca)
         File.Delete(programa)
@@ -199,7 +149,6 @@ Public Class CadastrosTests
 
     ' Abre a janela principal com a opção 9011 (verificar atualização ao iniciar) dada
     Private Sub AbrePrincipalComOpcao9011(ligada As Boolean)
-        GuardaConfig()
         Configuracoes.Gravar_opcao_padrao("9011", ligada, App_Path())
         Principal.Show()
     End Sub
@@ -243,20 +192,6 @@ Public Class CadastrosTests
         Dim foto = New DadosFotos().RetornaFotoServidorAsByte(codigo, tipo, 2, conexao)
         Return foto IsNot Nothing AndAlso foto.Length > 0
     End Function
-
-    ' Responde à janela de escolha de arquivo do MelnoRo quando ela abrir
-    Private Shared Sub EscolheArquivoQuandoPedir(arquivo As String)
-        Dim relogio As New Timer With {.Interval = 100}
-        AddHandler relogio.Tick,
-            Sub()
-                Dim dialogo = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = "Selecione o Arquivo de Imagem")
-                If dialogo Is Nothing Then Exit Sub
-                relogio.Stop()
-                dialogo.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
-                dialogo.AcceptButton.PerformClick()
-            End Sub
-        relogio.Start()
-    End Sub
 
     <Fact>
     Public Sub Empresas_NovaSalvaOsCamposEModifica()
@@ -342,7 +277,7 @@ Public Class CadastrosTests
         empresa.Piccapturafoto.PerformClick()
         Assert.Equal("Dispositivo de Captura não encontrado! Utilize a opção Selecionar Arquivo!", Principal.StatusServidor.Text)
         Assert.True(empresa.MelnoRo1.Visible)
-        EscolheArquivoQuandoPedir(arquivo)
+        EscolheArquivo(arquivo)
         DirectCast(empresa.MelnoRo1.Controls.Find("Piccarregafoto", True)(0), Button).PerformClick()
         Assert.Equal(New Drawing.Size(8, 5), empresa.picfoto.Image.Size)
         Assert.True(FotoGuardada("2", 3, conexao))
@@ -361,7 +296,7 @@ Public Class CadastrosTests
         empresa.CmdVoltar.PerformClick()
         empresa.lblcnpj.PerformClick()
         Assert.Equal("11222333000181", Clipboard.GetText())
-        Dispara(empresa, "OnKeyDown", New KeyEventArgs(Keys.F7))
+        Dispara(empresa, "KeyDown", New KeyEventArgs(Keys.F7))
         Assert.False(empresa.combocnpj.Visible)
         Assert.True(empresa.txtcnpj.Visible)
         Assert.Equal("11222333000181", New String(empresa.txtcnpj.Text.Where(AddressOf Char.IsDigit).ToArray()))
@@ -560,7 +495,7 @@ Public Class CadastrosTests
         ficha.cmdselecionaintervalo.PerformClick()
         Assert.True(ficha.frameinterva.Visible)
         ficha.listviewintervalos.Items(0).Selected = True
-        Dispara(ficha.listviewintervalos, "OnDoubleClick")
+        Clica(ficha.listviewintervalos, True)
         Assert.Equal("3", DadosFuncionario("1", conexao)(59))
         Assert.True(ficha.FramePreassinalado.Visible)
         Assert.Equal({"ALMOCO", "12:00", "13:00"}, {ficha.lbldescricao.Text, ficha.Lblhorariopre0.Text, ficha.Lblhorariopre1.Text})
@@ -585,7 +520,6 @@ Public Class CadastrosTests
 
     ' O leitor escolhido na opção 02 e um dedo nele; o funcionário 1 aberto na ficha
     Private Function FichaComLeitor(leitor As Integer, conexao As String) As FrmCadFuncionarios
-        GuardaConfig()
         Configuracoes.Gravar_opcaoint_padrao("02", CStr(leitor), App_Path())
         Dim dedo = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         File.WriteAllBytes(dedo, Guid.NewGuid().ToByteArray())
@@ -611,12 +545,10 @@ Public Class CadastrosTests
         Dim baselocal = App_Path() & "\basenitgenfuncionarios"
         Assert.StartsWith("1" & vbTab, File.ReadAllText(baselocal & ".ISDB"))
         Using m As New Modais(DialogResult.Yes)
-            Dispara(ficha.picexcluiimpressao, "OnClick")
+            Clica(ficha.picexcluiimpressao)
         End Using
         Assert.Equal("", DadosFuncionario("1", conexao)(67))
         Assert.Equal("Impressão Digital removida com sucesso!", Principal.StatusServidor.Text)
-        File.Delete(baselocal & ".ISDB")
-        File.Delete(baselocal & ".FID")
     End Sub
 
     <Fact>
@@ -629,7 +561,7 @@ Public Class CadastrosTests
         Dim dedo = EncontraBotao(captura, "Indicador direito")
         dedo.PerformClick()
         Dim concluir = EncontraBotao(captura, "&Concluir")
-        Aguarda(Function() concluir.Enabled)
+        Espera(Function() concluir.Enabled)
         concluir.PerformClick()
         Assert.StartsWith("<", DadosFuncionario("1", conexao)(67))
         Assert.True(captura.IsDisposed)
@@ -644,7 +576,7 @@ Public Class CadastrosTests
         Dim capturar = DirectCast(captura.Controls.Find("cmdcapturar", True)(0), Button)
         Assert.True(capturar.Enabled)
         capturar.PerformClick()
-        Aguarda(Function() captura.lblinstrucoes.Text.StartsWith("Capturado"))
+        Espera(Function() captura.lblinstrucoes.Text.StartsWith("Capturado"))
         Assert.Equal("Capturado com Sucesso! Código: 1 - FABIO", captura.lblinstrucoes.Text)
         Assert.StartsWith("SUNSU", DadosFuncionario("1", conexao)(67))
     End Sub
@@ -666,9 +598,8 @@ Public Class CadastrosTests
         Dim leitor = Path.Combine(Path.GetTempPath(), "leitor" & Guid.NewGuid().ToString("N"))
         Dim socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & leitor & "A pty,raw,echo=0,link=" & leitor & "B") With {.UseShellExecute = False})
         Try
-            Aguarda(Function() File.Exists(leitor & "A") AndAlso File.Exists(leitor & "B"))
-            GuardaConfig()
-            Configuracoes.Gravar_opcaotexto_padrao("112", leitor & "A", App_Path())
+            Espera(Function() File.Exists(leitor & "A") AndAlso File.Exists(leitor & "B"))
+                Configuracoes.Gravar_opcaotexto_padrao("112", leitor & "A", App_Path())
             GravaFuncionario(1, "GABRIEL", "1", conexao)
             GravaFuncionario(2, "HELENA", "1", conexao)
             Dim ficha = AbreFuncionarios()
@@ -679,7 +610,7 @@ Public Class CadastrosTests
                                Using cartao = File.OpenWrite(leitor & "B")
                                    cartao.Write({&H1A, &H2B, &H3C}, 0, 3)
                                End Using
-                               Aguarda(Function() m.Textos.Count > 0)
+                               Espera(Function() m.Textos.Count > 0)
                            End Sub
             ' A ficha já tem código de barras: pergunta antes de trocar
             Using m As New Modais(DialogResult.Yes)
@@ -739,7 +670,7 @@ Public Class CadastrosTests
         Using m As New Modais(DialogResult.Yes)
             usuario.CmdExcluir.PerformClick()
         End Using
-        Assert.Empty(DadosUsuario("3", conexao))
+        Assert.Equal({"NAOENCONTRADO", "3"}, DadosUsuario("3", conexao))
         Assert.False(FotoGuardada("3", 9, conexao))
         ' A foto do funcionário de mesmo código fica
         Assert.True(FotoGuardada("3", 2, conexao))
@@ -823,7 +754,7 @@ Public Class CadastrosTests
         Assert.Equal("QUITERIA", usuario.txtnome.Text)
         Assert.Equal("Último Registro!", Principal.StatusServidor.Text)
         usuario.Piccapturafoto.PerformClick()
-        EscolheArquivoQuandoPedir(arquivo)
+        EscolheArquivo(arquivo)
         DirectCast(usuario.MelnoRo1.Controls.Find("Piccarregafoto", True)(0), Button).PerformClick()
         Assert.True(FotoGuardada("4", 9, conexao))
         usuario.picfoto.Image = Nothing
