@@ -15,6 +15,12 @@ Imports zalratec
 ''' </summary>
 Public Module Apoio
 
+    Sub New()
+        ' O diálogo de arquivo do Mono abre na Área de Trabalho e, onde ela não existe (numa máquina nova), para
+        ' numa mensagem de pasta inexistente.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify))
+    End Sub
+
     Public ReadOnly Property Principal As FrmTelaPrincipal
         Get
             Return Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal
