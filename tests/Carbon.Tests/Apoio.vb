@@ -209,12 +209,23 @@ Public Module Apoio
         Dim repositorio As New X509Store(StoreName.My, StoreLocation.CurrentUser)
         repositorio.Open(OpenFlags.ReadWrite)
         repositorio.Add(certificado)
-        limpezas.Add(Sub()
-                         repositorio.Remove(certificado)
-                         repositorio.Close()
-                         chave.PersistKeyInCsp = False
-                         chave.Clear()
-                     End Sub)
+        Dim desfaz As Action = Sub()
+                                   repositorio.Remove(certificado)
+                                   repositorio.Close()
+                                   chave.PersistKeyInCsp = False
+                                   chave.Clear()
+                               End Sub
+        ' O Mono 6.8 devolve a chave privada pelo BoringSSL, que perde algumas chaves (cerca de uma em sessenta): o
+        ' certificado volta sem ela, como se não houvesse. Com uma dessas, outro par.
+        Dim lido As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+        lido.Open(OpenFlags.ReadOnly)
+        Dim comchave As Boolean = lido.Certificates.Find(X509FindType.FindByThumbprint, certificado.Thumbprint, False)(0).PrivateKey IsNot Nothing
+        lido.Close()
+        If Not comchave Then
+            desfaz()
+            Return CertificadoDaEmpresa(limpezas, cnpj)
+        End If
+        limpezas.Add(desfaz)
         Return par
     End Function
 
