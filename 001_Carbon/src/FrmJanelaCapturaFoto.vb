@@ -165,7 +165,7 @@ Public Class FrmJanelaCapturaFoto
             Case Else
                 letra = "X"
         End Select
-        arquivo = FuncoesGerais.App_Path & "\Fotos\" & letra & tipo & lblcodigo.Text & ".jpg"
+        arquivo = FuncoesGerais.App_Path & "Fotos\" & letra & tipo & lblcodigo.Text & ".jpg"
         If IsNothing(picfoto.Image) = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Imagem Inexistente"
             Return

@@ -86,16 +86,16 @@ Module FuncoesGerais
             Else
                 caminho = AppDomain.CurrentDomain.BaseDirectory
             End If
-            If Strings.Right(caminho, 1) = "\" Then
+            If Strings.Right(caminho, 1) = "\" Or Strings.Right(caminho, 1) = "/" Then
                 Return caminho
             End If
-            Return caminho & "\"
+            Return caminho & IO.Path.DirectorySeparatorChar
         Catch ex As Exception
             caminho = AppDomain.CurrentDomain.BaseDirectory
-            If Strings.Right(caminho, 1) = "\" Then
+            If Strings.Right(caminho, 1) = "\" Or Strings.Right(caminho, 1) = "/" Then
                 Return caminho
             End If
-            Return caminho & "\"
+            Return caminho & IO.Path.DirectorySeparatorChar
         End Try
     End Function
     Public Function Selecionapastapadraodadoslocais() As String

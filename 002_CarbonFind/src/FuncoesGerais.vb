@@ -7,10 +7,10 @@ Module FuncoesGerais
     Function App_Path() As String
         Dim EXEPath As String = System.AppDomain.CurrentDomain.BaseDirectory()
         ' Adds a backslash only when missing, so callers can append file names directly.
-        If Mid(EXEPath, EXEPath.Length, 1) = "\" Then
+        If Mid(EXEPath, EXEPath.Length, 1) = "\" Or Mid(EXEPath, EXEPath.Length, 1) = "/" Then
             Return EXEPath
         Else
-            Return EXEPath & "\"
+            Return EXEPath & IO.Path.DirectorySeparatorChar
         End If
     End Function
 

@@ -31,9 +31,9 @@ Module FuncoesGerais
 
         ' Guarantees a trailing backslash, since callers append file names directly, as in
         ' "baseoffline.db".
-        If Right(App_Path, 1) = "\" Then
+        If Right(App_Path, 1) = "\" Or Right(App_Path, 1) = "/" Then
             Exit Function
         End If
-        App_Path = App_Path & "\"
+        App_Path = App_Path & IO.Path.DirectorySeparatorChar
     End Function
 End Module

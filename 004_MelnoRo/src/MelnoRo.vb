@@ -20,10 +20,10 @@ Public Class MelnoRo
 
         Dim strAssemblyName As String = AppDomain.CurrentDomain.BaseDirectory
         ' The trailing backslash lets callers append "Fotos" directly.
-        If Mid(strAssemblyName, strAssemblyName.Length, 1) = "\" Then
+        If Mid(strAssemblyName, strAssemblyName.Length, 1) = "\" Or Mid(strAssemblyName, strAssemblyName.Length, 1) = "/" Then
             Return strAssemblyName
         Else
-            Return strAssemblyName & "\"
+            Return strAssemblyName & IO.Path.DirectorySeparatorChar
         End If
 
     End Function

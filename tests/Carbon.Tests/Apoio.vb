@@ -36,8 +36,8 @@ Public Module Apoio
     End Sub
 
     ''' <summary>
-    ''' Guarda o config.ini e os arquivos da pasta do programa (sem MONO_IOMAP o "\" de App_Path fica no nome, e a
-    ''' pasta é a dos testes). A ação devolvida põe o config.ini de volta, apaga os arquivos novos que passam no
+    ''' Guarda o config.ini e os arquivos da pasta do programa (a dos testes; sem MONO_IOMAP, como o
+    ''' programa roda, um "\" no meio de um caminho fica no nome do arquivo). A ação devolvida põe o config.ini de volta, apaga os arquivos novos que passam no
     ''' filtro e esvazia o pool de conexões (cada teste tem a sua base; as conexões guardadas esgotariam o servidor).
     ''' </summary>
     Public Function GuardaPasta(Optional filtro As Func(Of String, Boolean) = Nothing) As Action
@@ -85,10 +85,15 @@ Public Module Apoio
     ''' <summary>Responde à janela de escolha de imagem quando ela abrir: escolhe o arquivo, ou cancela com Nothing.</summary>
     Public Sub EscolheArquivo(arquivo As String)
         Dim relogio As New Timer With {.Interval = 100}
+        Dim aberta As Date = Nothing
         AddHandler relogio.Tick,
             Sub()
                 Dim dialogo = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = "Selecione o Arquivo de Imagem")
                 If dialogo Is Nothing Then Exit Sub
+                ' O diálogo do Mono faz as miniaturas das imagens da pasta numa thread, e fechar antes de ela
+                ' acabar trava os dois (a pasta do programa guarda as fotos): responde um segundo depois, como alguém.
+                If aberta = Nothing Then aberta = Now
+                If Now < aberta.AddSeconds(1) Then Exit Sub
                 relogio.Stop()
                 If arquivo Is Nothing Then
                     dialogo.Close()

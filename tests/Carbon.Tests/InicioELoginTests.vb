@@ -10,8 +10,7 @@ Imports zalratec
 Public Class InicioELoginTests
     Implements IDisposable
 
-    ' App_Path é a pasta dos testes seguida de "\", que no Linux faz parte do nome: os arquivos do programa ficam
-    ' ao lado da pasta, com nomes que começam por ela.
+    ' App_Path é a pasta dos testes.
     Private ReadOnly config As String = App_Path() & "config.ini"
     Private ReadOnly restaura As Action = GuardaPasta(Function(arquivo) arquivo.StartsWith(App_Path()))
 
@@ -25,7 +24,6 @@ Public Class InicioELoginTests
             janela.Dispose()
         Next
         restaura()
-        If Directory.Exists(App_Path()) Then Directory.Delete(App_Path())
         ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : ModoOffline = False : nomeaplicativo = "Carbon System"
         CodigoUsuarioLogado = "" : NomeUsuarioLogado = "" : EmpresaUsuarioLogado = "" : listapermissoesdousuario = New List(Of String)
     End Sub
@@ -39,14 +37,13 @@ Public Class InicioELoginTests
     ''' <summary>
     ''' Liga o PC à base nova como "Ativar Sistema" faz depois de a verificação aprovar (a base vem de
     ''' Sessao.Entrar, com os usuários 1 e 2); o usuário 2 ganha a senha "segredo". A gravação da cópia
-    ''' do config.ini no servidor recebe App_Path, que no Windows é uma pasta (e falha); aqui ela também
-    ''' é uma pasta, para que nada seja gravado no substituto do servidor.
+    ''' do config.ini no servidor recebe App_Path, que é uma pasta (e falha): nada é gravado no substituto
+    ''' do servidor.
     ''' </summary>
     Private Function Ativa(Optional conexaogravada As String = Nothing) As String
         ' conexaogravada: a conexão que fica no config.ini; a cópia offline dos usuários vem da base em uso.
         Dim conexao As String = Sessao.Entrar()
         Assert.Equal("1", New Dadosusuarios().AlteraSenhaUsuario("2", "segredo", 2, conexao))
-        Directory.CreateDirectory(App_Path())
         Assert.Equal("True", FuncoesPrincipais.AtivarsistemaNovoCNPJ(Sessao.CNPJ, "EMPRESA TESTE LTDA", If(conexaogravada, conexao), False, New CarbonFind.CarbonCarregando, 0, 0))
         ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : CodigoUsuarioLogado = "" : NomeUsuarioLogado = ""
         listapermissoesdousuario = New List(Of String)

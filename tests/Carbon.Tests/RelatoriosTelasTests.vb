@@ -201,9 +201,10 @@ Public Class RelatoriosTelasTests
         Base()
         Dim relatorios = Espelho()
         relatorios.listafuncionarios.Items.Cast(Of ListViewItem).First(Function(item) item.Text = "1").Checked = True
-        ' Sem MONO_IOMAP a pasta App_Path() não existe, e o programa avisa isso ao apagar as cópias antigas.
-        Using New Modais()
+        ' As cópias antigas são apagadas da pasta do programa sem aviso.
+        Using modais As New Modais()
             relatorios.CmdEnviaImpressao.PerformClick()
+            Assert.Empty(modais.Textos)
         End Using
         ' A cópia que vai para o PrintHtml.exe (que não vem com o programa), sem acentos.
         Dim impresso As String = Directory.GetFiles(Path.GetDirectoryName(App_Path() & "x"), "*printtmp*.html").Single()

@@ -552,10 +552,10 @@ Public Class UtilitariosTests
     ' 102: iniciar com o Windows grava a entrada Run; a pasta de dados escolhida passa a ser App_Path.
     <Fact>
     Public Sub IniciarComWindowsEPastaDeDados()
-        Dim dados = Path.Combine(temporaria, "dados")
+        Dim dados = Directory.CreateDirectory(Path.Combine(temporaria, "dados")).FullName
         Dim run = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
         Dim nome = App_Path()
-        limpezas.Add(Sub() Registry.CurrentUser.CreateSubKey(run).DeleteValue(dados & "\", False))
+        limpezas.Add(Sub() Registry.CurrentUser.CreateSubKey(run).DeleteValue(dados & Path.DirectorySeparatorChar, False))
         Dim tela = Configuracoesdoponto()
         tela.Chkiniciacomwindows.Checked = True
         tela.ChkUtilizarCaminhopadrao.Checked = True
@@ -563,8 +563,8 @@ Public Class UtilitariosTests
         Using d As New Dialogos(DialogResult.Yes)
             tela.cmdsalvaconfig.PerformClick()
         End Using
-        Assert.Equal("""" & Application.ExecutablePath & """", Registry.CurrentUser.OpenSubKey(run).GetValue(dados & "\"))
-        Assert.Equal(dados & "\", App_Path())
+        Assert.Equal("""" & Application.ExecutablePath & """", Registry.CurrentUser.OpenSubKey(run).GetValue(dados & Path.DirectorySeparatorChar))
+        Assert.Equal(dados & Path.DirectorySeparatorChar, App_Path())
         Assert.True(Configuracoes.Retorna_opcao_padrao("8720", App_Path))
         tela = Configuracoesdoponto()
         Assert.Equal({True, True}, {tela.ChkUtilizarCaminhopadrao.Checked, tela.Chkiniciacomwindows.Checked})
@@ -573,7 +573,7 @@ Public Class UtilitariosTests
         Using d As New Dialogos(DialogResult.Yes)
             tela.cmdsalvaconfig.PerformClick()
         End Using
-        Assert.Null(Registry.CurrentUser.OpenSubKey(run).GetValue(dados & "\"))
+        Assert.Null(Registry.CurrentUser.OpenSubKey(run).GetValue(dados & Path.DirectorySeparatorChar))
         tela = Configuracoesdoponto()
         tela.ChkUtilizarCaminhopadrao.Checked = False
         Using d As New Dialogos(DialogResult.Yes)
