@@ -838,7 +838,7 @@ Public Class DadosLocalDBLite
                 If pass <> "" Then
 
 
-                    retorno.Add(Criptografia.Crypto.Decrypt(pass, "vakb"))
+                    retorno.Add(Criptografia.Crypto.Decrypt(pass, "CHAVE_CRIPTOGRAFIA"))
 
                 Else
 

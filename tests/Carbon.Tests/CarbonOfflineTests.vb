@@ -69,4 +69,21 @@ Public Class CarbonOfflineTests
         Assert.Equal({"3", "Ana", hoje, "1", "", "", "111.222.333-44", "", "segredo", "4", "Bia", hoje, "1", "", "", "555.666.777-88", "", "123"}, base.Retornadadosusuarios("", cnpj))
     End Sub
 
+    ' A senha que Dadosusuarios grava na base do cliente, copiada para a base offline como o programa copia
+    ' (AtualizarUsuariosOffline), volta decifrada pelos dois leitores de usuarios.pass.
+    <Fact>
+    Public Sub UsuarioOffline_SenhaCopiadaDaBaseDoClienteVoltaDecifrada()
+        Dim conexao As String = Sessao.Entrar()
+        Try
+            Assert.Equal("1", New zalratec.Dadosusuarios().AlteraSenhaUsuario("2", "segredo", 2, conexao))
+            ConexaoClienteCNPJ = cnpj
+            Assert.True(AtualizarUsuariosOffline())
+            Dim base As New DadosLocalDBLite
+            Assert.Equal("segredo", base.Retornadadosusuarios("2", cnpj)(8))
+            Assert.Equal("segredo", base.CarregadadosusuarioofflineSQLITE(cnpj, "2")(8))
+        Finally
+            ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : CodigoUsuarioLogado = "" : NomeUsuarioLogado = "" : EmpresaUsuarioLogado = ""
+        End Try
+    End Sub
+
 End Class
