@@ -222,7 +222,7 @@ Public Class Dadosconfiguracoes
         INI.EscreveINI("CNPJUSO", "01", cnpjutilizador, caminhoarquivoin)
         ' The connection string is stored encrypted by Criptografia.Crypto.Encrypt, and whoever
         ' reads it must decrypt with the same key.
-        INI.EscreveINI("STRCON", "01", Criptografia.Crypto.Encrypt(strconexaocli, "vakb"), caminhoarquivoin)
+        INI.EscreveINI("STRCON", "01", Criptografia.Crypto.Encrypt(strconexaocli, "CHAVE_CRIPTOGRAFIA_AQUI"), caminhoarquivoin)
         ' Day-first text with a 24-hour clock; reading it back as a date needs the same pattern.
         INI.EscreveINI("DATA", "01", Format(Now, "dd/MM/yyyy HH:mm:ss"), caminhoarquivoin)
 
@@ -484,12 +484,12 @@ Public Class Dadosconfiguracoes
         opcaotexto(4) = "10" 'email "0" NFSe  "1" Ponto 'tamanho de senha
         opcaotexto(5) = "127.000.000.100" 'servidoremail
         opcaotexto(6) = "19001" 'porta
-        ' Encrypted with the same routine and key as STRCON, as are entries 11 and 76.
+        ' Encrypted with the same routine as STRCON, as are entries 11 and 76.
         opcaotexto(7) = Criptografia.Crypto.Encrypt("1", "vakb") 'criptografia
         opcaotexto(8) = "smtp.seuservidor.com.br" 'servidoremail
         opcaotexto(9) = "seuusuario@seuservidor.com.br" 'logemail
         opcaotexto(10) = "587" 'portaemail
-        opcaotexto(11) = Criptografia.Crypto.Encrypt("123", "vakb") 'senhaemail
+        opcaotexto(11) = Criptografia.Crypto.Encrypt("123", "CHAVE_CRIPTOGRAFIA") 'senhaemail
         opcaotexto(12) = "C:\Propostas" 'caminho_propostas
         opcaotexto(13) = "Caro(a) Sr(a) " 'corpoemailproposta
         opcaotexto(14) = "Segue EM ANEXO Proposta/Orçamento. Para visualizar utilize seu editor de texto padrão." 'corpoemailproposta02

@@ -1600,6 +1600,7 @@ Public Class Dadosfuncionarios
                         aceita = False
                     End If
                 End If
+                If aceita = False Then Continue For
 
                 dadosfuncionarios2.Add(dr("codigo").ToString)
                 dadosfuncionarios2.Add(dr("datacadastro").ToString())
@@ -1711,9 +1712,8 @@ Public Class Dadosfuncionarios
                 dadosfuncionarios2.Add(dr("obs").ToString)
                 dadosfuncionarios2.Add(dr("impressaodigital").ToString)
 
-                ' Returning inside the loop gives only the first row's 68 items, even when several
-                ' employees share this cpf. Which row comes first is up to the server, since the
-                ' query has no ORDER BY.
+                ' Returns the 68 items of the first row whose code is not codigoignora. Which row
+                ' comes first is up to the server, since the query has no ORDER BY.
                 Return dadosfuncionarios2
             Next
             Dim dadosfuncionarios4 As New List(Of String)

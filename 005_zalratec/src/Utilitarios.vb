@@ -446,7 +446,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
         Dim dadosconexao3 = dadosclientenovo(6)
         Dim dadosconexao4 = dadosclientenovo(7)
         If dadosconexao4.Trim <> "" Then
-            dadosconexao4 = Crypto.Decrypt(dadosconexao4, "CHAVE_PADRAO")
+            dadosconexao4 = Crypto.Decrypt(dadosconexao4, "CHAVE_CRIPTOGRAFIA_AQUI")
         End If
         Dim tipobase = dadosclientenovo(13)
         Dim conexaoloja As String = ""

@@ -232,6 +232,21 @@ Public Class InicioELoginTests
         Assert.Contains("31/03/2024", espelho)
     End Sub
 
+    ' Dois funcionários com o mesmo CPF: TROCAR passa de um ao outro.
+    <Fact>
+    Public Sub RelatorioPorCPF_MesmoCPF_TrocarPassaAoOutro()
+        Dim conexao = Ativa()
+        Executa(conexao, "INSERT INTO funcionarios (codigo, nome, cpf, ativo, codempresa) VALUES (7, 'ANA PAULA', @p0, 1, '1'), (8, 'BRUNO LIMA', @p0, 1, '1')", "123.456.789-01")
+        Configuracoes.Gravar_opcao_padrao("97", True, App_Path)
+        Entrada.Show()
+        Entrada.txtcpf.Text = "123.456.789-01"
+        Dim primeiro = Entrada.lblnomefuncionario.Text
+        Entrada.cmdtrocar.PerformClick()
+        Assert.Equal(If(primeiro = "ANA PAULA", "BRUNO LIMA", "ANA PAULA"), Entrada.lblnomefuncionario.Text)
+        Entrada.cmdtrocar.PerformClick()
+        Assert.Equal(primeiro, Entrada.lblnomefuncionario.Text)
+    End Sub
+
     <Fact>
     Public Sub F4_ListaAsEmpresasDestePC()
         Ativa()

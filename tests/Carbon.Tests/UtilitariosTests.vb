@@ -522,10 +522,12 @@ Public Class UtilitariosTests
         Assert.False(tela.Chkocultajanela.Checked)
     End Sub
 
-    ' 101: a senha SMTP fica cifrada em config.ini e volta legível na tela; um e-mail sai pelo servidor
-    ' configurado, do remetente escolhido.
+    ' 101: num PC novo, a senha SMTP fica cifrada em config.ini e volta legível na tela; um e-mail sai pelo
+    ' servidor configurado, do remetente escolhido.
     <Fact>
     Public Sub Smtp_SenhaCifradaEEmailEnviado()
+        ' os padrões que a ativação grava num PC novo (FuncoesPrincipais.AtivarsistemaNovoCNPJ)
+        Configuracoes.Restauraconfiguracoespadraodosistema(Sessao.CNPJ, App_Path, ConexaoClienteCrypt)
         Dim porta = PortaLivre()
         Dim caixa = ServidorSmtp(limpezas, porta, opcoes:=False)
         Dim tela = Configuracoesdoponto()
@@ -636,7 +638,8 @@ Public Class UtilitariosTests
         Assert.Equal(som, tela.txtcaminhosom.Text)
     End Sub
 
-    ' 105: a configuração de fábrica reescreve config.ini com os padrões.
+    ' 105: a configuração de fábrica reescreve config.ini com os padrões, e o programa reaberto entra na
+    ' lista de usuários.
     <Fact>
     Public Sub RestaurarConfiguracaoDeFabrica()
         Configuracoes.Gravar_opcao_padrao("03", False, App_Path)
@@ -647,7 +650,10 @@ Public Class UtilitariosTests
         Assert.True(Configuracoes.Retorna_opcao_padrao("03", App_Path))
         Assert.Equal(10, Configuracoes.Retorna_opcaoint_padrao("24", App_Path))
         Assert.Equal(Sessao.CNPJ, Configuracoes.Ler_INI("CNPJUSO", "01", App_Path))
-        Assert.Equal(base, Criptografia.Crypto.Decrypt(Configuracoes.Ler_INI("STRCON", "01", App_Path), "vakb"))
+        Dim entrada = Global.Carbon.My.MyProject.Forms.FrmBoasVindas
+        entrada.Show()
+        Assert.Equal(base, ConexaoClienteCrypt)
+        Assert.Contains("Suporte Técnico - 2", entrada.combousuarios.Items.Cast(Of String))
     End Sub
 
     ' 106: sem cópia no servidor do fornecedor não há o que restaurar; a cópia de config.ini vai para a tabela
