@@ -319,6 +319,10 @@ Public Class AlertadePonto
         Close()
     End Sub
 
+    Private Sub cmdsaijanela_Click(sender As Object, e As EventArgs) Handles cmdsaijanela.Click
+        Close()
+    End Sub
+
     Private Sub cmdacionadispositivo_Click(sender As Object, e As EventArgs) Handles cmdacionadispositivo.Click
         Dim porta As String
         Dim tempo As Integer

@@ -611,6 +611,7 @@ Partial Public Class FrmTelaPrincipal
 
         Dim myportatempodispositivo As String = ""
         Dim ativaacionamentodispositivo As Boolean = Configuracoes.Retorna_opcao_padrao("45601", App_Path)
+        Dim coletaativada As Boolean = Configuracoes.Retorna_opcao_padrao("45602", App_Path)
         Dim somativado As Boolean = Configuracoes.Retorna_opcao_padrao("45603", App_Path)
         Dim fecharcoletaativada As Boolean = Configuracoes.Retorna_opcao_padrao("45604", App_Path)
 
@@ -633,7 +634,7 @@ Partial Public Class FrmTelaPrincipal
 
 
         'ABRE A TELA DE COLETA DO PONTO, SE NECESSÁRIO
-        Call JanelaRecepcaoBiometrica(False)
+        If coletaativada = True Then Call JanelaRecepcaoBiometrica(False)
 
         'ABRE A PASTA DO ARQUIVO SONORO E TOCA O ARQUIVO
         If somativado = True Then

@@ -154,6 +154,7 @@ Public Class RecepcaoBiometrica
         lblleitor.Text = Configuracoes.Retorna_opcaoint_padrao("02", App_Path())
         FrmTelaPrincipal.StatusServidor.Text = "Carregando dados..."
         DoEvents()
+        verificasepossuibasseoffline()
         If ModoOffline = False Then
             listadadosfuncionariostmp = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, False, True)
             FrmTelaPrincipal.StatusServidor.Text = "Recepção de Funcionários Inicializada com Sucesso!"
@@ -231,7 +232,6 @@ Public Class RecepcaoBiometrica
             LblIP.Text = "MODO OFFLINE ATIVO"
         End If
 
-        verificasepossuibasseoffline()
         If ModoOffline = False AndAlso exibeavisos = True Then
             IniciaCarbonCarregando(CarbonCarregando1, "Carregando informações para avisos visuais...", Height, Width)
             DoEvents()
@@ -1351,7 +1351,7 @@ Public Class RecepcaoBiometrica
 
         ' lblhora holds only HH:mm, so the confirmed mark is stored at today's date with the
         ' seconds dropped, not at the moment of reading.
-        Dim tempoultimaleitura As DateTime = CDate(lblhora.Text)
+        Dim tempoultimaleitura As DateTime = Today.Add(CDate(lblhora.Text).TimeOfDay)
 
         Dim retornogravacao As Integer = GravarPontoFuncionario(lblmotivo.Text, tempoultimaleitura, codigofuncionario, lblorigem.Text)
         If retornogravacao >= 1 Then
@@ -1660,6 +1660,9 @@ Public Class RecepcaoBiometrica
 
 
     Private Sub cmdsair_Click(sender As Object, e As EventArgs) Handles cmdsair.Click
+        If coletaauto = True Then
+            If MsgBox("O Sistema Foi Acessado em " & Chr(34) & "Modo Coleta" & Chr(34) & "!" & Chr(13) & "Saindo Desta tela o sistema será FECHADO!" & Chr(13) & "Deseja Realmente ABANDONAR o Sistema?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, nomeaplicativo) <> MsgBoxResult.Yes Then Exit Sub
+        End If
         Select Case lblleitor.Text
             Case "1"
 
@@ -1694,19 +1697,8 @@ Public Class RecepcaoBiometrica
                 CIDBio.Terminate()
                 bioid.CancelCapture()
         End Select
-        If coletaauto = True Then
-            If MsgBox("O Sistema Foi Acessado em " & Chr(34) & "Modo Coleta" & Chr(34) & "!" & Chr(13) & "Saindo Desta tela o sistema será FECHADO!" & Chr(13) & "Deseja Realmente ABANDONAR o Sistema?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, nomeaplicativo) = MsgBoxResult.Yes Then
-                NotifyIcon1.Visible = False
-                Application.Exit()
-            Else
-                Select Case lblleitor.Text
-                    Case "1"
-                        tempoverificaleitor.Start()
-                        Exit Sub
-                End Select
-            End If
-        End If
         NotifyIcon1.Visible = False
+        If coletaauto = True Then Application.Exit()
         Me.Close()
     End Sub
     Private Sub NotifyIcon1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick

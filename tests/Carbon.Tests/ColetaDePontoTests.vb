@@ -221,7 +221,7 @@ Public Class ColetaDePontoTests
         Assert.Equal("CLIQUE PARA CANCELAR (01)", tela.cmdcancela.Text)
         Assert.Empty(Marcacoes())
         Assert.True(Espera(Function() Marcacoes().Count = 6, 10))
-        Assert.Equal("7", Marcacoes()(3))
+        Assert.Equal({Format(Now, "dd/MM/yyyy"), "7"}, {Marcacoes()(1), Marcacoes()(3)})
         Digitar("5678")
         Assert.True(tela.cmdcancela.Visible)
         tela.cmdcancela.PerformClick()
@@ -308,6 +308,18 @@ Public Class ColetaDePontoTests
         Assert.Equal("Carga Horária(Escala) não selecionada!", tela.LblMensagemAtraso.Text)
     End Sub
 
+    <Fact>
+    Public Sub Offline_APrimeiraAberturaJaEncontraOCracha()
+        Funcionario(7, "ANA LIMA", "1234")
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        Configuracoes.Gravar_opcao_padrao("11", True, App_Path)
+        Configuracoes.Gravar_opcaotexto_padrao("129", "UTC -3  (Brasilia)", App_Path)
+        Abrir()
+        Assert.Equal("MODO OFFLINE ATIVO", tela.LblIP.Text)
+        Digitar("1234")
+        Assert.Equal("7", Marcacoes()(3))
+    End Sub
+
     ' ---------- 69: marcações offline ----------
 
     <Fact>
@@ -358,6 +370,27 @@ Public Class ColetaDePontoTests
         tela.CmdDetectaSensor.PerformClick()
         Assert.True(tela.IsDisposed)
         Assert.True(Application.OpenForms.OfType(Of FrmMensagens)().Single().FrameSensor.Visible)
+    End Sub
+
+    ' No modo coleta, Sair respondido Não deixa a coleta aberta e lendo, com qualquer leitor.
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    <InlineData(3)>
+    Public Sub ModoColeta_SairRespondidoNaoContinuaAColeta(leitor As Integer)
+        Funcionario(7, "ANA LIMA", "1234", ModeloDoDedo(leitor, {7, 7, 7}))
+        Configuracoes.Gravar_opcaoint_padrao("02", leitor, App_Path)
+        Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", dedo)
+        coletaauto = True
+        limpezas.Add(Sub() coletaauto = False)
+        Abrir()
+        Using m As New Modais(DialogResult.No)
+            tela.cmdsair.PerformClick()
+            Assert.Single(m.Textos)
+        End Using
+        Assert.False(tela.IsDisposed)
+        File.WriteAllBytes(dedo, {7, 7, 7})
+        Assert.True(Espera(Function() Marcacoes().Count = 6))
     End Sub
 
 End Class

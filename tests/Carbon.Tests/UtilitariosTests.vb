@@ -782,4 +782,31 @@ Public Class UtilitariosTests
         Assert.Equal("Porta Fechada com Sucesso!", Principal.StatusServidor.Text)
     End Sub
 
+    ' 33: na hora do alerta a coleta de ponto abre só com "Abrir Coleta de Ponto" marcado (opção 45602).
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Alertas_NaHoraDoAlertaAColetaAbreSoSeMarcada(abrecoleta As Boolean)
+        If Now.Second > 50 Then Threading.Thread.Sleep(11000)
+        File.WriteAllLines(App_Path() & "alertas.dat", {Format(Now, "HH:mm")})
+        Dim tela = Alertas()
+        tela.chkopcaobiometrica.Checked = abrecoleta
+        Using d As New Dialogos(DialogResult.OK)
+            tela.cmdsalvaconfiguracoesdispositivo.PerformClick()
+        End Using
+        Dim avisos As New List(Of String)
+        AddHandler Principal.StatusAlerta.TextChanged, Sub() avisos.Add(Principal.StatusAlerta.Text)
+        tela.chkhabilitar.PerformClick()
+        Assert.True(Espera(Function() avisos.Contains("Executando Alerta de Ponto...")))
+        Assert.Equal(abrecoleta, Application.OpenForms.OfType(Of RecepcaoBiometrica)().Any())
+    End Sub
+
+    ' 107: o Sair da aba de horários fecha a janela, como os outros Sair.
+    <Fact>
+    Public Sub Alertas_SairDaAbaDeHorariosFechaAJanela()
+        Dim tela = Alertas()
+        tela.cmdsaijanela.PerformClick()
+        Assert.True(tela.IsDisposed)
+    End Sub
+
 End Class
