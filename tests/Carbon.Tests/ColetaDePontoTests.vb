@@ -317,6 +317,7 @@ Public Class ColetaDePontoTests
         Abrir()
         Assert.Equal("MODO OFFLINE ATIVO", tela.LblIP.Text)
         Digitar("1234")
+        Assert.Equal("Ponto Marcado!", tela.lblstatus.Text)
         Assert.Equal("7", Marcacoes()(3))
     End Sub
 
