@@ -84,6 +84,7 @@ Partial Public Class FrmCadCargaHoraria
         lbldatacadastro.Text = listadadoshorario.Item(1)
         txtnome.Text = listadadoshorario.Item(2)
         Dim ativo As String = listadadoshorario.Item(3)
+        If ativo = "True" Or ativo = "1" Or ativo = "-1" Then optativo0.Checked = True Else optativo1.Checked = True
         ' The per-month key is MMyyyy followed by the schedule code. Month 7 gives "07", the year
         ' keeps four digits, and code 15 is appended at the end. It defaults to the current month
         ' until a date is supplied.

@@ -9,7 +9,7 @@ Partial Public Class FrmFerramentasdoPonto
         Dim arraybancodehoras As New List(Of String)
         arraybancodehoras = classebuscabancodehoras.Retornadadosbancodehoras(CodigoAbre, tipobasedados, ConexaoClienteCrypt)
         ' A result with more than three elements counts as found. Fields used: 1 registration
-        ' date, 3 description, 4 hours, 5 event date, 7 sign, 8 user code.
+        ' date, 3 description, 4 hours, 5 event date, 7 type, 8 user code.
         If arraybancodehoras.Count > 3 Then
             Lblcodigobanco.Text = CodigoAbre
             lbldatacadastroevento.Text = arraybancodehoras(1)
@@ -17,9 +17,9 @@ Partial Public Class FrmFerramentasdoPonto
             Txtdescricaobanco.Text = arraybancodehoras(3)
             txthoras.Text = arraybancodehoras(4)
             Dim tipo_saldo As String = arraybancodehoras(7)
-            ' Only an exact "-" marks a negative balance. Any other value, including empty,
-            ' selects positive.
-            If tipo_saldo = "-" Then
+            ' tipo 0 marks a negative balance (SalvarRegistroBancodeHoras). Any other value,
+            ' including empty, selects positive.
+            If tipo_saldo = "0" Then
                 optsaldonegativo.Checked = True
             Else
                 optsaldopositivo.Checked = True

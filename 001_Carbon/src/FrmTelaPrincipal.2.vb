@@ -158,6 +158,10 @@ Partial Public Class FrmTelaPrincipal
         End If
 
         Dim empr As New FrmCadEmpresas
+        ' Parented and shown before loading, so the form's Load (a blank new record) runs before
+        ' the record fills it.
+        empr.MdiParent = Me
+        empr.Show()
 
         If Not empr.Carregadadosempresa(codigo) Then
 
@@ -165,10 +169,8 @@ Partial Public Class FrmTelaPrincipal
 
         Else
 
-            empr.MdiParent = Me
             m_ChildFormNumber += 1
             empr.Text = "Cadastro de Empresas"
-            empr.Show()
 
             If empresaunica Then
 

@@ -58,7 +58,12 @@ Public Class frmfolhaderelatorio
                 .AllowSomePages = True
 
                 If (.ShowDialog = DialogResult.OK) Then
+                    ' Mono's preview leaves its own print controller on the document: the print
+                    ' goes through a standard one, and the preview gets its own back.
+                    Dim controlepreview = PrintPreviewControl1.Document.PrintController
+                    PrintPreviewControl1.Document.PrintController = New Printing.StandardPrintController()
                     PrintPreviewControl1.Document.Print()
+                    PrintPreviewControl1.Document.PrintController = controlepreview
                 End If
             End With
         Else
@@ -132,7 +137,11 @@ Public Class frmfolhaderelatorio
                     .AllowSomePages = True
 
 
+                    ' As in cmdimprimir: a standard print controller, and the preview's back after.
+                    Dim controlepreview = .Document.PrintController
+                    .Document.PrintController = New Printing.StandardPrintController()
                     .Document.Print()
+                    .Document.PrintController = controlepreview
 
                 End With
 

@@ -241,6 +241,12 @@ Public Class CadastrosTests
         empresa.CmdLocalizar.PerformClick()
         Dim busca = DirectCast(Principal.ActiveMdiChild, FrmJanelaLocaliza)
         Assert.Equal(8, busca.tipobusca)
+        ' A empresa escolhida na busca abre numa janela nova com os seus dados
+        busca.CarbonFind1.Buscar()
+        DirectCast(busca.CarbonFind1.Controls.Find("cmdselecionar", True)(0), Button).PerformClick()
+        Dim aberta = Principal.MdiChildren.OfType(Of FrmCadEmpresas)().Last()
+        Assert.NotSame(empresa, aberta)
+        Assert.Equal({"1", "EMPRESA TESTE LTDA"}, {aberta.lblcodigo.Text, aberta.txtrazaosocial.Text})
     End Sub
 
     <Fact>

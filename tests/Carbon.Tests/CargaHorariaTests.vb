@@ -179,6 +179,23 @@ Public Class CargaHorariaTests
     End Sub
 
     <Fact>
+    Public Sub Escala_InativaCarregaInativaEModificadaContinuaInativa()
+        Dim base As String = Sessao.Entrar()
+        Try
+            Call New Dadoscargahorarias().Gravarcargahorarias(New Dadoscargahorarias.cargahorariasObj With {.codigo = 1, .nome = "SUSPENSA", .ativo = False}, 2, base)
+            Dim tela = Abre(Principal.Mnucadcargahoraria)
+            tela.CmdAvancar.PerformClick()
+            Assert.True(tela.optativo1.Checked)
+            tela.CmdModificar.PerformClick()
+            tela.CmdSalvar.PerformClick()
+            Assert.Equal("Escala Alterada com Sucesso!", Principal.StatusServidor.Text)
+            Assert.Equal("0", New Dadoscargahorarias().Retornadadoscargahorarias("1", 2, base)(3))
+        Finally
+            FechaJanelas()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Feriados_IncluidoListadoEExcluido()
         Dim base As String = Sessao.Entrar()
         Try

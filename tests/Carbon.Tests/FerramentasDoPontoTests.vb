@@ -429,6 +429,20 @@ Public Class FerramentasDoPontoTests
     End Sub
 
     <Fact>
+    Public Sub BancoDeHoras_EventoDeDebitoAbertoPeloNumeroESalvoContinuaDebito()
+        Base()
+        Dim ontem = Format(Today.AddDays(-1), "dd/MM/yyyy")
+        Call New Dadosbancodehoras().Gravarbancodehoras(New Dadosbancodehoras.bancodehorasObj With {.codigo = 1, .codfuncionario = "1", .datacadastro = ontem, .descricao = "ATRASO", .tipo = 0, .tempo = "01:00:00", .datainicio = ontem, .datafim = ontem, .funcionariologado = "1"}, 2, conexao)
+        Escala(Today.AddDays(-1), Today)
+        Dim j = BancoDeHoras("1", Today.AddDays(-1))
+        j.txtcodeventoabre.Text = "1"
+        j.Cmdabreevento.PerformClick()
+        Assert.True(j.optsaldonegativo.Checked)
+        j.cmdincluibancodehoras.PerformClick()
+        Assert.Contains("ATRASO|01:00:00|" & ontem & "|0", Eventos("1"))
+    End Sub
+
+    <Fact>
     Public Sub BancoDeHoras_DataInicialEventoEBancoParaTodosOsFuncionarios()
         Base()
         Dim inicio As Date = Today.AddDays(-2)

@@ -320,14 +320,10 @@ Public Class RelatoriosTelasTests
         Assert.Equal("05/03/2024", ajuste.lbldata.Text)
     End Sub
 
-    ''' <summary>
-    ''' O PrintPreviewControl do Mono deixa no documento o controlador da prévia depois de desenhá-la (o do .NET
-    ''' devolve o anterior), e a impressão seguinte iria para a prévia: o teste devolve o controlador padrão.
-    ''' </summary>
+    ''' <summary>A prévia desenhada, como o usuário a vê antes de clicar nos botões da folha.</summary>
     Private Shared Sub DepoisDaPrevia(folha As frmfolhaderelatorio)
         folha.PrintPreviewControl1.Refresh()
         Application.DoEvents()
-        folha.PrintPreviewControl1.Document.PrintController = New Drawing.Printing.StandardPrintController()
     End Sub
 
     <Fact>
@@ -345,9 +341,9 @@ Public Class RelatoriosTelasTests
         Using New Dialogos(pasta & ".pdf")
             DepoisDaPrevia(folha)
             folha.cmdimprimir.PerformClick()
+            Assert.True(Espera(Function() novos().Any, 60))
             folha.cmdsalvar.PerformClick()
         End Using
-        Assert.True(Espera(Function() novos().Any, 60))
         ' Impresso em arquivo, o relatório sai em PostScript, seja qual for o nome.
         Assert.StartsWith("%!PS", File.ReadAllText(pasta & ".pdf"))
     End Sub
