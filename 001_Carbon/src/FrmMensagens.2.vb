@@ -17,13 +17,15 @@ Partial Public Class FrmMensagens
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Renders the link as a QR image and sizes the form to the QR panel.
+    ''' Renders the link as a QR image, hides the utility frame that lies over the QR panel and
+    ''' sizes the form to the QR panel.
     ''' </summary>
     Public Sub GerarQRCODE(ByVal linkqr As String)
         Dim codeQr = Zen.Barcode.BarcodeDrawFactory.CodeQr
         PICQR.Image = codeQr.Draw(linkqr, 50)
         Me.Text = "QR CODE AGENDAMENTO"
         Linkqrcode.Text = linkqr
+        FrameUtilitarios.Visible = False
         Me.Width = FrameQRCODE.Width
         Me.Height = FrameQRCODE.Height
         Me.BackColor = Color.White

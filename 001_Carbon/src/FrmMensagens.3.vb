@@ -63,6 +63,8 @@ Partial Public Class FrmMensagens
 
         relatoriocancelado = False
         resultados.Nodes.Clear()
+        ' A restart after a quick registration queues every line again.
+        listatratada.Items.Clear()
 
         If listalida.Items.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Não há marcações a serem importadas!"

@@ -351,7 +351,7 @@ Partial Public Class FrmMensagens
     Private Sub txtcodusuario_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodusuario.TextChanged
         Dim classedadosusuario As New zalratec.Dadosusuarios
         If classedadosusuario.verificasecodigousuariosexiste(Me.txtcodusuario.Text, tipobasedados, ConexaoClienteCrypt) Then
-            Me.txtnomeusuario.Text = classedadosusuario.Retornadadosusuario(Me.txtcodusuario.Text, tipobasedados, ConexaoClienteCrypt)(2)
+            Me.txtnomeusuario.Text = classedadosusuario.Retornadadosusuario(Me.txtcodusuario.Text, tipobasedados, ConexaoClienteCrypt)(1)
             Me.txtnomeusuario.BackColor = Color.Aqua
             Me.cmdexecutafuncao.Enabled = True
         Else
