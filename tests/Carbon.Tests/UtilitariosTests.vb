@@ -192,8 +192,7 @@ Public Class UtilitariosTests
         Return Mid("0x" & String.Concat(par.SignHash(hash, CryptoConfig.MapNameToOID("SHA1")).Select(Function(b) b.ToString())), 1, 100)
     End Function
 
-    ' ==================== N. Utilitários (FrmMensagens) =============    End Sub
-
+    ' ==================== N. Utilitários (FrmMensagens) ====================
 
     ' 90: dois arquivos AFD de uma vez; as marcações do PIS cadastrado gravadas com origem 3 e o número de série
     ' do REP; o PIS sem cadastro só apontado na árvore de resultados.
@@ -494,6 +493,42 @@ Public Class UtilitariosTests
         Dim leitor As New ZXing.BarcodeReader With {.Options = New ZXing.Common.DecodingOptions With {.PureBarcode = True}}
         Dim lido = leitor.Decode(CType(tela.PICQR.Image, Drawing.Bitmap))
         Assert.Equal(link, lido.Text)
+    End Sub
+
+    ' 97: o código digitado mostra o nome do usuário.
+    <Fact>
+    Public Sub ExcluirJustificativas_MostraONomeDoUsuario()
+        Principal.mnuutilitarios.PerformClick()
+        Dim tela = Utilitarios()
+        Executa(base, "INSERT INTO usuarios (codigo, datacadastro, nome, cpf, codexterno, nascimento, ativo, expiracao, pass) VALUES ('3', '01/02/2024', 'MARIA GERENTE', '', '3', '', 1, '', '')")
+        tela.cmdexcluiapresentacoes.PerformClick()
+        tela.txtcodusuario.Text = "3"
+        Assert.Equal("MARIA GERENTE", tela.txtnomeusuario.Text)
+    End Sub
+
+    ' 99: o QR code e o link ficam à vista, sem o quadro dos utilitários por cima.
+    <Fact>
+    Public Sub QRCode_AVistaNaJanela()
+        Principal.ToolStripMenuItem10.PerformClick()
+        Dim tela = Utilitarios()
+        For Each controle As Control In {tela.PICQR, tela.Linkqrcode}
+            Dim ponto = tela.PointToClient(controle.PointToScreen(New Drawing.Point(2, 2)))
+            Assert.Same(tela.FrameQRCODE, tela.GetChildAtPoint(ponto, GetChildAtPointSkip.Invisible))
+        Next
+    End Sub
+
+    ' 90: a marcação lida antes do PIS desconhecido é gravada uma vez só, depois do cadastro rápido e do reinício.
+    <Fact>
+    Public Sub ImportarAFD_CadastroRapido_MarcacoesAnterioresGravadasUmaVez()
+        Funcionario(1, "ANA LIMA", "123.45678.90-1")
+        Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "08:00", "12345678901"), Ponto(3, "04/03/2024", "09:00", "55566677788"))
+        Principal.Mnuimportaafd.PerformClick()
+        Dim tela = Utilitarios()
+        tela.chkrealizacadastro.Checked = True
+        Using d As New Dialogos(DialogResult.OK, arquivo, "CARLOS SOUZA")
+            tela.Cmdselecioneafd.PerformClick()
+        End Using
+        Assert.Equal({"04/03/2024 08:00 1", "04/03/2024 09:00 2"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
     End Sub
 
     ' ==================== O. Configurações (FrmConfiguracoes) ====================
@@ -814,41 +849,6 @@ Public Class UtilitariosTests
         Dim tela = Alertas()
         tela.cmdsaijanela.PerformClick()
         Assert.True(tela.IsDisposed)
-=======
-    ' 97: o código digitado mostra o nome do usuário.
-    <Fact>
-    Public Sub ExcluirJustificativas_MostraONomeDoUsuario()
-        Principal.mnuutilitarios.PerformClick()
-        Dim tela = Utilitarios()
-        Executa(base, "INSERT INTO usuarios (codigo, datacadastro, nome, cpf, codexterno, nascimento, ativo, expiracao, pass) VALUES ('3', '01/02/2024', 'MARIA GERENTE', '', '3', '', 1, '', '')")
-        tela.cmdexcluiapresentacoes.PerformClick()
-        tela.txtcodusuario.Text = "3"
-        Assert.Equal("MARIA GERENTE", tela.txtnomeusuario.Text)
-    End Sub
-
-    ' 99: o QR code e o link ficam à vista, sem o quadro dos utilitários por cima.
-    <Fact>
-    Public Sub QRCode_AVistaNaJanela()
-        Principal.ToolStripMenuItem10.PerformClick()
-        Dim tela = Utilitarios()
-        For Each controle As Control In {tela.PICQR, tela.Linkqrcode}
-            Dim ponto = tela.PointToClient(controle.PointToScreen(New Drawing.Point(2, 2)))
-            Assert.Same(tela.FrameQRCODE, tela.GetChildAtPoint(ponto, GetChildAtPointSkip.Invisible))
-        Next
-    End Sub
-
-    ' 90: a marcação lida antes do PIS desconhecido é gravada uma vez só, depois do cadastro rápido e do reinício.
-    <Fact>
-    Public Sub ImportarAFD_CadastroRapido_MarcacoesAnterioresGravadasUmaVez()
-        Funcionario(1, "ANA LIMA", "123.45678.90-1")
-        Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "08:00", "12345678901"), Ponto(3, "04/03/2024", "09:00", "55566677788"))
-        Principal.Mnuimportaafd.PerformClick()
-        Dim tela = Utilitarios()
-        tela.chkrealizacadastro.Checked = True
-        Using d As New Dialogos(DialogResult.OK, arquivo, "CARLOS SOUZA")
-            tela.Cmdselecioneafd.PerformClick()
-        End Using
-        Assert.Equal({"04/03/2024 08:00 1", "04/03/2024 09:00 2"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
     End Sub
 
 End Class
