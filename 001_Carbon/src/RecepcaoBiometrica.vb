@@ -1340,8 +1340,8 @@ Public Class RecepcaoBiometrica
     End Sub
 
     ''' <summary>
-    ''' This writes the mark held by the hidden labels when the countdown ends. A failed write is
-    ''' only reported; there is no offline fallback on this path.
+    ''' This writes the mark held by the hidden labels when the countdown ends, through
+    ''' GravarPontoFuncionario and its offline fallback. A failed write is only reported.
     ''' </summary>
     Public Function Confirmamarcacaodeponto(codigofuncionario As String) As Boolean
         cmdcancela.Visible = False

@@ -6,7 +6,7 @@ Module FuncoesGerais
     ''' </summary>
     Function App_Path() As String
         Dim EXEPath As String = System.AppDomain.CurrentDomain.BaseDirectory()
-        ' Adds a backslash only when missing, so callers can append file names directly.
+        ' Adds the folder separator only when missing, so callers can append file names directly.
         If Mid(EXEPath, EXEPath.Length, 1) = "\" Or Mid(EXEPath, EXEPath.Length, 1) = "/" Then
             Return EXEPath
         Else

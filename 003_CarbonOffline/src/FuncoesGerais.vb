@@ -29,7 +29,7 @@ Module FuncoesGerais
     Public Function App_Path() As String
         App_Path = AppDomain.CurrentDomain.BaseDirectory
 
-        ' Guarantees a trailing backslash, since callers append file names directly, as in
+        ' Guarantees a trailing separator, since callers append file names directly, as in
         ' "baseoffline.db".
         If Right(App_Path, 1) = "\" Or Right(App_Path, 1) = "/" Then
             Exit Function

@@ -19,7 +19,7 @@ Public Class MelnoRo
     Function App_Path() As String
 
         Dim strAssemblyName As String = AppDomain.CurrentDomain.BaseDirectory
-        ' The trailing backslash lets callers append "Fotos" directly.
+        ' The trailing separator lets callers append "Fotos" directly.
         If Mid(strAssemblyName, strAssemblyName.Length, 1) = "\" Or Mid(strAssemblyName, strAssemblyName.Length, 1) = "/" Then
             Return strAssemblyName
         Else

@@ -36,9 +36,10 @@ Public Module Apoio
     End Sub
 
     ''' <summary>
-    ''' Guarda o config.ini e os arquivos da pasta do programa (a dos testes; sem MONO_IOMAP, como o
-    ''' programa roda, um "\" no meio de um caminho fica no nome do arquivo). A ação devolvida põe o config.ini de volta, apaga os arquivos novos que passam no
-    ''' filtro e esvazia o pool de conexões (cada teste tem a sua base; as conexões guardadas esgotariam o servidor).
+    ''' Guarda o config.ini e os arquivos da pasta do programa (a dos testes; sem MONO_IOMAP, como o programa
+    ''' roda, um "\" no meio de um caminho fica no nome do arquivo). A ação devolvida põe o config.ini de volta,
+    ''' apaga os arquivos novos que passam no filtro e esvazia o pool de conexões (cada teste tem a sua base; as
+    ''' conexões guardadas esgotariam o servidor).
     ''' </summary>
     Public Function GuardaPasta(Optional filtro As Func(Of String, Boolean) = Nothing) As Action
         Dim config As String = App_Path() & "config.ini"

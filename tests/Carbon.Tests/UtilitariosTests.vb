@@ -250,10 +250,11 @@ Public Class UtilitariosTests
     End Sub
 
     ' 90: com o cadastro rápido marcado, o PIS sem cadastro vira um funcionário com o nome digitado e a
-    ' importação recomeça com ele.
+    ' importação recomeça com ele; a marcação lida antes dele é gravada uma vez só.
     <Fact>
     Public Sub ImportarAFD_PISDesconhecido_CadastroRapidoEReinicio()
-        Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "08:00", "55566677788"), Ponto(3, "04/03/2024", "12:00", "55566677788"))
+        Funcionario(1, "ANA LIMA", "123.45678.90-1")
+        Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "07:00", "12345678901"), Ponto(3, "04/03/2024", "08:00", "55566677788"), Ponto(4, "04/03/2024", "12:00", "55566677788"))
         Principal.Mnuimportaafd.PerformClick()
         Dim tela = Utilitarios()
         tela.chkrealizacadastro.Checked = True
@@ -261,9 +262,9 @@ Public Class UtilitariosTests
             tela.Cmdselecioneafd.PerformClick()
             Assert.Contains("Cadastro Realizado com Sucesso!" & vbCr & "O processo de importação será Reiniciado!", d.Textos)
         End Using
-        Dim cadastrado = New Dadosfuncionarios().Retornadadosfuncionarios("1", 2, base, False, False)
+        Dim cadastrado = New Dadosfuncionarios().Retornadadosfuncionarios("2", 2, base, False, False)
         Assert.Equal({"CARLOS SOUZA", "055566677788", "Cadastro Importado de AFD"}, {cadastrado(3), cadastrado(27), cadastrado.First(Function(c) c = "Cadastro Importado de AFD")})
-        Assert.Equal({"04/03/2024 08:00 1", "04/03/2024 12:00 1"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
+        Assert.Equal({"04/03/2024 07:00 1", "04/03/2024 08:00 2", "04/03/2024 12:00 2"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
     End Sub
 
     ' 90: por matrícula, o número lido da coluna 31 em diante acha o funcionário pelo crachá.
@@ -515,20 +516,6 @@ Public Class UtilitariosTests
             Dim ponto = tela.PointToClient(controle.PointToScreen(New Drawing.Point(2, 2)))
             Assert.Same(tela.FrameQRCODE, tela.GetChildAtPoint(ponto, GetChildAtPointSkip.Invisible))
         Next
-    End Sub
-
-    ' 90: a marcação lida antes do PIS desconhecido é gravada uma vez só, depois do cadastro rápido e do reinício.
-    <Fact>
-    Public Sub ImportarAFD_CadastroRapido_MarcacoesAnterioresGravadasUmaVez()
-        Funcionario(1, "ANA LIMA", "123.45678.90-1")
-        Dim arquivo = ArquivoAFD("a.txt", "00000000000000077", Ponto(2, "04/03/2024", "08:00", "12345678901"), Ponto(3, "04/03/2024", "09:00", "55566677788"))
-        Principal.Mnuimportaafd.PerformClick()
-        Dim tela = Utilitarios()
-        tela.chkrealizacadastro.Checked = True
-        Using d As New Dialogos(DialogResult.OK, arquivo, "CARLOS SOUZA")
-            tela.Cmdselecioneafd.PerformClick()
-        End Using
-        Assert.Equal({"04/03/2024 08:00 1", "04/03/2024 09:00 2"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
     End Sub
 
     ' ==================== O. Configurações (FrmConfiguracoes) ====================
