@@ -383,7 +383,7 @@ Public Class RecepcaoBiometrica
         If ModoOffline = False Then
             listatmp = classebuscafuncionarios.RetornalistaimpressoesativasFuncionarios("", listasetorespermitidos, considerafiltroporsetor, tipobasedados, ConexaoClienteCrypt)
         End If
-        If IsNothing(listatmp) = True Or listatmp.Count = 0 Then
+        If IsNothing(listatmp) = True OrElse listatmp.Count = 0 Then
             listatmp = FuncoesPrincipais.Classebuscaoffline.RetornalistaimpressoesativasFuncionarios("", listasetorespermitidos, considerafiltroporsetor, tipobasedados, ConexaoClienteCNPJ)
         End If
         Dim retornoinicio As UInteger
@@ -1136,9 +1136,8 @@ Public Class RecepcaoBiometrica
                     lblstatus.Text = "Erro ao Marcar o Ponto! " & codigolocalizado
                 Else
                     ' Here retornogravacao is still 0 after the failed retry. The offline mark
-                    ' therefore enters the session list, and any receipt, with NSR 0 and the time
-                    ' read back from lblhora without seconds.
-                    confirmamarcacaofuncionario(codigolocalizado, retornogravacao, CDate(lblhora.Text), motivotmp)
+                    ' therefore enters the session list, and any receipt, with NSR 0.
+                    confirmamarcacaofuncionario(codigolocalizado, retornogravacao, tempoultimaleitura, motivotmp)
                     ModoOffline = True
                 End If
             End If

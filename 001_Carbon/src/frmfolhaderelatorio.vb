@@ -94,9 +94,14 @@ Public Class frmfolhaderelatorio
 
                 impressao.Document = PrintPreviewControl1.Document
 
+                ' As in cmdimprimir: a standard print controller while the dialog is open, so its
+                ' preview renders into its own; the sheet's preview gets its own back.
+                Dim controlepreview = impressao.Document.PrintController
+                impressao.Document.PrintController = New Printing.StandardPrintController()
                 If (impressao.ShowDialog = DialogResult.OK) Then
                     PrintPreviewControl1.Document.Print()
                 End If
+                impressao.Document.PrintController = controlepreview
             Catch ex As Exception
                 MessageBox.Show("Erro ao Visuallizar Impressão!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

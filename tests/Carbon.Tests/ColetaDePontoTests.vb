@@ -106,6 +106,19 @@ Public Class ColetaDePontoTests
         Assert.Equal(6, Marcacoes().Count)
     End Sub
 
+    ' Com o Nitgen (opção 02 = 1) e nenhum funcionário na base, a coleta abre pela base offline e recusa o dedo.
+    <Fact>
+    Public Sub Digital_NitgenSemFuncionariosAbreAColeta()
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        Configuracoes.Gravar_opcaoint_padrao("02", 1, App_Path)
+        Environment.SetEnvironmentVariable("FINGERPRINT_SAMPLE", dedo)
+        limpezas.Add(Sub() File.Delete(dedo))
+        Abrir()
+        Assert.True(tela.Visible)
+        File.WriteAllBytes(dedo, {9, 9, 9})
+        Assert.True(Espera(Function() tela.lblstatus.Text = "Funcionário Não Localizado"))
+    End Sub
+
     ' ---------- 65: crachá digitado ou lido (opções 03 e 04) ----------
 
     <Fact>
@@ -351,6 +364,21 @@ Public Class ColetaDePontoTests
         Dim gravadas = Marcacoes()
         Assert.Equal(12, gravadas.Count)
         Assert.Equal({"7", "OFFLINE - Local: " & Dns.GetHostName()}, {gravadas(9), gravadas(10)})
+    End Sub
+
+    ' O servidor responde mas recusa gravar, duas vezes: a marcação guardada offline é a da leitura, com a data.
+    <Fact>
+    Public Sub Offline_GravacaoRecusadaNoServidorGuardaALeituraDoDia()
+        Funcionario(7, "ANA LIMA", "1234")
+        Assert.True(New CarbonOffline.DadosLocalDBLite().CriarBasedeDadosOffline(ConexaoClienteCNPJ, "", False))
+        If Now.Second > 55 Then Threading.Thread.Sleep(6000)
+        Abrir()
+        Executa(base, "ALTER TABLE inseridos ADD recusa INT NOT NULL")
+        Digitar("1234")
+        Assert.Contains(status, Function(t) t.StartsWith("Ponto Marcado! Cód:7 " & Format(Now, "dd/MM/yyyy")))
+        Assert.Equal({Format(Now, "dd/MM/yyyy"), "7"}, New CarbonOffline.DadosInseridosOffline().RetornadadosinseridosOFFLINE(ConexaoClienteCNPJ, "").Where(Function(c, i) i = 1 OrElse i = 3))
+        Digitar("1234")
+        Assert.Equal("Ponto Já Marcado!", tela.lblstatus.Text)
     End Sub
 
     ' ---------- 70: bandeja, sair e detectar sensor ----------

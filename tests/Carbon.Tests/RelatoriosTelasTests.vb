@@ -93,7 +93,7 @@ Public Class RelatoriosTelasTests
             Relogio.Start()
         End Sub
 
-        Private Shared Function Campo(objeto As Object, nome As String) As Object
+        Public Shared Function Campo(objeto As Object, nome As String) As Object
             Dim tipo As Type = objeto.GetType()
             Do While tipo IsNot Nothing
                 Dim achado As FieldInfo = tipo.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -328,7 +328,7 @@ Public Class RelatoriosTelasTests
     End Sub
 
     <Fact>
-    Public Sub Jornada_DetalhadoNaFolhaImpressoESalvoEmArquivo()
+    Public Sub Jornada_DetalhadoNaFolhaVisualizadoImpressoESalvoEmArquivo()
         Base()
         Dim analise = Jornada()
         analise.txtcodfuncionario2.Text = "1"
@@ -337,6 +337,24 @@ Public Class RelatoriosTelasTests
         Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
         Assert.True(folha.Visible)
         Assert.Equal("Relatório Detalhado de Jornada de Trabalho (1)", folha.PrintPreviewControl1.Document.DocumentName)
+
+        ' Visualizar: a janela de prévia mostra as páginas do relatório; fechada, volta-se à folha.
+        DepoisDaPrevia(folha)
+        Dim paginas As Integer = -1
+        Using olha As New Timer With {.Interval = 50}
+            AddHandler olha.Tick, Sub()
+                                      Dim previa = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault()
+                                      If previa Is Nothing Then Return
+                                      olha.Stop()
+                                      previa.PrintPreviewControl.Refresh()
+                                      paginas = CType(Dialogos.Campo(previa.PrintPreviewControl, "page_infos"), Array).Length
+                                      previa.Close()
+                                  End Sub
+            olha.Start()
+            folha.cmdvisualizar.PerformClick()
+        End Using
+        Assert.True(paginas > 0)
+        Assert.True(folha.Visible)
 
         Dim novos = NovosPdfs()
         Using New Dialogos(pasta & ".pdf")
