@@ -53,11 +53,16 @@ Public Class FrmAtivarUso
                ' message the fourth.
                If lstv1.Items(2).SubItems(2).Text = "ERROR" Then
                    mensagemerro = lstv1.Items(3).SubItems(2).Text
+                   LblmensagemCNPJ.Visible = True
                    ' A "429" in the service message means the request limit was reached.
                    If InStr(mensagemerro, "429") > 0 Then
                        mensagemerro = "Próxima tentativa em menos de 1 Minuto!" & vbCr & "Aguarde..."
+                       tempoconta = 59
+                       Tempocontador.Enabled = True
+                       Lbltempocontador.Visible = True
+                       LblmensagemCNPJ.Visible = False
                    End If
-                   LblmensagemCNPJ.Visible = True
+                   MsgBox(Mid(mensagemerro, 1, 100), vbInformation, nomeaplicativo)
                    FramedadosCNPJ.Visible = False
                    Exit Sub
 
@@ -166,10 +171,8 @@ Public Class FrmAtivarUso
            Dim CultureCSDB As New CultureInfo("pt-BR")
            Dim Encode As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
            Dim objReadStream = New StreamReader(exibirstring, Encode)
-           ' The body is rebuilt line by line with CrLf, which does not affect JSON parsing.
-           Do While objReadStream.Peek > -1
-               strresultado = strresultado & objReadStream.ReadLine & vbCrLf
-           Loop
+           ' The whole body is read until the end of the stream.
+           strresultado = objReadStream.ReadToEnd
            resstatus.Close()
        Catch ex As Exception
            Dim mensagem As String
@@ -508,9 +511,9 @@ Public Class FrmAtivarUso
        If codigobasevazia = "" Then
            MENSAGEM = MENSAGEM & " ATENÇÃO: NÃO HÁ BASES DE DADOS DISPONÍVEIS (MYSQL) : REQUER CRIAÇÃO DE NOVAS BASES!"
        End If
-       ' One is subtracted for the base just claimed, and "0#" pads to two digits, so 5 remaining
-       ' shows "04".
-       MENSAGEM = MENSAGEM & "Total de Bases Abertas Restantes: " & Format(totalbasesfalta - 1, "0#") & "<br>"
+       ' One is subtracted for the base just claimed, when one was, and "0#" pads to two digits,
+       ' so 5 remaining shows "04".
+       MENSAGEM = MENSAGEM & "Total de Bases Abertas Restantes: " & Format(If(codigobasevazia = "", totalbasesfalta, totalbasesfalta - 1), "0#") & "<br>"
        MENSAGEM = MENSAGEM & "DADOS DO CLIENTE:<br>"
        MENSAGEM = MENSAGEM & WebUtility.HtmlEncode(txtrazaosocial.Text) & "<br>"
        MENSAGEM = MENSAGEM & "Responsável:" & WebUtility.HtmlEncode(txtresponsavel.Text) & "<br>"
