@@ -539,7 +539,7 @@ Public Class FrmBoasVindas
 
                 If VerificarStatusEmpregador(ConexaoClienteCNPJ) Then
                     ModoOffline = False
-                    Configuracoes.Gravar_opcao_padrao("207", True, App_Path)
+                    Configuracoes.Gravar_opcao_padrao("207", False, App_Path)
                 End If
             End If
 
@@ -957,7 +957,7 @@ Public Class FrmBoasVindas
         toleranciabh = Configuracoes.Retorna_opcaotexto_padrao("03", App_Path)
 
 
-        If toleranciabh = "" Or IsNumeric(quantidademinutoshe) = False Then
+        If toleranciabh = "" Or IsNumeric(toleranciabh) = False Then
             toleranciabh = 0
         End If
         If percentualextra100.Trim = "" Then
