@@ -220,7 +220,7 @@ Partial Public Class FrmCadCargaHoraria
         End Select
         lbldatacadastro.Text = listadadoscliente(6)
 
-        FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Férias Carregado com Sucesso! (" + txtnome.Text + ")"
+        FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Férias Carregado com Sucesso! (" + txtnomefuncionario.Text + ")"
         Me.Text = "Cadastro do Férias - " + txtnomefuncionario.Text
         Lblstatusferias.Text = Mudastatustoolbox(0)
         Call TravarTxts(Me)
@@ -397,6 +397,8 @@ Partial Public Class FrmCadCargaHoraria
             If IsNumeric(attt) Then
                 FrmTelaPrincipal.StatusServidor.Text = "Feriado Alterado com Sucesso!"
                 Exit Sub
+            Else
+                FrmTelaPrincipal.StatusServidor.Text = attt
             End If
         Else
             Dim ultimonumero = classebuscaferiados.RetornaMaiorcodigoCadastradoferiados(tipobasedados, conexaoclientecrypt)
