@@ -44,6 +44,7 @@ Partial Public Class FrmCadCargaHoraria
         dadoscadastrohorario = classebuscacargahoraria.Retornadadoscargahorarias(codigoaverificar, tipobasedados, ConexaoClienteCrypt)
         If dadoscadastrohorario.Count = 0 Then
             FrmTelaPrincipal.StatusServidor.Text = "Dados Não encontrados para o Código " & codigoaverificar
+            carregandocondicoes = False
             Return False
         End If
         ' Three or fewer entries is a status reply: element 0 is "ERRO" or "NAOENCONTRADO" and the
@@ -57,6 +58,7 @@ Partial Public Class FrmCadCargaHoraria
                 Case "NAOENCONTRADO"
                     FrmTelaPrincipal.StatusServidor.Text = "Dados Não encontrados para o Código " & dadoscadastrohorario(1)
             End Select
+            carregandocondicoes = False
             Return False
         End If
         If PreenchedadosCargaHoraria(dadoscadastrohorario) Then
@@ -148,12 +150,12 @@ Partial Public Class FrmCadCargaHoraria
             If cor.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                 Exit Sub
             End If
-            Select Case cor.Color
-                Case Color.Red
+            Select Case cor.Color.ToArgb()
+                Case Color.Red.ToArgb()
                     MsgBox("Atenção: A Cor VERMELHA é Utilizada para indicar FOLGA!" & vbCr & "Selecione Outra Cor.", vbInformation, nomeaplicativo)
-                Case Color.White
+                Case Color.White.ToArgb()
                     MsgBox("Atenção: A Cor BRANCA é Utilizada para indicar DIA NÂO CADASTRADO!" & vbCr & "Selecione Outra Cor.", vbInformation, nomeaplicativo)
-                Case Color.Yellow
+                Case Color.Yellow.ToArgb()
                     MsgBox("Atenção: A Cor AMARELA é Utilizada para indicar FERIADO!" & vbCr & "Selecione Outra Cor.", vbInformation, nomeaplicativo)
                 Case Else
                     Exit Do
