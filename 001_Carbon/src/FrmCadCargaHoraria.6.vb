@@ -37,6 +37,8 @@ Partial Public Class FrmCadCargaHoraria
                 ' "12345". This is used only when the user left CH blank.
                 dadoshorarios.CH = Format(maiorcod, "000#")
                 txtch.Text = Format(maiorcod, "000#")
+            Else
+                dadoshorarios.CH = txtch.Text
             End If
             ' If the computed code is below 1, nothing is inserted and flow continues to the
             ' status check below.
@@ -273,6 +275,7 @@ Partial Public Class FrmCadCargaHoraria
         Catch ex As Exception
             Me.FrameAssistenteCriacao.Enabled = True
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Gerar Escala Mensal...Verifique sua conexão..."
+            Exit Sub
 
         End Try
         If IsNumeric(lblcodigoescalapormes.Text) = False Then lblcodigoescalapormes.Text = Format(calendario.ActiveMonth.Month, "0#") & Format(calendario.Dates(14), "yyyy")
@@ -303,6 +306,7 @@ Partial Public Class FrmCadCargaHoraria
         Dim dataelemento As Date
         Dim stmp As String
         For contcolunas = 1 To 31
+            dadosdias(contcolunas) = Nothing
             ' The string is built day first. Day numbers that don't form a valid date for the
             ' month skip the weekday mapping.
             stmp = Format(contcolunas, "0#") & "/" & Format(mes, "0#") & "/" & ano
