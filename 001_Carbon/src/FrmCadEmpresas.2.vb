@@ -39,7 +39,7 @@ Partial Public Class FrmCadEmpresas
             Return False
         Else
             If Preenchedadosempresas(dadosempresa) Then
-                FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Empresa Carregado com Sucesso: " + dadosempresa.Item(2)
+                FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Empresa Carregado com Sucesso: " + dadosempresa.Item(1)
                 Return True
             Else
 
