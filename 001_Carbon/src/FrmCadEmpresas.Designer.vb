@@ -1492,7 +1492,7 @@ Partial Class FrmCadEmpresas
         '
         Me.Combooptantesimples.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Combooptantesimples.FormattingEnabled = True
-        Me.Combooptantesimples.Items.AddRange(New Object() {"0 = Não-Optante pelo Simples Federal nem Municipal", "1 = Optante p/ Simples Federal", "(Alíquota de 1,0%)", "2 = Optante p/ Simples Federal", "(Alíquota de 0,5%)", "3 = Optante p/ Simples Municipal", "4 = Optante p/ Simples Nacional"})
+        Me.Combooptantesimples.Items.AddRange(New Object() {"0 = Não-Optante pelo Simples Federal nem Municipal", "1 = Optante p/ Simples Federal (Alíquota de 1,0%)", "2 = Optante p/ Simples Federal (Alíquota de 0,5%)", "3 = Optante p/ Simples Municipal", "4 = Optante p/ Simples Nacional"})
         Me.Combooptantesimples.Location = New System.Drawing.Point(538, 83)
         Me.Combooptantesimples.Name = "Combooptantesimples"
         Me.Combooptantesimples.Size = New System.Drawing.Size(260, 21)
