@@ -48,8 +48,8 @@ Partial Public Class FrmCadFuncionarios
         txtoperacao.Text = listadadosfuncionario(23)
 
         ' Field 23 also sets the Comboescolaridade position, and Int truncates, so "2.7" selects
-        ' index 2. A number outside the list's range throws inside the Try, and the combo keeps
-        ' its previous selection.
+        ' index 2. A number outside the list's range throws inside the Try, and the combo is
+        ' left with no selection.
         Try
             If IsNumeric(txtoperacao.Text) Then
                 Comboescolaridade.SelectedIndex = Int(txtoperacao.Text)
@@ -57,7 +57,7 @@ Partial Public Class FrmCadFuncionarios
                 Comboescolaridade.SelectedIndex = -1
             End If
         Catch ex As Exception
-
+            Comboescolaridade.SelectedIndex = -1
         End Try
 
 
@@ -257,7 +257,8 @@ Partial Public Class FrmCadFuncionarios
                     Lblhorariopre1.Text = Listapreassinalados(3)
 
                     FramePreassinalado.Visible = True
-
+                Else
+                    FramePreassinalado.Visible = False
                 End If
             Else
 
@@ -284,15 +285,15 @@ Partial Public Class FrmCadFuncionarios
         ' them, and the previous choice stays.
         Select Case listadadosfuncionario(64)
 
-            Case 0
+            Case "0"
                 opttiposalario0.Checked = True
-            Case 1
+            Case "1"
                 opttiposalario1.Checked = True
-            Case 2
+            Case "2"
                 opttiposalario2.Checked = True
-            Case 3
+            Case "3"
                 opttiposalario3.Checked = True
-            Case 4
+            Case "4"
                 opttiposalario4.Checked = True
         End Select
         txtjornada.Text = listadadosfuncionario(65)
@@ -350,7 +351,7 @@ Partial Public Class FrmCadFuncionarios
 
     ''' <summary>
     ''' Shows the schedule in one of three states. A code of 0 or less gives "not selected" in
-    ''' yellow on black. A positive code with fewer than two result entries gives "not found" in red
+    ''' yellow on black. A positive code with fewer than three result entries gives "not found" in red
     ''' on white. A positive code with a non-empty description turns the label and code green and
     ''' enables cmdabrircargahoraria. Int throws if the label holds non-numeric text.
     ''' </summary>
@@ -371,7 +372,7 @@ Partial Public Class FrmCadFuncionarios
 
         If Int(lblcodigocarga.Text) > 0 Then
 
-            If listadadoscarga.Count >= 2 Then
+            If listadadoscarga.Count >= 3 Then
 
                 lbldescricaocarga.Text = listadadoscarga(2)
 
@@ -487,7 +488,9 @@ Partial Public Class FrmCadFuncionarios
         Else
 
             If PreenchedadosFuncionarios(listadadosfuncionarios) = True Then
-                FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Funcionário Carregado com Sucesso: " & listadadosfuncionarios(2)
+                If framedadosfuncionarios.Visible = True Then
+                    FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Funcionário Carregado com Sucesso: " & listadadosfuncionarios(3)
+                End If
                 Return True
             Else
                 Return False
