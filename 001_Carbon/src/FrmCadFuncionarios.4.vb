@@ -652,9 +652,12 @@ Partial Public Class FrmCadFuncionarios
             txtimpressaodigital.Text = ""
 
             'esta cadastrada, limpa
+            Dim posicaanterior As Integer
             While posica >= 0
+                posicaanterior = posica
                 excluirimpressao(posica)
                 posica = verificaseexisteimpressao(codigo)
+                If posica = posicaanterior Then Exit Sub
             End While
 
         End If
