@@ -125,7 +125,7 @@ Partial Public Class FrmCadFuncionarios
         ' Add FIR To DB
         status_Renamed = m_IndexSearch.AddFIR(m_hNewFIR, m_ID, arrFPInfo)
         If CInt(status_Renamed.ToString) <> 0 Then
-            FrmTelaPrincipal.Text = "Erro ao Capturar Impressão Digital Nitgen"
+            FrmTelaPrincipal.StatusServidor.Text = "Erro ao Capturar Impressão Digital Nitgen"
             Return False
         End If
 
@@ -160,7 +160,7 @@ Partial Public Class FrmCadFuncionarios
         Dim local_config_ini As String = FuncoesGerais.App_Path() & "config.ini"
         backupdirectory = Configuracoes.Ler_INI("Nitgen", "caminho", FuncoesGerais.App_Path)
         If backupdirectory.Trim = "" Then backupdirectory = FuncoesGerais.App_Path
-        If Not Mid(backupdirectory, Len(backupdirectory) - 1, 1) = "\" Then backupdirectory = backupdirectory & "\"
+        If Not backupdirectory.EndsWith("\") Then backupdirectory = backupdirectory & "\"
         backupfile = backupdirectory & "basenitgenfuncionarios.ISDB"
         backupfiletmp = backupdirectory & "basenitgenfuncionariostmp.ISDB"
         FrmTelaPrincipal.StatusServidor.Text = "Gravando Base de Dados de Impressões Localmente..."
@@ -186,7 +186,7 @@ Partial Public Class FrmCadFuncionarios
 
 
             Dim fs As IO.FileStream
-            fs = New IO.FileStream(backupfile, IO.FileMode.OpenOrCreate)
+            fs = New IO.FileStream(backupfile, IO.FileMode.Create)
             Dim sw As IO.StreamWriter
             sw = New IO.StreamWriter(fs)
             Dim i0 As Integer
@@ -209,14 +209,17 @@ Partial Public Class FrmCadFuncionarios
             If ArquivoExiste(backupfile) And ArquivoExiste(backupfiletmp) Then
                 ' File.Replace needs the destination to exist, which is why both copies are
                 ' checked first. The freshly saved file takes the place of the tmp copy, and the
-                ' previous tmp contents are kept as a ".tmp" backup.
+                ' previous tmp contents are kept as a ".tmp" backup. The main copy is then written
+                ' back from the tmp copy.
                 System.IO.File.Replace(backupfile, backupfiletmp, backupfile & ".tmp")
+                System.IO.File.Copy(backupfiletmp, backupfile)
 
 
                 backupfile = IO.Path.ChangeExtension(backupfile, "FID")
                 backupfiletmp = IO.Path.ChangeExtension(backupfiletmp, "FID")
 
                 System.IO.File.Replace(backupfile, backupfiletmp, backupfile & ".tmp")
+                System.IO.File.Copy(backupfiletmp, backupfile)
 
             End If
             Dim arquivodestino As String = backupfile
@@ -241,7 +244,7 @@ Partial Public Class FrmCadFuncionarios
         Dim backupfilefid As String = ""
         backupdirectory = Configuracoes.Ler_INI("Nitgen", "caminho", local_config_ini)
         If backupdirectory.Trim = "" Then backupdirectory = FuncoesGerais.App_Path()
-        If Not Mid(backupdirectory, Len(backupdirectory) - 1, 1) = "\" Then backupdirectory = backupdirectory & "\"
+        If Not backupdirectory.EndsWith("\") Then backupdirectory = backupdirectory & "\"
         Dim backupfilenitg As String = backupdirectory & "basenitgenfuncionarios.ISDB"
 
         backupfile = backupdirectory & "basenitgenfuncionarios.ISDB"
@@ -281,7 +284,7 @@ Partial Public Class FrmCadFuncionarios
         Dim backupfile As String = ""
         backupdirectory = Configuracoes.Ler_INI("Nitgen", "caminho", local_config_ini)
         If backupdirectory.Trim = "" Then backupdirectory = FuncoesGerais.App_Path
-        If Not Mid(backupdirectory, Len(backupdirectory) - 1, 1) = "\" Then backupdirectory = backupdirectory & "\"
+        If Not backupdirectory.EndsWith("\") Then backupdirectory = backupdirectory & "\"
         backupfile = backupdirectory & "basenitgenfuncionarios.ISDB"
         ' When the index file is missing, the current in-memory index is written out so the files
         ' exist, but the load still reports failure.
@@ -322,7 +325,7 @@ Partial Public Class FrmCadFuncionarios
             Try
                 Dim linhaarquivo As String()
                 ' Each line must have three tab-separated fields. A shorter line throws, and the
-                ' Catch stops reading, so that line and every line after it are not loaded.
+                ' Catch skips only that line, so the lines after it are still loaded.
                 linhaarquivo = sw.ReadLine.Split(vbTab)
                 Dim newItem As New ListViewItem
                 newItem.Text = CStr(linhaarquivo(0))
@@ -330,7 +333,7 @@ Partial Public Class FrmCadFuncionarios
                 newItem.SubItems.Add(CStr(linhaarquivo(2)))
                 listSearchDB.Items.Add(newItem)
             Catch
-                Exit While
+                Continue While
             End Try
 
         End While
@@ -632,7 +635,7 @@ Partial Public Class FrmCadFuncionarios
                 ' first complete three-byte read. An exception from opening the port or reading
                 ' from it goes to the Catch instead.
                 If leu = 3 Then
-                    FrmTelaPrincipal.StatusServidor.Text = "Leitura por Proximidade Realizada com Sucesso! (" & retornoproximidade & ")"
+                    Me.Invoke(New MethodInvoker(Sub() FrmTelaPrincipal.StatusServidor.Text = "Leitura por Proximidade Realizada com Sucesso! (" & retornoproximidade & ")"))
                     Exit Do
                 End If
 
@@ -640,7 +643,7 @@ Partial Public Class FrmCadFuncionarios
 
             Loop
         Catch ex As Exception
-            FrmTelaPrincipal.StatusServidor.Text = "Não Foi Possível Abrir a Porta de Comunicação (Sensor Proximidade)! Porta Configurada: " & portadoconector
+            Me.Invoke(New MethodInvoker(Sub() FrmTelaPrincipal.StatusServidor.Text = "Não Foi Possível Abrir a Porta de Comunicação (Sensor Proximidade)! Porta Configurada: " & portadoconector))
         End Try
 
     End Sub
