@@ -227,7 +227,13 @@ Public Class FrmCadTurmas
             mudastatus(lblstatus, 0)
             Exit Sub
         End If
-        classebuscaturmas.Excluirturma(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
+        Try
+            classebuscaturmas.Excluirturma(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
+        Catch ex As Exception
+            FrmTelaPrincipal.StatusServidor.Text = ex.Message
+            mudastatus(lblstatus, 0)
+            Exit Sub
+        End Try
         FrmTelaPrincipal.StatusServidor.Text = "Registro Excluído com Sucesso!"
         ' A blank form is opened in place of the deleted record, and this one closes only if that
         ' call returns True.
