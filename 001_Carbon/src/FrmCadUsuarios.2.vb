@@ -260,7 +260,11 @@ Partial Public Class FrmCadUsuarios
             Lblstatus.Text = "Somente Leitura"
             Exit Sub
         End If
-        classebuscausuarios.Excluirusuario(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
+        If classebuscausuarios.Excluirusuario(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = False Then 'ERRO
+            FrmTelaPrincipal.StatusServidor.Text = "Erro ao Excluir o Registro... Verifique sua Conexão"
+            Lblstatus.Text = "Somente Leitura"
+            Exit Sub
+        End If
         If classebuscafotos.Excluirfotos(9, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) Then
             FrmTelaPrincipal.StatusServidor.Text = "Foto e Registro Excluídos com Sucesso!"
             If FrmTelaPrincipal.JanelaCadastroUsuarios("") = True Then
