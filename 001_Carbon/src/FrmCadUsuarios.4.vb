@@ -26,6 +26,7 @@ Partial Public Class FrmCadUsuarios
         ' the user to check the connection, and the function stops.
         If excluirAcessos(codigo) = False Then
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Atualizar Permissões... Verifique sua Conexão"
+            CarbonCarregando1.Visible = False
             Return Nothing
         End If
 
