@@ -181,12 +181,15 @@ Partial Public Class FrmConfiguracoes
     Private Sub cmdtestaproximidade_Click(sender As Object, e As EventArgs) Handles cmdtestaproximidade.Click
         ' The port name is copied before the worker starts because DoWork reads this field, not
         ' the combo.
+        If proximidadesegundoplano.IsBusy Then
+            Exit Sub
+        End If
         portaproximidade = comboporta3.Text
 
         cmdtestaproximidade.BackColor = Color.Green
         FrmTelaPrincipal.StatusServidor.Text = "Aproxime o Cartão ao Sensor..."
 
-        ' Only one test can run at a time. RunWorkerAsync throws while the worker is still busy.
+        ' Only one test can run at a time; a click while the worker is still busy does nothing.
         proximidadesegundoplano.RunWorkerAsync()
 
     End Sub
@@ -236,7 +239,8 @@ Partial Public Class FrmConfiguracoes
                 ' After the For loop ends normally its counter is 3, so the loop exits after the
                 ' first full read.
                 If contabytes = 3 Then
-                    FrmTelaPrincipal.StatusServidor.Text = "Leitura por Proximidade Realizada com Sucesso! (" & retornoproximidade & ")"
+                    Dim textoleitura As String = "Leitura por Proximidade Realizada com Sucesso! (" & retornoproximidade & ")"
+                    Me.Invoke(New MethodInvoker(Sub() FrmTelaPrincipal.StatusServidor.Text = textoleitura))
                     Exit Do
                 End If
 
@@ -248,7 +252,7 @@ Partial Public Class FrmConfiguracoes
             ' Any failure (missing port, port in use) ends the worker. The completed handler then
             ' sees what was appended so far.
             Dim descricaoerro As String = Err.Description
-            FrmTelaPrincipal.StatusServidor.Text = "Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & comboporta3.Text
+            Me.Invoke(New MethodInvoker(Sub() FrmTelaPrincipal.StatusServidor.Text = "Não Foi Possível Abrir a Porta de Comunicação! Porta Configurada: " & comboporta3.Text))
         End Try
     End Sub
 
