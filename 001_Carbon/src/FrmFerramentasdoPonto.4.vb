@@ -335,6 +335,7 @@ Partial Public Class FrmFerramentasdoPonto
             listaCHCompleta = classebuscahorarios.Retornadadoshorarios("", tipobasedados, ConexaoClienteCrypt, False)
             txtnomefuncionario.BackColor = System.Drawing.Color.Aqua
             Dim codigopreassinalado As String = funcionario(59)
+            FramePreassinalado.Visible = False
 
             If codigopreassinalado <> "" And codigopreassinalado <> "0" Then
                 Lblcodpreassinalado.Text = codigopreassinalado
