@@ -270,7 +270,7 @@ Partial Public Class FrmFerramentasdoPonto
 
     End Sub
 
-    Private Sub TabFerramentas_TabIndexChanged(sender As Object, e As EventArgs) Handles TabFerramentas.TabIndexChanged
+    Private Sub TabFerramentas_TabIndexChanged(sender As Object, e As EventArgs) Handles TabFerramentas.SelectedIndexChanged
 
         Dim j As Integer
         j = TabFerramentas.SelectedIndex
