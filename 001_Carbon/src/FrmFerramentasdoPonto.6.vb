@@ -171,8 +171,8 @@ Partial Public Class FrmFerramentasdoPonto
         contadorleituracodigo = contadorleituracodigo + 1
 
 
-        ' Unchecked rows are skipped. If no row is checked, nothing is written but the success
-        ' message below is still shown.
+        ' Unchecked rows are skipped. If no row is checked, nothing is written and the form is
+        ' kept without the success message below.
         For x = 0 To listafuncionariosselecionados.Items.Count - 1
             Dim listaatual As New ListViewItem
             listaatual = listafuncionariosselecionados.Items(x)
@@ -238,6 +238,10 @@ Partial Public Class FrmFerramentasdoPonto
                 contadorleituracodigo = contadorleituracodigo + 1
             End If
         Next
+        If listafuncionariosselecionados.CheckedItems.Count = 0 Then
+            FrmTelaPrincipal.StatusServidor.Text = "Selecione ao menos um Funcionário na lista"
+            Exit Sub
+        End If
         NovocadastroApresentacao()
         FrmTelaPrincipal.StatusServidor.Text = "Justificativas para Funcionários Selecionados Realizadas com Sucesso! "
     End Sub
@@ -385,7 +389,7 @@ Partial Public Class FrmFerramentasdoPonto
             Else
                 FrmTelaPrincipal.StatusServidor.Text = "Marcação Incluída com Sucesso!"
             End If
-            If Txthoraincluir3.Text.Trim.Replace(":", "").Trim <> "" And Txthoraincluir3.Text.Trim <> "" And txthoraincluir02.Text <> ":" And Txthoraincluir3.Text <> "__:__" Then
+            If Txthoraincluir3.Text.Trim.Replace(":", "").Trim <> "" And Txthoraincluir3.Text.Trim <> "" And Txthoraincluir3.Text <> ":" And Txthoraincluir3.Text <> "__:__" Then
                 contadorcodigoinseridos = classebuscainseridos.RetornaMaiorcodigoCadastradoinseridos(FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
                 contadorcodigoinseridos = contadorcodigoinseridos + 1
                 horamarcacao = Txthoraincluir3.Text
