@@ -262,7 +262,7 @@ Partial Public Class FrmFerramentasdoPonto
             dtfinal_a = CDate(ffinal)
 
 
-            If (dtinicio_a >= dtinicio Or dtfinal_a <= dtinicio Or (dtfinal_a <= dtfinal And dtfinal_a >= dtinicio)) AndAlso (dtinicio_a <= dtfinal Or (dtfinal_a <= dtfinal And dtfinal_a >= dtinicio)) AndAlso (dtfinal_a >= dtinicio Or (dtfinal_a <= dtfinal And dtfinal_a >= dtinicio)) Then
+            If dtinicio_a <= dtfinal AndAlso dtfinal_a >= dtinicio Then
 
                 Dim nome As String
                 Dim situ As String
@@ -559,6 +559,8 @@ Partial Public Class FrmFerramentasdoPonto
             listadobancoespecificos =
                 classebuscadesconsiderados.Retornalistadesconsideradosporfuncionario(codfuncionario, tipobasedados, ConexaoClienteCrypt)
 
+            listadebancodehoras = classebuscabancodehoras.RetornadadosbancodehorasporFuncionario(codfuncionario, tipobasedados, ConexaoClienteCrypt)
+
             Dim listadadodeapresentacoespoieriodo As New List(Of String)
             listadadodeapresentacoespoieriodo = classebuscaapresentacoes.Retornadadosapresentacoes("", tipobasedados, ConexaoClienteCrypt)
 
@@ -589,6 +591,8 @@ Partial Public Class FrmFerramentasdoPonto
 
                 If listabancodehoras.Items(0).Text = "ERRO" Then
                     FrmTelaPrincipal.StatusServidor.Text = "ERRO: " & listabancodehoras.Items(1).Text & " " & listabancodehoras.Items(2).Text
+                    TabFerramentas.Enabled = True
+                    CarbonCarregando1.Visible = False
                     Exit Sub
                 End If
 
