@@ -91,13 +91,17 @@ Public Class FrmJanelaCapturaFoto
             'Verifica a existência de vídeo
             If VideoSourcePlayer1.IsRunning Then
                 ' Captura a imagem
-                img = CType(VideoSourcePlayer1.GetCurrentVideoFrame.Clone(), Image)
+                Dim quadro As Bitmap = VideoSourcePlayer1.GetCurrentVideoFrame
+                img = CType(quadro.Clone(), Image)
+                quadro.Dispose()
                 ' The copy gives picfoto a frame of its own, independent of the player that keeps
                 ' producing new frames.
                 bmp = New Bitmap(img) ' Cria uma nova imagem passando a anterior (imagem real, no formato Bitmap para pode ser tratada)
+                img.Dispose()
                 ' The frame must be in picfoto before salvafoto, because salvafoto reads the image
                 ' from picfoto.
                 picfoto.Image = bmp
+                arquivosalvo = False
                 picfoto.Visible = True
 
                 ' Salva-a 
@@ -119,6 +123,7 @@ Public Class FrmJanelaCapturaFoto
 
         Catch ex As Exception
             erro = Err.Description
+            MsgBox(erro, MsgBoxStyle.Exclamation, nomeaplicativo)
 
         End Try
     End Sub
@@ -175,25 +180,26 @@ Public Class FrmJanelaCapturaFoto
         ' its source file open when it came from Image.FromFile.
         pictureBox = New Bitmap(picfoto.Image)
         pictureBox.Save(arquivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+        pictureBox.Dispose()
 
         retorno = classebuscafotos.Gravarfotos(lbltipo.Text, lblcodigo.Text, arquivo, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
         If retorno = True Then
+            arquivosalvo = True
             ' Only type "2" looks for an open employee form with the same code; the first match
             ' gets the new photo and this window closes without the success message.
-            For i = 0 To FrmTelaPrincipal.MdiChildren.Length - 1
-                If lbltipo.Text = CStr(2) Then
-                    For Each itens As FrmCadFuncionarios In FrmTelaPrincipal.MdiChildren
-                        If itens.lblcodigo.Text = lblcodigo.Text Then
-                            itens.picfoto.Image = picfoto.Image
-                            Me.Close()
-                            Exit Sub
-                        End If
-                    Next
-                    ' When no open employee form matches, the employee data is loaded through the
-                    ' main window instead.
-                    retornonome = FrmTelaPrincipal.JanelaCarregadadosFuncionario(lblcodigo.Text)
-                End If
-            Next
+            If lbltipo.Text = CStr(2) Then
+                For Each filho As Form In FrmTelaPrincipal.MdiChildren
+                    Dim itens As FrmCadFuncionarios = TryCast(filho, FrmCadFuncionarios)
+                    If itens IsNot Nothing AndAlso itens.lblcodigo.Text = lblcodigo.Text Then
+                        itens.picfoto.Image = picfoto.Image
+                        Me.Close()
+                        Exit Sub
+                    End If
+                Next
+                ' When no open employee form matches, the employee data is loaded through the
+                ' main window instead.
+                retornonome = FrmTelaPrincipal.JanelaCarregadadosFuncionario(lblcodigo.Text)
+            End If
             FrmTelaPrincipal.StatusServidor.Text = "Foto Gravada com Sucesso!"
         End If
 
@@ -243,7 +249,10 @@ Public Class FrmJanelaCapturaFoto
         Else
             Me.Txtcaminhoimagem.Text = MinhaBox.FileName
             ' Image.FromFile keeps the chosen file open for as long as the image is alive.
+            Dim anterior As Image = Me.picfoto.Image
             Me.picfoto.Image = Image.FromFile(Txtcaminhoimagem.Text)
+            If anterior IsNot Nothing Then anterior.Dispose()
+            arquivosalvo = False
         End If
 
     End Sub
