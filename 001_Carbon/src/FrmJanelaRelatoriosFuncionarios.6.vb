@@ -156,13 +156,13 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim datainicio As String = Combodia4.Text & "/" & Format(combomes4.SelectedIndex + 1, "0#") & "/" & comboano4.Text.Trim
         Dim datafim As String = Combodia5.Text & "/" & Format(combomes5.SelectedIndex + 1, "0#") & "/" & comboano5.Text.Trim
         If IsDate(datainicio) = False Then
-            epErro.SetError(comboano0, "Data de Início Inválida!")
-            combodia0.Focus()
+            epErro.SetError(comboano4, "Data de Início Inválida!")
+            Combodia4.Focus()
             Exit Sub
         End If
         If IsDate(datafim) = False Then
-            epErro.SetError(comboano1, "Data Final Inválida!")
-            combodia1.Focus()
+            epErro.SetError(comboano5, "Data Final Inválida!")
+            Combodia5.Focus()
             Exit Sub
         End If
         Dim datainicioperiodo As Date = CDate(datainicio)
@@ -210,7 +210,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
             End If
             If Existeviagemnoperiodo = True Then
                 lista = New ListViewItem
-                Dim datachave As String = Format(datainicioperiodo, "yyyyMMdd")
+                Dim datachave As String = Format(CDate(data0), "yyyyMMdd")
                 lista.Text = datachave
                 lista.SubItems.Add(Extearraylista.Item(contador))
                 lista.SubItems.Add(codfunc)
@@ -245,13 +245,13 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim datainicio As String = Combodia4.Text & "/" & Format(combomes4.SelectedIndex + 1, "0#") & "/" & comboano4.Text.Trim
         Dim datafim As String = Combodia5.Text & "/" & Format(combomes5.SelectedIndex + 1, "0#") & "/" & comboano5.Text.Trim
         If IsDate(datainicio) = False Then
-            epErro.SetError(comboano0, "Data de Início Inválida!")
-            combodia0.Focus()
+            epErro.SetError(comboano4, "Data de Início Inválida!")
+            Combodia4.Focus()
             Exit Sub
         End If
         If IsDate(datafim) = False Then
-            epErro.SetError(comboano1, "Data Final Inválida!")
-            combodia1.Focus()
+            epErro.SetError(comboano5, "Data Final Inválida!")
+            Combodia5.Focus()
             Exit Sub
         End If
         Dim datainicioperiodo As Date = CDate(datainicio)
@@ -269,7 +269,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
 
     Private Sub listaferias_DoubleClick(sender As Object, e As EventArgs) Handles listaferias.DoubleClick
         If listaferias.SelectedItems.Count <> 0 Then
-            Dim codfunc As String = listaferias.SelectedItems.Item(0).SubItems(1).Text
+            Dim codfunc As String = listaferias.SelectedItems.Item(0).SubItems(2).Text
             FrmTelaPrincipal.JanelaControleCargaHoraria(codfunc, 3, "")
         End If
     End Sub
