@@ -43,11 +43,13 @@ Partial Public Class FrmMensagens
         'Validar período do arquivo
         Quantidaderegistros = listalida.Items.Count
 
-        ' These reads need at least four items in listalida and run before the Try and before the
+        ' These reads are made only when listalida has at least three items, before the Try and the
         ' empty check below. The start date is columns 11 to 18 of the third line and the end date
-        ' comes from the fourth item from the end.
-        dataminimaafd = Mid(listalida.Items(2).SubItems(1).Text, 11, 8)
-        datamaximaafd = Mid(listalida.Items(Quantidaderegistros - 4).SubItems(1).Text, 11, 8)
+        ' comes from the third item from the end.
+        If Quantidaderegistros >= 3 Then
+            dataminimaafd = Mid(listalida.Items(2).SubItems(1).Text, 11, 8)
+            datamaximaafd = Mid(listalida.Items(Quantidaderegistros - 3).SubItems(1).Text, 11, 8)
+        End If
         dataminimaafd = Mid(dataminimaafd, 1, 2) & "/" & Mid(dataminimaafd, 3, 2) & "/" & Mid(dataminimaafd, 5)
         datamaximaafd = Mid(datamaximaafd, 1, 2) & "/" & Mid(datamaximaafd, 3, 2) & "/" & Mid(datamaximaafd, 5)
         IniciaCarbonCarregando(CarbonCarregando1, "Aguarde..." & vbCr & "Analisando Marcações do Período" & vbCr & "Data início: " & dataminimaafd & " Data Fim: " & datamaximaafd, Me.Height, Me.Width)
@@ -84,11 +86,11 @@ Partial Public Class FrmMensagens
         Try
             If FuncoesGerais.Configuracoes.Retorna_opcaoint_padrao("05", FuncoesGerais.App_Path) = 3 Then
                 'Caso o REP seja da Control ID, houve um formato diferente. As últimas 4 linhas não podem ser consideradas pois contem apenas numeros do PIS + Data/hora.
-                Quantidaderegistros = Quantidaderegistros - 1
+                Quantidaderegistros = Quantidaderegistros - 4
             End If
             ' relatoriocancelado is set outside this loop. DoEvents lets a cancel click run, and
             ' the flag is checked again before each line is processed.
-            For PosicaoRecord = 0 To (listalida.Items.Count - 1)
+            For PosicaoRecord = 0 To (Quantidaderegistros - 1)
                 CarbonCarregando1.Text = "Importando Marcações..." & vbCrLf & Format(PosicaoRecord + 1, "0#") & " de " & Format(listalida.Items.Count, "0#")
                 FuncoesGerais.DoEvents()
                 If relatoriocancelado Then
@@ -124,7 +126,7 @@ Partial Public Class FrmMensagens
                 ElseIf linhas.Length = 34 And utilizamatricula = True Then
                 ElseIf tiporeplocalizado > 0 Then
                     'Rep Control iD
-                    Dim recnumero2 As New TreeNode(FuncoesPrincipais.Utilitarios.trataerrosdadosrep(10) & Mid(linhas, 50, 49 - linhas.Length))
+                    Dim recnumero2 As New TreeNode(FuncoesPrincipais.Utilitarios.trataerrosdadosrep(10) & Mid(linhas, 50))
                     recnumero2.ImageIndex = 2
                     resultados.Nodes.Add(recnumero2)
                     recnumero2.Collapse()
@@ -244,6 +246,8 @@ Partial Public Class FrmMensagens
                                 recnaoincluidos2.Collapse()
                                 Continue For
                             End If
+                        ElseIf utilizamatricula = False Then
+                            Continue For
                         End If
                         If utilizamatricula = True Then
                             Dim matanalisada As String
@@ -311,6 +315,9 @@ Partial Public Class FrmMensagens
             ' The status bar shows at most the first 150 characters of the error.
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Importar AFD - " & Mid(erroreportado, 1, 150)
             Return False
+        Finally
+            CarbonCarregando1.Visible = False
+            Cmdselecioneafd.Enabled = True
         End Try
     End Function
 
@@ -390,17 +397,15 @@ Partial Public Class FrmMensagens
 
         arquivo = New System.IO.StreamReader(caminhoarquivo, System.Text.Encoding.GetEncoding(ptBR.TextInfo.ANSICodePage))
         linha = arquivo.ReadLine()
-        If linha <> Nothing Then
+        If linha IsNot Nothing Then
             Dim Itemlistview As New ListViewItem
             Itemlistview.Text = contador
             Itemlistview.SubItems.Add(linha)
             listalida.Items.Add(Itemlistview)
             contador = contador + 1
         End If
-        ' The value that ends the loop is still added as an item, so the last item holds it.
-        ' Because Nothing compares equal to "" here, reading also stops at the first empty line,
-        ' not only at end of file.
-        While linha <> Nothing
+        ' Reading continues to the end of the file, and empty lines are kept as items.
+        While Not arquivo.EndOfStream
             Dim itemadd2 As New ListViewItem
             linha = arquivo.ReadLine()
             itemadd2.Text = contador
@@ -590,7 +595,7 @@ Partial Public Class FrmMensagens
                 If marcacao.Length <= 55 Then
                     Return 3 '3 = Marcador Inválido
                 End If
-                mensagemadicionaltrilobit = Mid(marcacao, 55, Len(marcacao) - 100)
+                mensagemadicionaltrilobit = Mid(marcacao, 55, Math.Max(0, Len(marcacao) - 100))
             Else
                 ' The text is kept from "[" to the end of the line. For example, "[" at position
                 ' 40 in a 60-character line keeps 21 characters.
