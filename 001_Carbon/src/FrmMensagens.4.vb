@@ -45,7 +45,7 @@ Partial Public Class FrmMensagens
                     Return 3
                 End If
 
-                coordenadas = Mid(marcacao, 55, Len(marcacao) - 100)
+                coordenadas = Mid(marcacao, 55, Math.Max(0, Len(marcacao) - 100))
             Else
                 ' Takes everything from "[" to the end of the record, brackets included. With
                 ' inicio = 40 and a 60-character record, that is Mid(40, 21), which covers
