@@ -30,7 +30,7 @@ Partial Public Class FrmMensagens
         saveFileDialog1.FileName = "AEJ_" & Format(bdatainicio, "ddMMyyyy") & Format(bdatafinal, "ddMMyyyy") & ".txt"
         saveFileDialog1.Filter = "Arquivos Tipo Texto (*.txt)|*.txt"
         With saveFileDialog1
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             If Len(.FileName) = 0 Then Exit Sub
             IniciaCarbonCarregando(CarbonCarregando1, "Aguarde..." & vbCr & "Gerando Arquivo Eletrônico de Jornada" & vbCr & "Data início: " & bdatainicio & " Data Fim: " & bdatafinal, Me.Height, Me.Width)
             CarbonCarregando1.Visible = True
@@ -51,16 +51,18 @@ Partial Public Class FrmMensagens
             Dim dadosdesconsiderados As List(Of String) = objeto_dadosdesconsiderados.Retornadadosmarcacoesdesconsideradasporperiodo(bdatainicio, bdatafinal, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
             Dim cargahorariapormes As List(Of String) = New List(Of String)
             ' The range's years are loaded into one shared list, so a range crossing a year
-            ' boundary holds both years' monthly workloads.
+            ' boundary holds every year's monthly workloads.
             Dim anofinal As String = bdatainicio.Year
             Dim anoinicial As String = bdatafinal.Year
             Dim objetocargamensal As New zalratec.Dadoscargapormes()
             'retorna carga horaria anual
             Call objetocargamensal.RetornadadoscargapormesAnual(anofinal, cargahorariapormes, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
-            ' The second query runs only when the range spans two years, appending to the same
-            ' list.
+            ' Every later year up to the end year is queried only when the range crosses a year
+            ' boundary, appending to the same list.
             If anofinal <> anoinicial Then
-                Call objetocargamensal.RetornadadoscargapormesAnual(anoinicial, cargahorariapormes, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
+                For anoseguinte = CInt(anofinal) + 1 To CInt(anoinicial)
+                    Call objetocargamensal.RetornadadoscargapormesAnual(CStr(anoseguinte), cargahorariapormes, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
+                Next
             End If
             Dim tipomarcador As Integer = 1
 
@@ -83,6 +85,7 @@ Partial Public Class FrmMensagens
             ' Only 11 digits (CPF) or 14 digits (CNPJ) are accepted after punctuation is stripped;
             ' anything else stops before the file is created.
             If cnpjempregador.Length <> 11 And cnpjempregador.Length <> 14 Then
+                CarbonCarregando1.Visible = False
                 MsgBox("CNPJ ou CNPJ INVÁLIDO:" & cnpjempregador & vbNewLine & "Verifique no cadastro do empregador", MsgBoxStyle.Information, nomeaplicativo)
                 Exit Sub
             End If
@@ -99,6 +102,7 @@ Partial Public Class FrmMensagens
             If fusohorario <> "" Then
                 fusohorario = Mid(fusohorario, 5, 2)
                 If Not IsNumeric(fusohorario) = True Then
+                    CarbonCarregando1.Visible = False
                     MsgBox("Ajuste o Fuso Horário nas Configurações do Sistema", MsgBoxStyle.Information, nomeaplicativo)
                     Exit Sub
                 End If
@@ -330,7 +334,7 @@ Partial Public Class FrmMensagens
                 ' Trailer counts for records 03 to 07 come from the loop counters. Any record
                 ' added to a loop needs its counter increased to keep the trailer consistent.
                 Dim qtdderegistrosfinal9 As Integer = 1
-                Dim qtdderegistrosultimalinha As Integer = 0
+                Dim qtdderegistrosultimalinha As Integer = 1
                 Dim linha9 As String = "09" & FuncoesGerais.Espacoaesquerda(tipoarquivo9, 9, "0")
                 linha9 = linha9 & FuncoesGerais.Espacoaesquerda(qtdderegistrosfinal9, 9, "0")  'qtd de registros
                 linha9 = linha9 & FuncoesGerais.Espacoaesquerda(contador, 9, "0") 'registros tipoe 3
