@@ -7,12 +7,12 @@ Partial Public Class FrmMensagens
         Dim datafim As String = Me.combodia5.Text & "/" & Format(Me.combomes5.SelectedIndex + 1, "0#") & "/" & Me.comboano5.Text.Trim
         If Not IsDate(datainicio) Then
             MsgBox("Data Inválida!")
-            Me.Combodia2.Focus()
+            Me.combodia4.Focus()
             Return
         End If
         If Not IsDate(datafim) Then
             MsgBox("Data Inválida!")
-            Me.combodia3.Focus()
+            Me.combodia5.Focus()
             Return
         End If
         Dim codigoempregador As String = "1"
@@ -27,7 +27,7 @@ Partial Public Class FrmMensagens
         add.InitialDirectory = 0
         add.FileName = "AFD_" & Format(datainicial, "ddMMyyyy") & Format(datafinal, "ddMMyyyy") & ".txt"
         add.Filter = "Arquivos Tipo Texto (*.txt)|*.txt"
-        add.ShowDialog()
+        If add.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return
         If Len(add.FileName) = 0 Then Return
         Call IniciaCarbonCarregando(CarbonCarregando1, "Aguarde..." & Chr(13) & "Gerando Arquivo Fonte de Dados" & Chr(13) & "Data início: " & datainicial & " Data Fim: " & datafinal, Me.Height, Me.Width)
         CarbonCarregando1.Visible = True
@@ -43,6 +43,7 @@ Partial Public Class FrmMensagens
         If codigofuso <> "" Then
             codigofuso = Mid(codigofuso, 5, 2)
             If IsNumeric(codigofuso) = False Then
+                CarbonCarregando1.Visible = False
                 MsgBox("Ajuste o Fuso Horário nas Configurações do Sistema", vbInformation, nomeaplicativo)
                 Return
             End If
@@ -75,6 +76,7 @@ Partial Public Class FrmMensagens
             tipoidentificador = 2
         End If
         If cnpjempresa.Length <> 11 And cnpjempresa.Length <> 14 Then
+            CarbonCarregando1.Visible = False
             MsgBox("CNPJ ou CNPJ INVÁLIDO:" & cnpjempresa & vbCrLf & "Verifique no cadastro do empregador", vbInformation, nomeaplicativo)
             Return
         End If
@@ -102,10 +104,10 @@ Partial Public Class FrmMensagens
             linha = linha & Chr(13) & Chr(10)
             texto.Write(linha)
             Dim datahoramudancaconfiguracao As String = Format(Convert.ToDateTime(dataemissao), "yyyy-MM-dd") & "T" & "13:00:00" & codigofusotxt
-            Dim pispreheader1a As String = "0000000012" & tipoidentificador & Espacoaesquerda(cnpjempresa, 14, "0")
+            Dim pispreheader1a As String = "0000000012"
             tipo2iniciallinha = tipo2iniciallinha & datahoramudancaconfiguracao
-            tipo2iniciallinha = Espacoaesquerda(codigoreposicao, 14, "0")
-            pispreheader1a = pispreheader1a & tipoidentificador & Espacoaesquerda(cnpjempresa, 14, "0")
+            tipo2iniciallinha = tipo2iniciallinha & Espacoaesquerda(codigoreposicao, 14, "0")
+            pispreheader1a = pispreheader1a & datahoramudancaconfiguracao & Espacoaesquerda(codigoreposicao, 14, "0") & tipoidentificador & Espacoaesquerda(cnpjempresa, 14, "0")
             pispreheader1a = pispreheader1a & "00" & cei12
             pispreheader1a = pispreheader1a & xlocal
             pispreheader1a = pispreheader1a & Espacoaesquerda(razaosocial, 100, " ")
@@ -269,6 +271,7 @@ Partial Public Class FrmMensagens
             Dim hash As Byte() = sha1.ComputeHash(data)
             signature = csp.SignHash(hash, System.Security.Cryptography.CryptoConfig.MapNameToOID("SHA1"))
         End If
+        store.Close()
         Return signature
     End Function
 
