@@ -40,10 +40,12 @@ Partial Public Class FrmRelatorioJornada
         listaferiascompleta = classebuscaferias.Retornadadosferias("", tipobasedados, ConexaoClienteCrypt)
         Dim listadeferiadosdoperido As New List(Of String)
         listadeferiadosdoperido = classebuscaferiados.Retornadadosferiados("", tipobasedados, ConexaoClienteCrypt)
-        ' Load rows for the end year are appended to the same list only when the range crosses a
-        ' year boundary.
+        ' Load rows for every later year up to the end year are appended to the same list only when
+        ' the range crosses a year boundary.
         If Not anoinicial = anofinal Then
-            classebuscacargapormes.RetornadadoscargapormesAnual(anofinal, listabasecargashorarias, tipobasedados, ConexaoClienteCrypt)
+            For anoseguinte = CInt(anoinicial) + 1 To CInt(anofinal)
+                classebuscacargapormes.RetornadadoscargapormesAnual(CStr(anoseguinte), listabasecargashorarias, tipobasedados, ConexaoClienteCrypt)
+            Next
         End If
         If chkgeratodosfuncionarios.Checked = False Then
             If txtcodfuncionario2.Text.Trim = "" Then
@@ -116,7 +118,6 @@ Partial Public Class FrmRelatorioJornada
                     ' analysis. The print document name reads it. It is cleared again after the
                     ' employee.
                     txtcodfuncionario2.Text = codigo
-                    listahorasmarcadas.Clear()
                     listahorasmarcadas.Items.Clear()
                     ' Analisarperiodofuncionario always returns True, so every employee that
                     ' passes the company filter gets a row, even with no marks.
@@ -198,10 +199,10 @@ Partial Public Class FrmRelatorioJornada
         FrmTelaPrincipal.StatusServidor.Text = "Analisando Funcionário: " & codigofuncionario & " - " & txtnomefuncionario2.Text
         listaresumo.Items.Clear()
 
-        DoEvents()
         ' The button stays disabled until Analisaperiodo finishes. DoEvents lets clicks through
         ' while the analysis runs, and this blocks them.
         cmdanalisaperiodo.Enabled = False
+        DoEvents()
         listahorasmarcadas.ListViewItemSorter = New ListViewItemComparer(0, SortOrder.Ascending)
         listahorasmarcadas.Sort()
         DoEvents()
