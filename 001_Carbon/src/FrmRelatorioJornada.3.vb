@@ -52,6 +52,7 @@ Partial Public Class FrmRelatorioJornada
                 SQLconexao.Close()
             End If
             Dim horaantes As String = String.Empty
+            Dim dataantes As String = String.Empty
             For Each Drow As DataRow In tabelahorarios.Rows
                 Dim data As String = Drow("data").ToString
                 ' Rows whose data column does not parse as a date are skipped without notice.
@@ -64,7 +65,7 @@ Partial Public Class FrmRelatorioJornada
                         ' hora is expected as "HH:mm"; a value that does not parse jumps to the
                         ' Catch, and items already added stay in the list.
                         Dim horavb As Date = CType(hora & ":00", Date)
-                        If horaantes <> "" Then
+                        If horaantes <> "" And data = dataantes Then
                             Dim horavbantes As Date = CType(horaantes & ":00", Date)
                             If hora <> horaantes And horavb <> horavbantes.AddMinutes(1) Then
                                 ' Sort key is date plus time with no separator, for example hora
@@ -95,11 +96,16 @@ Partial Public Class FrmRelatorioJornada
                             ittem2.SubItems.Add("O")
                             listahorarios.Items.Add(ittem2)
                         End If
+                        horaantes = hora
+                        dataantes = data
                     End If
                 End If
             Next
         Catch ex As Exception
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao carregar lista de marcações inseridas! Verifique sua conexão..."
+        Finally
+            mysqlconexao.Dispose()
+            SQLconexao.Dispose()
         End Try
     End Sub
     Sub preenchelistahorariosinseridos(listahorarios As Windows.Forms.ListView, codigofuncionario As Integer, datainicio As Date, datafim As Date)
@@ -131,6 +137,7 @@ Partial Public Class FrmRelatorioJornada
                 SQLconexao.Close()
             End If
             Dim horaantes As String = String.Empty
+            Dim dataantes As String = String.Empty
             For Each Drow As DataRow In tabelahorarios.Rows
                 Dim data As String = Drow("data").ToString
                 If IsDate(data) Then
@@ -138,7 +145,7 @@ Partial Public Class FrmRelatorioJornada
                     If datavb.Date >= datainicio AndAlso datavb.Date <= datafim Then
                         Dim hora As String = Drow("hora").ToString
                         Dim horavb As Date = CType(hora & ":00", Date)
-                        If horaantes <> "" Then
+                        If horaantes <> "" And data = dataantes Then
                             Dim horavbantes As Date = CType(horaantes & ":00", Date)
                             If hora <> horaantes And horavb <> horavbantes.AddMinutes(1) Then
                                 Dim valdata As String = Format(datavb, "yyyyMMdd") & Format(horavb, "HHmmss")
@@ -160,6 +167,8 @@ Partial Public Class FrmRelatorioJornada
                             ittem2.SubItems.Add("I")
                             listahorarios.Items.Add(ittem2)
                         End If
+                        horaantes = hora
+                        dataantes = data
                     End If
                 End If
             Next
@@ -381,7 +390,7 @@ Partial Public Class FrmRelatorioJornada
         Else
             Dim hora As Date = CType(horaretorno, Date)
             Dim ittem2 As New ListViewItem
-            ittem2.Text = Format(CType(datavb, Date), "yyyyMMdd") & " " & Format(horaretorno, "HHmmss")
+            ittem2.Text = Format(CType(datavb, Date), "yyyyMMdd") & " " & Format(hora, "HHmmss")
             ' "0000" stands in the code column because this punch is not one of the loaded rows.
             ittem2.SubItems.Add("0000")
             ittem2.SubItems.Add(datavb)
@@ -407,7 +416,7 @@ Partial Public Class FrmRelatorioJornada
         Else
             Dim hora As Date = CType(horaretorno, Date)
             Dim ittem As New ListViewItem
-            ittem.Text = Format(CType(datavb, Date), "yyyyMMdd") & " " & Format(horaretorno, "HHmmss")
+            ittem.Text = Format(CType(datavb, Date), "yyyyMMdd") & " " & Format(hora, "HHmmss")
             ittem.SubItems.Add("0000")
             ittem.SubItems.Add(datavb)
             ittem.SubItems.Add(horaretorno)
