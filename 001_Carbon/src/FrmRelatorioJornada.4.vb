@@ -19,7 +19,7 @@ Partial Public Class FrmRelatorioJornada
                 MsgBox("O Total de Marcações não corresponde a uma jornada completa de Entrada X Saída!", MsgBoxStyle.Information, nomeaplicativo)
                 escolha = InputBox("Digite a ação que deve ser realizada" & vbCr & "1 - Adicionar Entrada efetuada no dia Anterior" & vbCr & "2 - Inserir Saída no Dia Posterior" & vbCr & "3 - Ocultar Primeira Marcação" & vbCr & "4 - Ocultar Última Marcação", "Relatório Detalhado", "4")
                 ' A non-numeric reply ends the report before any punch is changed.
-                If Not IsNumeric(escolha) Then
+                If Not IsNumeric(escolha) OrElse Not Short.TryParse(escolha, Nothing) Then
                     MsgBox("Operação Cancelada!", MsgBoxStyle.Information, nomeaplicativo)
                     Return False
                 End If
@@ -47,6 +47,9 @@ Partial Public Class FrmRelatorioJornada
                 Case 4
                     listahorasmarcadas.Items.Remove(listahorasmarcadas.Items(listahorasmarcadas.Items.Count - 1))
                 Case Else
+                    If escolhaauto = 0 Then MsgBox("Operação Cancelada!", MsgBoxStyle.Information, nomeaplicativo)
+                    CarbonCarregando1.Visible = False
+                    Return False
             End Select
         End If
         listahorasmarcadas.Refresh()
