@@ -48,10 +48,13 @@ Partial Public Class FrmRelatorioJornada
         fontenegrito1 = New Font("Verdana", 8, FontStyle.Bold)
         fontepadrao = New Font("Courier New", 12, FontStyle.Regular)
         fontepadrao2 = New Font("Courier New", 8, FontStyle.Regular)
+        fontepadrao.Dispose()
         fontepadrao = New Font("Courier New", 10, FontStyle.Regular)
         fontecabecalho = New Font("Verdana", 8, FontStyle.Regular)
         fonteLinha6 = New Font("Verdana", 8, FontStyle.Regular)
+        fontelinha4.Dispose()
         fontelinha4 = New Font("Verdana", 8, FontStyle.Bold)
+        fonteLinha2.Dispose()
         fonteLinha2 = New Font("Verdana", 10, FontStyle.Regular)
         fonteLinha7 = New Font("Verdana", 6, FontStyle.Regular)
         Dim linhasmaximaporpagina As Integer = Relatorio.MarginBounds.Height / fonteLinha6.GetHeight(Relatorio.Graphics)
@@ -411,6 +414,8 @@ Partial Public Class FrmRelatorioJornada
         Relatorio.Graphics.DrawLine(canetapincel, margemesquerda + 140, SomaY, margemdireita - 140, SomaY)
         SomaY = SomaY + 10
         Relatorio.Graphics.DrawString(strnomefuncionario & " CPF: " & listadados(4), fontelinha4, Brushes.Black, margemesquerda + 160, SomaY, New StringFormat())
+        FonteLinha.Dispose() : fonteLinha2.Dispose() : fonteLinha3.Dispose() : fontelinha4.Dispose() : fonteLinha5.Dispose() : fontelinha6.Dispose() : fonteLinha7.Dispose()
+        fontenegrito1.Dispose() : fontepadrao.Dispose() : fontepadrao2.Dispose() : fontecabecalho.Dispose()
         ' Resets the form field contador. The contador declared in the justification block is a
         ' separate local.
         contador = 0
@@ -526,6 +531,11 @@ Partial Public Class FrmRelatorioJornada
             ' Any failure, such as connection, query, or an hora that CDate cannot parse (an empty
             ' value included), returns Nothing. This is the same result as having no markings.
             retornamaiormarcacaooriginaldodia = Nothing
+        Finally
+            consultaentradaMY.Dispose()
+            conexaomy.Dispose()
+            consultaentradas.Dispose()
+            conexao.Dispose()
         End Try
 
     End Function
