@@ -73,6 +73,9 @@ Partial Public Class FrmRelatorioJornada
 
         Catch ex As Exception
             maiormarcacao = Nothing
+        Finally
+            cont.Dispose()
+            con.Dispose()
         End Try
         Return maiormarcacao
     End Function
@@ -225,7 +228,9 @@ Partial Public Class FrmRelatorioJornada
                 If saidatoDate <= "22:00:00" Then
                     Return "00:00:00"
                 End If
-                dtentrada = Format(dtentrada, "dd/MM/yyyy") & " 22:00:00"
+                If entradatoDate <= "22:00:00" Then
+                    dtentrada = Format(dtentrada, "dd/MM/yyyy") & " 22:00:00"
+                End If
             ElseIf entradatoDate > "05:00:00" AndAlso entradatoDate <= "22:00:00" Then
                 dtentrada = Format(dtentrada, "dd/MM/yyyy") & " 22:00:00"
             End If
@@ -271,7 +276,8 @@ Partial Public Class FrmRelatorioJornada
             temposalvo = "00:00:00"
         Else
             If ch <> "" And ch <> "XXXX" Then
-                listach.Items.Add(retornadadoshorarios(ch))
+                Dim lvch As ListViewItem = retornadadoshorarios(ch)
+                If lvch IsNot Nothing Then listach.Items.Add(lvch)
                 temposalvo = retornasomasertrabalhadachnovo(listach, ch, qualjornada)
                 temposalvomais = temposalvo
                 Dim STRformatacao As String = txtlimitetempo.Text & ":00"
@@ -391,6 +397,9 @@ Partial Public Class FrmRelatorioJornada
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Retornar Dados do CH :" & ch
             FuncoesGerais.DoEvents()
             Return Nothing
+        Finally
+            cont.Dispose()
+            con.Dispose()
         End Try
     End Function
 
@@ -454,7 +463,7 @@ Partial Public Class FrmRelatorioJornada
                 Dim span2 As TimeSpan = New TimeSpan()
                 span2 = ab2.Subtract(ab1)
                 Dim total2 As String = FuncoesGerais.minutosemhoras(span2.TotalMinutes)
-                calculodecargahorariaadicional = total2
+                calculodecargahorariaadicional = total2 & ":00"
             End If
         End If
         Select Case qualjornada
@@ -465,8 +474,6 @@ Partial Public Class FrmRelatorioJornada
         End Select
 
         If calculodecargahorariaadicional <> "00:00:00" Then
-            calculodecargahoraria = calculodecargahoraria & ":00"
-            calculodecargahorariaadicional = calculodecargahorariaadicional & ":00"
             tempocompletojornadasemintervalo = Relatorios.somahoras(calculodecargahoraria, calculodecargahorariaadicional)
         Else
             tempocompletojornadasemintervalo = calculodecargahoraria
@@ -536,6 +543,9 @@ Partial Public Class FrmRelatorioJornada
             End If
         Catch ex As Exception
             Return Nothing
+        Finally
+            cont.Dispose()
+            con.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -583,6 +593,9 @@ Partial Public Class FrmRelatorioJornada
         Catch ex As Exception
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Verificar se Existe Marcação no dia... Verifique sua Conexão."
             Return False
+        Finally
+            cont.Dispose()
+            con.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -629,6 +642,9 @@ Partial Public Class FrmRelatorioJornada
         Catch ex As Exception
             FrmTelaPrincipal.StatusServidor.Text = "Erro ao Verificar Original do dia" & Mid(Err.Description, 1, 100)
             Return False
+        Finally
+            cont.Dispose()
+            con.Dispose()
         End Try
     End Function
 
