@@ -36,18 +36,22 @@ Partial Public Class FrmRelatorioJornada
                 cmdmy.CommandText = sqlcoms
                 cmdmy.Connection = connmy
                 Dim da As New MySqlDataAdapter(cmdmy)
-                connmy.Open()
-                da.Fill(Dadosretorno)
-                Tabelaretorno = Dadosretorno.Tables(0)
-                connmy.Close()
+                Using connmy
+                    connmy.Open()
+                    da.Fill(Dadosretorno)
+                    Tabelaretorno = Dadosretorno.Tables(0)
+                    connmy.Close()
+                End Using
             Else
                 cmd.CommandText = sqlcoms
                 cmd.Connection = conn
                 Dim da As New SqlDataAdapter(cmd)
-                conn.Open()
-                da.Fill(Dadosretorno)
-                Tabelaretorno = Dadosretorno.Tables(0)
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    da.Fill(Dadosretorno)
+                    Tabelaretorno = Dadosretorno.Tables(0)
+                    conn.Close()
+                End Using
             End If
 
             For Each linha As DataRow In Tabelaretorno.Rows
@@ -114,22 +118,28 @@ Partial Public Class FrmRelatorioJornada
             cmdmy.Parameters.AddWithValue("@codfuncionario", If(codigofuncionario, ""))
             listaapresentacoes.Items.Clear()
             Dim listafuncionarios As New ListView
+            Dim Listacompletafuncionarios As New List(Of String)
+            If codigofuncionario = "" Then Listacompletafuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, False, False)
             If tipobasedados = "2" Then
                 cmdmy.CommandText = sqlcoms
                 cmdmy.Connection = connmy
                 Dim da As New MySqlDataAdapter(cmdmy)
-                connmy.Open()
-                da.Fill(Dadosretorno)
-                Tabelaretorno = Dadosretorno.Tables(0)
-                connmy.Close()
+                Using connmy
+                    connmy.Open()
+                    da.Fill(Dadosretorno)
+                    Tabelaretorno = Dadosretorno.Tables(0)
+                    connmy.Close()
+                End Using
             Else
                 cmd.CommandText = sqlcoms
                 cmd.Connection = conn
                 Dim da As New SqlDataAdapter(cmd)
-                conn.Open()
-                da.Fill(Dadosretorno)
-                Tabelaretorno = Dadosretorno.Tables(0)
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    da.Fill(Dadosretorno)
+                    Tabelaretorno = Dadosretorno.Tables(0)
+                    conn.Close()
+                End Using
             End If
             For Each linha As DataRow In Tabelaretorno.Rows
                 Dim itemlista As New ListViewItem
@@ -150,7 +160,7 @@ Partial Public Class FrmRelatorioJornada
                 End If
                 Datasparabusca(1) = datafinaldasapresentacoes
                 ' Caso a apresentação esteja dentro do período da pesquisa
-                If Datasparabusca(0) >= Datasparabusca(2) Or Datasparabusca(1) <= Datasparabusca(2) Or (Datasparabusca(1) <= Datasparabusca(3) And Datasparabusca(1) >= Datasparabusca(2)) Then '0=datainicio,1-datafim,2-datainicio do periodo a ser verificado,3-datafinal dos dados
+                If Datasparabusca(0) >= Datasparabusca(2) Or Datasparabusca(1) <= Datasparabusca(2) Or (Datasparabusca(1) <= Datasparabusca(3) And Datasparabusca(1) >= Datasparabusca(2)) Or (Datasparabusca(0) <= Datasparabusca(2) And Datasparabusca(1) >= Datasparabusca(3)) Then '0=datainicio,1-datafim,2-datainicio do periodo a ser verificado,3-datafinal dos dados
                     If (Datasparabusca(0) <= Datasparabusca(3) Or (Datasparabusca(1) <= Datasparabusca(3) And Datasparabusca(1) >= Datasparabusca(2))) AndAlso (Datasparabusca(1) >= Datasparabusca(2) Or (Datasparabusca(1) <= Datasparabusca(3) And Datasparabusca(1) >= Datasparabusca(2))) Then
                         codapresentacao = linha("codigo").ToString
                         codfuncionarioapresentacao = linha("codfuncionario").ToString
@@ -214,7 +224,7 @@ Partial Public Class FrmRelatorioJornada
                         itemnautorizadas.SubItems.Add(codfuncionarioapresentacao)
                         If codigofuncionario = "" Then
 
-                            itemnautorizadas.SubItems.Add(Retornanomefuncionarionalista(codfuncionarioapresentacao, listafuncionarios))
+                            itemnautorizadas.SubItems.Add(RetornaNomeFuncionarioNalistafuncionarios(Int(codfuncionarioapresentacao), Listacompletafuncionarios))
                         Else
                             itemnautorizadas.SubItems.Add(nomefuncionario)
                         End If
@@ -350,10 +360,12 @@ Partial Public Class FrmRelatorioJornada
                         anoinicial = CDate(datainicio).Year
                         anofinal = CDate(datatermino).Year
                         ' Monthly loads are fetched per year, so a period crossing a year end
-                        ' fetches both years into the same list.
+                        ' fetches every year up to the end year into the same list.
                         classebuscacargapormes.RetornadadoscargapormesAnual(anoinicial, listadecargasdia, tipobasedados, ConexaoClienteCrypt)
                         If anoinicial <> anofinal Then
-                            classebuscacargapormes.RetornadadoscargapormesAnual(anofinal, listadecargasdia, tipobasedados, ConexaoClienteCrypt)
+                            For anoseguinte = CInt(anoinicial) + 1 To CInt(anofinal)
+                                classebuscacargapormes.RetornadadoscargapormesAnual(CStr(anoseguinte), listadecargasdia, tipobasedados, ConexaoClienteCrypt)
+                            Next
                         End If
                         Dim lista1 As New List(Of String)
                         Dim RegistrosFuncionariosnoturno As List(Of String) = classebuscafuncionarios.Retornadadosfuncionarios(txtcodfuncionario2.Text, tipobasedados, ConexaoClienteCrypt, False, False)
@@ -373,16 +385,18 @@ Partial Public Class FrmRelatorioJornada
                         End If
                         Exit Sub
                     Case Keys.F3
-                        ' Requires at least one row, because Item(0) on an empty list throws and
-                        ' nothing here catches it. Only the displayed list changes; the question
+                        ' An empty list has no row to remove, so the key then does nothing.
+                        ' Only the displayed list changes; the question
                         ' lets the user re-run the analysis afterwards.
+                        If listahorasmarcadas.Items.Count = 0 Then Exit Sub
                         listahorasmarcadas.Items.Remove(listahorasmarcadas.Items.Item(0))
                         If MsgBox("Deseja Re-Analisar as Marcações?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, nomeaplicativo) = MsgBoxResult.Yes Then
                             Analisaperiodo(False)
                         End If
                         Exit Sub
                     Case Keys.F4
-                        ' Same as F3, applied to the last row; an empty list throws here too.
+                        ' Same as F3, applied to the last row.
+                        If listahorasmarcadas.Items.Count = 0 Then Exit Sub
                         listahorasmarcadas.Items.Remove(listahorasmarcadas.Items.Item(listahorasmarcadas.Items.Count - 1))
                         If MsgBox("Deseja Re-Analisar as Marcações?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, nomeaplicativo) = MsgBoxResult.Yes Then
                             Analisaperiodo(False)
