@@ -31,7 +31,7 @@ Partial Public Class FrmRelatorioJornada
             ' dt must already be allocated with at least three elements, or this line throws.
             dt(2) = dt(0)
             With prntdialg
-                paginaAtual = 0
+                paginaAtual = 1
                 .Document = prntdoc
                 .AllowSelection = True
                 .AllowSomePages = True
@@ -179,7 +179,7 @@ Partial Public Class FrmRelatorioJornada
             Relatorio.Graphics.DrawString(texto, objtextoitens, Brushes.Green, left + 10, posicao_y, New StringFormat)
             posicao_y = posicao_y + 15
             novox = novox + 1
-            itematual = i
+            itematual = i + 1
             ' The first page starts counting at 1 and later pages at 0, so the first page breaks
             ' after 46 rows and later pages after 47.
             If novox > 46 Then
@@ -187,12 +187,13 @@ Partial Public Class FrmRelatorioJornada
                 Exit For
             End If
         Next
-        If itematual + 1 >= totalitens And novox < 18 Then
+        If itematual >= totalitens And novox < 18 Then
             posicao_y = posicao_y + novox
             Relatorio.Graphics.DrawLine(blackpen, left, posicao_y - 5, Right, posicao_y - 5)
             posicao_y = posicao_y + 10
             Relatorio.Graphics.DrawLine(blackpen, left, posicao_y - 2, Right, posicao_y - 2)
             posicao_y = posicao_y + 20
+            novox = novox + 1
         Else
             novox = 0
         End If
@@ -201,15 +202,18 @@ Partial Public Class FrmRelatorioJornada
         Relatorio.Graphics.DrawLine(blackpen, left, Bottom, Right, Bottom)
         Relatorio.Graphics.DrawString(Date.Now & " - Aplicativo: " & nomeaplicativo & " v." & FrmSobre.lblversao.Text & " - " & "www.ponto-relatorios.example", objtitulofaltas, Brushes.Black, left, Bottom, New StringFormat)
         If ajuste Then Relatorio.Graphics.DrawString("Pág. " & paginaAtual.ToString, objtitulofaltas, Brushes.Black, Right - 50, Bottom, New StringFormat)
+        objtitulo.Dispose() : objsubtitulos.Dispose() : objitens.Dispose() : objtitulo1.Dispose() : objtitulo2.Dispose() : objtitulosaldo.Dispose()
+        objtextoitens.Dispose() : objtitulofaltas.Dispose() : objresumo.Dispose() : objitensfaltas.Dispose() : objitensrodape.Dispose() : objrodape.Dispose()
+        imagem.Dispose()
         ' The run ends only when the last row is reached and novox is still above zero. If the
         ' branch above zeroed novox, one more page is requested.
-        If itematual + 1 >= totalitens And novox > 0 Then
+        If itematual >= totalitens And novox > 0 Then
             itematual = 0
             posicao_y = 0
             novox = 0
             ' These fields are reset so that a later preview or print starts again from the first
             ' row and page.
-            paginaAtual = 0
+            paginaAtual = 1
             Relatorio.HasMorePages = False
             Exit Sub
         Else
