@@ -7,6 +7,7 @@ Public Class FrmSobre
     Dim wc As WebClient
     Public AtualizandoSistema As Boolean
     Dim caminhoarquivozipadodestino As String = ""
+    Dim telaprincipalvisivel As Boolean
     Private Sub FrmSobre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblnomeaplicativo.Text = nomeaplicativo
         Me.Text = "Sobre o " + nomeaplicativo
@@ -58,6 +59,9 @@ Public Class FrmSobre
 
             End If
         End If
+        If telaprincipalvisivel Then FrmTelaPrincipal.Show()
+        cmdatualiza.Enabled = True
+        chkgravarestauraconfiguracoes.Enabled = True
     End Sub
 
     Private Sub Cmdenviamensagem_Click(sender As Object, e As EventArgs) Handles Cmdenviamensagem.Click
@@ -184,6 +188,7 @@ Public Class FrmSobre
         Else
             cmdatualiza.Enabled = False
             chkgravarestauraconfiguracoes.Enabled = False
+            telaprincipalvisivel = FrmTelaPrincipal.Visible
             Dim gravacoes As New zalratec.Dadosconfiguracoes
             Dim caminhoarquivozip As String = ""
             caminhoarquivozip = gravacoes.RetornaParametrosServidor(StrConexaoclientesuso, 11, False)
@@ -222,9 +227,15 @@ Public Class FrmSobre
                     wc.DownloadFileAsync(New Uri(caminhoarquivozip),
                        caminhoarquivozipadodestino)
                 Catch ex As Exception
+                    If telaprincipalvisivel Then FrmTelaPrincipal.Show()
+                    cmdatualiza.Enabled = True
+                    chkgravarestauraconfiguracoes.Enabled = True
                     FrmTelaPrincipal.StatusServidor.Text = "Erro ao Realizar Atualização. Pacote: " & caminhoarquivozip & " " & Err.Description
                 End Try
             Catch ex As Exception
+                If telaprincipalvisivel Then FrmTelaPrincipal.Show()
+                cmdatualiza.Enabled = True
+                chkgravarestauraconfiguracoes.Enabled = True
                 FrmTelaPrincipal.StatusServidor.Text = "Erro ao Realizar Atualização. Pacote: " & caminhoarquivozip & " " & Err.Description
             End Try
         End If
