@@ -407,7 +407,7 @@ Partial Class FrmTelaPrincipal
         Me.ToolStripMenuItem12.Image = CType(resources.GetObject("ToolStripMenuItem12.Image"), System.Drawing.Image)
         Me.ToolStripMenuItem12.ImageTransparentColor = System.Drawing.Color.Black
         Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.ToolStripMenuItem12.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.G), System.Windows.Forms.Keys)
         Me.ToolStripMenuItem12.Size = New System.Drawing.Size(355, 30)
         Me.ToolStripMenuItem12.Text = "&Geral de Marcações (Todos os Funcionários)"
         '
