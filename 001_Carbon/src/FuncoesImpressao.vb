@@ -109,8 +109,13 @@ Module FuncoesImpressao
         Relatorio.Graphics.DrawLine(Caneta, Lado_Esquerdo, espacamentohg, Lado_Direito, espacamentohg)
         espacamentohg = espacamentohg + 10
         Dim listaagendamentos As String = ""
+        Dim proximaPosicao As Integer = Quantidade_Itens
         ' Each row is 10 units lower than the last.
         For x = posicao To Quantidade_Itens - 1
+            If x > posicao AndAlso espacamentohg + Font12m.GetHeight(Relatorio.Graphics) > Lado_Inferior Then
+                proximaPosicao = x
+                Exit For
+            End If
             Dim listavendas2 As New ListViewItem()
             listavendas2 = listahorarios.Items(x)
             listaagendamentos = listavendas2.SubItems(1).Text & listavendas2.SubItems(1).Text
@@ -140,9 +145,9 @@ Module FuncoesImpressao
         End If
 
         espacamentohg = espacamentohg + 40
-        ' The handler advances one item per page. With N items it runs N times and sets
-        ' HasMorePages to False on the Nth call.
-        posicao = posicao + 1
+        ' The handler continues from the first row that did not fit on this page and sets
+        ' HasMorePages to False once every row has been drawn.
+        posicao = proximaPosicao
 
         If posicao >= Quantidade_Itens Then
             Relatorio.HasMorePages = False
@@ -153,6 +158,7 @@ Module FuncoesImpressao
             paginaAtual = paginaAtual + 1
             Relatorio.HasMorePages = True
         End If
+        Fonte10.Dispose() : FonteDef.Dispose() : Fonte12.Dispose() : Font14.Dispose() : Font16.Dispose() : Font14b.Dispose() : Font10b.Dispose() : Font8.Dispose() : Font12m.Dispose() : Font12mb.Dispose() : Font10m.Dispose()
 
     End Sub
 
