@@ -462,7 +462,7 @@ Public Class RecepcaoBiometrica
         ' Save the data ralated to the ID corresponding to the stored fingerprint data to the
         ' file for ID Search DB (FID)
         dbFilePath = Path.ChangeExtension(dbFilePath, "FID")
-        Dim fs1_ As New FileStream(dbFilePath, FileMode.OpenOrCreate)
+        Dim fs1_ As New FileStream(dbFilePath, FileMode.Create)
         Dim sw As New StreamWriter(fs1_)
         For aa As Integer = 0 To listSearchDB.Items.Count - 1
             sw.WriteLine(listSearchDB.Items(aa).Text & vbTab & listSearchDB.Items(aa).SubItems(1).Text & vbTab & listSearchDB.Items(aa).SubItems(2).Text)
@@ -474,17 +474,19 @@ Public Class RecepcaoBiometrica
         '- renomeia arquivos para manter integridade e backup para último arquivo encontrado-
         dbFilePath = diretorioatual & "basenitgenfuncionarios.ISDB"
         dbFilePath2 = diretorioatual & "basenitgenfuncionariostmp.ISDB"
-        ' File.Replace moves the new file onto the tmp name, keeps the former tmp file as a ".tmp"
-        ' backup and removes the source. The same step then runs for the FID pair. It only happens
+        ' The former tmp file is copied to a ".tmp" backup and the new file is then copied onto
+        ' the tmp name, keeping the source. The same step then runs for the FID pair. It only happens
         ' when both files already exist, so the first save leaves the new files under the plain
         ' names.
         If ArquivoExiste(dbFilePath) = True And ArquivoExiste(dbFilePath2) = True Then
-            File.Replace(dbFilePath, dbFilePath2, dbFilePath & ".tmp")
+            File.Copy(dbFilePath2, dbFilePath & ".tmp", True)
+            File.Copy(dbFilePath, dbFilePath2, True)
 
             dbFilePath = Path.ChangeExtension(dbFilePath, "FID")
             dbFilePath2 = Path.ChangeExtension(dbFilePath2, "FID")
 
-            File.Replace(dbFilePath, dbFilePath2, dbFilePath & ".tmp")
+            File.Copy(dbFilePath2, dbFilePath & ".tmp", True)
+            File.Copy(dbFilePath, dbFilePath2, True)
             '----------------------------------------------------------------------------
         End If
 
@@ -611,7 +613,7 @@ Public Class RecepcaoBiometrica
         ' Each clear starts a new proximity read, since the worker ends after one card.
         If chkproximidade.Checked = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Aproxime o Cartão ao Sensor..."
-            proximidadesegundoplano.RunWorkerAsync()
+            If proximidadesegundoplano.IsBusy = False Then proximidadesegundoplano.RunWorkerAsync()
         End If
         DoEvents()
 
@@ -943,16 +945,15 @@ Public Class RecepcaoBiometrica
                     If IsDate(ultimahoraMARCACAO) = True And ultimahoraMARCACAO <> "" And ultimahoraMARCACAO <> "00:00:00" Then
 
                         ' Example: a last mark at 08:00 with a 3-minute window gives 08:03.
-                        ' Characters 4–5 of the Difhoras result are used as the minutes, so a
-                        ' result of "00:02" asks the user to wait 2 minutes, and any hour part is
-                        ' dropped.
+                        ' Characters 1–2 of the Difhoras result are the hours and 4–5 the
+                        ' minutes, so a result of "01:02" asks the user to wait 62 minutes.
                         ultimahoraMARCACAO = CDate(ultimahoraMARCACAO).AddMinutes(verificamarcacaoanterior)
                         Dim difminutos As Integer
                         If CDate(ultimahoraMARCACAO) <= CDate(Format(tempoultimaleitura, "dd/MM/yyyy HH:mm:ss")) Then
                             difminutos = 0
                         Else
                             Dim horadiferen = Relatorios.Difhoras(Format(tempoultimaleitura, "HH:mm:ss"), Format(CDate(ultimahoraMARCACAO), "HH:mm:ss")).Replace("-", "")
-                            difminutos = Mid(horadiferen, 4, 2)
+                            difminutos = CInt(Mid(horadiferen, 1, 2)) * 60 + CInt(Mid(horadiferen, 4, 2))
 
                         End If
                         If difminutos > 0 Then
@@ -1019,15 +1020,14 @@ Public Class RecepcaoBiometrica
             Carregalistasetores(listasetorestmp)
             If listasetorestmp.Count > 0 Then
                 ' Entry 7 is the sector. Text from " - " onward is cut but the space before it is
-                ' kept, so "12 - Vendas" becomes "12 ". The match is by substring, so a permitted
-                ' entry "1" also accepts sector "12 ".
+                ' kept, so "12 - Vendas" becomes "12 ".
                 Dim setorfuncio = dadosfuncionario(7)
                 Dim verificaletra, laco1 As Integer
                 verificaletra = InStr(setorfuncio, " - ")
                 If verificaletra > 0 Then setorfuncio = Mid(setorfuncio, 1, verificaletra)
                 For laco1 = 0 To listasetorestmp.Count - 1
                     Dim setorperm As String = listasetorestmp.Item(laco1)
-                    If setorfuncio.Trim <> "" AndAlso InStr(setorfuncio, setorperm) > 0 Then
+                    If setorfuncio.Trim <> "" AndAlso setorfuncio.Trim = setorperm.Trim Then
                         setorpermitido = True
                         Exit For
                     End If
@@ -1037,11 +1037,9 @@ Public Class RecepcaoBiometrica
                     FrmTelaPrincipal.StatusServidor.Text = lblstatus.Text
                     txtcodigodebarras.Text = ""
                     Me.Show()
-                    If CancelaMarcacaoAoReiniciar = False Then
-                        tempolimpatela.Enabled = True
-                        tempolimpatela.Start()
-                        Exit Sub
-                    End If
+                    tempolimpatela.Enabled = True
+                    tempolimpatela.Start()
+                    Exit Sub
                 End If
             End If
         End If
@@ -1056,12 +1054,10 @@ Public Class RecepcaoBiometrica
             lblstatus.Text = "Cadastro INATIVADO!(" & codigolocalizado & ")"
             txtcodigodebarras.Text = ""
             Me.Focus()
-            If CancelaMarcacaoAoReiniciar = False Then
-                tempolimpatela.Enabled = True
-                tempolimpatela.Start()
+            tempolimpatela.Enabled = True
+            tempolimpatela.Start()
 
-                Exit Sub
-            End If
+            Exit Sub
         End If
 
         lblnome.Text = dadosfuncionario(3)
