@@ -192,7 +192,9 @@ Public Class frmcapturadigitalpersona
             ' When there are several views, each one replaces the image, so the last view is the
             ' one shown.
             For Each fiv As Fid.Fiv In captureResult.Data.Views
+                Dim imagemAnterior As Image = pbFingerprint.Image
                 pbFingerprint.Image = CreateBitmap(fiv.RawImage, fiv.Width, fiv.Height)
+                If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Next
         End If
     End Sub
@@ -414,9 +416,19 @@ Public Class frmcapturadigitalpersona
 
                 'inicializa variavel template com o template do dispositivo. Deve-se utilizar o "code" que reprenta o codigo utilizado na captura
                 Dim retb As ControliD.RetCode = idbio.GetTemplate(CLng(lblcodigo.Text), template)
+                If retb < 0 Then
+                    cmdcapturar.Enabled = True
+                    lblinstrucoes.Text = "Erro ao Ler Template: " + ControliD.CIDBio.GetErrorMessage(retb) + vbCrLf
+                    Return
+                End If
 
                 'salva a variavel template com o string do template gerado no banco de dados para ser recuperado depois na sincronização com o dispositivo
-                Dim inserir As Boolean = New Dadosfuncionarios().AlteraimpressaoDigitalFuncionario(lblcodigo.Text, template, CStr(2), ConexaoClienteCrypt)
+                Dim inserir As Boolean
+                If lbltipo.Text = "2" Then
+                    inserir = classebuscaclientes.AlteraimpressaoDigitalcliente(lblcodigo.Text, template, CStr(2), ConexaoClienteCrypt)
+                Else
+                    inserir = New Dadosfuncionarios().AlteraimpressaoDigitalFuncionario(lblcodigo.Text, template, CStr(2), ConexaoClienteCrypt)
+                End If
 
 
                 If inserir = True Then 'Grava a impressão Digital no banco de dados
