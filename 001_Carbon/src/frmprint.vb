@@ -77,7 +77,9 @@ Public Class frmprint
         Captura = New Bitmap(Me.Width, Me.Height)
         ' Copies screen pixels, not the controls, so any window overlapping the form at this
         ' moment is printed too.
-        Graphics.FromImage(Captura).CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
+        Using g As Graphics = Graphics.FromImage(Captura)
+            g.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
+        End Using
     End Sub
 
 
