@@ -37,10 +37,12 @@ Module funcoesEnvioSMTP
         'porta padrão do google = 587
         If porta.Trim() = "" Then porta = "587"
 
+        Dim SmtpMail As SmtpClient = Nothing
+        Dim MailMsg As MailMessage = Nothing
 Label2:
         Try
-            Dim SmtpMail As New SmtpClient()
-            Dim MailMsg As New MailMessage()
+            SmtpMail = New SmtpClient()
+            MailMsg = New MailMessage()
 
             SmtpMail.Credentials = New NetworkCredential(usuario, senha)
 
@@ -128,7 +130,10 @@ Label2:
             SmtpMail.Send(MailMsg)
 
             Dim textocopiar As String = destinatario + vbCr + " (Destinatário)" + vbCr + "E-mail Enviado com Sucesso!"
-            Clipboard.SetText(textocopiar)
+            Try
+                Clipboard.SetText(textocopiar)
+            Catch
+            End Try
 
             FrmTelaPrincipal.StatusServidor.Text = "E-mail Enviado com Sucesso! Destinatário: " & destinatario
 
@@ -160,6 +165,9 @@ Label2:
             Clipboard.SetText(Err.Description)
             Return False
 
+        Finally
+            If MailMsg IsNot Nothing Then MailMsg.Dispose()
+            If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
         End Try
     End Function
 
