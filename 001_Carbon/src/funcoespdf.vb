@@ -84,10 +84,13 @@ Public Class convert_html_code_to_pdf
             ' create a new pdf document converting the html string
             Dim doc As PdfDocument = converter.ConvertHtmlString(htmlToConvert, baseURL)
 
-            ' save pdf document
-            doc.Save(caminhopdf)
-            ' close pdf document
-            doc.Close()
+            Try
+                ' save pdf document
+                doc.Save(caminhopdf)
+            Finally
+                ' close pdf document
+                doc.Close()
+            End Try
             Return True
 
         Catch ex2 As Exception
