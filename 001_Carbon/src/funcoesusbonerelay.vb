@@ -39,6 +39,7 @@ Module funcoesusbonerelay
         If controladorserial.IsOpen Then
             controladorserial.Close()
             controladorserial.PortName = porta
+            controladorserial.Open()
         Else
             controladorserial.PortName = porta
             controladorserial.Open()
