@@ -229,12 +229,14 @@ Public Class DadosLocalDBLite
     Function RetornaDadosCNPJsCadastrados(CNPJ As String) As List(Of String)
 
 
+        Dim conn As SQLite.SQLiteConnection = Nothing
+
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
+            conn = New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -263,6 +265,8 @@ Public Class DadosLocalDBLite
             Return strRetorno
 
         Catch ex As Exception
+
+            If conn IsNot Nothing Then conn.Close()
 
             Select Case Err.Number
 
@@ -305,9 +309,9 @@ Public Class DadosLocalDBLite
 
     Function AlterarCNPJemuso(codigo As String, razaosocial As String, CNPJ As String) As String
 
+        Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
         Try
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
             conn.Open()
             Dim cmd As SQLite.SQLiteCommand
             cmd = conn.CreateCommand
@@ -323,6 +327,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim textoerro = Err.Description
 
             Return "ERRO: Atualizando CNPJ em USO: " & Mid(textoerro, 1, 100)
@@ -334,12 +340,12 @@ Public Class DadosLocalDBLite
     Function RetornaDadosCNPJCadastrado(CNPJ As String) As List(Of String)
 
 
+        Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLiteFIXA())
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -373,8 +379,16 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
 
-            Return Nothing
+
+            Dim strRetorno101 As New List(Of String)
+
+            strRetorno101.Add("ERRO")
+            strRetorno101.Add(Err.Description)
+            strRetorno101.Add(Err.Number)
+
+            Return strRetorno101
 
         End Try
 
@@ -384,12 +398,12 @@ Public Class DadosLocalDBLite
 
         Dim strRetorno As New List(Of String)
 
+        Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -435,6 +449,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim strRetorno101 As New List(Of String)
 
             strRetorno101.Add("ERRO")
@@ -458,19 +474,30 @@ Public Class DadosLocalDBLite
         End If
 
 
-        ExcluirTodosUsuariosOffline(CNPJ)
+        If Not ExcluirTodosUsuariosOffline(CNPJ) Then
+
+            Return "ERRO: excluindo usuarios offline"
+
+        End If
 
 
         For id As Integer = 0 To listausuarioonline.Count - 1
 
 
-            AdicionarUsuarioOffline(
+            Dim resultado As String = AdicionarUsuarioOffline(
                 CNPJ,
                 listausuarioonline(id),
                 listausuarioonline(id + 1),
             listausuarioonline(id + 6),
             listausuarioonline(id + 8)
                 )
+
+            If resultado <> "1" Then
+
+                Return resultado
+
+            End If
+
             id += 8
 
 
@@ -484,9 +511,9 @@ Public Class DadosLocalDBLite
     Function ExcluirTodosUsuariosOffline(CNPJ As String) As Boolean
 
 
+        Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
         Try
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
             Dim cmd As SQLite.SQLiteCommand
             cmd = conn.CreateCommand
@@ -500,6 +527,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim textoerro = Err.Description
 
             Return False
@@ -511,9 +540,9 @@ Public Class DadosLocalDBLite
 
     Function ExcluirTodosfuncionariosOffline(CNPJ As String) As Boolean
 
+        Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
         Try
 
-            Dim conn As New SQLite.SQLiteConnection(strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
             Dim cmd As SQLite.SQLiteCommand
             cmd = conn.CreateCommand
@@ -527,6 +556,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim textoerro = Err.Description
 
             Return False
@@ -538,9 +569,9 @@ Public Class DadosLocalDBLite
     Function AdicionarUsuarioOffline(CNPJ As String, codigo As String, nome As String, cpf As String, pass As String) As String
 
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
             Dim cmd As SQLite.SQLiteCommand
             cmd = conn.CreateCommand
@@ -559,6 +590,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Return "ERRO:" & Err.Number & " - " & Err.Description
 
         End Try
@@ -570,9 +603,9 @@ Public Class DadosLocalDBLite
     Function AdicionarFuncionarioOffline(CNPJ As String, listadadosfuncionario As List(Of String)) As String
 
 
+        Dim conn3 As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
-            Dim conn3 As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn3.Open()
             Dim cmd3 As SQLite.SQLiteCommand
             cmd3 = conn3.CreateCommand
@@ -671,6 +704,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn3.Close()
+
             Return "ERRO:" & Err.Number & " - " & Err.Description
 
         End Try
@@ -680,9 +715,9 @@ Public Class DadosLocalDBLite
 
     Function AtualizarFuncionarioOffline(CNPJ As String, listadadosfuncionario As List(Of String), codigofuncionario As String) As String
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
             Dim cmd As SQLite.SQLiteCommand
             cmd = conn.CreateCommand
@@ -777,6 +812,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim textoerro = Err.Description
 
             Return "ERRO" & Err.Number & " - " & Err.Description
@@ -792,12 +829,12 @@ Public Class DadosLocalDBLite
         Dim strRetorno As New List(Of String)
 
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -862,6 +899,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
 
             Dim strRetorno101 As New List(Of String)
 
@@ -879,12 +918,12 @@ Public Class DadosLocalDBLite
     Function VerificasecodigoexisteofflineSQLITE(CNPJ As String, codigousuario As String) As Boolean
 
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -910,6 +949,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Return False
 
         End Try
@@ -920,12 +961,12 @@ Public Class DadosLocalDBLite
     Function Retornadadosfuncionarios(codigofuncionario As String, buscaporbarras As Boolean, somenteativos As Boolean, CNPJ As String) As List(Of String)
 
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -1193,6 +1234,8 @@ Public Class DadosLocalDBLite
 
         Catch ex As Exception
 
+            conn.Close()
+
             Dim strRetorno101 As New List(Of String)
 
             strRetorno101.Add("ERRO")
@@ -1209,12 +1252,12 @@ Public Class DadosLocalDBLite
     Function Verificasecodigofuncionarioexiste(CNPJ As String, codigousuario As String) As Boolean
 
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -1239,6 +1282,8 @@ Public Class DadosLocalDBLite
             Return False
 
         Catch ex As Exception
+
+            conn.Close()
 
             Return False
 
@@ -1314,7 +1359,7 @@ Public Class DadosLocalDBLite
 
                             If codsetor101.Trim <> "" Then
 
-                                If InStr(codsetor101, codsetor) > 0 Then
+                                If codsetor101.Trim = codsetor.Trim Then
 
                                     strRetorno.Add(row("codigo").ToString)
                                     strRetorno.Add(impressao)
@@ -1347,12 +1392,12 @@ Public Class DadosLocalDBLite
 
     Function Retornadadosusuarios(codigousuario As String, CNPJ As String) As List(Of String)
 
+        Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
         Try
 
             Dim dt As New DataTable
             Dim ds As New DataSet
 
-            Dim conn As New SQLite.SQLiteConnection(FuncoesGerais.strConexaobasesdedadosSQLite(CNPJ))
             conn.Open()
 
             Dim cmd As SQLite.SQLiteCommand
@@ -1414,6 +1459,8 @@ Public Class DadosLocalDBLite
             Return retorno
 
         Catch ex As Exception
+
+            conn.Close()
 
             Dim strRetorno101 As New List(Of String)
 
