@@ -101,9 +101,12 @@ Public Class DadosFotos
                 adaptador = New MySqlDataAdapter(comando)
 
                 conexao.Open()
-                adaptador.Fill(conjunto)
-                tabela = conjunto.Tables(0)
-                conexao.Close()
+                Try
+                    adaptador.Fill(conjunto)
+                    tabela = conjunto.Tables(0)
+                Finally
+                    conexao.Close()
+                End Try
 
                 ' If several rows match, the last one wins.
                 For Each fotos As DataRow In tabela.Rows
@@ -128,9 +131,12 @@ Public Class DadosFotos
                 adaptador = New SqlClient.SqlDataAdapter(comando)
 
                 conexao.Open()
-                adaptador.Fill(conjunto)
-                tabela = conjunto.Tables(0)
-                conexao.Close()
+                Try
+                    adaptador.Fill(conjunto)
+                    tabela = conjunto.Tables(0)
+                Finally
+                    conexao.Close()
+                End Try
 
                 For Each fotos As DataRow In tabela.Rows
                     foto = fotos("arquivo")
@@ -146,8 +152,8 @@ Public Class DadosFotos
 
 
                 Dim fileLength As Long
-                fileLength = UBound(foto)
-                Dim fstr As FileStream = New FileStream(Nomefoto, FileMode.OpenOrCreate, FileAccess.Write)
+                fileLength = foto.Length
+                Dim fstr As FileStream = New FileStream(Nomefoto, FileMode.Create, FileAccess.Write)
                 fstr.Write(foto, 0, fileLength)
                 fstr.Close()
 
@@ -186,19 +192,20 @@ Public Class DadosFotos
 
 
 
-                Dim conexao As New MySqlConnection(strConexaobasesdedados)
+                Using conexao As New MySqlConnection(strConexaobasesdedados)
 
-                sql = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
+                    sql = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
 
-                Dim cmd As New MySqlCommand(sql, conexao)
-                cmd.CommandText = sql
-                cmd.Connection = conexao
-                cmd.Parameters.AddWithValue("@codigo", codigo)
-                cmd.Parameters.AddWithValue("@tipo", tipo)
-                conexao.Open()
-                cmd.ExecuteNonQuery()
+                    Dim cmd As New MySqlCommand(sql, conexao)
+                    cmd.CommandText = sql
+                    cmd.Connection = conexao
+                    cmd.Parameters.AddWithValue("@codigo", codigo)
+                    cmd.Parameters.AddWithValue("@tipo", tipo)
+                    conexao.Open()
+                    cmd.ExecuteNonQuery()
 
-                Return True
+                    Return True
+                End Using
 
             Catch ex As Exception
                 retorno = Err.Description
@@ -206,19 +213,20 @@ Public Class DadosFotos
             End Try
         Else
             Try
-                Dim conexao As New SqlConnection(strConexaobasesdedados)
+                Using conexao As New SqlConnection(strConexaobasesdedados)
 
-                sql = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
+                    sql = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
 
-                Dim cmd As New SqlCommand(sql, conexao)
-                cmd.CommandText = sql
-                cmd.Connection = conexao
-                cmd.Parameters.AddWithValue("@codigo", codigo)
-                cmd.Parameters.AddWithValue("@tipo", tipo)
-                conexao.Open()
-                cmd.ExecuteNonQuery()
+                    Dim cmd As New SqlCommand(sql, conexao)
+                    cmd.CommandText = sql
+                    cmd.Connection = conexao
+                    cmd.Parameters.AddWithValue("@codigo", codigo)
+                    cmd.Parameters.AddWithValue("@tipo", tipo)
+                    conexao.Open()
+                    cmd.ExecuteNonQuery()
 
-                Return True
+                    Return True
+                End Using
 
             Catch ex As Exception
                 retorno = Err.Description
@@ -228,8 +236,8 @@ Public Class DadosFotos
     End Function
 
     ''' <summary>
-    ''' The WHERE clause matches on codigo alone. Every photo of that code therefore receives this
-    ''' tipo and these bytes, and the call returns True even if nothing matched.
+    ''' The WHERE clause matches on codigo and tipo. Only the photo of that code and type receives
+    ''' these bytes, and the call returns True even if nothing matched.
     ''' </summary>
     Public Function Atualizarfotos(ByVal tipo As String, ByVal codigo As String, ByVal Mydata() As Byte, ByVal tipobase As Integer, ByVal strConexaobasesdedados As String) As Boolean
 
@@ -238,20 +246,21 @@ Public Class DadosFotos
         If tipobase = "2" Then
             Try
 
-                Dim conexao As New MySqlConnection(strConexaobasesdedados)
+                Using conexao As New MySqlConnection(strConexaobasesdedados)
 
-                sql = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
+                    sql = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo AND tipo = @tipo"
 
-                Dim cmd As New MySqlCommand(sql, conexao)
-                cmd.CommandText = sql
-                cmd.Connection = conexao
-                cmd.Parameters.AddWithValue("@codigo", codigo)
-                cmd.Parameters.AddWithValue("@tipo", tipo)
-                cmd.Parameters.AddWithValue("@arquivo", Mydata)
-                conexao.Open()
-                cmd.ExecuteNonQuery()
+                    Dim cmd As New MySqlCommand(sql, conexao)
+                    cmd.CommandText = sql
+                    cmd.Connection = conexao
+                    cmd.Parameters.AddWithValue("@codigo", codigo)
+                    cmd.Parameters.AddWithValue("@tipo", tipo)
+                    cmd.Parameters.AddWithValue("@arquivo", Mydata)
+                    conexao.Open()
+                    cmd.ExecuteNonQuery()
 
-                Return True
+                    Return True
+                End Using
 
             Catch ex As Exception
                 retorno = Err.Description
@@ -260,20 +269,21 @@ Public Class DadosFotos
 
         Else
             Try
-                Dim conexao As New SqlConnection(strConexaobasesdedados)
+                Using conexao As New SqlConnection(strConexaobasesdedados)
 
-                sql = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
+                    sql = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo AND tipo = @tipo"
 
-                Dim cmd As New SqlCommand(sql, conexao)
-                cmd.CommandText = sql
-                cmd.Connection = conexao
-                cmd.Parameters.AddWithValue("@codigo", codigo)
-                cmd.Parameters.AddWithValue("@tipo", tipo)
-                cmd.Parameters.AddWithValue("@arquivo", Mydata)
-                conexao.Open()
-                cmd.ExecuteNonQuery()
+                    Dim cmd As New SqlCommand(sql, conexao)
+                    cmd.CommandText = sql
+                    cmd.Connection = conexao
+                    cmd.Parameters.AddWithValue("@codigo", codigo)
+                    cmd.Parameters.AddWithValue("@tipo", tipo)
+                    cmd.Parameters.AddWithValue("@arquivo", Mydata)
+                    conexao.Open()
+                    cmd.ExecuteNonQuery()
 
-                Return True
+                    Return True
+                End Using
 
             Catch ex As Exception
                 retorno = Err.Description
@@ -294,7 +304,7 @@ Public Class DadosFotos
 
         Try
             Dim fs As FileStream = New FileStream(caminhoarquivo, FileMode.OpenOrCreate, FileAccess.Read)
-            Dim data(fs.Length) As Byte
+            Dim data(fs.Length - 1) As Byte
             fs.Read(data, 0, fs.Length)
             fs.Close()
 
@@ -305,8 +315,26 @@ Public Class DadosFotos
 
             If tipobase = "2" Then
                 Try
-                    Dim conexao As New MySqlConnection(strConexaobasesdedados)
-                    Dim cmd As New MySqlCommand(sql, conexao)
+                    Using conexao As New MySqlConnection(strConexaobasesdedados)
+                        Dim cmd As New MySqlCommand(sql, conexao)
+                        cmd.CommandText = sql
+                        cmd.Connection = conexao
+                        cmd.Parameters.AddWithValue("@codigo", codigo)
+                        cmd.Parameters.AddWithValue("@tipo", tipo)
+                        cmd.Parameters.AddWithValue("@arquivo", data)
+                        conexao.Open()
+                        cmd.ExecuteNonQuery()
+                        Return True
+                    End Using
+
+                Catch ex As Exception
+                    retorno = Err.Description
+                    Return False
+                End Try
+            Else
+                Using conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+
+                    Dim cmd As New SqlClient.SqlCommand(sql, conexao)
                     cmd.CommandText = sql
                     cmd.Connection = conexao
                     cmd.Parameters.AddWithValue("@codigo", codigo)
@@ -314,25 +342,9 @@ Public Class DadosFotos
                     cmd.Parameters.AddWithValue("@arquivo", data)
                     conexao.Open()
                     cmd.ExecuteNonQuery()
+
                     Return True
-
-                Catch ex As Exception
-                    retorno = Err.Description
-                    Return False
-                End Try
-            Else
-                Dim conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
-
-                Dim cmd As New SqlClient.SqlCommand(sql, conexao)
-                cmd.CommandText = sql
-                cmd.Connection = conexao
-                cmd.Parameters.AddWithValue("@codigo", codigo)
-                cmd.Parameters.AddWithValue("@tipo", tipo)
-                cmd.Parameters.AddWithValue("@arquivo", data)
-                conexao.Open()
-                cmd.ExecuteNonQuery()
-
-                Return True
+                End Using
 
             End If
         Catch ex As Exception
@@ -393,9 +405,12 @@ Public Class DadosFotos
                 adaptador = New MySqlDataAdapter(comando)
 
                 conexao.Open()
-                adaptador.Fill(conjunto)
-                tabela = conjunto.Tables(0)
-                conexao.Close()
+                Try
+                    adaptador.Fill(conjunto)
+                    tabela = conjunto.Tables(0)
+                Finally
+                    conexao.Close()
+                End Try
 
                 For Each fotos As DataRow In tabela.Rows
                     foto = fotos("arquivo")
@@ -423,9 +438,12 @@ Public Class DadosFotos
                 adaptador = New SqlClient.SqlDataAdapter(comando)
 
                 conexao.Open()
-                adaptador.Fill(conjunto)
-                tabela = conjunto.Tables(0)
-                conexao.Close()
+                Try
+                    adaptador.Fill(conjunto)
+                    tabela = conjunto.Tables(0)
+                Finally
+                    conexao.Close()
+                End Try
 
                 For Each fotos As DataRow In tabela.Rows
                     foto = fotos("arquivo")
@@ -459,8 +477,26 @@ Public Class DadosFotos
 
         If tipobase = "2" Then
             Try
-                Dim conexao As New MySqlConnection(strConexaobasesdedados)
-                Dim cmd As New MySqlCommand(sql, conexao)
+                Using conexao As New MySqlConnection(strConexaobasesdedados)
+                    Dim cmd As New MySqlCommand(sql, conexao)
+                    cmd.CommandText = sql
+                    cmd.Connection = conexao
+                    cmd.Parameters.AddWithValue("@codigo", codigo)
+                    cmd.Parameters.AddWithValue("@tipo", tipo)
+                    cmd.Parameters.AddWithValue("@arquivo", Mydata)
+                    conexao.Open()
+                    cmd.ExecuteNonQuery()
+                    Return True
+                End Using
+
+            Catch ex As Exception
+                retorno = Err.Description
+                Return False
+            End Try
+        Else
+            Using conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+
+                Dim cmd As New SqlClient.SqlCommand(sql, conexao)
                 cmd.CommandText = sql
                 cmd.Connection = conexao
                 cmd.Parameters.AddWithValue("@codigo", codigo)
@@ -468,25 +504,9 @@ Public Class DadosFotos
                 cmd.Parameters.AddWithValue("@arquivo", Mydata)
                 conexao.Open()
                 cmd.ExecuteNonQuery()
+
                 Return True
-
-            Catch ex As Exception
-                retorno = Err.Description
-                Return False
-            End Try
-        Else
-            Dim conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
-
-            Dim cmd As New SqlClient.SqlCommand(sql, conexao)
-            cmd.CommandText = sql
-            cmd.Connection = conexao
-            cmd.Parameters.AddWithValue("@codigo", codigo)
-            cmd.Parameters.AddWithValue("@tipo", tipo)
-            cmd.Parameters.AddWithValue("@arquivo", Mydata)
-            conexao.Open()
-            cmd.ExecuteNonQuery()
-
-            Return True
+            End Using
 
         End If
 
