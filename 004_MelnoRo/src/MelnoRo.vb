@@ -55,8 +55,11 @@ Public Class MelnoRo
         Try
 
             If VideoSourcePlayer1.IsRunning Then
-                bi = DirectCast(VideoSourcePlayer1.GetCurrentVideoFrame().Clone(), Image)
+                Dim frame As Bitmap = VideoSourcePlayer1.GetCurrentVideoFrame()
+                bi = DirectCast(frame.Clone(), Image)
+                frame.Dispose()
                 bm = New Bitmap(bi)
+                bi.Dispose()
                 picfoto.Image = bm
                 picfoto.Visible = True
                 ' The player is stopped only after a successful save, so on failure the live
@@ -143,6 +146,8 @@ Public Class MelnoRo
                 salvafoto = False
 
                 Exit Function
+            Finally
+                immage.Dispose()
             End Try
 
             Dim objfotos As New DadosFotos()
@@ -176,9 +181,7 @@ Public Class MelnoRo
         tipopic = tipofoto
         codigopic = codigofoto
         picfoto.Image = Nothing
-        picfoto.Dispose()
         Picture.Image = Nothing
-        Picture.Dispose()
         tipobasedados = tipobasedadostmp
         ConexaoClienteCrypt = ConexaoClienteCrypttmp
 
@@ -252,7 +255,14 @@ Public Class MelnoRo
             ' An empty FileName gives 0, which is False, so a cancelled dialog does nothing more.
             If Len(.FileName) Then
                 Txtcaminhoimagem.Text = fd2.FileName
-                picfoto.Image = System.Drawing.Image.FromFile(Txtcaminhoimagem.Text)
+                Try
+                    Using imgarquivo As Image = System.Drawing.Image.FromFile(Txtcaminhoimagem.Text)
+                        picfoto.Image = New Bitmap(imgarquivo)
+                    End Using
+                Catch ex As Exception
+                    Me.Text = "ERRO: Não foi possível carregar o arquivo de imagem... Erro:" & ex.Message
+                    Exit Sub
+                End Try
                 If salvafoto() = True Then
                     Picture = picfoto
                     Me.Text = "OK"
