@@ -96,6 +96,8 @@ Public Class Clientesuso
                 Return True
             End If
         Catch ex As Exception
+            If mysqlconecao.State = ConnectionState.Open Then mysqlconecao.Close()
+            If sqlConexao.State = ConnectionState.Open Then sqlConexao.Close()
             Dim excp As String
             excp = Err.Description
             Return False
@@ -239,8 +241,9 @@ Public Class Clientesuso
                 Return rowitem("razaosocial").ToString
             Next
         Catch ex As Exception
-            ' Only the SQL Server connection is closed here.
+            ' Both connections are closed here if open.
             If sqlConexao.State = ConnectionState.Open Then sqlConexao.Close()
+            If mySQLConexao.State = ConnectionState.Open Then mySQLConexao.Close()
             Return "Não foi possível ler a Razão Social..."
         End Try
         Return razaosocial
@@ -497,7 +500,7 @@ Public Class Clientesuso
         Catch ex As Exception
             Dim excp As String
             excp = Err.Description
-            Return excp
+            Return 0
         End Try
     End Function
 
@@ -588,7 +591,7 @@ Public Class Clientesuso
         End Try
     End Function
     ''' <summary>
-    ''' Reads configuracoes.arquivo for the cnpj; tipobase "2" selects MySQL. There is no Try here,
+    ''' Reads configuracoes.arquivo for the cnpj; tipobase "2" selects MySQL. There is no Catch here,
     ''' so connection and query errors reach the caller. Returns the first row's bytes, or Nothing
     ''' when no row matches.
     ''' </summary>
@@ -602,6 +605,7 @@ Public Class Clientesuso
         Dim sqlComando As New SqlCommand(instrucao, sqlConexao)
         Dim mysqlconecao As New MySqlConnection(strConexao)
         Dim mysqlcomando As New MySqlCommand(instrucao, mysqlconecao)
+        Try
         If tipobase = "2" Then
             mysqlcomando.CommandText = instrucao
             mysqlcomando.Connection = mysqlconecao
@@ -621,6 +625,10 @@ Public Class Clientesuso
             dt = ds.Tables(0)
             sqlConexao.Close()
         End If
+        Finally
+            If mysqlconecao.State = ConnectionState.Open Then mysqlconecao.Close()
+            If sqlConexao.State = ConnectionState.Open Then sqlConexao.Close()
+        End Try
         For Each rowitem As DataRow In dt.Rows
             ' A NULL arquivo comes back as DBNull, and DirectCast to Byte() then throws.
             bytes = DirectCast(rowitem("arquivo"), Byte())
