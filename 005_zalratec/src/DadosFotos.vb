@@ -101,12 +101,10 @@ Public Class DadosFotos
 
             ' With no matching row Mydata stays Nothing, and the cache file is left untouched.
             If Not IsNothing(Mydata) Then
-                ' UBound is the length minus one, so for 10 bytes ds is 9 and the final byte of
-                ' the blob is not written to the file.
-                Dim ds As Long = UBound(Mydata)
-                ' OpenOrCreate does not truncate, so an older cached file that is longer than the
-                ' new data keeps its trailing bytes.
-                Dim fs As New FileStream(strArq, FileMode.OpenOrCreate, FileAccess.Write)
+                ' ds is the full length of the blob, so every byte is written to the file.
+                Dim ds As Long = Mydata.Length
+                ' Create truncates an older cached file, so no trailing bytes from it remain.
+                Dim fs As New FileStream(strArq, FileMode.Create, FileAccess.Write)
                 fs.Write(Mydata, 0, CType(ds, Integer))
                 fs.Close()
                 ' Image.FromFile keeps the file locked until disposed. Copying into a new Bitmap
@@ -137,7 +135,7 @@ Public Class DadosFotos
         Select Case tipobase
             Case "2"
                 Try
-                    Dim Conexao As New MySqlConnection(strConexaobasesdedados)
+                    Using Conexao As New MySqlConnection(strConexaobasesdedados)
                     Dim selectSQL As String = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
                     Dim updateCmd = New MySqlCommand(selectSQL, Conexao)
                     updateCmd.CommandText = selectSQL
@@ -147,6 +145,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
                 Catch ex As Exception
                     Dim strerro As String
                     strerro = Err.Description
@@ -154,7 +153,7 @@ Public Class DadosFotos
                 End Try
             Case Else
                 Try
-                    Dim Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+                    Using Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
                     Dim selectSQL As String = "DELETE FROM fotos WHERE tipo = @tipo and  codigo = @codigo"
                     Dim updateCmd = New SqlCommand(selectSQL, Conexao)
                     updateCmd.CommandText = selectSQL
@@ -164,6 +163,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
                 Catch ex As Exception
                     Dim strerro As String
                     strerro = Err.Description
@@ -184,7 +184,7 @@ Public Class DadosFotos
         Select Case tipobase
             Case "2"
                 Try
-                    Dim Conexao As New MySqlConnection(strConexaobasesdedados)
+                    Using Conexao As New MySqlConnection(strConexaobasesdedados)
                     Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
                     Dim updateCmd = New MySqlCommand(selectSQL, Conexao)
 
@@ -196,6 +196,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
                 Catch ex As Exception
                     Dim strerro As String
                     strerro = Err.Description
@@ -203,7 +204,7 @@ Public Class DadosFotos
                 End Try
             Case Else
                 Try
-                    Dim Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+                    Using Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
                     Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
                     Dim updateCmd = New SqlCommand(selectSQL, Conexao)
 
@@ -215,6 +216,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
                 Catch ex As Exception
                     Dim strerro As String
                     strerro = Err.Description
@@ -234,10 +236,9 @@ Public Class DadosFotos
                                 ByVal strConexaobasesdedados As String) As Boolean
         Try
             Dim stream As New FileStream(caminhoarquivo, FileMode.OpenOrCreate, FileAccess.Read)
-            ' A VB array bound is the upper index, so this array is one byte longer than the file.
-            ' For a 10-byte file it has 11 elements, and the extra zero byte is stored with the
-            ' photo.
-            Dim Mydata(stream.Length) As Byte
+            ' A VB array bound is the upper index, so the bound is the file length minus one and
+            ' the array holds exactly the bytes of the file.
+            Dim Mydata(stream.Length - 1) As Byte
             ' The file length must fit in an Integer, otherwise the conversion throws and the
             ' method returns False.
             stream.Read(Mydata, 0, CType(stream.Length, Integer))
@@ -249,7 +250,7 @@ Public Class DadosFotos
             Select Case tipobase
                 Case "2"
                     Try
-                        Dim Conexao As New MySqlConnection(strConexaobasesdedados)
+                        Using Conexao As New MySqlConnection(strConexaobasesdedados)
                         Dim updateCmd = New MySqlCommand(selectSQL, Conexao)
 
                         updateCmd.CommandText = selectSQL
@@ -260,13 +261,14 @@ Public Class DadosFotos
                         Conexao.Open()
                         updateCmd.ExecuteNonQuery()
                         Return True
+                        End Using
                     Catch ex As Exception
                         Dim strerro As String
                         strerro = Err.Description
                         Return False
                     End Try
                 Case Else
-                    Dim Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+                    Using Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
                     Dim updateCmd = New SqlCommand(selectSQL, Conexao)
 
                     updateCmd.CommandText = selectSQL
@@ -277,6 +279,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
             End Select
 
         Catch ex As Exception
@@ -396,7 +399,7 @@ Public Class DadosFotos
         Select Case tipobase
             Case "2"
                 Try
-                    Dim Conexao As New MySqlConnection(strConexaobasesdedados)
+                    Using Conexao As New MySqlConnection(strConexaobasesdedados)
                     Dim updateCmd = New MySqlCommand(selectSQL, Conexao)
 
                     updateCmd.CommandText = selectSQL
@@ -407,6 +410,7 @@ Public Class DadosFotos
                     Conexao.Open()
                     updateCmd.ExecuteNonQuery()
                     Return True
+                    End Using
                 Catch ex As Exception
                     Dim strerro As String
                     strerro = Err.Description
@@ -415,7 +419,7 @@ Public Class DadosFotos
             ' This branch has no Try, so a SQL Server error reaches the caller as an exception,
             ' while a MySQL error returns False.
             Case Else
-                Dim Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
+                Using Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
                 Dim updateCmd = New SqlCommand(selectSQL, Conexao)
 
                 updateCmd.CommandText = selectSQL
@@ -426,6 +430,7 @@ Public Class DadosFotos
                 Conexao.Open()
                 updateCmd.ExecuteNonQuery()
                 Return True
+                End Using
         End Select
     End Function
 
