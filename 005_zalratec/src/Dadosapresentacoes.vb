@@ -49,10 +49,13 @@ Public Class Dadosapresentacoes
                 cmd.Connection = cnn
                 cmd.Parameters.AddWithValue("@codigo", codigo)
                 cnn.Open()
-                da = New SqlDataAdapter(cmd)
-                da.Fill(ds)
-                Tb1 = ds.Tables(0)
-                cnn.Close()
+                Try
+                    da = New SqlDataAdapter(cmd)
+                    da.Fill(ds)
+                    Tb1 = ds.Tables(0)
+                Finally
+                    cnn.Close()
+                End Try
             End If
             ' The result is flat, with eleven strings per record in this fixed order: codigo,
             ' datacadastro, codfuncionario, descricao, tipo, opcaotipo, motivoopcao, datainicio,
@@ -311,6 +314,7 @@ Public Class Dadosapresentacoes
             End If
         Catch ex As Exception
             Dim strerro As String = Err.Description
+            my_conn.Close()
             Return "ERRO: Atualizando Justificativa: " & Mid(strerro, 1, 100)
         End Try
     End Function
@@ -353,9 +357,9 @@ Public Class Dadosapresentacoes
         Dim my_Comm As New MySqlConnector.MySqlCommand(Me.strInstrucao, my_conn)
         Try
             ' No column list is given, so the values must follow the table's column order exactly.
-            ' Only the named parameters below are bound, and no @codigo parameter is passed.
+            ' Only the named parameters below are bound, @codigo included.
             strInstrucao = "INSERT INTO apresentacoes VALUES(" &
-                "codigo, " &
+                "@codigo, " &
                 " @datacadastro, " &
                 "@codfuncionario ," &
                 "@descricao , " &
@@ -370,6 +374,7 @@ Public Class Dadosapresentacoes
             If tipobase = "2" Then
                 my_Comm.CommandText = strInstrucao
                 my_Comm.Connection = my_conn
+                my_Comm.Parameters.AddWithValue("@codigo", apresentacoes.codigo)
                 my_Comm.Parameters.AddWithValue("@datacadastro", apresentacoes.datacadastro)
                 my_Comm.Parameters.AddWithValue("@codfuncionario", apresentacoes.codfuncionario)
                 my_Comm.Parameters.AddWithValue("@descricao", apresentacoes.descricao)
@@ -387,6 +392,7 @@ Public Class Dadosapresentacoes
             Else
                 cmd.CommandText = Me.strInstrucao
                 cmd.Connection = cnn
+                cmd.Parameters.AddWithValue("@codigo", apresentacoes.codigo)
                 cmd.Parameters.AddWithValue("@datacadastro", apresentacoes.datacadastro)
                 cmd.Parameters.AddWithValue("@codfuncionario", apresentacoes.codfuncionario)
                 cmd.Parameters.AddWithValue("@descricao", apresentacoes.descricao)
@@ -407,6 +413,7 @@ Public Class Dadosapresentacoes
             Return "1"
         Catch ex As Exception
             Dim strerro As String = Err.Description
+            my_conn.Close()
             Return "ERRO: Não foi possível SALVAR Justificativa! " & Mid(Err.Description, 1, 100)
         End Try
     End Function
@@ -557,11 +564,12 @@ Public Class Dadosapresentacoes
             Next
             Return False
         Catch ex As Exception
+            my_conn.Close()
             Return False
         End Try
     End Function
     ''' <summary>
-    ''' Unlike the other methods there is no Try here, so connection and query exceptions reach the
+    ''' Unlike the other methods no exception is caught here, so connection and query exceptions reach the
     ''' caller.
     ''' </summary>
     Public Function Localizarapresentacoes(ByVal tipobusca As Integer, ByVal strbusca As String, ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
@@ -602,10 +610,13 @@ Public Class Dadosapresentacoes
             my_Comm.Connection = my_conn
             my_Comm.Parameters.AddWithValue("@busca", valorbusca)
             my_conn.Open()
-            Dim my_da = New MySqlConnector.MySqlDataAdapter(my_Comm)
-            my_da.Fill(ds)
-            Tb1 = ds.Tables(0)
-            my_conn.Close()
+            Try
+                Dim my_da = New MySqlConnector.MySqlDataAdapter(my_Comm)
+                my_da.Fill(ds)
+                Tb1 = ds.Tables(0)
+            Finally
+                my_conn.Close()
+            End Try
         Else
             cmd.CommandText = Me.strInstrucao
             cmd.Connection = cnn
