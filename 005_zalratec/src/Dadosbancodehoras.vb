@@ -77,10 +77,13 @@ Public Class Dadosbancodehoras
                 ' A Nothing employee code is sent as an empty string, not as NULL.
                 comMYSQL.Parameters.AddWithValue("@codfuncionario", If(codigofuncionario, String.Empty))
                 conMYSQL.Open()
-                Dim da As New MySqlConnector.MySqlDataAdapter(comMYSQL)
-                da.Fill(ds)
-                dt = ds.Tables(0)
-                conMYSQL.Close()
+                Try
+                    Dim da As New MySqlConnector.MySqlDataAdapter(comMYSQL)
+                    da.Fill(ds)
+                    dt = ds.Tables(0)
+                Finally
+                    conMYSQL.Close()
+                End Try
             Else
                 comSQLServer.CommandText = strInstrucao
                 comSQLServer.Connection = conSQLServer
@@ -250,8 +253,11 @@ Public Class Dadosbancodehoras
                 comSQLServer.Parameters.AddWithValue("@funcionariologado", bancodehoras.funcionariologado)
 
                 conSQLServer.Open()
-                comSQLServer.ExecuteNonQuery()
-                conSQLServer.Close()
+                Try
+                    comSQLServer.ExecuteNonQuery()
+                Finally
+                    conSQLServer.Close()
+                End Try
                 Atualizarbancodehoras = "1"
             End If
 
@@ -285,8 +291,11 @@ Public Class Dadosbancodehoras
                 comMYSQL.Connection = conMYSQL
                 comMYSQL.Parameters.AddWithValue("@codigo", codigo)
                 conMYSQL.Open()
-                comMYSQL.ExecuteNonQuery()
-                conMYSQL.Close()
+                Try
+                    comMYSQL.ExecuteNonQuery()
+                Finally
+                    conMYSQL.Close()
+                End Try
             Else
                 comSQLServer.CommandText = strInstrucao
                 comSQLServer.Connection = conSQLServer
@@ -332,8 +341,11 @@ Public Class Dadosbancodehoras
                 comMYSQL.Parameters.AddWithValue("@datafim", bancodehoras.datafim)
                 comMYSQL.Parameters.AddWithValue("@funcionariologado", bancodehoras.funcionariologado)
                 conMYSQL.Open()
-                comMYSQL.ExecuteNonQuery()
-                conMYSQL.Close()
+                Try
+                    comMYSQL.ExecuteNonQuery()
+                Finally
+                    conMYSQL.Close()
+                End Try
                 Gravarbancodehoras = "1"
             Else
                 comSQLServer.CommandText = strInstrucao
@@ -441,10 +453,13 @@ Public Class Dadosbancodehoras
                 ' the database.
                 comMYSQL.Parameters.AddWithValue("@codigo", If(codigobancodehoras, String.Empty))
                 conMYSQL.Open()
-                Dim da As New MySqlConnector.MySqlDataAdapter(comMYSQL)
-                da.Fill(ds)
-                dt = ds.Tables(0)
-                conMYSQL.Close()
+                Try
+                    Dim da As New MySqlConnector.MySqlDataAdapter(comMYSQL)
+                    da.Fill(ds)
+                    dt = ds.Tables(0)
+                Finally
+                    conMYSQL.Close()
+                End Try
             Else
                 comSQLServer.CommandText = strInstrucao
                 comSQLServer.Connection = conSQLServer
