@@ -117,16 +117,17 @@ Public Class Dadosboletos
                 If codigoboleto <> "" Then myComando.Parameters.AddWithValue("@codigo", codigoboleto)
 
                 myConexao.Open()
+                Try
+                    Dim Da As MySqlDataAdapter
+                    Da = New MySqlDataAdapter(myComando)
+                    Da.Fill(Ds)
 
-                Dim Da As MySqlDataAdapter
-                Da = New MySqlDataAdapter(myComando)
-                Da.Fill(Ds)
-
-                ' Fill always creates a table for a SELECT, even when no row comes back, so
-                ' Tables(0) exists whenever Fill succeeds.
-                TabelaRemessas = Ds.Tables(0)
-
-                myConexao.Close()
+                    ' Fill always creates a table for a SELECT, even when no row comes back, so
+                    ' Tables(0) exists whenever Fill succeeds.
+                    TabelaRemessas = Ds.Tables(0)
+                Finally
+                    myConexao.Close()
+                End Try
 
             Else
                 sqlComando.CommandText = strInstrucao
@@ -134,14 +135,15 @@ Public Class Dadosboletos
                 If codigoboleto <> "" Then sqlComando.Parameters.AddWithValue("@codigo", codigoboleto)
 
                 sqlConexao.Open()
+                Try
+                    Dim Da As SqlDataAdapter
+                    Da = New SqlDataAdapter(sqlComando)
+                    Da.Fill(Ds)
 
-                Dim Da As SqlDataAdapter
-                Da = New SqlDataAdapter(sqlComando)
-                Da.Fill(Ds)
-
-                TabelaRemessas = Ds.Tables(0)
-
-                sqlConexao.Close()
+                    TabelaRemessas = Ds.Tables(0)
+                Finally
+                    sqlConexao.Close()
+                End Try
 
             End If
 
@@ -480,6 +482,9 @@ Public Class Dadosboletos
             ' Mid keeps only the first 100 characters of the error text. Success is the literal
             ' "1", and any other result is an error message.
             Return "ERRO: Atualizando Usuário: " & Mid(TextoErro, 1, 100)
+        Finally
+            myConexao.Close()
+            sqlConexao.Close()
         End Try
 
     End Function
@@ -532,6 +537,9 @@ Public Class Dadosboletos
 
         Catch ex As Exception
             Return False
+        Finally
+            myConexao.Close()
+            sqlConexao.Close()
         End Try
 
     End Function
@@ -700,6 +708,9 @@ Public Class Dadosboletos
             Dim TextoErro As String = Err.Description
             ' The message is cut to the first 100 characters of the error description.
             Return "ERRO: Não foi possível SALVAR boleto! " & Mid(Err.Description, 1, 100)
+        Finally
+            myConexao.Close()
+            sqlConexao.Close()
         End Try
 
     End Function
