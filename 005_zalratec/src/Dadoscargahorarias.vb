@@ -62,6 +62,7 @@ Public Class Dadoscargahorarias
             End If
             ' tipobase 2 selects MySQL and any other value selects SQL Server. The Integer is
             ' compared with the string "2" through conversion.
+            Try
             If tipobase = "2" Then
                 ' The commands were created with the previous value of strInstrucao, so
                 ' CommandText must be set here or the statement built above would not run.
@@ -81,6 +82,10 @@ Public Class Dadoscargahorarias
                 dt = ds.Tables(0)
                 con.Close()
             End If
+            Finally
+                con.Close()
+                conmy.Close()
+            End Try
 
             Dim oListretorno As New List(Of String)
 
@@ -125,6 +130,7 @@ Public Class Dadoscargahorarias
 
             strInstrucao = "SELECT codigo" & " FROM cargahorarias"
 
+            Try
             If tipobase = "2" Then
                 cmdmy.CommandText = strInstrucao
                 cmdmy.Connection = conmy
@@ -142,6 +148,10 @@ Public Class Dadoscargahorarias
                 dt = ds.Tables(0)
                 con.Close()
             End If
+            Finally
+                con.Close()
+                conmy.Close()
+            End Try
             If dt.Rows.Count = 0 Then
                 Dim oListretorno As New List(Of String)
                 oListretorno.Add("NAOENCONTRADO")
@@ -373,6 +383,9 @@ Public Class Dadoscargahorarias
 
             strtratamentoerro = Err.Description & " " & Err.Number
             Return "-1"
+        Finally
+            con.Close()
+            conmy.Close()
         End Try
     End Function
 
@@ -419,6 +432,9 @@ Public Class Dadoscargahorarias
             Dim strerro As String
             strerro = Err.Description
             Return "ERRO: " & Mid(strerro, 1, 100)
+        Finally
+            con.Close()
+            conmy.Close()
         End Try
 
     End Function
@@ -442,6 +458,7 @@ Public Class Dadoscargahorarias
             cmdmy.Parameters.AddWithValue("@codfuncionario", codigofuncionario)
 
 
+            Try
             If tipobase = "2" Then
                 cmdmy.CommandText = strInstrucao
                 cmdmy.Connection = conmy
@@ -459,6 +476,10 @@ Public Class Dadoscargahorarias
                 dt = ds.Tables(0)
                 con.Close()
             End If
+            Finally
+                con.Close()
+                conmy.Close()
+            End Try
 
 
             Dim oListretorno As New List(Of String)
@@ -552,6 +573,7 @@ Public Class Dadoscargahorarias
             strInstrucao = strInstrucao & " AND ativo <> '0'"
         End If
 
+        Try
         If tipobase = "2" Then
             cmdmy.CommandText = strInstrucao
             cmdmy.Connection = conmy
@@ -569,6 +591,10 @@ Public Class Dadoscargahorarias
             dt = ds.Tables(0)
             con.Close()
         End If
+        Finally
+            con.Close()
+            conmy.Close()
+        End Try
 
 
         For Each dr As DataRow In dt.Rows
