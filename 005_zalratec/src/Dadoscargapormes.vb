@@ -89,18 +89,24 @@ Public Class Dadoscargapormes
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.Connection = Conexao_mysql
                 Conexao_mysql.Open()
-                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-                Dr_mysql.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao_mysql.Close()
+                Try
+                    Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                    Dr_mysql.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao_mysql.Close()
+                End Try
             Else
                 Comando.CommandText = strInstrucao
                 Comando.Connection = Conexao
                 Conexao.Open()
-                Dim Dr As New SqlDataAdapter(Comando)
-                Dr.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao.Close()
+                Try
+                    Dim Dr As New SqlDataAdapter(Comando)
+                    Dr.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao.Close()
+                End Try
             End If
 
             Dim lista As New List(Of String)
@@ -172,18 +178,24 @@ Public Class Dadoscargapormes
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.Connection = Conexao_mysql
                 Conexao_mysql.Open()
-                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-                Dr_mysql.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao_mysql.Close()
+                Try
+                    Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                    Dr_mysql.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao_mysql.Close()
+                End Try
             Else
                 Comando.CommandText = strInstrucao
                 Comando.Connection = Conexao
                 Conexao.Open()
-                Dim Dr As New SqlDataAdapter(Comando)
-                Dr.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao.Close()
+                Try
+                    Dim Dr As New SqlDataAdapter(Comando)
+                    Dr.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao.Close()
+                End Try
             End If
 
             Dim lista As New List(Of String)
@@ -245,18 +257,24 @@ Public Class Dadoscargapormes
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.Connection = Conexao_mysql
                 Conexao_mysql.Open()
-                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-                Dr_mysql.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao_mysql.Close()
+                Try
+                    Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                    Dr_mysql.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao_mysql.Close()
+                End Try
             Else
                 Comando.CommandText = strInstrucao
                 Comando.Connection = Conexao
                 Conexao.Open()
-                Dim Dr As New SqlDataAdapter(Comando)
-                Dr.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao.Close()
+                Try
+                    Dim Dr As New SqlDataAdapter(Comando)
+                    Dr.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao.Close()
+                End Try
             End If
 
             For Each row As DataRow In Tabela.Rows
@@ -317,18 +335,24 @@ Public Class Dadoscargapormes
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.Connection = Conexao_mysql
                 Conexao_mysql.Open()
-                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-                Dr_mysql.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao_mysql.Close()
+                Try
+                    Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                    Dr_mysql.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao_mysql.Close()
+                End Try
             Else
                 Comando.CommandText = strInstrucao
                 Comando.Connection = Conexao
                 Conexao.Open()
-                Dim Dr As New SqlDataAdapter(Comando)
-                Dr.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao.Close()
+                Try
+                    Dim Dr As New SqlDataAdapter(Comando)
+                    Dr.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao.Close()
+                End Try
             End If
 
             If Tabela.Rows.Count = 0 Then
@@ -485,6 +509,9 @@ Public Class Dadoscargapormes
         Catch ex As Exception
             Dim erro As String = Err.Description
             Atualizarcargaporms = ("ERRO: Não foi possível SALVAR Turno Diário! " & Mid(Err.Description, 1, 100))
+        Finally
+            Conexao_mysql.Close()
+            Conexao.Close()
         End Try
 
     End Function
@@ -535,7 +562,7 @@ Public Class Dadoscargapormes
 
     End Function
     ''' <summary>
-    ''' There is no Try here, so connection and SQL errors go to the caller. Otherwise the result is
+    ''' There is no Catch here, so connection and SQL errors go to the caller. Otherwise the result is
     ''' always "1".
     ''' </summary>
     Public Function ExcluirTodascargapormesviacargahoraria(ByVal cargahoraria As String, ByVal tipobase As Integer, ByVal strConexao As String) As String
@@ -552,8 +579,11 @@ Public Class Dadoscargapormes
 
             Comando_mysql.Parameters.AddWithValue("@cargahoraria", cargahoraria)
             Conexao_mysql.Open()
-            Comando_mysql.ExecuteNonQuery()
-            Conexao_mysql.Close()
+            Try
+                Comando_mysql.ExecuteNonQuery()
+            Finally
+                Conexao_mysql.Close()
+            End Try
 
         Else
 
@@ -563,8 +593,11 @@ Public Class Dadoscargapormes
             Comando.Parameters.AddWithValue("@cargahoraria", cargahoraria)
 
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
         End If
 
 
@@ -750,6 +783,9 @@ Public Class Dadoscargapormes
             Dim erro As String = Err.Description & " " & Err.Number
             RetornaMaiorcodigoCadastradocargapormes = "-1"
 
+        Finally
+            Conexao_mysql.Close()
+            Conexao.Close()
         End Try
     End Function
     ''' <summary>
@@ -802,6 +838,9 @@ Public Class Dadoscargapormes
 
             verificasecodigocargapormesexiste = ("ERRO: " & Mid(erro, 1, 100))
 
+        Finally
+            Conexao_mysql.Close()
+            Conexao.Close()
         End Try
     End Function
     ''' <summary>
@@ -832,18 +871,24 @@ Public Class Dadoscargapormes
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.Connection = Conexao_mysql
                 Conexao_mysql.Open()
-                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-                Dr_mysql.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao_mysql.Close()
+                Try
+                    Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                    Dr_mysql.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao_mysql.Close()
+                End Try
             Else
                 Comando.CommandText = strInstrucao
                 Comando.Connection = Conexao
                 Conexao.Open()
-                Dim Dr As New SqlDataAdapter(Comando)
-                Dr.Fill(Planilha)
-                Tabela = Planilha.Tables(0)
-                Conexao.Close()
+                Try
+                    Dim Dr As New SqlDataAdapter(Comando)
+                    Dr.Fill(Planilha)
+                    Tabela = Planilha.Tables(0)
+                Finally
+                    Conexao.Close()
+                End Try
             End If
 
             If Tabela.Rows.Count = 0 Then
@@ -916,9 +961,13 @@ Public Class Dadoscargapormes
                 dadosoferecidosObj.codigogerado = codigogerado
 
 
-                ' The returned string is not read, so a row that fails to save does not change the
-                ' final "1".
-                dadosoferecidosDAO.Gravarcargaporms(dadosoferecidosObj, tipobasedados, strConexao)
+                ' A row that fails to save ends the copy with the error text; rows saved before it
+                ' stay in the table.
+                Dim resultadogravacao As String = dadosoferecidosDAO.Gravarcargaporms(dadosoferecidosObj, tipobasedados, strConexao)
+                If resultadogravacao <> "1" Then
+                    duplicarcargapormes = "Erro ao Duplicar Carga Horaria " & resultadogravacao
+                    Exit Function
+                End If
 
             Next
 
@@ -934,7 +983,7 @@ Public Class Dadoscargapormes
     End Function
     ''' <summary>
     ''' Returns the rows whose codigogerado matches; mes and ano feed only the date calculation.
-    ''' There is no Try, so a bad date or a database error reaches the caller.
+    ''' There is no Catch, so a bad date or a database error reaches the caller.
     ''' </summary>
     Public Function Retornadadoscargaparacalculo(ByVal mes As String, ByVal ano As String, ByVal codigogerado As String, ByVal tipobasedados As Integer, ByVal strConexao As String) As DataTable
 
@@ -968,18 +1017,24 @@ Public Class Dadoscargapormes
             Comando_mysql.CommandText = strInstrucao
             Comando_mysql.Connection = Conexao_mysql
             Conexao_mysql.Open()
-            Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
-            Dr_mysql.Fill(Planilha_cargapormes)
-            Tabela_cargapormes = Planilha_cargapormes.Tables(0)
-            Conexao_mysql.Close()
+            Try
+                Dim Dr_mysql As New MySqlDataAdapter(Comando_mysql)
+                Dr_mysql.Fill(Planilha_cargapormes)
+                Tabela_cargapormes = Planilha_cargapormes.Tables(0)
+            Finally
+                Conexao_mysql.Close()
+            End Try
         Else
             Comando.CommandText = strInstrucao
             Comando.Connection = Conexao
             Conexao.Open()
-            Dim Dr As New SqlDataAdapter(Comando)
-            Dr.Fill(Planilha_cargapormes)
-            Tabela_cargapormes = Planilha_cargapormes.Tables(0)
-            Conexao.Close()
+            Try
+                Dim Dr As New SqlDataAdapter(Comando)
+                Dr.Fill(Planilha_cargapormes)
+                Tabela_cargapormes = Planilha_cargapormes.Tables(0)
+            Finally
+                Conexao.Close()
+            End Try
         End If
 
         Return Tabela_cargapormes
