@@ -171,6 +171,9 @@ Public Class Dadosclientes
             ' 100 characters, so the returned text stays bounded.
             Return "ERRO: Atualizando Cliente: " & Mid(ErrorMsg, 1, 100)
 
+        Finally
+            connection.Dispose()
+            connection1.Dispose()
         End Try
 
     End Function
@@ -194,7 +197,7 @@ Public Class Dadosclientes
 
         Try
 
-            Me.strInstrucao = "SELECT codigo, nome FROM clientes"
+            Me.strInstrucao = "SELECT codigo, razaosocial AS nome FROM clientes"
             If tipobase = "2" Then
 
                 command1.CommandText = Me.strInstrucao
@@ -230,7 +233,7 @@ Public Class Dadosclientes
     End Function
 
     ''' <summary>
-    ''' Has no Try, so open and execute failures reach the caller as exceptions. True means the
+    ''' Has no Catch, so open and execute failures reach the caller as exceptions. True means the
     ''' statement ran, not that a row with this code existed.
     ''' </summary>
     Public Function Excluirclientes(ByVal codigo As Integer, ByVal tipobase As Integer, ByVal strConexao As String) As Boolean
@@ -243,6 +246,7 @@ Public Class Dadosclientes
 
         Me.strInstrucao = "DELETE FROM clientes WHERE codigo = @codigo"
 
+        Try
         If tipobase = "2" Then
             command1.CommandText = Me.strInstrucao
             command1.Connection = connection1
@@ -263,6 +267,10 @@ Public Class Dadosclientes
         command.ExecuteNonQuery()
         connection.Close()
         Excluirclientes = True
+        Finally
+            connection.Dispose()
+            connection1.Dispose()
+        End Try
 
     End Function
     ''' <summary>
@@ -279,6 +287,7 @@ Public Class Dadosclientes
 
         strInstrucao = "DELETE FROM clientes"
 
+        Try
         If tipobase = "2" Then
             command1.CommandText = Me.strInstrucao
             command1.Connection = connection1
@@ -296,6 +305,10 @@ Public Class Dadosclientes
         command.ExecuteNonQuery()
         connection.Close()
         Return True
+        Finally
+            connection.Dispose()
+            connection1.Dispose()
+        End Try
 
 
 
@@ -734,7 +747,7 @@ Public Class Dadosclientes
     End Function
 
     ''' <summary>
-    ''' Has no Try. Failures to open or fill reach the caller as exceptions, and only the
+    ''' Has no Catch. Failures to open or fill reach the caller as exceptions, and only the
     ''' non-numeric code check returns an ERRO list. That list has two entries and no error number.
     ''' A tipobusca outside 0 to 4 leaves strInstrucao holding the text last set on this instance
     ''' (empty on a new instance) and leaves valorbusca empty.
@@ -784,6 +797,7 @@ Public Class Dadosclientes
                 Me.strInstrucao = "SELECT * FROM clientes where responsavel like @busca"
                 valorbusca = "%" & strbusca & "%"
         End Select
+        Try
         If tipobase = "2" Then
 
             command1.CommandText = Me.strInstrucao
@@ -810,6 +824,10 @@ Public Class Dadosclientes
             connection.Close()
 
         End If
+        Finally
+            connection.Dispose()
+            connection1.Dispose()
+        End Try
         ' Each row adds five entries, with razaosocial first and codigo second.
         For Each row As DataRow In oTabela.Rows
             clientesRetorno.Add(row("razaosocial").ToString)
