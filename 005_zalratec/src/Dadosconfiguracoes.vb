@@ -60,6 +60,8 @@ Public Class Dadosconfiguracoes
             ' Mid keeps at most the first 100 characters, and a shorter description is kept whole.
             strSavefile = "Erro ao Atualizar Configuração... " & Mid(Err.Description, 1, 100)
             Return strSavefile
+        Finally
+            cnm.Dispose() : cn.Dispose()
         End Try
     End Function
 
@@ -107,6 +109,8 @@ Public Class Dadosconfiguracoes
         Catch ex As Exception
             strSavefile = "Erro ao Salvar Configurações no Servidor... " & Mid(Err.Description, 1, 100)
             Return strSavefile
+        Finally
+            cnm.Dispose() : cn.Dispose()
         End Try
     End Function
 
@@ -859,7 +863,11 @@ Public Class Dadosconfiguracoes
                 cm.Parameters.AddWithValue("@memo02", parametros.memo02)
                 cm.Parameters.AddWithValue("@memo03", parametros.memo03)
 
-                cn.Open() : cm.ExecuteNonQuery() : cn.Close() : Return "1"
+                Try
+                    cn.Open() : cm.ExecuteNonQuery() : cn.Close() : Return "1"
+                Finally
+                    cn.Dispose()
+                End Try
             End If
         Catch ex As Exception
             strSavefile = "Erro ao Gravar Parâmetros... " & Mid(Err.Description, 1, 100)
@@ -918,7 +926,7 @@ Public Class Dadosconfiguracoes
         End Try
     End Function
     ''' <summary>
-    ''' There is no Try, so connection or SQL errors throw to the caller. True is returned even when
+    ''' There is no Catch, so connection or SQL errors throw to the caller. True is returned even when
     ''' no row had that code.
     ''' </summary>
     Public Function Excluirparametroslocal(codigo As Integer, tipobase As Integer, strConexao As String) As Boolean
@@ -934,8 +942,12 @@ Public Class Dadosconfiguracoes
         Else
             cm.CommandText = strInstrucao : cm.Connection = cn
             cm.Parameters.AddWithValue("@codigo", codigo)
-            cn.Open()
-            cm.ExecuteNonQuery() : cn.Close()
+            Try
+                cn.Open()
+                cm.ExecuteNonQuery() : cn.Close()
+            Finally
+                cn.Dispose()
+            End Try
             Return True
         End If
     End Function
@@ -994,7 +1006,7 @@ Public Class Dadosconfiguracoes
             End If
         Catch ex As Exception
             seleciona = "Erro ao Verificar se Parametro existe... " & Mid(Err.Description, 1, 100)
-            Return seleciona
+            Return False
         End Try
     End Function
     ''' <summary>
