@@ -196,6 +196,9 @@ Public Class Dadoscontasapagar
             ' a shorter one is returned whole.
             Dim errmsg As String = Err.Description
             Return ("ERRO: Atualizando Cliente: " & Mid(errmsg, 1, 100))
+        Finally
+            SqlConn.Dispose()
+            mysqlConn.Dispose()
         End Try
     End Function
 
