@@ -37,9 +37,11 @@ Public Class Dadoscontasareceber
 
         Try
 
-            ' All nineteen object fields are written. Fields the caller left at their defaults
+            ' All object fields except codigo are written. Fields the caller left at their defaults
             ' (empty strings, False, 0) are stored as those values.
-            strInstrucao = "INSERT INTO contasareceber VALUES(codigo,  @datacadastro, @vencimento , @valor,    @codigodebarras, @descricao,  @recebido,  @fechado,  @tipoconta, " _
+            strInstrucao = "INSERT INTO contasareceber (datacadastro, vencimento, valor, codigodebarras, descricao, recebido, fechado, tipoconta, " _
+    & "valorrecebido, formarecebimento, codcliente, nomecliente, numparcela, datapagamento, codusuario, origem, codorigem, totalparcelas) " _
+    & "VALUES(@datacadastro, @vencimento , @valor,    @codigodebarras, @descricao,  @recebido,  @fechado,  @tipoconta, " _
     & "@valorrecebido, @formarecebimento, @codcliente,  @nomecliente, @numparcela, @datapagamento , @codusuario ,@origem, @codorigem, @totalparcelas)"
             ' A tipobase of 2 selects MySQL and any other value selects SQL Server. The Integer is
             ' compared with the text "2" through VB's implicit conversion, so 2 and "2" behave the
@@ -106,6 +108,8 @@ Public Class Dadoscontasareceber
             Dim Errodescricao As String = Err.Description
             ' Only the first 100 characters of the provider message are kept after the fixed
             ' prefix.
+            objConexao.Close()
+            objConexaoMysql.Close()
             Return "ERRO Não foi possível SALVAR usuário! " & Mid(Err.Description, 1, 100)
         End Try
     End Function
@@ -123,7 +127,7 @@ Public Class Dadoscontasareceber
         Dim objConexaoMysql As New MySqlConnection(strConexao)
         Dim myCommandMysql As New MySqlCommand(strInstrucao, objConexaoMysql)
         Try
-            strInstrucao = "Select * FROM contasareceber where codigovenda = @codigovenda AND numparcela = @numparcela AND origem = @origem"
+            strInstrucao = "Select * FROM contasareceber where codorigem = @codigovenda AND numparcela = @numparcela AND origem = @origem"
 
             If tipobase = "2" Then
                 myCommandMysql.CommandText = strInstrucao
@@ -163,6 +167,8 @@ Public Class Dadoscontasareceber
         Catch ex As Exception
             Dim errodescricao As String = Err.Description
 
+            objConexao.Close()
+            objConexaoMysql.Close()
             ' A failed query also returns False. A caller cannot tell "not there" from "could not
             ' check".
             Return False
@@ -321,7 +327,7 @@ Public Class Dadoscontasareceber
         Dim objDt As New DataTable
         Dim objDs As New DataSet
         Try
-            strInstrucao = "SELECT codigo, nome FROM contasareceber"
+            strInstrucao = "SELECT codigo, nomecliente AS nome FROM contasareceber"
             If tipobase = "2" Then
                 myCommandMysql.CommandText = strInstrucao
                 myCommandMysql.Connection = objConexaoMysql
@@ -1193,10 +1199,9 @@ Public Class Dadoscontasareceber
         ' In a .NET custom format, "/" is replaced by the current culture's date separator. On a
         ' culture whose separator is "-", this text becomes day-month-year with dashes.
         vdatarecebimento = Format(Now(), "dd/MM/yyyy")
-        ' This writes datarecebimento and valorpago. The lists in this class return datapagamento
-        ' and valorrecebido, and the period search filters on datapagamento, so this call does not
-        ' change what those read.
-        strInstrucao = "UPDATE contasareceber SET recebido = '1', datarecebimento = @datarecebimento, valorpago = @valorpago WHERE codigo = @codigo"
+        ' This writes datapagamento and valorrecebido, the columns the lists in this class return
+        ' and the period search filters on.
+        strInstrucao = "UPDATE contasareceber SET recebido = '1', datapagamento = @datarecebimento, valorrecebido = @valorpago WHERE codigo = @codigo"
 
         Try
             If tipobase = "2" Then 'MYSQL
