@@ -312,7 +312,7 @@ Public Class Dadosempresas
         Dim dt As New DataTable
         Dim ds As New DataSet
         Try
-            strInstrucao = "SELECT codigo, nome FROM empresas"
+            strInstrucao = "SELECT codigo, razaosocial AS nome FROM empresas"
             If tipobase = 2 Then
                 mysqlcom.CommandText = strInstrucao
                 mysqlcom.Connection = mysqlcn
@@ -339,7 +339,7 @@ Public Class Dadosempresas
     End Function
 
     ''' <summary>
-    ''' Deletes by codigo and returns True even when no row matched. There is no Try, so database
+    ''' Deletes by codigo and returns True even when no row matched. There is no Catch, so database
     ''' errors reach the caller.
     ''' </summary>
     Public Function Excluirempresas(codigo As Integer, tipobase As Integer, strConexao As String) As Boolean
@@ -348,6 +348,7 @@ Public Class Dadosempresas
         Dim mysqlcn As New MySqlConnection(strConexao)
         Dim mysqlcom As New MySqlCommand(strInstrucao, mysqlcn)
         strInstrucao = "DELETE FROM empresas WHERE codigo = @codigo"
+        Try
         If tipobase = 2 Then
             mysqlcom.CommandText = strInstrucao
             mysqlcom.Connection = mysqlcn
@@ -365,6 +366,10 @@ Public Class Dadosempresas
             cn.Close()
             Return True
         End If
+        Finally
+            cn.Dispose()
+            mysqlcn.Dispose()
+        End Try
     End Function
     ''' <summary>
     ''' Removes every row of empresas, with no filter. Errors reach the caller.
@@ -916,7 +921,7 @@ Public Class Dadosempresas
     ''' <summary>
     ''' Returns five strings per match, in the order razaosocial, codigo, cnpj, responsavel,
     ''' fantasia. Unlike the other lookups, razaosocial comes first. Two matches give ten entries,
-    ''' and the second match's codigo is at index 6. There is no Try, so database errors reach the
+    ''' and the second match's codigo is at index 6. There is no Catch, so database errors reach the
     ''' caller.
     ''' </summary>
     Function Localizarempresas(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String, somenteativos As Boolean) As List(Of String)
@@ -957,6 +962,7 @@ Public Class Dadosempresas
             ' Rows with ativo equal to 0 are left out.
             strInstrucao = strInstrucao & "  AND ativo <>'0'"
         End If
+        Try
         If tipobase = 2 Then
             mysqlcom.CommandText = strInstrucao
             mysqlcom.Connection = mysqlcn
@@ -979,6 +985,10 @@ Public Class Dadosempresas
             dt = ds.Tables(0)
             cn.Close()
         End If
+        Finally
+            cn.Dispose()
+            mysqlcn.Dispose()
+        End Try
         For Each item As DataRow In dt.Rows
             lista.Add(item("razaosocial").ToString)
             lista.Add(item("codigo").ToString)
