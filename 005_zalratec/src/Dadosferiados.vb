@@ -18,9 +18,10 @@ Public Class Dadosferiados
     ''' it returns a list of three items: "ERRO", the description and the number.
     ''' </summary>
     Public Function Retornadadosferiadosporperiodo(ByVal datainicio As Date, ByVal datafim As Date, tipobase As Integer, ByVal strConexao As String) As List(Of String)
+        Dim sqlConecta As SqlConnection = Nothing, mySqlConecta As MySqlConnection = Nothing
         Try
-            Dim sqlConecta As SqlConnection, sqlCommand As SqlCommand
-            Dim mySqlConecta As MySqlConnection, mySqlCommand As MySqlCommand
+            Dim sqlCommand As SqlCommand
+            Dim mySqlCommand As MySqlCommand
             Dim dt As DataTable, ds As DataSet
             sqlConecta = New SqlConnection(strConexao)
             sqlCommand = New SqlCommand(strInstrucao, sqlConecta)
@@ -54,7 +55,7 @@ Public Class Dadosferiados
             ' Pass 0 rebuilds each stored day and month in the start year and pass 1 in the end
             ' year, so a period that crosses a year boundary still matches. For example,
             ' 20/12/2023 to 10/01/2024 finds 0101 as 01/01/2024. When both dates are in the same
-            ' year, both passes add the same date twice.
+            ' year, the second pass skips the dates already in the list.
             For i = 0 To 1
                 For Each linha As DataRow In dt.Rows()
                     Dim datastr As String = linha.Item("data").ToString
@@ -68,12 +69,12 @@ Public Class Dadosferiados
                         Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & datainicio.Year
                         ' CDate reads the built string with the current culture. The day-first
                         ' order therefore needs a culture that parses dd/MM.
-                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim Then
+                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim AndAlso Not listaretorno.Contains(guardadata) Then
                             listaretorno.Add(guardadata)
                         End If
                     Else
                         Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & datafim.Year
-                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim Then
+                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim AndAlso Not listaretorno.Contains(guardadata) Then
                             listaretorno.Add(guardadata)
                         End If
                     End If
@@ -82,7 +83,7 @@ Public Class Dadosferiados
                     ' current year, on each of the two passes.
                     If repetir = "True" Or repetir = "1" Or repetir = "-1" Then
                         Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & Now.Year
-                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim Then
+                        If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim AndAlso Not listaretorno.Contains(guardadata) Then
                             listaretorno.Add(guardadata)
                         End If
 
@@ -93,6 +94,8 @@ Public Class Dadosferiados
             Return listaretorno
 
         Catch ex As Exception
+            If sqlConecta IsNot Nothing Then sqlConecta.Dispose()
+            If mySqlConecta IsNot Nothing Then mySqlConecta.Dispose()
 
             Dim listcodigos As List(Of String) = New List(Of String)
             listcodigos.Add("ERRO")
@@ -108,10 +111,11 @@ Public Class Dadosferiados
     ''' "NAOENCONTRADO".
     ''' </summary>
     Public Function Retornalistadecodigoscadastradosferiados(cnpjcliente As String, tipobase As Integer, ByVal strConexao As String) As List(Of String)
+        Dim sqlConecta As SqlConnection = Nothing, mySqlConecta As MySqlConnection = Nothing
         Try
 
-            Dim sqlConecta As SqlConnection, sqlCommand As SqlCommand
-            Dim mySqlConecta As MySqlConnection, mySqlCommand As MySqlCommand
+            Dim sqlCommand As SqlCommand
+            Dim mySqlCommand As MySqlCommand
             Dim dt As DataTable, ds As DataSet
             sqlConecta = New SqlConnection(strConexao)
             sqlCommand = New SqlCommand(strInstrucao, sqlConecta)
@@ -155,6 +159,8 @@ Public Class Dadosferiados
 
             Return listcodigos2
         Catch ex As Exception
+            If sqlConecta IsNot Nothing Then sqlConecta.Dispose()
+            If mySqlConecta IsNot Nothing Then mySqlConecta.Dispose()
 
             ' This error result is one string, "ERRO<number> - <description>", not the three-item
             ' list used by the other list methods.
@@ -209,6 +215,8 @@ Public Class Dadosferiados
             End If
 
         Catch ex As Exception
+            sqlConecta.Dispose()
+            mySqlConecta.Dispose()
             Dim cardCadastrado As String
             cardCadastrado = Err.Description
             Return "ERRO: Atualizando Usuário: " & Mid(cardCadastrado, 1, 100)
@@ -246,6 +254,8 @@ Public Class Dadosferiados
                 sqlConecta.Close()
             End If
         Catch ex As Exception
+            sqlConecta.Dispose()
+            mySqlConecta.Dispose()
             Return False
         End Try
 
@@ -299,6 +309,8 @@ Public Class Dadosferiados
             End If
 
         Catch ex As Exception
+            sqlConecta.Dispose()
+            mySqlConecta.Dispose()
 
             Dim error_str As String = Err.Description
             Return "ERRO: Não foi possível SALVAR feriado! " & Mid(Err.Description, 1, 100)
@@ -421,6 +433,8 @@ Public Class Dadosferiados
             Return "1"
 
         Catch ex As Exception
+            sqlConecta.Dispose()
+            mySqlConecta.Dispose()
 
             Dim cardCadastrado As String
             cardCadastrado = Err.Description
@@ -436,9 +450,10 @@ Public Class Dadosferiados
     ''' </summary>
     Public Function Retornadadosferiados(codigoferiado As String, ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
 
+        Dim sqlConecta As SqlConnection = Nothing, mySqlConecta As MySqlConnection = Nothing
         Try
-            Dim sqlConecta As SqlConnection, sqlCommand As SqlCommand
-            Dim mySqlConecta As MySqlConnection, mySqlCommand As MySqlCommand
+            Dim sqlCommand As SqlCommand
+            Dim mySqlCommand As MySqlCommand
             Dim dt As DataTable, ds As DataSet
             sqlConecta = New SqlConnection(strConexao)
             sqlCommand = New SqlCommand(strInstrucao, sqlConecta)
@@ -498,6 +513,8 @@ Public Class Dadosferiados
             Return listaretorno
 
         Catch ex As Exception
+            If sqlConecta IsNot Nothing Then sqlConecta.Dispose()
+            If mySqlConecta IsNot Nothing Then mySqlConecta.Dispose()
 
             Dim listaretorno As List(Of String) = New List(Of String)
             listaretorno.Add("ERRO")
