@@ -38,6 +38,7 @@ Public Class Dadosferias
                 strInstrucao = "SELECT * FROM ferias"
             End If
             ' De onde busca ?
+            Try
             If tipobase = "2" Then
                 cmdMy.CommandText = strInstrucao
                 cmdMy.Connection = conMy
@@ -60,6 +61,10 @@ Public Class Dadosferias
                 Tabela = DS.Tables(0)
                 conSQL.Close()
             End If
+            Finally
+                conMy.Close()
+                conSQL.Close()
+            End Try
             ' Monta Lista de Retorno
             Dim ListadadosUsuario As New List(Of String)
             For Each rw As DataRow In Tabela.Rows
@@ -513,11 +518,11 @@ Public Class Dadosferias
             Case 5
                 ' somente ativo
         End Select
-        ' só ativos
-        If somenteativos Then strInstrucao = strInstrucao + " AND ativo ='1'"
+        ' só ativos: a tabela ferias não tem coluna ativo, então somenteativos não restringe a busca
 
         ' Buscando na Base correta , MySql ou SQLSvr
 
+        Try
         If tipobase = "2" Then
             cmdMy.CommandText = strInstrucao
             cmdMy.Connection = conMy
@@ -538,6 +543,10 @@ Public Class Dadosferias
             Tabela = DS.Tables(0)
             conSQL.Close()
         End If
+        Finally
+            conMy.Close()
+            conSQL.Close()
+        End Try
 
         ' Monta Lista de Retorno
 
