@@ -206,6 +206,9 @@ Public Class Dadosfornecedores
             ' Err holds the caught exception here. Only the first 100 characters of its message
             ' are kept. Callers tell failure from success by the "ERRO" prefix.
             Return "ERRO: Atualizando fornecedor: " & Mid(diagnostico, 1, 100)
+        Finally
+            connectionMySQL.Dispose()
+            connection.Dispose()
         End Try
     End Function
     'consultar fornecedores
@@ -219,7 +222,7 @@ Public Class Dadosfornecedores
         Dim tabela As New DataTable
         Dim DS As New DataSet
         Try
-            strInstrucao = "SELECT codigo, nome FROM fornecedores"
+            strInstrucao = "SELECT codigo, razaosocial AS nome FROM fornecedores"
             If tipobase = "2" Then
                 cmdMySQL.CommandText = Me.strInstrucao
                 cmdMySQL.Connection = connectionMySQL
@@ -250,7 +253,7 @@ Public Class Dadosfornecedores
     End Function
 #Region "excluir fornecedores"
     ''' <summary>
-    ''' Deletes the record with the given codigo. There is no Try, so failures throw to the caller.
+    ''' Deletes the record with the given codigo. There is no Catch, so failures throw to the caller.
     ''' True is returned whenever the statement runs, even if no row matched.
     ''' </summary>
     Public Function Excluirfornecedores(ByVal codigo As Integer, ByVal tipobase As Integer, ByVal strConexao As String) As Boolean
@@ -259,6 +262,7 @@ Public Class Dadosfornecedores
         Dim connectionMySQL As New MySqlConnection(strConexao)
         Dim cmdMySQL As New MySqlCommand(Me.strInstrucao, connectionMySQL)
         strInstrucao = "DELETE FROM fornecedores WHERE codigo = @codigo"
+        Try
         If tipobase = "2" Then
             cmdMySQL.CommandText = Me.strInstrucao
             cmdMySQL.Connection = connectionMySQL
@@ -280,6 +284,10 @@ Public Class Dadosfornecedores
 
             Return True
         End If
+        Finally
+            connectionMySQL.Dispose()
+            connection.Dispose()
+        End Try
 
 
     End Function
@@ -720,8 +728,9 @@ Public Class Dadosfornecedores
                 valorbusca = "%" & strbusca & "%"
         End Select
 
-        ' There is no Try in this method, so connection or query failures throw to the caller. The
+        ' There is no Catch in this method, so connection or query failures throw to the caller. The
         ' other lookups return an "ERRO" list instead.
+        Try
         If tipobase = "2" Then
             cmdMySQL.CommandText = Me.strInstrucao
             cmdMySQL.Connection = connectionMySQL
@@ -742,6 +751,10 @@ Public Class Dadosfornecedores
             tabela = dt.Tables(0)
             connection.Close()
         End If
+        Finally
+            connectionMySQL.Dispose()
+            connection.Dispose()
+        End Try
 
         ' Flat list with four entries per supplier, in this order: razaosocial, codigo, cnpj,
         ' email. No match gives an empty list.
