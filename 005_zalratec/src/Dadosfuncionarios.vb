@@ -322,6 +322,9 @@ Public Class Dadosfuncionarios
             ' Err.Description holds the caught exception's message. Mid caps it at 100 characters,
             ' so a 250-character message keeps only its first 100.
             Return "ERRO: Atualizando Cliente: " & Mid(aviso, 1, 100)
+        Finally
+            conexao.Close()
+            conexaomysql.Close()
         End Try
 
     End Function
@@ -535,7 +538,7 @@ Public Class Dadosfuncionarios
     End Function
 
     ''' <summary>
-    ''' Removes every employee row. There is no Try here, so a connection or SQL error propagates to
+    ''' Removes every employee row. There is no Catch here, so a connection or SQL error propagates to
     ''' the caller.
     ''' </summary>
     Public Sub ExcluirTodososfuncionarios(tipobase As Integer, strConexao As String)
@@ -548,6 +551,8 @@ Public Class Dadosfuncionarios
         Dim comandomysql As New MySqlCommand(strInstrucao, conexaomysql)
 
         strInstrucao = "DELETE FROM funcionarios"
+
+        Try
 
 
         If tipobase = "2" Then
@@ -567,6 +572,10 @@ Public Class Dadosfuncionarios
             comando.ExecuteNonQuery()
             conexao.Close()
         End If
+        Finally
+            conexaomysql.Close()
+            conexao.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -874,7 +883,7 @@ Public Class Dadosfuncionarios
             Return dtable.Rows.Count
         Catch ex As Exception
             Dim aviso = Err.Description
-            Return "ERRO: " & Mid(aviso, 1, 100)
+            Return -1
         End Try
 
     End Function
@@ -927,7 +936,7 @@ Public Class Dadosfuncionarios
             Return dtable.Rows.Count
         Catch ex As Exception
             Dim aviso = Err.Description
-            Return "ERRO: " & Mid(aviso, 1, 100)
+            Return -1
         End Try
 
     End Function
@@ -1027,6 +1036,7 @@ Public Class Dadosfuncionarios
                 End If
             End If
 
+            Try
             If tipobase = "2" Then
                 comandomysql.CommandText = strInstrucao
                 comandomysql.Connection = conexaomysql
@@ -1054,6 +1064,10 @@ Public Class Dadosfuncionarios
 
                 conexao.Close()
             End If
+            Finally
+                conexaomysql.Close()
+                conexao.Close()
+            End Try
 
             Dim dadosfuncionarios As New List(Of String)
             ' Each row adds exactly 68 items in a fixed order, so callers read by position. Row n
@@ -2023,11 +2037,7 @@ Public Class Dadosfuncionarios
                         Dim setorlista As String = listasetores(k)
 
                         If setor.Trim <> "" Then
-                            ' InStr gives the 1-based position of setorlista inside setor, so this
-                            ' is a substring match. Setor "PRODUCAO 2" matches a list entry
-                            ' "PRODUCAO". An empty entry in listasetores returns 1 from InStr and
-                            ' so matches every non-blank sector.
-                            If InStr(setor, setorlista) > 0 Then
+                            If setor.Trim = setorlista.Trim Then
                                 funcionarios.Add(dr("codigo").ToString)
                                 funcionarios.Add(digital)
                                 ' Leaving the loop on the first match adds each employee once,
