@@ -54,12 +54,14 @@ Public Class Dadoshorarios
     ''' then the description, then the error number.
     ''' </summary>
     Public Function Retornadadoshorarios(codigohorario As String, tipobase As Integer, strConexao As String, viach As Boolean) As List(Of String)
+        Dim con As SqlConnection = Nothing
+        Dim myCon As MySqlConnection = Nothing
         Try
 
-            Dim con As SqlConnection = New SqlConnection(strConexao)
+            con = New SqlConnection(strConexao)
             Dim cmd As SqlCommand = New SqlCommand(strInstrucao, con)
 
-            Dim myCon As MySqlConnection = New MySqlConnection(strConexao)
+            myCon = New MySqlConnection(strConexao)
             Dim myCmd As MySqlCommand = New MySqlCommand(strInstrucao, myCon)
 
             Dim tabela As New DataTable
@@ -132,6 +134,9 @@ Public Class Dadoshorarios
             rL.Add(Err.Number)
             Return rL
 
+        Finally
+            If myCon IsNot Nothing Then myCon.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Function
 
@@ -273,6 +278,9 @@ Public Class Dadoshorarios
             ' Mid keeps at most the first 100 characters of the message. Shorter messages pass
             ' through unchanged.
             Return "ERRO: Atualizando Usuário: " & Mid(strerro, 1, 100)
+        Finally
+            myCon.Close()
+            con.Close()
         End Try
 
     End Function
@@ -316,6 +324,9 @@ Public Class Dadoshorarios
         Catch ex As Exception
             Return False
 
+        Finally
+            myCon.Close()
+            con.Close()
         End Try
 
 
@@ -419,6 +430,9 @@ Public Class Dadoshorarios
         Catch ex As Exception
             Dim strerro As String = Err.Description
             Return "ERRO: Não foi possível SALVAR horario! " & Mid(Err.Description, 1, 100)
+        Finally
+            myCon.Close()
+            con.Close()
         End Try
 
 
