@@ -29,6 +29,8 @@ Public Class Dadosinseridos
 
             strInstrucao = "SELECT * FROM inseridos where data ='" & strdataconsulta & "'"
 
+            Using con
+            Using conSQL
             If tipobase = "2" Then
                 cmdMYSQL.CommandText = strInstrucao
                 cmdMYSQL.Connection = con
@@ -46,6 +48,8 @@ Public Class Dadosinseridos
                 tabela = ds.Tables(0)
                 conSQL.Close()
             End If
+            End Using
+            End Using
 
             Dim lista As New List(Of String)
             For Each row As DataRow In tabela.Rows
@@ -332,7 +336,11 @@ Public Class Dadosinseridos
             Dim brdatainicio As String = datainicio.Year & "-" & datainicio.Month.ToString("0#") & "-" & datainicio.Day.ToString("0#") & " 00:00:00"
             Dim brdatafim As String = datafim.Year & "-" & datafim.Month.ToString("0#") & "-" & datafim.Day.ToString("0#") & " 23:59:59"
 
-            strInstrucao += " WHERE STR_TO_DATE(data, '%d/%m/%Y') between '" & brdatainicio & "' and '" & brdatafim & "'"
+            If tipobase = "2" Then
+                strInstrucao += " WHERE STR_TO_DATE(data, '%d/%m/%Y') between '" & brdatainicio & "' and '" & brdatafim & "'"
+            Else
+                strInstrucao += " WHERE CONVERT(datetime, data, 103) between CONVERT(datetime, '" & brdatainicio & "', 120) and CONVERT(datetime, '" & brdatafim & "', 120)"
+            End If
 
             If tipobase = "2" Then
                 cmdMYSQL.CommandText = strInstrucao
@@ -467,6 +475,9 @@ Public Class Dadosinseridos
         Catch ex As Exception
             Dim ErrorText = Err.Description
             Return "ERRO: Atualizando Usuário: " & Mid(ErrorText, 1, 100)
+        Finally
+            con.Dispose()
+            conSQL.Dispose()
         End Try
 
 
@@ -506,6 +517,9 @@ Public Class Dadosinseridos
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            con.Dispose()
+            conSQL.Dispose()
         End Try
     End Function
     Function Gravarinserido(inseridos As inseridosObj, ByVal tipobase As Integer, ByVal strConexao As String) As String
@@ -551,6 +565,9 @@ Public Class Dadosinseridos
         Catch ex As Exception
             Dim ErrorText = Err.Description
             Return "ERRO: Não foi possível SALVAR inserido! " & Mid(Err.Description, 1, 100)
+        Finally
+            con.Dispose()
+            conSQL.Dispose()
         End Try
 
     End Function
