@@ -116,9 +116,11 @@ Public Class Dadosmensalidades
                 srtseg = Criptografia.Crypto.Encrypt(srtseg, "CHAVE_CRIPTOGRAFIA")
                 cmd.Parameters.AddWithValue("@hash", srtseg)
 
-                objConexao.Open()
-                cmd.ExecuteNonQuery()
-                objConexao.Close()
+                Using objConexao
+                    objConexao.Open()
+                    cmd.ExecuteNonQuery()
+                    objConexao.Close()
+                End Using
                 Return "1"
             Else
                 Comando.CommandText = strInstrucao
@@ -209,7 +211,7 @@ Public Class Dadosmensalidades
         Dim tb As New DataTable
         Dim ds As New DataSet
         Try
-            strInstrucao = "SELECT codigo, nome FROM mensalidades"
+            strInstrucao = "SELECT codigo, nomemensalista AS nome FROM mensalidades"
             If tipobase = "2" Then
                 cmd.CommandText = strInstrucao
                 cmd.Connection = objConexao
@@ -254,9 +256,11 @@ Public Class Dadosmensalidades
             Comando.CommandText = strInstrucao
             Comando.Connection = Conecta
             Comando.Parameters.AddWithValue("@codigo", codigo)
-            Conecta.Open()
-            Comando.ExecuteNonQuery()
-            Conecta.Close()
+            Using Conecta
+                Conecta.Open()
+                Comando.ExecuteNonQuery()
+                Conecta.Close()
+            End Using
         End If
     End Sub
     Function Gravarmensalidade(mensalidades As mensalidadesObj, tipobase As Integer, strConexao As String) As String
@@ -496,11 +500,13 @@ Public Class Dadosmensalidades
         If tipobase = "2" Then
             cmd.CommandText = strInstrucao
             cmd.Connection = objConexao
-            objConexao.Open()
-            Dim adapter As New MySqlDataAdapter(cmd)
-            adapter.Fill(ds)
-            tb = ds.Tables(0)
-            objConexao.Close()
+            Using objConexao
+                objConexao.Open()
+                Dim adapter As New MySqlDataAdapter(cmd)
+                adapter.Fill(ds)
+                tb = ds.Tables(0)
+                objConexao.Close()
+            End Using
         Else
             Comando.CommandText = strInstrucao
             Comando.Connection = Conecta
