@@ -157,6 +157,9 @@ Public Class Dadosmensalistas
             ' Mid with start 1 and length 100 keeps the first 100 characters; a shorter message is
             ' returned whole.
             Return "ERRO: Atualizando Mensalista: " + Mid(descricaoerro, 1, 100)
+        Finally
+            conn.Close()
+            conn2.Close()
         End Try
     End Function
     ''' <summary>
@@ -174,7 +177,7 @@ Public Class Dadosmensalistas
         Dim Ds As New DataSet
         Try
 
-            strInstrucao = ("SELECT codigo, nome FROM mensalistas")
+            strInstrucao = ("SELECT codigo, nomecliente AS nome FROM mensalistas")
 
             If tipobase = "2" Then
                 comando2.CommandText = strInstrucao
@@ -207,7 +210,7 @@ Public Class Dadosmensalistas
         End Try
     End Function
     ''' <summary>
-    ''' Unlike the other methods there is no Try here, so any database error reaches the caller as
+    ''' Unlike the other methods there is no Catch here, so any database error reaches the caller as
     ''' an exception. Deleting a codigo that does not exist is not an error.
     ''' </summary>
     Sub Excluirmensalista(codigo As Integer, tipobase As Integer, strConexao As String)
@@ -218,6 +221,8 @@ Public Class Dadosmensalistas
         Dim comando2 As New MySqlCommand(strInstrucao, conn2)
 
         strInstrucao = "DELETE FROM mensalistas WHERE codigo = @codigo"
+
+        Try
 
         If tipobase = "2" Then
             comando2.CommandText = strInstrucao
@@ -234,6 +239,10 @@ Public Class Dadosmensalistas
             comando.ExecuteNonQuery()
             conn.Close()
         End If
+        Finally
+            conn.Close()
+            conn2.Close()
+        End Try
 
     End Sub
 
@@ -336,6 +345,9 @@ Public Class Dadosmensalistas
 
             Dim descricaoerro As String = Err.Description
             Return "ERRO: Não foi possível SALVAR Mensalista! " + Mid(Err.Description, 1, 100)
+        Finally
+            conn.Close()
+            conn2.Close()
         End Try
 
 
@@ -583,7 +595,7 @@ Public Class Dadosmensalistas
     ''' <summary>
     ''' Searches by tipobusca: 0 name, 1 code, 2 CNPJ/CPF, 3 responsible or e-mail, 4 responsible's
     ''' document. Returns five strings per row: nomecliente, codigo, cnpjcliente, responsavel and
-    ''' cpfresponsavel, in that order. There is no Try, so a database error reaches the caller as an
+    ''' cpfresponsavel, in that order. There is no Catch, so a database error reaches the caller as an
     ''' exception.
     ''' </summary>
     Function Localizarmensalistas(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
@@ -629,6 +641,7 @@ Public Class Dadosmensalistas
 
         End Select
 
+        Try
         If tipobase = "2" Then
             comando2.CommandText = strInstrucao
             comando2.Connection = conn2
@@ -648,6 +661,10 @@ Public Class Dadosmensalistas
             dt = (ds.Tables(0))
             conn.Close()
         End If
+        Finally
+            conn.Close()
+            conn2.Close()
+        End Try
 
 
         For Each dr As DataRow In dt.Rows
