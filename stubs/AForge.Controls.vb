@@ -33,13 +33,13 @@ Namespace AForge.Controls
             If VideoSource IsNot Nothing Then VideoSource.WaitForStop()
         End Sub
 
-        ' O quadro atual da fonte, que o controle também mostra
+        ' Uma cópia do quadro atual da fonte, que o controle também mostra; a cópia é de quem chama
         Public Function GetCurrentVideoFrame() As Bitmap
             If IsRunning Then
                 quadro = VideoSource.QuadroAtual()
                 Invalidate()
             End If
-            Return quadro
+            Return If(quadro Is Nothing, Nothing, CType(quadro.Clone(), Bitmap))
         End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
