@@ -122,6 +122,8 @@ Public Class CargaHorariaTests
             ' 1 March 2024 is a Friday.
             Assert.Equal({"0320241", "0420241"}, Meses(base))
             Assert.Equal({"0001", "0000", "0000", "0001"}, {Dia(base, "0320241", 1), Dia(base, "0320241", 2), Dia(base, "0320241", 3), Dia(base, "0320241", 4)})
+            ' April has no day 31, so it stays unregistered after March's Sunday the 31st.
+            Assert.Equal("XXXX", Dia(base, "0420241", 31))
 
             ' The generator reopens the schedule in a new window.
             tela = Principal.MdiChildren.OfType(Of FrmCadCargaHoraria)().Last()
