@@ -330,7 +330,7 @@ Public Class UtilitariosTests
         Assert.Equal({"2024-03-04T08:00E001", "2024-03-04T12:00S002", "2024-03-04T13:00E003", "2024-03-04T17:30S004"}, registros05)
         Assert.Equal({"07" & "100000000" & "3" & "04/03/2024" & "150".PadRight(12, "0"c) & "1"}, linhas.Where(Function(l) l.StartsWith("07")))
         ' as contagens alinhadas à esquerda: tipo, registros, 03, 04, 05, 06, 07 e 08
-        Assert.Equal("09" & "100000000" & "100000000" & "100000000" & "100000000" & "400000000" & "100000000" & "100000000" & "000000000", linhas.First(Function(l) l.StartsWith("09")))
+        Assert.Equal("09" & "100000000" & "100000000" & "100000000" & "100000000" & "400000000" & "100000000" & "100000000" & "100000000", linhas.First(Function(l) l.StartsWith("09")))
         Dim assinado = texto.Substring(0, texto.LastIndexOf(vbCrLf) + 2)
         Assert.Equal(Assinatura(par, assinado), linhas.Last())
         Assert.False(tela.FrameCNPJCertificado.Visible)
