@@ -303,6 +303,9 @@ Public Class InicioELoginTests
         End Using
         Assert.Equal("1", New Dadosconfiguracoes().Verificasearquivoconfiguracoesexiste(Sessao.CNPJ, conexao))
         Assert.StartsWith("Erro ao Realizar Atualização. Pacote:  ", Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal.StatusServidor.Text)
+        ' a atualização que falha devolve o botão; a tela principal, antes do login, continua fechada
+        Assert.True(sobre.cmdatualiza.Enabled)
+        Assert.False(Global.Carbon.My.MyProject.Forms.FrmTelaPrincipal.Visible)
     End Sub
 
     <Fact>

@@ -203,7 +203,9 @@ Public Class UtilitariosTests
         Dim primeiro = ArquivoAFD("a.txt", serie, Ponto(2, "04/03/2024", "08:00", "12345678901"), Ponto(3, "04/03/2024", "12:00", "12345678901"),
                                   Ponto(4, "04/03/2024", "13:00", "12345678901"), Ponto(5, "04/03/2024", "17:00", "12345678901"),
                                   Ponto(6, "04/03/2024", "09:00", "99999999999"))
-        Dim segundo = ArquivoAFD("b.txt", serie, Ponto(7, "05/03/2024", "08:00", "12345678901"), Ponto(8, "05/03/2024", "12:00", "12345678901"))
+        ' um registro de empresa (tipo 2) e uma linha em branco no meio não viram marcação nem cortam o arquivo
+        Dim empresa = "000000008" & "2" & "05032024" & "0900" & "1" & CNPJ & New String("0"c, 12) & "EMPRESA TESTE LTDA".PadRight(150)
+        Dim segundo = ArquivoAFD("b.txt", serie, Ponto(7, "05/03/2024", "08:00", "12345678901"), empresa, "", Ponto(9, "05/03/2024", "12:00", "12345678901"))
         Principal.Mnuimportaafd.PerformClick()
         Dim tela = Utilitarios()
         Using d As New Dialogos(DialogResult.OK, Varios(primeiro, segundo))
