@@ -315,10 +315,12 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim anofinal As String = dtafinal.Year()
 
         classebuscaCargapormes.RetornadadoscargapormesAnual(anoinicio, listatodosdoscargaspormes, tipobasedados, ConexaoClienteCrypt)
-        ' A second year is loaded only when the range crosses a year boundary. Both calls append
-        ' to the same list.
+        ' Every later year up to the end year is loaded only when the range crosses a year
+        ' boundary. All calls append to the same list.
         If Not anoinicio = anofinal Then
-            classebuscaCargapormes.RetornadadoscargapormesAnual(anofinal, listatodosdoscargaspormes, tipobasedados, ConexaoClienteCrypt)
+            For anoseguinte = CInt(anoinicio) + 1 To CInt(anofinal)
+                classebuscaCargapormes.RetornadadoscargapormesAnual(CStr(anoseguinte), listatodosdoscargaspormes, tipobasedados, ConexaoClienteCrypt)
+            Next
         End If
 
         Dim listadashorascadastradasdoshorarios As New List(Of String)
