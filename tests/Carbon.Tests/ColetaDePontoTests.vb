@@ -188,6 +188,10 @@ Public Class ColetaDePontoTests
         Configuracoes.Gravar_opcaoint_padrao("10", 5, App_Path)
         Digitar("1234")
         Assert.Matches("^Ponto Já Marcado! Aguarde [45] minutos$", tela.lblstatus.Text)
+        ' acima de 60: a hora que falta conta nos minutos
+        Configuracoes.Gravar_opcaoint_padrao("10", 61, App_Path)
+        Digitar("1234")
+        Assert.Matches("^Ponto Já Marcado! Aguarde 6[01] minutos$", tela.lblstatus.Text)
         ' 1: não verifica
         Configuracoes.Gravar_opcaoint_padrao("10", 1, App_Path)
         Digitar("1234")
@@ -220,6 +224,14 @@ Public Class ColetaDePontoTests
         Executa(base, "UPDATE funcionarios SET ativo = 0 WHERE codigo = @p0", 8)
         File.WriteAllBytes(dedo, {8, 8})
         Assert.True(Espera(Function() tela.lblstatus.Text = "Cadastro INATIVADO!(8)"))
+        Assert.Empty(Marcacoes())
+        ' com a confirmação da opção 51 também não marcam
+        Configuracoes.Gravar_opcao_padrao("51", True, App_Path)
+        Configuracoes.Gravar_opcaoint_padrao("03", 1, App_Path)
+        Digitar("1234")
+        Assert.Equal("Setor NÃO PERMITIDO!(VENDAS)", tela.lblstatus.Text)
+        Assert.True(Espera(Function() tela.lblstatus.Text = "Cadastro INATIVADO!(8)"))
+        Espera(Function() False, 2)
         Assert.Empty(Marcacoes())
     End Sub
 
