@@ -61,6 +61,10 @@ Public Class CarbonOfflineTests
         online = online.Select(Function(valor) If(valor.StartsWith("f"), "g" & valor, valor)).ToList()
         Assert.Equal("1", base.AtualizarFuncionarioOffline(cnpj, online, "5"))
         confere(online)
+        ' a lista de digitais filtrada pelos setores permitidos leva só o setor igual, não "gf7 B"
+        online(0) = "6" : online(7) = "gf7 B"
+        Assert.Equal("1", base.AdicionarFuncionarioOffline(cnpj, online))
+        Assert.Equal({"5", "gf67"}, base.RetornalistaimpressoesativasFuncionarios("", New List(Of String) From {"gf7"}, True, "2", cnpj))
 
         Dim usuarios As New List(Of String) From {"3", "Ana", "01/01/2024", "1", "", "", "111.222.333-44", "", zalratec.Criptografia.Crypto.Encrypt("segredo", "CHAVE_CRIPTOGRAFIA"),
                                                   "4", "Bia", "01/01/2024", "1", "", "", "555.666.777-88", "", ""}
@@ -81,6 +85,9 @@ Public Class CarbonOfflineTests
             Dim base As New DadosLocalDBLite
             Assert.Equal("segredo", base.Retornadadosusuarios("2", cnpj)(8))
             Assert.Equal("segredo", base.CarregadadosusuarioofflineSQLITE(cnpj, "2")(8))
+            ' sem a base offline do CNPJ nada é copiado, e a cópia não diz que copiou
+            ConexaoClienteCNPJ = "88" & Guid.NewGuid().GetHashCode().ToString("X8")
+            Assert.False(AtualizarUsuariosOffline())
         Finally
             ConexaoClienteCrypt = "" : ConexaoClienteCNPJ = "" : CodigoUsuarioLogado = "" : NomeUsuarioLogado = "" : EmpresaUsuarioLogado = ""
         End Try
