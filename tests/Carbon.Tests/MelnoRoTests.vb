@@ -60,6 +60,9 @@ Public Class MelnoRoTests
         Clica(foto, "cmdcapturar")
 
         Assert.Equal("OK", foto.Text)
+        ' A foto capturada aparece no próprio controle
+        Dim mostrada = CType(foto.Controls.Find("picfoto", True)(0), PictureBox)
+        Assert.True(mostrada.Visible AndAlso mostrada.Image.Size = New Size(12, 9))
         Assert.True(File.Exists(foto.App_Path() & "Fotos\B241.jpg"))
         Dim nabase = New zalratec.DadosFotos().RetornaFotoServidorAsByte("41", 2, 2, conexao)
         Using guardada As New Bitmap(New MemoryStream(nabase))
@@ -78,6 +81,15 @@ Public Class MelnoRoTests
         Clica(foto, "Piccarregafoto")
         Assert.Equal("", foto.Text)
         Assert.Null(New zalratec.DadosFotos().RetornaFotoServidorAsByte("5", 9, 2, conexao))
+
+        ' Um arquivo que não é imagem (filtro "Todos os Formatos"): erro no Text, nada gravado
+        Dim texto = Path.GetTempFileName()
+        File.WriteAllText(texto, "texto")
+        EscolheArquivo(texto)
+        Clica(foto, "Piccarregafoto")
+        Assert.StartsWith("ERRO:", foto.Text)
+        Assert.Null(New zalratec.DadosFotos().RetornaFotoServidorAsByte("5", 9, 2, conexao))
+        File.Delete(texto)
 
         Clica(foto, "Cmdcancela2")
         Assert.Equal("CANCELA", foto.Text)
