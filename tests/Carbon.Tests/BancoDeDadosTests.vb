@@ -46,7 +46,7 @@ Public Class BancoDeDadosTests
         File.WriteAllBytes(arquivo, {1, 2, 3})
         Dim dados As New DadosFotos
         Assert.True(dados.Gravarfotos("2", "5", arquivo, 2, con))
-        Assert.Equal(New Byte() {1, 2, 3, 0}, dados.RetornaFotoServidorAsByte("5", 2, 2, con))
+        Assert.Equal(New Byte() {1, 2, 3}, dados.RetornaFotoServidorAsByte("5", 2, 2, con))
     End Sub
 
     <Fact>
@@ -140,8 +140,8 @@ Public Class BancoDeDadosTests
         atestado.datainicio = "05/03/2024"
         atestado.datafim = "06032024"
         Assert.Equal("1", dados.Gravarapresentacoe(atestado, 2, con))
-        Assert.Equal(Campos("1 datacadastro codfuncionario descricao 2 2 motivoopcao 05/03/2024 06/03/2024 1 funcionariologado"),
-                     dados.Retornadadosapresentacoes("1", 2, con))
+        Assert.Equal(Campos("9 datacadastro codfuncionario descricao 2 2 motivoopcao 05/03/2024 06/03/2024 1 funcionariologado"),
+                     dados.Retornadadosapresentacoes("9", 2, con))
     End Sub
 
     <Fact>

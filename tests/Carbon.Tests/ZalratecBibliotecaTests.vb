@@ -491,8 +491,8 @@ Public Class ZalratecBibliotecaTests
         File.WriteAllBytes(logo, {1, 2})
         Call New DadosFotos().Gravarfotos("3", "2", logo, 2, con)
         Dim fotos = util.Retornalistafotosempresas(empresas.Retornadadostodososempresasativos(2, con), "2", con)
-        Assert.Equal({"1", "", "2", "AQIA"}, fotos)
-        Assert.Equal("AQIA", util.RetornaSTRHTMLimagemempresanalista("2", fotos))
+        Assert.Equal({"1", "", "2", "AQI="}, fotos)
+        Assert.Equal("AQI=", util.RetornaSTRHTMLimagemempresanalista("2", fotos))
 
         Assert.Equal(New Byte() {10, 255, 16}, util.ConvertHexToBytes("0AFF10"))
         Assert.Equal("28.610-000", util.extraircepdoendereco("Rua A, 10 - Centro, Nova Friburgo - RJ, 28610-000"))
