@@ -47,6 +47,18 @@ Public Class BancoDeDadosTests
         Dim dados As New DadosFotos
         Assert.True(dados.Gravarfotos("2", "5", arquivo, 2, con))
         Assert.Equal(New Byte() {1, 2, 3}, dados.RetornaFotoServidorAsByte("5", 2, 2, con))
+        ' A smaller logo replaces a larger one: the cache file holds exactly the new image.
+        Dim pasta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
+        Directory.CreateDirectory(pasta)
+        For Each lado In {40, 4}
+            Using imagem As New Drawing.Bitmap(lado, lado)
+                imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
+            End Using
+            Assert.True(dados.Excluirfotos(3, "4", 2, con))
+            Assert.True(dados.Gravarfotos("3", "4", arquivo, 2, con))
+            Assert.NotNull(dados.RetornaFotoServidor("4", 3, 2, con, pasta))
+            Assert.Equal(File.ReadAllBytes(arquivo), File.ReadAllBytes(pasta & "\Fotos\C34.jpg"))
+        Next
     End Sub
 
     <Fact>
