@@ -37,6 +37,8 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarfuncionarios(Preenchido(Of Dadosfuncionarios.funcionariosObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro barras nome cpf rg cargo setor nascimento ctps 1 cep estado logradouro numero complemento municipio codmunicipio bairro banco codigobanco agencia conta operacao salario 1 datademitido PIS PASEP conjuge nascimento2 filhos nomefilho telefone celular email email2 1 iniciohe01 fimhe01 1 iniciohe02 fimhe02 1 iniciohe03 fimhe03 1 iniciohe04 fimhe04 percentual01 percentual02 percentual03 percentual04 codexterno 1 dataafastado motivoafastado codempresa cargahoraria 2 1 folga periculosidade insalubridade 2 jornada obs impressaodigital"),
                      dados.Retornadadosfuncionarios("1", 2, con, False, False))
+        ' Uma base que não responde dá -1, sem exceção para a tela.
+        Assert.Equal(-1, dados.verificaquantoscpfscadastrados("cpf", 2, con & "_ausente"))
     End Sub
 
     <Fact>
@@ -106,6 +108,8 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarferias(ferias, 2, con, "3", "Ana"))
         Assert.Equal({"1", "7", "01/07/2024", "15/07/2024", "obs" & vbCrLf & "Lançada pelo Usuário: 3 - Ana", "1", "30/06/2024"},
                      dados.Retornadadosferias("1", 2, con))
+        ' Férias não têm coluna ativo: só ativos não muda a busca.
+        Assert.Equal({"obs" & vbCrLf & "Lançada pelo Usuário: 3 - Ana", "1", "7", "01072024"}, dados.Localizarferias(2, "7", 2, con, True))
     End Sub
 
     <Fact>

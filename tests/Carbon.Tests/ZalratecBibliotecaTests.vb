@@ -295,6 +295,9 @@ Public Class ZalratecBibliotecaTests
         conta.descricao = "mensalidade"
         Assert.Equal("1", dados.Atualizarcontasareceber(conta, 2, con))
         Assert.Equal("mensalidade", dados.Retornadadoscontasareceber("1", 2, con, False)(5))
+        ' Recebida hoje: a data e o valor pagos entram nas colunas que a busca por período lê.
+        Assert.Equal("1", dados.AlteraStatusConta(1, "2", con, "50,00"))
+        Assert.Equal({"1", "50,00"}, dados.Retornadadoscontasrecebidasporperiodo(Today, Today, 2, con).Where(Function(c, i) i = 0 Or i = 9))
 
         Assert.True(dados.Excluircontasareceber(1, 2, con))
         Assert.Equal("0", dados.verificasecodigocontasareceberexiste("1", 2, con))
