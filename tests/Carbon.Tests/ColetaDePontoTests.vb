@@ -201,7 +201,8 @@ Public Class ColetaDePontoTests
     <Fact>
     Public Sub Marcacao_SetorForaDaListaEFuncionarioInativadoSaoRecusados()
         Funcionario(7, "ANA LIMA", "1234", setor:="VENDAS")
-        Funcionario(8, "BRUNO COSTA", "5678", ModeloDoDedo(1, {8, 8}), setor:="PRODUCAO 2")
+        Funcionario(8, "BRUNO COSTA", "5678", ModeloDoDedo(1, {8, 8}), setor:="PRODUCAO")
+        Funcionario(9, "CAIO REIS", "9012", setor:="PRODUCAO 2")
         ' a lista de setores permitidos (setores.dat), gravada pela função do programa
         Dim setores = App_Path() & "/setores.dat"
         Dim pastasetores = Path.GetDirectoryName(setores)
@@ -220,6 +221,8 @@ Public Class ColetaDePontoTests
         Abrir()
         Digitar("1234")
         Assert.Equal("Setor NÃO PERMITIDO!(VENDAS)", tela.lblstatus.Text)
+        Digitar("9012")
+        Assert.Equal("Setor NÃO PERMITIDO!(PRODUCAO 2)", tela.lblstatus.Text)
         ' inativado com a coleta aberta: a leitura Nitgen relê o cadastro
         Executa(base, "UPDATE funcionarios SET ativo = 0 WHERE codigo = @p0", 8)
         File.WriteAllBytes(dedo, {8, 8})
