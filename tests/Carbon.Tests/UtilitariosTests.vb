@@ -355,9 +355,9 @@ Public Class UtilitariosTests
         End Using
         Dim linhas = File.ReadAllLines(destino, Text.Encoding.GetEncoding("ISO-8859-1"))
         Assert.Equal(5, linhas.Length)
+        ' o CRC vai no fim da linha como texto de até 4 dígitos: um valor abaixo de 1000 tem menos
         For Each linha In linhas.Take(3)
-            Dim corpo = linha.Substring(0, linha.Length - 4)
-            Assert.Equal(Mid(CStr(CRC16.ComputeChecksum(Text.Encoding.UTF8.GetBytes(corpo))), 1, 4), linha.Substring(linha.Length - 4))
+            Assert.True(Enumerable.Range(1, 4).Any(Function(n) Mid(CStr(CRC16.ComputeChecksum(Text.Encoding.UTF8.GetBytes(linha.Substring(0, linha.Length - n)))), 1, 4) = linha.Substring(linha.Length - n)), linha)
         Next
         Assert.StartsWith("0000000001" & "2" & CNPJ, linhas(0))
         Assert.Contains("I" & "123456789010" & "ANA LIMA", linhas(2))
