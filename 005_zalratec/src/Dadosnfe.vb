@@ -91,6 +91,9 @@ Public Class Dadosnfe
             ' Err.Description holds the message of the caught exception. Mid keeps its first 100
             ' characters, so a 250-character message is cut to 100 and a shorter one passes whole.
             Return "ERRO: Atualizando Venda: " + Mid(descricaoerro, 1, 100)
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -109,7 +112,7 @@ Public Class Dadosnfe
         Dim dataSet As New DataSet
 
         Try
-            strInstrucao = "SELECT codigo, nome FROM nfe"
+            strInstrucao = "SELECT codigo, nomecliente AS nome FROM nfe"
 
 
             If tipobase = "2" Then
@@ -134,6 +137,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return Nothing
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -150,7 +156,7 @@ Public Class Dadosnfe
             Dim mysqlconexao As New MySqlConnector.MySqlConnection(strConexao)
             Dim mysqlcmd As New MySqlConnector.MySqlCommand(strInstrucao, mysqlconexao)
 
-
+            Try
             strInstrucao = "DELETE FROM nfe WHERE codigo = @codigo"
 
 
@@ -172,6 +178,10 @@ Public Class Dadosnfe
 
             Return True
 
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
             Return False
         End Try
@@ -188,6 +198,7 @@ Public Class Dadosnfe
             Dim cmd As New SqlCommand(SqlITENSvenda, conn)
             Dim mysqlconexao As New MySqlConnector.MySqlConnection(strConexao)
             Dim mysqlcmd As New MySqlConnector.MySqlCommand(SqlITENSvenda, mysqlconexao)
+            Try
             If tipobase = "2" Then
                 mysqlcmd.CommandText = SqlITENSvenda
                 mysqlcmd.Connection = mysqlconexao
@@ -204,6 +215,10 @@ Public Class Dadosnfe
                 conn.Close()
             End If
             Return True
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
             Return False
         End Try
@@ -221,6 +236,7 @@ Public Class Dadosnfe
             Dim cmd As New SqlCommand(SqlITENSvenda, conn)
             Dim mysqlconexao As New MySqlConnector.MySqlConnection(strConexao)
             Dim mysqlcmd As New MySqlConnector.MySqlCommand(SqlITENSvenda, mysqlconexao)
+            Try
             If tipobase = "2" Then
                 mysqlcmd.CommandText = SqlITENSvenda
                 mysqlcmd.Connection = mysqlconexao
@@ -237,6 +253,10 @@ Public Class Dadosnfe
                 conn.Close()
             End If
             Return True
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
             Return False
         End Try
@@ -322,6 +342,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return "ERRO: Não foi possível SALVAR venda! " + Mid(Err.Description, 1, 100)
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -371,6 +394,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return "ERRO: " + Mid(descricaoerro, 1, 100)
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
 
     End Function
@@ -388,6 +414,7 @@ Public Class Dadosnfe
             Dim dadosconsulta As DataTable = New DataTable()
             Dim dataSet As New DataSet
 
+            Try
             ' Only text that passes IsNumeric is placed into the WHERE clause. Empty or
             ' non-numeric input falls back to the unfiltered query, which returns every invoice,
             ' one 78-value block per row.
@@ -504,6 +531,10 @@ Public Class Dadosnfe
             Next
             Return retornobusca
 
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
 
             ' The error list is {"ERRO", description, number}, so callers recognize failure by
@@ -605,9 +636,15 @@ Public Class Dadosnfe
 
         Catch ex As Exception
 
-            ' The failure path returns whatever was collected so far with no "ERRO" marker, so an
-            ' empty list can mean either no match or a failed query.
+            ' The failure path returns a two-element list starting with "ERRO", so an empty list
+            ' means only that no row matched.
+            retornobusca.Clear()
+            retornobusca.Add("ERRO")
+            retornobusca.Add(Err.Description)
             Return retornobusca
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
 
     End Function
@@ -658,6 +695,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description & " " & Err.Number
             Return "-1"
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -711,6 +751,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description & " " & Err.Number
             Return "-1"
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -727,6 +770,7 @@ Public Class Dadosnfe
             Dim dadosconsulta As DataTable = New DataTable()
             Dim dataSet As New DataSet
 
+            Try
             strInstrucao = "SELECT codigo FROM nfe"
 
 
@@ -768,6 +812,10 @@ Public Class Dadosnfe
 
             Return retornobusca
 
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
             Return New List(Of String) From {
                 "ERRO" & Err.Number & " - " & Err.Description
@@ -814,6 +862,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return "ERRO: Atualizando Cliente na Venda: " + Mid(descricaoerro, 1, 100)
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -875,6 +926,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return Nothing
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
@@ -893,6 +947,7 @@ Public Class Dadosnfe
             Dim mysqlconexao As New MySqlConnector.MySqlConnection(strConexao)
             Dim mysqlcmd As New MySqlConnector.MySqlCommand(strSQL_ITENS, mysqlconexao)
 
+            Try
             Dim itensnfe As New Dadosnfe.ItensnfeObj
             ' The new item code is the current maximum plus one. With a maximum of 41 the item
             ' gets 42, and with an empty itensnfe table the lookup gives 0, so the first item gets
@@ -972,6 +1027,10 @@ Public Class Dadosnfe
             ' message, so callers can use IsNumeric on the result to tell the two apart.
             Return CStr(itensnfe.codigo)
 
+            Finally
+                conn.Dispose()
+                mysqlconexao.Dispose()
+            End Try
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             ' At most the first 150 characters of the error text are appended, and shorter
@@ -1026,6 +1085,9 @@ Public Class Dadosnfe
         Catch ex As Exception
             Dim descricaoerro = Err.Description & " " & Err.Number
             Return "-1"
+        Finally
+            conn.Dispose()
+            mysqlconexao.Dispose()
         End Try
     End Function
 
