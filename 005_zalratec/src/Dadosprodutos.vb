@@ -137,9 +137,9 @@ Public Class Dadosprodutos
     ''' </summary>
     Public Function Atualizarprodutos(ByVal produtos As produtosObj, ByVal tipobase As Integer, ByVal strConexao As String) As String
 
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As SqlConnection = If(tipobase = 2, Nothing, New SqlConnection(strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
-        Dim conexaoMysql As New MySqlConnection(strConexao)
+        Dim conexaoMysql As MySqlConnection = If(tipobase = 2, New MySqlConnection(strConexao), Nothing)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
 
         Dim status As String
@@ -287,6 +287,9 @@ Public Class Dadosprodutos
             Dim errodescricao As String = Err.Description
             status = "ERRO: Atualizando Cliente: " & Mid(errodescricao, 1, 100)
 
+        Finally
+            If conexaoMysql IsNot Nothing Then conexaoMysql.Close()
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
 
         Return status
@@ -300,7 +303,7 @@ Public Class Dadosprodutos
     Public Function Consultarprodutos(ByVal tipobase As Integer, ByVal strConexao As String) As DataTable
 
 
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -339,6 +342,8 @@ Public Class Dadosprodutos
 
             Dim errodescricao As String = Err.Description
 
+            conexaoMysql.Close()
+            conexao.Close()
             Return Nothing
         End Try
 
@@ -350,7 +355,7 @@ Public Class Dadosprodutos
     ''' </summary>
     Public Function Excluirprodutos(ByVal codigo As Integer, ByVal tipobase As Integer, ByVal strConexao As String) As Boolean
 
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -379,6 +384,8 @@ Public Class Dadosprodutos
 
         Catch ex As Exception
 
+            conexaoMysql.Close()
+            conexao.Close()
             Return False
 
         End Try
@@ -386,31 +393,36 @@ Public Class Dadosprodutos
     End Function
 
     ''' <summary>
-    ''' Removes every product. There is no Try here, so connection or SQL errors reach the caller.
+    ''' Removes every product. Connection or SQL errors reach the caller.
     ''' When the method returns, the result is always True.
     ''' </summary>
     Public Function ExcluirTodososprodutos(ByVal tipobase As Integer, ByVal strConexao As String) As Boolean
 
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
 
         strInstrucao = "DELETE FROM produtos"
 
-        If tipobase = "2" Then
-            comandoMysql.CommandText = strInstrucao
-            comandoMysql.Connection = conexaoMysql
-            conexaoMysql.Open()
-            comandoMysql.ExecuteNonQuery()
+        Try
+            If tipobase = "2" Then
+                comandoMysql.CommandText = strInstrucao
+                comandoMysql.Connection = conexaoMysql
+                conexaoMysql.Open()
+                comandoMysql.ExecuteNonQuery()
+                conexaoMysql.Close()
+            Else
+                comando.CommandText = strInstrucao
+                comando.Connection = conexao
+                conexao.Open()
+                comando.ExecuteNonQuery()
+                conexao.Close()
+            End If
+        Finally
             conexaoMysql.Close()
-        Else
-            comando.CommandText = strInstrucao
-            comando.Connection = conexao
-            conexao.Open()
-            comando.ExecuteNonQuery()
             conexao.Close()
-        End If
+        End Try
 
         Return True
 
@@ -432,7 +444,7 @@ Public Class Dadosprodutos
             nativo = 0
         End If
 
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -563,6 +575,8 @@ Public Class Dadosprodutos
 
             Dim errodescricao As String = Err.Description
             status = "ERRO: Não foi possível SALVAR usuário! " + Mid(Err.Description, 1, 100)
+            conexaoMysql.Close()
+            conexao.Close()
         End Try
 
         Return status
@@ -578,7 +592,7 @@ Public Class Dadosprodutos
         Dim status As String
         Dim dt As New DataTable
         Dim ds As New DataSet
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -622,6 +636,8 @@ Public Class Dadosprodutos
 
             Dim errodescricao As String = Err.Description
             status = "ERRO: " + Mid(errodescricao, 1, 100)
+            conexaoMysql.Close()
+            conexao.Close()
         End Try
 
         Return status
@@ -637,12 +653,13 @@ Public Class Dadosprodutos
 
         Try
 
-            Dim conexao As New SqlConnection(strConexao)
+            Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
             Dim comando As New SqlCommand(strInstrucao, conexao)
             Dim conexaoMysql As New MySqlConnection(strConexao)
             Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
             Dim dt As New DataTable
             Dim ds As New DataSet
+            Try
 
             ' An empty or non-numeric key drops the filter entirely, and every product is
             ' returned, 45 entries per row.
@@ -804,6 +821,10 @@ Public Class Dadosprodutos
 
             Return listaretorno
 
+            Finally
+                conexaoMysql.Close()
+                conexao.Close()
+            End Try
         Catch ex As Exception
 
             ' The error list is "ERRO", the message, then the error number as text. A real result
@@ -827,7 +848,7 @@ Public Class Dadosprodutos
         Dim objprodutos As New Dadosprodutos
         Dim ds As New DataSet
         Dim dt As New DataTable
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -906,8 +927,12 @@ Public Class Dadosprodutos
 
         Catch ex As Exception
 
-            ' On failure returns whatever rows were already added, possibly none, with no error
-            ' marker.
+            ' On failure returns two entries, "ERRO" and the message, as the code search does.
+            conexaoMysql.Close()
+            conexao.Close()
+            ls.Clear()
+            ls.Add("ERRO")
+            ls.Add(ex.Message)
             Return ls
         End Try
 
@@ -921,7 +946,7 @@ Public Class Dadosprodutos
 
         Dim dt As New DataTable
         Dim ds As New DataSet
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -967,6 +992,8 @@ Public Class Dadosprodutos
         Catch ex As Exception
 
             Dim errodescricao As String = Err.Description & " " & Err.Number
+            conexaoMysql.Close()
+            conexao.Close()
             Return "-1"
         End Try
 
@@ -980,7 +1007,7 @@ Public Class Dadosprodutos
 
         Dim dt As New DataTable
         Dim ds As New DataSet
-        Dim conexao As New SqlConnection(strConexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strConexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -1024,6 +1051,8 @@ Public Class Dadosprodutos
         Catch ex As Exception
 
             Dim errodescricao As String = Err.Description & " " & Err.Number
+            conexaoMysql.Close()
+            conexao.Close()
             Return "-1"
         End Try
 
@@ -1038,12 +1067,13 @@ Public Class Dadosprodutos
 
         Try
 
-            Dim conexao As New SqlConnection(strConexao)
+            Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
             Dim comando As New SqlCommand(strInstrucao, conexao)
             Dim conexaoMysql As New MySqlConnection(strConexao)
             Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
             Dim dt As New DataTable
             Dim ds As New DataSet
+            Try
 
             strInstrucao = "SELECT codigo FROM produtos"
 
@@ -1088,6 +1118,10 @@ Public Class Dadosprodutos
 
             Return listaretorno
 
+            Finally
+                conexaoMysql.Close()
+                conexao.Close()
+            End Try
         Catch ex As Exception
 
             Dim listaretorno2 As New List(Of String)
@@ -1106,7 +1140,7 @@ Public Class Dadosprodutos
 
         Dim dt As New DataTable
         Dim ds As New DataSet
-        Dim conexao As New SqlConnection(strconexao)
+        Dim conexao As New SqlConnection(If(tipobase = "2", "", strconexao))
         Dim comando As New SqlCommand(strInstrucao, conexao)
         Dim conexaoMysql As New MySqlConnection(strconexao)
         Dim comandoMysql As New MySqlCommand(strInstrucao, conexaoMysql)
@@ -1198,6 +1232,8 @@ Public Class Dadosprodutos
 
         Catch ex As Exception
 
+            conexaoMysql.Close()
+            conexao.Close()
             Return Nothing
         End Try
 
@@ -1214,12 +1250,13 @@ Public Class Dadosprodutos
 
         Try
 
-            Dim conexao As New SqlConnection(strConexao)
+            Dim conexao As New SqlConnection(If(tipobase = "2", "", strConexao))
             Dim comando As New SqlCommand(strinst, conexao)
             Dim conexaoMysql As New MySqlConnection(strConexao)
             Dim comandoMysql As New MySqlCommand(strinst, conexaoMysql)
             Dim dt As New DataTable
             Dim ds As New DataSet
+            Try
 
             If tipobase = "2" Then
                 comandoMysql.CommandText = strinst
@@ -1348,6 +1385,10 @@ Public Class Dadosprodutos
 
             Return listaretorno
 
+            Finally
+                conexaoMysql.Close()
+                conexao.Close()
+            End Try
         Catch ex As Exception
 
             Dim listamsg As New List(Of String)
