@@ -157,7 +157,7 @@ Public Class Dadosrevendedores
             "cep1 = @cep1, estado1 = @estado1, logradouro1 = @logradouro1, numero1 = @numero1, complemento1 = @complemento1, " &
             "bairro1 = @bairro1, municipio1 = @municipio1, codmunicipio1 = @codmunicipio1, " &
             "tel = @tel, tel1 = @tel1, tel2 = @tel2, tel3 = @tel3, email2 = @email2, email1 = @email1,email = @email, " &
-            "fundacao = @fundacao, suframa = @suframa, pais = @pais, banco = @banco, codbanco = @codbanco, " &
+            "fundacao = @fundacao, suframa = @suframa, pais = @pais, codpais = @codpais, banco = @banco, codbanco = @codbanco, " &
             "agencia = @agencia, conta = @conta, operacao = @operacao, limcred = @limcred, bloqueado = @bloqueado, " &
             "obs = @obs, comissaoservicos = @comissaoservicos, comissaoprodutos = @comissaoprodutos " &
             "Where codigo = @codigo"
@@ -293,6 +293,9 @@ Public Class Dadosrevendedores
             Dim msgerro As String
             msgerro = Err.Description
             Return "ERRO: Atualizando revendedor: " & Mid(msgerro, 1, 100)
+        Finally
+            conn.Close()
+            conn1.Close()
         End Try
 
     End Function
@@ -310,7 +313,7 @@ Public Class Dadosrevendedores
 
         Try
 
-            strInstrucao = "SELECT codigo, nome FROM revendedores"
+            strInstrucao = "SELECT codigo, razaosocial AS nome FROM revendedores"
             If tipobase = "2" Then
                 cmd1.CommandText = strInstrucao
                 cmd1.Connection = conn1
