@@ -189,6 +189,9 @@ Public Class Dadosservicos
             Dim vErro As String = Err.Description
             ' Mid keeps the first 100 characters, and a shorter message passes unchanged.
             Return "ERRO: Atualizando Serviço: " & Mid(vErro, 1, 100)
+        Finally
+            MyConn2.Close()
+            Cn.Close()
         End Try
 
 
@@ -418,6 +421,9 @@ Public Class Dadosservicos
         Catch ex As Exception
             Dim vErro As String = Err.Description
             Return "ERRO: Não foi possível SALVAR Serviço! " & Mid(Err.Description, 1, 100)
+        Finally
+            MyConn2.Close()
+            Cn.Close()
         End Try
 
     End Function
@@ -678,7 +684,7 @@ Public Class Dadosservicos
     End Function
 
     ''' <summary>
-    ''' No Try here, so connection and query errors reach the caller as exceptions. Each row adds
+    ''' No Catch here, so connection and query errors reach the caller as exceptions. Each row adds
     ''' three entries, with nome first: nome, codigo, codigodebarras.
     ''' </summary>
     Public Function Localizarservicos(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
@@ -716,6 +722,7 @@ Public Class Dadosservicos
         Cmd.Parameters.AddWithValue("@busca", valorbusca)
 
 
+        Try
         If tipobase = "2" Then
             MyCommand2.CommandText = strInstrucao
             MyCommand2.Connection = MyConn2
@@ -733,6 +740,10 @@ Public Class Dadosservicos
             TB = DS.Tables(0)
             Cn.Close()
         End If
+        Finally
+            MyConn2.Close()
+            Cn.Close()
+        End Try
 
         For Each row As DataRow In TB.Rows
             listaservicos.Add(row("nome").ToString)
