@@ -71,6 +71,9 @@ Public Class Dadossubcadastros
         Catch ex As Exception
             Dim ErrMsg As String = Err.Description
             Atualizarsubcadastros = "ERRO: Atualizando SubCadastro: " & Mid(ErrMsg, 1, 100)
+        Finally
+            conn.Close()
+            conn2.Close()
         End Try
 
 
@@ -93,7 +96,7 @@ Public Class Dadossubcadastros
         Dim ds1 As New DataSet
 
         Try
-            strInstrucao = "SELECT codigo, nome FROM subcadastros"
+            strInstrucao = "SELECT codigo, descricao FROM subcadastros"
             If tipobase = "2" Then
                 objcmd2.CommandText = strInstrucao
                 objcmd2.Connection = conn2
@@ -441,7 +444,7 @@ Public Class Dadossubcadastros
                 NovaLista.Add(linha("expiracao").ToString().Replace("/", ""))
 
                 cpf = linha("pass").ToString()
-                NovaLista.Add(linha("pass"))
+                NovaLista.Add(linha("pass").ToString())
 
             Next
 
@@ -469,6 +472,7 @@ Public Class Dadossubcadastros
         Dim objcmd2 As New MySqlCommand(strInstrucao, conn2)
         Dim NovaLista As New List(Of String)
 
+        strInstrucao = String.Empty
         Select Case tipobusca
             Case 0
                 strInstrucao = "SELECT * FROM subcadastros where nome like @strbusca"
@@ -488,7 +492,14 @@ Public Class Dadossubcadastros
             Case 4
         End Select
 
+        If strInstrucao = String.Empty Then
+            NovaLista.Add("ERRO")
+            NovaLista.Add("Tipo de busca inválido")
+            Return NovaLista
+        End If
 
+
+        Try
         If tipobase = "2" Then
             objcmd2.CommandText = strInstrucao
             objcmd2.Connection = conn2
@@ -508,6 +519,10 @@ Public Class Dadossubcadastros
             dt = dsdado.Tables(0)
             conn.close()
         End If
+        Finally
+            conn.Close()
+            conn2.Close()
+        End Try
 
         For Each linha As DataRow In dt.Rows
 
@@ -780,6 +795,7 @@ Public Class Dadossubcadastros
 
         Catch ex As Exception
             Retornaultimoloterps = maiorvalor
+            Throw
         End Try
 
 
