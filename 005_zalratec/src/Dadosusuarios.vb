@@ -122,6 +122,9 @@ Public Class Dadosusuarios
             Dim mensagem As String = Err.Description
 
             Return "ERRO: Atualizando Usuário: " & Mid(mensagem, 1, 100)
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
 
@@ -178,6 +181,9 @@ Public Class Dadosusuarios
             Dim mensagem As String = Err.Description
 
             Return "ERRO: Atualizando Senha do Usuário: " & Mid(mensagem, 1, 100)
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
 
@@ -270,6 +276,9 @@ Public Class Dadosusuarios
 
             Return "ERRO: " & Mid(Err.Description, 1, 100)
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
 
@@ -329,6 +338,9 @@ Public Class Dadosusuarios
 
             Return Nothing
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -374,6 +386,9 @@ Public Class Dadosusuarios
 
             Return False
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
 
@@ -444,6 +459,9 @@ Public Class Dadosusuarios
 
             Return "ERRO: Não foi possível SALVAR usuário! " & Mid(Err.Description, 1, 100)
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -513,6 +531,9 @@ Public Class Dadosusuarios
 
             Return "ERRO: " & Mid(mensagem, 1, 100)
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -522,12 +543,15 @@ Public Class Dadosusuarios
         Dim strVetor As New List(Of String)
         Dim senha As String = String.Empty
 
+        Dim MMConexao As SqlConnection = Nothing
+        Dim MyConexao As MySqlConnection = Nothing
+
         Try
 
-            Dim MMConexao As New SqlConnection(strConexao)
+            MMConexao = New SqlConnection(strConexao)
             Dim MMComando As New SqlCommand(strInstrucao, MMConexao)
 
-            Dim MyConexao As New MySqlConnection(strConexao)
+            MyConexao = New MySqlConnection(strConexao)
             Dim MyComando As New MySqlCommand(strInstrucao, MyConexao)
 
             Dim DT As New DataTable
@@ -618,6 +642,9 @@ Public Class Dadosusuarios
 
             Return strVetorx
 
+        Finally
+            If MyConexao IsNot Nothing Then MyConexao.Dispose()
+            If MMConexao IsNot Nothing Then MMConexao.Dispose()
         End Try
 
     End Function
@@ -632,6 +659,7 @@ Public Class Dadosusuarios
 
         strInstrucao = "DELETE FROM usuarios"
 
+        Try
         If tipobase = "2" Then
 
             MyComando.CommandText = strInstrucao
@@ -651,6 +679,10 @@ Public Class Dadosusuarios
             MMConexao.Close()
 
         End If
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
+        End Try
 
     End Sub
 
@@ -661,12 +693,15 @@ Public Class Dadosusuarios
 
         Dim contador As Integer
 
+        Dim MMConexao As SqlConnection = Nothing
+        Dim MyConexao As MySqlConnection = Nothing
+
         Try
 
-            Dim MMConexao As New SqlConnection(strConexao)
+            MMConexao = New SqlConnection(strConexao)
             Dim MMComando As New SqlCommand(strInstrucao, MMConexao)
 
-            Dim MyConexao As New MySqlConnection(strConexao)
+            MyConexao = New MySqlConnection(strConexao)
             Dim MyComando As New MySqlCommand(strInstrucao, MyConexao)
 
             Dim DT As New DataTable
@@ -741,6 +776,9 @@ Public Class Dadosusuarios
 
             Return strVetorx
 
+        Finally
+            If MyConexao IsNot Nothing Then MyConexao.Dispose()
+            If MMConexao IsNot Nothing Then MMConexao.Dispose()
         End Try
 
     End Function
@@ -773,8 +811,10 @@ Public Class Dadosusuarios
             Case 2 ' Busca por CPF
                 strInstrucao = "SELECT * FROM usuarios where cpf like @busca"
                 valorbusca = "%" & strbusca & "%"
-            Case 4
-
+            Case Else
+                VetorResposta.Add("ERRO")
+                VetorResposta.Add("Tipo de busca inválido")
+                Return VetorResposta
         End Select
 
         If somenteativos = True Then
@@ -784,6 +824,7 @@ Public Class Dadosusuarios
         MyComando.Parameters.AddWithValue("@busca", valorbusca)
         MMComando.Parameters.AddWithValue("@busca", valorbusca)
 
+        Try
         If tipobase = "2" Then
 
             MyComando.CommandText = strInstrucao
@@ -813,6 +854,10 @@ Public Class Dadosusuarios
             MMConexao.Close()
 
         End If
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
+        End Try
 
 
         For Each myrow As DataRow In DT.Rows
@@ -828,11 +873,14 @@ Public Class Dadosusuarios
     End Function
     Public Function Retornalistapermissoesdousuario(ByVal codigousuario As String, ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
 
+        Dim MMConexao As SqlConnection = Nothing
+        Dim MyConexao As MySqlConnection = Nothing
+
         Try
-            Dim MMConexao As New SqlConnection(strConexao)
+            MMConexao = New SqlConnection(strConexao)
             Dim MMComando As New SqlCommand(strInstrucao, MMConexao)
 
-            Dim MyConexao As New MySqlConnection(strConexao)
+            MyConexao = New MySqlConnection(strConexao)
             Dim MyComando As New MySqlCommand(strInstrucao, MyConexao)
 
             Dim DT As New DataTable
@@ -904,6 +952,9 @@ Public Class Dadosusuarios
 
             Return strErro
 
+        Finally
+            If MyConexao IsNot Nothing Then MyConexao.Dispose()
+            If MMConexao IsNot Nothing Then MMConexao.Dispose()
         End Try
 
     End Function
@@ -966,6 +1017,9 @@ Public Class Dadosusuarios
             Dim mensagem As String = Err.Description
 
             Return "ERRO: Atualizando Permissão do Usuário: " & Mid(mensagem, 1, 100)
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -973,11 +1027,14 @@ Public Class Dadosusuarios
 
     Public Function Retornalistadecodigoscadastradosusuarios(ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
 
+        Dim MMConexao As SqlConnection = Nothing
+        Dim MyConexao As MySqlConnection = Nothing
+
         Try
-            Dim MMConexao As New SqlConnection(strConexao)
+            MMConexao = New SqlConnection(strConexao)
             Dim MMComando As New SqlCommand(strInstrucao, MMConexao)
 
-            Dim MyConexao As New MySqlConnection(strConexao)
+            MyConexao = New MySqlConnection(strConexao)
             Dim MyComando As New MySqlCommand(strInstrucao, MyConexao)
 
             Dim DT As New DataTable
@@ -1046,6 +1103,9 @@ Public Class Dadosusuarios
 
             Return strErro
 
+        Finally
+            If MyConexao IsNot Nothing Then MyConexao.Dispose()
+            If MMConexao IsNot Nothing Then MMConexao.Dispose()
         End Try
 
     End Function
@@ -1116,6 +1176,9 @@ Public Class Dadosusuarios
 
             Return "-1"
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -1171,6 +1234,9 @@ Public Class Dadosusuarios
 
             Return "ERRO: " & Err.Description
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
@@ -1219,6 +1285,9 @@ Public Class Dadosusuarios
 
             Return False
 
+        Finally
+            MyConexao.Dispose()
+            MMConexao.Dispose()
         End Try
 
     End Function
