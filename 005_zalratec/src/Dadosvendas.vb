@@ -190,6 +190,8 @@ Public Class Dadosvendas
             ' Keeps only the first 100 characters of the message, e.g. a 250-character message is
             ' cut to its first 100. Success is "1" and failure always starts with "ERRO", which is
             ' how callers tell them apart.
+            CnSQL.Close()
+            CnMySql.Close()
             Return "ERRO: Atualizando Venda: " & Mid(strMsg, 1, 100)
         End Try
     End Function
@@ -208,7 +210,7 @@ Public Class Dadosvendas
         Dim dts As New DataSet
 
         Try
-            strInstrucao = "SELECT codigo, nome FROM vendas"
+            strInstrucao = "SELECT codigo, nomecliente AS nome FROM vendas"
 
             If tipobase = "2" Then
                 With CmdMySql
@@ -451,6 +453,8 @@ Public Class Dadosvendas
             End With
         Catch ex As Exception
             Dim strMsg As String = Err.Description
+            CnMySql.Close()
+            CnSQL.Close()
             Return "ERRO: Não foi possível SALVAR venda! " & Mid(Err.Description, 1, 100)
         End Try
     End Function
@@ -812,8 +816,10 @@ Public Class Dadosvendas
             Return lista
         Catch ex As Exception
 
-            ' A failure returns whatever was collected, with no ERRO marker, so it reads like an
-            ' empty or short result.
+            ' A failure returns "ERRO" and the message, as the non-numeric code check does.
+            lista.Clear()
+            lista.Add("ERRO")
+            lista.Add(Err.Description)
             Return lista
         End Try
     End Function
@@ -1316,9 +1322,11 @@ Public Class Dadosvendas
                     .Parameters.AddWithValue("@medida", objItens.medida)
                     .Parameters.AddWithValue("@datacadastro", objItens.datacadastro)
                     .Parameters.AddWithValue("@hash", objItens.hash)
-                    CnMySql.Open()
-                    .ExecuteNonQuery()
-                    CnMySql.Close()
+                    Using CnMySql
+                        CnMySql.Open()
+                        .ExecuteNonQuery()
+                        CnMySql.Close()
+                    End Using
                 End With
             Else
                 ' This command already received strInstrucaoit and CnSQL from its constructor, so
@@ -1337,9 +1345,11 @@ Public Class Dadosvendas
                     .Parameters.AddWithValue("@medida", objItens.medida)
                     .Parameters.AddWithValue("@datacadastro", objItens.datacadastro)
                     .Parameters.AddWithValue("@hash", objItens.hash)
-                    CnSQL.Open()
-                    .ExecuteNonQuery()
-                    CnSQL.Close()
+                    Using CnSQL
+                        CnSQL.Open()
+                        .ExecuteNonQuery()
+                        CnSQL.Close()
+                    End Using
                 End With
             End If
             Return objItens.codigo
