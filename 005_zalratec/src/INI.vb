@@ -75,7 +75,7 @@ Module INI
             Return False
         End If
 
-        Return True
+        Return CBool(retornoseguranca)
     End Function
     Public Function gravaropcaointpadrao(chave As String, valor As Integer, caminhoarquivo As String) As Boolean
         Dim arquivo As String = caminhoarquivo & "config.ini"
@@ -139,7 +139,7 @@ Module INI
             Return False
         End If
 
-        Return True
+        Return CBool(retornoseguranca)
     End Function
     ''' <summary>
     ''' This is a Sub, so callers get no result from the write.
