@@ -36,9 +36,9 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             Return "ERRO: Campo Usuário Vazio!"
         End If
 
+        Dim SmtpClient As New SmtpClient
+        Dim mail As New MailMessage
         Try
-            Dim SmtpClient As New SmtpClient
-            Dim mail As New MailMessage
 
             SmtpClient.Credentials = New System.Net.NetworkCredential(enderecosmsolicitante, senhaemail)
             SmtpClient.Port = CInt(portassmtp)
@@ -103,6 +103,9 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
             Return "0" + "    | ERRO: Erro ao Enviar Email! Destinatário: " + destinatario + vbCr + "  Descrição: " + Mid(Err.Description, 1, 100)
 
+        Finally
+            mail.Dispose()
+            SmtpClient.Dispose()
         End Try
 
 
@@ -293,6 +296,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             Dim conexao As New MySqlConnection(conexaoSQLServer)
             Dim comando As String = "INSERT INTO usuarios(codigo, datacadastro, nome, cpf, codexterno, nascimento, ativo, expiracao, pass) VALUES ('1','" + Format(Now, "dd/MM/yyyy") + "',@nome,'000.000.000-00 ','1',' ','-1',' ','SENHA_INICIAL_CRIPTOGRAFADA')"
             Dim resposta As String
+            Dim falhou As Boolean = False
             sqlstrcomandos.Append(vbCrLf + comando)
             Dim cmd As MySqlCommand = New MySqlCommand(sqlstrcomandos.ToString)
             cmd.CommandType = CommandType.Text
@@ -309,7 +313,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
                 End If
 
             Catch ex As Exception
-
+                falhou = True
             End Try
 
             sqlstrcomandos.Clear()
@@ -329,7 +333,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
                 End If
 
             Catch ex As Exception
-
+                falhou = True
             End Try
             Dim EMPRESAS As New Dadosempresas
             Dim obje As New Dadosempresas.empresasObj
@@ -341,6 +345,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
 
             resposta = EMPRESAS.Gravarempresas(obje, tipobase, conexaoSQLServer)
+            If resposta <> "1" Then falhou = True
 
             sqlstrcomandos.Clear()
             comando = "INSERT INTO `acessos` (`codigo`, `codigousuario`, `permite`) VALUES (1, '1', 1), (1, '2', 1),(2, '1', 1),(2, '2', 1),(3, '1', 1), (3, '2', 1), (4, '1', 1), (4, '2', 1), (5, '1', 1), (5, '2', 1), (6, '1', 1), (6, '2', 1),(7, '1', 1),(7, '2', 1),(8, '1', 1), (8, '2', 1), (9, '1', 1), (9, '2', 1), (10, '1', 1), (10, '2', 1),(11, '1', 1)," & vbCrLf &
@@ -363,13 +368,16 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
                 End If
 
             Catch ex As Exception
-
+                falhou = True
+                If conexao.State = ConnectionState.Open Then
+                    conexao.Close()
+                End If
             End Try
 
             sqlstrcomandos.Clear()
 
 
-            Return True
+            Return Not falhou
         Catch ex As Exception
             Dim erro As String = Err.Number & "- " & Err.Description
             Select Case Err.Number
@@ -456,7 +464,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             tipobasedados = tipobase
         End If
 
-        Select Case tipobase
+        Select Case tipobasedados
             Case "0"
                 conexaoloja = "Server=" + dadosconexao1 + ";Database=" + dadosconexao2 + ";User ID=" + dadosconexao3 + ";Password=" + dadosconexao4 + ";Trusted_Connection=False;Connect Timeout=" + Format(Convert.ToDouble(5), "0#")
             Case "1"
@@ -885,7 +893,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
                 nomeempresaexibido = Mid(nomeempresaexibido, 1, posicaodejuntura) + Mid(nomeempresaexibido, posicaodejuntura + 1, Len(nomeempresaexibido))
             Else
-                nomeempresaexibido = Mid(nomeempresaexibido, 1, 70) + Mid(nomeempresaexibido, 81, Len(nomeempresaexibido))
+                nomeempresaexibido = Mid(nomeempresaexibido, 1, 70) + Mid(nomeempresaexibido, 71, Len(nomeempresaexibido))
             End If
         End If
         If razaococial.Length > 80 Then
@@ -1176,11 +1184,12 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
         Dim remessabanco As String = ""
         If File.Exists(nome_arq_remessa) Then
             Dim fsleitura As New StreamReader(nome_arq_remessa)
+            Try
             Dim linha As String
             linha = fsleitura.ReadLine
             linha = Mid(linha, 1, 157) & Format(numArqRemessa, "00000#") & "05000000                    " & Mid(linha, 192)
 
-            Do While linha <> Nothing
+            Do While linha IsNot Nothing
                 If linha.Trim.Replace(vbCrLf, "") <> "" Then
 
                     If Mid(linha, 14, 1) = "P" Then  'Entrada Titulo (Tipo de Registro)
@@ -1199,11 +1208,14 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
                 End If
                 linha = fsleitura.ReadLine()
             Loop
+            Finally
             fsleitura.Close()
+            End Try
 
 
             Dim newCI As New System.Globalization.CultureInfo("pt-BR")
             Dim fsauxremessa As New FileStream(nome_arq_remessa, FileMode.Create)
+            Try
             Dim encoding As Encoding = Encoding.GetEncoding(newCI.TextInfo.ANSICodePage)
             Dim body = Mid(remessabanco, 1, remessabanco.Length - 2) 'retirando o último enter
 
@@ -1213,7 +1225,9 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             sw.Flush()
             sw.Close()
 
+            Finally
             fsauxremessa.Close()
+            End Try
 
             Return True
         Else
@@ -1337,6 +1351,9 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
         Catch ex As Exception
             Return Err.Description
+        Finally
+            mail.Dispose()
+            SmtpClient.Dispose()
         End Try
 
     End Function
@@ -1531,11 +1548,11 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
         Dim com1 As Integer = InStr(strResposta, "display_name")
         Dim datahoraaux As String = ""
         If (com1 > 0) Then
-            datahoraaux = Mid(strResposta, com1 + 12 + 4)
+            datahoraaux = Mid(strResposta, com1 + 12 + 3)
         End If
         Dim com2 As Integer = InStr(datahoraaux, "address")
         If (com2 > 0) Then
-            datahoraaux = Mid(datahoraaux, 1, com2 - 3)
+            datahoraaux = Mid(datahoraaux, 1, com2 - 4)
         End If
         Return datahoraaux
     End Function
