@@ -84,28 +84,32 @@ Public Class Dadosagendamentos
                 commSqlmy.Connection = myConnectionmy
                 commSqlmy.Parameters.AddWithValue("@codigo", codigoturma)
                 myConnectionmy.Open()
-
-                'cria o dataadapter
-                Dim adapter2 As New MySqlDataAdapter(commSqlmy)
-                'preenche o dataadapter com o dataset
-                adapter2.Fill(data)
-                ' Fill leaves a connection it did not open in the state it found it. This Close is
-                ' what releases the connection opened above.
-                dSet = data.Tables(0)
-                myConnectionmy.Close()
+                Try
+                    'cria o dataadapter
+                    Dim adapter2 As New MySqlDataAdapter(commSqlmy)
+                    'preenche o dataadapter com o dataset
+                    adapter2.Fill(data)
+                    ' Fill leaves a connection it did not open in the state it found it. This Close is
+                    ' what releases the connection opened above.
+                    dSet = data.Tables(0)
+                Finally
+                    myConnectionmy.Close()
+                End Try
             Else
                 'abre o banco de dados
                 commSql.CommandText = strInstrucao
                 commSql.Connection = myConnection
                 commSql.Parameters.AddWithValue("@codigo", codigoturma)
                 myConnection.Open()
-
-                'cria o dataadapter
-                Dim adapter2 As New SqlDataAdapter(commSql)
-                'preenche o dataadapter com o dataset
-                adapter2.Fill(data)
-                dSet = data.Tables(0)
-                myConnection.Close()
+                Try
+                    'cria o dataadapter
+                    Dim adapter2 As New SqlDataAdapter(commSql)
+                    'preenche o dataadapter com o dataset
+                    adapter2.Fill(data)
+                    dSet = data.Tables(0)
+                Finally
+                    myConnection.Close()
+                End Try
             End If
             Dim lista As List(Of String) = New List(Of String)
             For Each row As DataRow In dSet.Rows
@@ -173,13 +177,15 @@ Public Class Dadosagendamentos
                 commSqlmy.Parameters.AddWithValue("@data", data)
                 commSqlmy.Parameters.AddWithValue("@codservico", codservico)
                 myConnectionmy.Open()
-
-                'cria o dataadapter
-                Dim adapter2 As New MySqlDataAdapter(commSqlmy)
-                'preenche o dataadapter com o dataset
-                adapter2.Fill(dataSet)
-                dSet = dataSet.Tables(0)
-                myConnectionmy.Close()
+                Try
+                    'cria o dataadapter
+                    Dim adapter2 As New MySqlDataAdapter(commSqlmy)
+                    'preenche o dataadapter com o dataset
+                    adapter2.Fill(dataSet)
+                    dSet = dataSet.Tables(0)
+                Finally
+                    myConnectionmy.Close()
+                End Try
             Else
                 'abre o banco de dados
                 commSql.CommandText = strInstrucao
@@ -187,13 +193,15 @@ Public Class Dadosagendamentos
                 commSql.Parameters.AddWithValue("@data", data)
                 commSql.Parameters.AddWithValue("@codservico", codservico)
                 myConnection.Open()
-
-                'cria o dataadapter
-                Dim adapter2 As New SqlDataAdapter(commSql)
-                'preenche o dataadapter com o dataset
-                adapter2.Fill(dataSet)
-                dSet = dataSet.Tables(0)
-                myConnection.Close()
+                Try
+                    'cria o dataadapter
+                    Dim adapter2 As New SqlDataAdapter(commSql)
+                    'preenche o dataadapter com o dataset
+                    adapter2.Fill(dataSet)
+                    dSet = dataSet.Tables(0)
+                Finally
+                    myConnection.Close()
+                End Try
             End If
             ' The list is flat, with four entries per row: codigo, horario, horafim, codcliente.
             ' For example, two rows give eight entries, and row i starts at index 4 * i.
@@ -380,6 +388,8 @@ Public Class Dadosagendamentos
             End If
 
         Catch ex As Exception
+            myConnectionmy.Close()
+            myConnection.Close()
             Dim descricao As String
             descricao = Err.Description
             ' Only the first 100 characters of the error text are kept. A 250-character
@@ -407,7 +417,7 @@ Public Class Dadosagendamentos
 
             '******************************************************************************
             'puxa aqui o select do pedido 
-            strInstrucao = "SELECT codigo, nome FROM agendamentos"
+            strInstrucao = "SELECT codigo, nomecliente AS nome FROM agendamentos"
 
             If tipobase = "2" Then
                 'abre o banco de dados
@@ -447,7 +457,7 @@ Public Class Dadosagendamentos
     Public Sub Excluiragendamentos(codigo As Integer, tipobase As Integer, strConexao As String)
         'cria os objetos de conexão com o banco de dados
         Dim myConnection As SqlConnection = New SqlConnection(strConexao)
-        ' There is no Try here, so a failure to open the connection or run the delete reaches the
+        ' There is no Catch here, so a failure to open the connection or run the delete reaches the
         ' caller. Deleting a codigo that does not exist raises nothing and reports nothing.
         Dim commSql As SqlCommand = New SqlCommand(strInstrucao, myConnection)
 
@@ -465,10 +475,12 @@ Public Class Dadosagendamentos
             commSqlmy.Parameters.AddWithValue("@codigo", codigo)
             myConnectionmy.Open()
 
-            'executa a exclusão
-            commSqlmy.ExecuteNonQuery()
-
-            myConnectionmy.Close()
+            Try
+                'executa a exclusão
+                commSqlmy.ExecuteNonQuery()
+            Finally
+                myConnectionmy.Close()
+            End Try
         Else
             'abre o banco de dados
             commSql.CommandText = strInstrucao
@@ -478,10 +490,12 @@ Public Class Dadosagendamentos
             commSql.Parameters.AddWithValue("@codigo", codigo)
             myConnection.Open()
 
-            'executa a exclusão
-            commSql.ExecuteNonQuery()
-
-            myConnection.Close()
+            Try
+                'executa a exclusão
+                commSql.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
         End If
     End Sub
     '***************************************************************************************
@@ -556,6 +570,8 @@ Public Class Dadosagendamentos
             ' that is already stored and refused, lands in the Catch instead.
             Return "1" 'cadastrado com sucesso
         Catch ex As Exception
+            myConnectionmy.Close()
+            myConnection.Close()
             ' Uses the same 100-character truncation of the error text as the update.
             Dim descricao As String
             descricao = Err.Description
