@@ -154,6 +154,9 @@ Public Function Retornadadosturma(ByVal codigoturma As String, ByVal tipobase As
         ' conversion, which this file relies on throughout.
         erroretornadados.Add(Err.Number)
         Return erroretornadados
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
@@ -213,6 +216,9 @@ Public Function Retornalistadecodigoscadastradosboletosregistrados(ByVal cnpjcli
         Dim erroretornadados As New List(Of String)
         erroretornadados.Add("ERRO" & Err.Number & " - " & Err.Description)
         Return erroretornadados
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
@@ -325,11 +331,14 @@ Public Function Atualizarturma(ByVal boletosregistrados As boletosregistradosObj
         ' Mid keeps at most the first 100 characters of the message, and a shorter message is kept
         ' whole.
         Return "ERRO: Atualizando Usuário: " & Mid(exerro, 1, 100)
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
 ''' <summary>
-''' Deletes by codigo. It has no Try, so connection or SQL errors propagate to the caller. Deleting
+''' Deletes by codigo. It has no Catch, so connection or SQL errors propagate to the caller. Deleting
 ''' a codigo that does not exist completes without error.
 ''' </summary>
 Public Sub Excluirturma(ByVal codigo As Integer, ByVal tipobase As Integer, ByVal strConexao As String)
@@ -338,6 +347,7 @@ Public Sub Excluirturma(ByVal codigo As Integer, ByVal tipobase As Integer, ByVa
     Dim CnnMySQL As New MySqlConnection(strConexao)
     Dim classRegistro_CmdMySql As New MySqlCommand(strInstrucao, CnnMySQL)
     strInstrucao = "DELETE FROM boletosregistrados WHERE codigo = @codigo"
+    Try
     If tipobase = "2" Then
         classRegistro_CmdMySql.CommandText = strInstrucao
         classRegistro_CmdMySql.Connection = CnnMySQL
@@ -353,6 +363,10 @@ Public Sub Excluirturma(ByVal codigo As Integer, ByVal tipobase As Integer, ByVa
         classRegistro_CmdSqlServer.ExecuteNonQuery()
         CnnSqlServer.Close()
     End If
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
+    End Try
 End Sub
 
 
@@ -474,6 +488,9 @@ Public Function Gravarturma(ByVal boletosregistrados As boletosregistradosObj, B
     Catch ex As Exception
         Dim excessao As String = Err.Description
         Return "ERRO: Não foi possível SALVAR turma! " & Mid(Err.Description, 1, 100)
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
@@ -527,6 +544,9 @@ Public Function RetornaMaiorcodigoCadastradoboletosregistrados(ByVal tipobase As
         ' Failures also give -1, so -1 means the maximum could not be read. It is never a stored
         ' code.
         Return "-1"
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
@@ -572,6 +592,9 @@ Public Function verificasecodigoboletosregistradosexiste(ByVal codigoboletosregi
     Catch ex As Exception
         Dim exerro As String = Err.Description
         Return "ERRO: " & Mid(exerro, 1, 100)
+    Finally
+        CnnMySQL.Dispose()
+        CnnSqlServer.Dispose()
     End Try
 End Function
 
