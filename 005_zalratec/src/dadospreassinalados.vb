@@ -46,6 +46,7 @@ Public Class Dadospreassinalados
 
                 'Abrindo Conexão com o Banco de Dados MySQL
                 cn2.Open()
+                Try
 
                 'Carregando Query no DataAdapter
                 Dim da As New MySqlDataAdapter(cmd2)
@@ -55,7 +56,9 @@ Public Class Dadospreassinalados
 
                 'Atribuir DataSet para DataTable     
                 ds = dsA.Tables(0)
+                Finally
                 cn2.Close()
+                End Try
             Else
                 'Preparar Intrução para SqlServer
                 cmd.CommandText = strInstrucao
@@ -63,6 +66,7 @@ Public Class Dadospreassinalados
 
                 'Abrindo Conexão com o Banco de Dados SqlServer
                 cn.Open()
+                Try
 
                 'Carregando Query no DataAdapter
                 Dim da As New SqlDataAdapter(cmd)
@@ -73,7 +77,9 @@ Public Class Dadospreassinalados
                 'Atribuir DataSet para DataTable     
                 ds = dsA.Tables(0)
 
+                Finally
                 cn.Close()
+                End Try
             End If
             ' The result is flat, four entries per row in the order codigo, descricao, saida,
             ' retorno. For example, 2 rows give 8 items, and no rows give an empty list.
@@ -123,6 +129,7 @@ Public Class Dadospreassinalados
 
                 'Abrindo Conexão com o Banco de Dados MySQL
                 cn2.Open()
+                Try
 
                 'Carregando Query no DataAdapter
                 Dim da As New MySqlDataAdapter(cmd2)
@@ -132,7 +139,9 @@ Public Class Dadospreassinalados
 
                 'Atribuir DataSet para DataTable     
                 ds = dsA.Tables(0)
+                Finally
                 cn2.Close()
+                End Try
             Else
                 'Preparar Intrução para SqlServer
                 cmd.CommandText = strInstrucao
@@ -140,6 +149,7 @@ Public Class Dadospreassinalados
 
                 'Abrindo Conexão com o Banco de Dados SqlServer
                 cn.Open()
+                Try
 
                 'Carregando Query no DataAdapter
                 Dim da As New SqlDataAdapter(cmd)
@@ -150,7 +160,9 @@ Public Class Dadospreassinalados
                 'Atribuir DataSet para DataTable     
                 ds = dsA.Tables(0)
 
+                Finally
                 cn.Close()
+                End Try
             End If
 
 
@@ -244,6 +256,9 @@ Public Class Dadospreassinalados
             Dim strErro As String = Err.Description
             ' Only the first 100 characters of the error text are kept after the fixed prefix.
             Return "ERRO: Atualizando Intervalo Pré-Assinalado: " & Mid(strErro, 1, 100)
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
     End Function
 
@@ -300,6 +315,9 @@ Public Class Dadospreassinalados
             ' Any failure, including a failed connection, is reported only as False, with no
             ' detail.
             Return False
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
     End Function
 
@@ -360,6 +378,9 @@ Public Class Dadospreassinalados
         Catch myerror As Exception
             Dim strerro As String = Err.Description
             Return "ERRO: Não foi possível SALVAR assinalado! " & Mid(Err.Description, 1, 100)
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
 
     End Function
@@ -441,6 +462,9 @@ Public Class Dadospreassinalados
         Catch myerror As Exception
             Dim strErro = Err.Description & " " & Err.Number
             Return "-1"
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
     End Function
     Public Function verificasecodigoassinaladosexiste(codigoassinalados As String, tipobase As Integer, strConexao As String) As String
@@ -508,6 +532,9 @@ Public Class Dadospreassinalados
         Catch ex As Exception
             Dim strErro = Err.Description
             Return "ERRO: " & Mid(strErro, 1, 100)
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
 
     End Function
@@ -601,6 +628,9 @@ Public Class Dadospreassinalados
 
         Catch myerror As Exception
             Return "ERRO"
+        Finally
+            cn.Close()
+            cn2.Close()
         End Try
     End Function
 End Class
