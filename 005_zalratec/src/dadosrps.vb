@@ -174,6 +174,8 @@ Public Class Dadosrps
         Catch ex As Exception
             Dim message As String = Err.Description
             Atualizarrps = "ERRO: Atualizando rps: " & Mid(message, 1, 100)
+            cn.Close()
+            comm.Close()
         End Try
 ' The label sits after End Try, so the MySQL path leaves without touching the SQL Server command.
 finalizar:
@@ -190,7 +192,7 @@ finalizar:
         Dim Tabela As New DataTable
         Dim Database As New DataSet
         Try
-            strInstrucao = "SELECT codigo, nome FROM rps"
+            strInstrucao = "SELECT codigo, nomecliente AS nome FROM rps"
             If tipobase = "2" Then
                 cmz.CommandText = strInstrucao
                 cmz.Connection = comm
@@ -772,7 +774,7 @@ finalizar:
                 strInstrucao = "SELECT * FROM rps where TsNumeroNfse like @busca"
                 valorbusca = "%" & strbusca & "%"
             Case 3
-                strInstrucao = "SELECT * FROM rps where TsNumeroRps like @busca OR email2 like @busca "
+                strInstrucao = "SELECT * FROM rps where TsNumeroRps like @busca "
                 valorbusca = "%" & strbusca & "%"
         End Select
 
@@ -1327,8 +1329,9 @@ finalizar:
 
     ''' <summary>
     ''' Queries the city service for one stored RPS. A modorps of 0, or any value other than 1, does
-    ''' nothing and returns an empty string. Mode 1 sends a query built from the stored RPS number,
-    ''' series and type. The result is the reply text from the service or a message in Portuguese.
+    ''' nothing and returns an empty string. Mode 1 sends a query built from the stored RPS number
+    ''' and type, with the fixed series the RPS files are written with. The result is the reply text
+    ''' from the service or a message in Portuguese.
     ''' </summary>
     Function ConsultaWebservicesRPS(ByVal modorps As String, ByVal codigorps As String, ByVal tipobase As String, ByVal strConexao As String, ByVal caminhopadrao As String) As String
         Dim listaretorno As New List(Of String)
@@ -1341,10 +1344,10 @@ finalizar:
         End If
 
         ' Positions follow the fixed column order of Retornadadosrps: 3 is codcliente, 13 is
-        ' TsNumeroRps, 14 is TsSerieRps and 15 is TsTipoRps.
+        ' TsNumeroRps and 15 is TsTipoRps. The series is the fixed one the RPS files are sent with.
         Dim codcliente As String = listaretorno(3)
         Dim numerosubstituicao As String = listaretorno(13)
-        Dim serierps As String = listaretorno(14)
+        Dim serierps As String = "UNICA"
         Dim numeroultimolote As String = listaretorno(15)
         If numeroultimolote = "" Or IsNumeric(numeroultimolote) = False Then numeroultimolote = "0"
         ' The stored TsTipoRps is raised by one before use, so a stored "1" becomes "2". A blank
@@ -1365,7 +1368,8 @@ finalizar:
             Case "0" 'não emitir rps
 
             Case "1" ' emitir 1 rps por vez a medida que encontrar rps a emitir
-                Dim nrsubstituido As String = Int(numerosubstituicao)
+                Dim nrsubstituido As String = ""
+                If numerosubstituicao.Trim <> "" Then nrsubstituido = Int(numerosubstituicao)
                 If nrsubstituido = "" Then
                     ConsultaWebservicesRPS = "Número do RPS Obrigatório!"
                     Exit Function
@@ -1640,6 +1644,7 @@ finalizar:
         End If
         Dim codificacao As Encoding = Encoding.GetEncoding("UTF-8")
         Dim objetoXML As XmlTextWriter = New XmlTextWriter(Caminho, codificacao)
+        Try
         objetoXML.WriteStartDocument()
         objetoXML.Formatting = Formatting.Indented
         objetoXML.WriteStartElement("", "GerarNfseEnvio", "")
@@ -1847,7 +1852,7 @@ finalizar:
         objetoXML.WriteEndElement()
         objetoXML.WriteElementString("IssRetido", issretido)
         If issretido = 1 Then objetoXML.WriteElementString("ResponsavelRetencao", "1") 'retido pelo tomador
-        If codigoitem = "" Then
+        If codigoitem.Replace(".", "").Trim = "" Then
             GerarArquivoUNICORPS = "Código da Atividade Fiscal não configurado!" & vbCr & "Ajuste nas confingurações de RPS."
             Exit Function
         End If
@@ -1981,6 +1986,9 @@ finalizar:
         ' Close ends every element still open, here the outer Rps and the root.
         objetoXML.Close()
         GerarArquivoUNICORPS = Caminho
+        Finally
+            objetoXML.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Stores a lot record through Dadossubcadastros with tipo 6, the lot number as descricao, and
@@ -2199,13 +2207,14 @@ finalizar:
         End If
         Dim codificacao As Encoding = Encoding.GetEncoding("UTF-8")
         Dim objetoXML As XmlTextWriter = New XmlTextWriter(Caminho, codificacao)
+        Try
         objetoXML.WriteStartDocument()
         objetoXML.Formatting = Formatting.Indented
         objetoXML.WriteStartElement("", "EnviarLoteRpsEnvio", "")
         objetoXML.WriteAttributeString("xmlns", "", Nothing, "http://www.abrasf.org.br/nfse.xsd")
         ' The dash goes before the last character once here, so "1234567" becomes "123456-7". The
         ' same check inside the loop finds the dash and leaves the value alone.
-        If InStr(Dadosempresa, "-") = 0 Then
+        If Dadosempresa <> "" AndAlso InStr(Dadosempresa, "-") = 0 Then
             Dadosempresa = Mid(Dadosempresa, 1, Dadosempresa.Length - 1) & "-" & Mid(Dadosempresa, Dadosempresa.Length)
         End If
         objetoXML.WriteStartElement("LoteRps", "")
@@ -2449,7 +2458,7 @@ finalizar:
                 objetoXML.WriteElementString("IssRetido", issretido)
                 If issretido = 1 Then objetoXML.WriteElementString("ResponsavelRetencao", "1") 'retido pelo tomador
                 Dim codmunserv As String = codcnaeempresa
-                If codigoitem = "" Then
+                If codigoitem.Replace(".", "").Trim = "" Then
                     GerarLOTERPS = "ERRO: Código da Atividade Fiscal não configurado!" & vbCr & "Ajuste nas confingurações de RPS."
                     Exit Function
                 End If
@@ -2613,6 +2622,9 @@ finalizar:
         objetoXML.Close()
 
         GerarLOTERPS = Caminho
+        Finally
+            objetoXML.Close()
+        End Try
     End Function
 
     ''' <summary>
