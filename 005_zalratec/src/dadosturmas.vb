@@ -89,20 +89,26 @@ Public Class Dadosturmas
                 cmdMYSQL.Connection = conMYSQL
                 cmdMYSQL.Parameters.AddWithValue("@codigo", codigoturma)
                 conMYSQL.Open()
-                Dim daTADATA = New MySqlConnector.MySqlDataAdapter(cmdMYSQL)
-                daTADATA.Fill(ds)
-                dtbTABELA = ds.Tables(0)
-                conMYSQL.Close()
+                Try
+                    Dim daTADATA = New MySqlConnector.MySqlDataAdapter(cmdMYSQL)
+                    daTADATA.Fill(ds)
+                    dtbTABELA = ds.Tables(0)
+                Finally
+                    conMYSQL.Close()
+                End Try
             Else
 
                 cmdSQLSERVER.CommandText = strInstrucao
                 cmdSQLSERVER.Connection = conSQLSERVER
                 cmdSQLSERVER.Parameters.AddWithValue("@codigo", codigoturma)
                 conSQLSERVER.Open()
-                Dim daTADATA = New System.Data.SqlClient.SqlDataAdapter(cmdSQLSERVER)
-                daTADATA.Fill(ds)
-                dtbTABELA = ds.Tables(0)
-                conSQLSERVER.Close()
+                Try
+                    Dim daTADATA = New System.Data.SqlClient.SqlDataAdapter(cmdSQLSERVER)
+                    daTADATA.Fill(ds)
+                    dtbTABELA = ds.Tables(0)
+                Finally
+                    conSQLSERVER.Close()
+                End Try
             End If
 
             ' The list has a fixed layout of 33 items that callers read by index. Item 0 is
@@ -234,19 +240,25 @@ Public Class Dadosturmas
                 cmdMYSQL.CommandText = strInstrucao
                 cmdMYSQL.Connection = conMYSQL
                 conMYSQL.Open()
-                Dim daTADATA = New MySqlConnector.MySqlDataAdapter(cmdMYSQL)
-                daTADATA.Fill(ds)
-                dtbTABELA = ds.Tables(0)
-                conMYSQL.Close()
+                Try
+                    Dim daTADATA = New MySqlConnector.MySqlDataAdapter(cmdMYSQL)
+                    daTADATA.Fill(ds)
+                    dtbTABELA = ds.Tables(0)
+                Finally
+                    conMYSQL.Close()
+                End Try
             Else
 
                 cmdSQLSERVER.CommandText = strInstrucao
                 cmdSQLSERVER.Connection = conSQLSERVER
                 conSQLSERVER.Open()
-                Dim daTADATA = New System.Data.SqlClient.SqlDataAdapter(cmdSQLSERVER)
-                daTADATA.Fill(ds)
-                dtbTABELA = ds.Tables(0)
-                conSQLSERVER.Close()
+                Try
+                    Dim daTADATA = New System.Data.SqlClient.SqlDataAdapter(cmdSQLSERVER)
+                    daTADATA.Fill(ds)
+                    dtbTABELA = ds.Tables(0)
+                Finally
+                    conSQLSERVER.Close()
+                End Try
             End If
             ' An empty table gives a one-item list holding "NAOENCONTRADO" instead of an empty
             ' list.
@@ -412,11 +424,14 @@ Public Class Dadosturmas
             ' Only the first 100 characters of the error text are kept. Mid returns the whole text
             ' when it is shorter.
             Return "ERRO: Atualizando Usuário: " & Mid(tx, 1, 100)
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
         End Try
     End Function
 
     ''' <summary>
-    ''' There is no Try here, unlike the other methods, so a failed connection or statement raises
+    ''' There is no Catch here, unlike the other methods, so a failed connection or statement raises
     ''' the exception to the caller. Deleting a codigo that does not exist changes nothing and
     ''' raises no error.
     ''' </summary>
@@ -428,6 +443,7 @@ Public Class Dadosturmas
         Dim cmdMYSQL As New MySqlConnector.MySqlCommand(strInstrucao, conMYSQL)
 
         strInstrucao = "DELETE FROM turmas WHERE codigo = @codigo"
+        Try
         If tipobase = "2" Then
             cmdMYSQL.CommandText = strInstrucao
             cmdMYSQL.Connection = conMYSQL
@@ -443,6 +459,10 @@ Public Class Dadosturmas
             cmdSQLSERVER.ExecuteNonQuery()
             conSQLSERVER.Close()
         End If
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -564,6 +584,9 @@ Public Class Dadosturmas
             Dim tx As String
             tx = Err.Description
             Return "ERRO: Não foi possível SALVAR turma! " & Mid(Err.Description, 1, 100)
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
         End Try
 
 
@@ -621,6 +644,9 @@ Public Class Dadosturmas
             ' Any failure returns -1, including a value that Convert.ToInt32 cannot parse. The
             ' error text is not passed back.
             Return "-1"
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
         End Try
     End Function
 
@@ -667,12 +693,15 @@ Public Class Dadosturmas
             Dim tx As String
             tx = Err.Description
             Return "ERRO: " & Mid(tx, 1, 100)
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
         End Try
     End Function
 
     ''' <summary>
     ''' Returns pairs of entries per row (descricao, then codigo): tipobusca 0 searches the
-    ''' descricao, 1 the codigo. There is no Try, so database errors reach the caller.
+    ''' descricao, 1 the codigo. There is no Catch, so database errors reach the caller.
     ''' </summary>
     Public Function Localizarturmas(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
         Dim dtbTABELA As New DataTable
@@ -693,6 +722,7 @@ Public Class Dadosturmas
             valorbusca = strbusca
         End If
 
+        Try
         If tipobase = "2" Then
 
             cmdMYSQL.CommandText = strInstrucao
@@ -714,6 +744,10 @@ Public Class Dadosturmas
             dtbTABELA = ds.Tables(0)
             conSQLSERVER.Close()
         End If
+        Finally
+            conMYSQL.Dispose()
+            conSQLSERVER.Dispose()
+        End Try
 
         For Each dwTABELA As DataRow In dtbTABELA.Rows
             listadados.Add(dwTABELA("descricao").ToString())
