@@ -38,6 +38,7 @@ Public Class ZalratecBibliotecaTests
         esperado(1) = "05/03/2024 00:00:00"
         Assert.Equal(esperado, dados.Retornadadosvendas("1", "", 2, con, False))
         Assert.Equal({"nomecliente", "1", "cnpjcliente", "05/03/2024 00:00:00", "codusuario"}, dados.Localizarvendas(0, "cliente", 2, con))
+        Assert.Equal("nomecliente", dados.Consultarvendas(2, con).Rows(0)("nome"))
 
         Assert.True(IsNumeric(dados.SalvarItemVenda("1", "S", "7", "Corte", 12.5, 1, "789", "2", "25,00", "5", "UN", 2, con)))
         Dim itens As DataTable = dados.Carregalistavendas("1", Nothing, "2", con)
@@ -98,6 +99,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("1", dados.AtualizarNFE(nota, 2, con))
         Assert.Equal("1", dados.AtualizarClientenanfe("1", "Ana", "9", "123", 2, con))
         Assert.Equal({"Ana", "9", "150,00", "123", "0"}, Sql(con, "SELECT nomecliente, codcliente, valorfinal, cnpjcliente, aberto FROM nfe"))
+        Assert.Equal("Ana", dados.Consultarnfe(2, con).Rows(0)("nome"))
 
         Assert.Equal("1", dados.SalvarItemVenda("1", "S", "7", "Corte", "12,50", 1, "789", "2", "25,00", "5", "UN", 2, con))
         Assert.Equal({"1", "1", "S", "7", "Corte", "12,50", "1", "789", "2", "25,00", "5", "UN"},
@@ -362,10 +364,13 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(Campos("1 datacadastro razaosocial 1 1 fantasia ie im cnpj responsavel codexterno cep estado logradouro numero complemento bairro municipio codmunicipio cep1 estado1 logradouro1 numero1 complemento1 bairro1 municipio1 codmunicipio1 tel3 tel2 tel1 tel email2 email1 email fundacao suframa pais codpais banco codbanco agencia conta operacao limcred 1 obs comissaoservicos comissaoprodutos"),
                      dados.Retornadadosrevendedores("1", 2, con))
         Assert.Equal(Campos("razaosocial 1 cnpj email"), dados.Localizarrevendedores(0, "razao", 2, con))
+        Assert.Equal("razaosocial", dados.Consultarrevendedores(2, con).Rows(0)("nome"))
 
         revendedor.obs = "regional"
+        revendedor.codpais = "1058"
         Assert.Equal("1", dados.Atualizarrevendedores(revendedor, 2, con))
         Assert.Equal("regional", dados.Retornadadosrevendedores("1", 2, con)(45))
+        Assert.Equal("1058", dados.Retornadadosrevendedores("1", 2, con)(37))
 
         Assert.True(dados.Excluirrevendedores(1, 2, con))
         Assert.Equal("0", dados.verificasecodigorevendedoresexiste("1", 2, con))
@@ -452,6 +457,7 @@ Public Class ZalratecBibliotecaTests
 
         produto.obs = "frágil"
         Assert.Equal("1", dados.Atualizarprodutos(produto, 2, con))
+        Assert.Equal("1", dados.Atualizarprodutos(produto, 2, con & ";port=3306"))
         Assert.Equal("frágil", dados.Retornadadosprodutos("1", 2, con, False, False)(35))
 
         Assert.True(dados.Excluirprodutos(1, 2, con))
