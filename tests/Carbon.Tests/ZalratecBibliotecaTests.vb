@@ -508,6 +508,11 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("https://rj-novafriburgo-pm-nfs.cloud.el.com.br//paginas/sistema/autenticacaoNota.jsf?cpfCnpj=12345678000195&chave=ABC",
                      util.RetornaLinkNotaMunicipio("012.345.678/0001-95", "RJNOVAFRIBURGO", "ABC"))
         Assert.Equal({"SVRS", "SP3"}, {util.retornasiglaWS("RJ"), util.retornasiglaWS("")})
+
+        Dim remessa As String = Path.GetTempFileName()
+        File.WriteAllText(remessa, "HEADER" & vbCrLf & vbCrLf & "TRAILER" & vbCrLf)
+        Assert.True(util.AjustarDetalhesAdicionaisdoArquivo(remessa, 1, "", "0"))
+        Assert.Contains("TRAILER", File.ReadAllText(remessa))
     End Sub
 
     <Fact>
@@ -520,6 +525,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(400, usuarios.Retornalistapermissoesdousuario("2", 2, con).Count)
         Dim empresa = New Dadosempresas().Retornadadosempresas("1", 2, con)
         Assert.Equal({"Oficina Lima", "12.345.678/0001-95"}, {empresa(1), empresa(8)})
+        Assert.False(New Utilitarios().CriarUsuariosIniciaisMySql(con, "2", "Ana Lima", "Oficina Lima", "12.345.678/0001-95"))
     End Sub
 
     <Fact>
