@@ -168,9 +168,9 @@ Public Class ZalratecBibliotecaTests
         Dim con As String = BaseComRps()
         Dim pasta As String = PastaNova()
         Dim dados As New Dadosrps
-        ' O serviço (stubs/NFSePMNF2021.vb) devolve o texto do pedido: número sem zeros, série,
-        ' tipo do RPS mais um e o CNPJ da empresa 1 só com dígitos.
-        Assert.Equal("12A212345678000195", dados.ConsultaWebservicesRPS("1", "1", "2", con, pasta))
+        ' O serviço (stubs/NFSePMNF2021.vb) devolve o texto do pedido: número sem zeros, a série UNICA
+        ' com que os arquivos enviam o RPS, tipo do RPS mais um e o CNPJ da empresa 1 só com dígitos.
+        Assert.Equal("12UNICA212345678000195", dados.ConsultaWebservicesRPS("1", "1", "2", con, pasta))
         Assert.Equal("", dados.ConsultaWebservicesRPS("0", "1", "2", con, pasta))
         Assert.Equal("Não foi possível Ler dados do RPS código: 9", dados.ConsultaWebservicesRPS("1", "9", "2", con, pasta))
         ' Cancelamento: número da NFS-e, CNPJ, inscrição municipal sem pontos e traços, município
