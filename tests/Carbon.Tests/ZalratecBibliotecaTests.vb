@@ -130,6 +130,8 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal({"Ana", "55", "1", "7", "chave", "link"}, {lido(4), lido(7), lido(10), lido(38), lido(50), lido(52)})
         Assert.Equal({"Ana", "1", "55", "TsNumeroRps"}, dados.Localizarrps(0, "An", 2, con))
         Assert.Equal({"ERRO", "Busca por Código deve ser Numérica"}, dados.Localizarrps(1, "x", 2, con))
+        Assert.Equal({"Ana", "1", "55", "TsNumeroRps"}, dados.Localizarrps(3, "NumeroRps", 2, con))
+        Assert.Equal("Ana", dados.Consultarrps(2, con).Rows(0)("nome"))
 
         Assert.True(dados.Excluirrps(1, 2, con))
         Assert.Equal("0", dados.verificasecodigorpsexiste("1", 2, con))
@@ -176,6 +178,8 @@ Public Class ZalratecBibliotecaTests
         ' Cancelamento: número da NFS-e, CNPJ, inscrição municipal sem pontos e traços, município
         ' e o motivo guardado mais um.
         Assert.Equal("34512345678000195123456733034012", dados.CancelarNotaEmitida("1", pasta, "2", con, ""))
+        Sql(con, "UPDATE rps SET TsNumeroRps = ''")
+        Assert.Equal("Número do RPS Obrigatório!", dados.ConsultaWebservicesRPS("1", "1", "2", con, pasta))
     End Sub
 
     <Fact>
@@ -200,6 +204,12 @@ Public Class ZalratecBibliotecaTests
         Dim valorlote = Function(nome As String) lote.Descendants().First(Function(e) e.Name.LocalName = nome).Value
         Assert.Equal({"6", "1", "12", "3.5"}, {valorlote("NumeroLote"), valorlote("QuantidadeRps"), valorlote("Numero"), valorlote("Aliquota")})
         Assert.StartsWith("ERRO", dados.GerarLOTERPS(New ListView, pasta, "2", con))
+        ' Sem inscrição municipal o lote sai assim mesmo; sem código de tributação vem o aviso.
+        Sql(con, "UPDATE empresas SET im = ''")
+        Assert.EndsWith(".xml", dados.GerarLOTERPS(lista, pasta, "2", con))
+        Sql(con, "UPDATE rps SET tsCodigoTributacao = ''")
+        Assert.StartsWith("Código da Atividade Fiscal", dados.GerarArquivoUNICORPS("1", "1", "2", con, pasta))
+        Assert.StartsWith("ERRO: Código da Atividade Fiscal", dados.GerarLOTERPS(lista, pasta, "2", con))
     End Sub
 
     <Fact>
