@@ -118,6 +118,10 @@ Public Class BancoDeDadosTests
         Dim dados As New Dadospreassinalados
         Assert.Equal("1", dados.GravarPreassinalado(1, "1", "Almoço", "13:00", "12:00", "2", con))
         Assert.Equal({"1", "Almoço", "12:00", "13:00"}, dados.Retornadadopreassinalados("1", 2, con))
+        ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.GravarPreassinalado(1, "1", "Almoço", "13:00", "12:00", "2", uma))
+        Assert.Equal("1", dados.verificasecodigoassinaladosexiste("1", 2, uma))
     End Sub
 
     <Fact>
@@ -194,6 +198,10 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarturma(Preenchido(Of Dadosturmas.turmasObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro codfuncionario descricao nomefuncionario entrada saida totalclientes True True True True True True True entrada0 saida0 entrada1 saida1 entrada2 saida2 entrada3 saida3 entrada4 saida4 entrada5 saida5 entrada6 saida6 entrada7 saida7 entrada8 saida8"),
                      dados.Retornadadosturma("1", 2, con))
+        ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.Gravarturma(Preenchido(Of Dadosturmas.turmasObj)(), 2, uma))
+        Assert.Equal("1", dados.verificasecodigoturmasexiste("1", 2, uma))
     End Sub
 
     <Fact>

@@ -242,6 +242,10 @@ Public Class ZalratecBibliotecaTests
         Dim registro = Preenchido(Of Dadosboletosregistrados.boletosregistradosObj)()
         Assert.Equal("1", dados.Gravarturma(registro, 2, con))
         Assert.StartsWith("ERRO", dados.Gravarturma(registro, 2, con))
+        ' O código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.Gravarturma(registro, 2, uma))
+        Assert.Equal("1", dados.verificasecodigoboletosregistradosexiste("1", 2, uma))
         Assert.Equal(Campos("1 datacadastro codfuncionario descricao nomefuncionario entrada saida totalclientes True True True True True True True entrada0 saida0 entrada1 saida1 entrada2 saida2 entrada3 saida3 entrada4 saida4 entrada5 saida5 entrada6 saida6 entrada7 saida7 entrada8 saida8"),
                      dados.Retornadadosturma("1", 2, con))
 
