@@ -216,7 +216,7 @@ Public Class Dadoscontasapagar
         Dim ds As New DataSet
 
         Try
-            Me.strInstrucao = "SELECT codigo, nome FROM contasapagar"
+            Me.strInstrucao = "SELECT codigo, nomefornecedor AS nome FROM contasapagar"
 
             If tipobase = "2" Then
                 mysqlcmd.CommandText = Me.strInstrucao
@@ -666,8 +666,7 @@ Public Class Dadoscontasapagar
     ''' <summary>
     ''' tipobusca picks the column: 0 nome, 1 codigo, 2 telefone, 3 cpf, 4 pis, 5 barras, 6 banco.
     ''' It returns 7 strings per row in that same order, except that codigo comes second and nome
-    ''' first. On an exception it returns whatever was collected before the failure, possibly an
-    ''' empty list, with no "ERRO" marker.
+    ''' first. On an exception it returns "ERRO" and the message.
     ''' </summary>
     Public Function Localizarcontasapagar(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
         Dim contasapagar As New Dadoscontasapagar
@@ -749,6 +748,9 @@ Public Class Dadoscontasapagar
             Return resultado
 
         Catch ex As Exception
+            resultado.Clear()
+            resultado.Add("ERRO")
+            resultado.Add(Err.Description)
             Localizarcontasapagar = resultado
         End Try
 

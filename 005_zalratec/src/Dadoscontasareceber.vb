@@ -439,8 +439,10 @@ Public Class Dadoscontasareceber
 
 
         Catch ex As Exception
-            ' On failure, whatever was collected so far comes back with no error marker. The list
-            ' may be empty or hold only some rows.
+            ' A failure returns "ERRO" and the message, as the non-numeric code check does.
+            objlista.Clear()
+            objlista.Add("ERRO")
+            objlista.Add(Err.Description)
             Return objlista
         End Try
 
