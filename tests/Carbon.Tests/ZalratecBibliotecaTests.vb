@@ -268,6 +268,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("1", dados.Gravarcontasapagar(conta, 2, con))
         Assert.Equal(Campos("1 datacadastro vencimento valor codigodebarras descricao 0 1 tipoconta codfornecedor titularbanco nomebanco codbanco agencia conta codcliente codrastreio 1 datapagamento codusuario 2 formadepagamento origem codorigem valorpago referencia"),
                      dados.Retornadadoscontasapagar("1", 2, con, True))
+        Assert.Equal("nomefornecedor", dados.Consultarcontasapagar(2, con).Rows(0)("nome"))
 
         conta.descricao = "aluguel"
         Assert.Equal("1", dados.Atualizarcontasapagar(conta, 2, con))
