@@ -19,6 +19,10 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarusuario(u, 2, con))
         Assert.Equal({"1", "Ana Lima", "01/02/2024", "0", "03/04/1990", "7", "111.222.333-44", "1", "segredo"},
                      dados.Retornadadosusuario("1", 2, con))
+        ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.Gravarusuario(u, 2, uma))
+        Assert.Equal("1", dados.verificasecodigousuariosexiste("1", 2, uma))
     End Sub
 
     <Fact>
@@ -189,6 +193,10 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarservico(Preenchido(Of Dadosservicos.servicosObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro nome valor codigodebarras 1 codserv codex mercosul genero obs 2 proposta contrato descricao acesso site 2 aliquota 2 2 tipoitem"),
                      dados.Retornadadosservicos("1", 2, con, False, False))
+        ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.Gravarservico(Preenchido(Of Dadosservicos.servicosObj)(), 2, uma))
+        Assert.Equal("1", dados.verificasecodigoservicosexiste("1", 2, uma))
     End Sub
 
     <Fact>
@@ -211,6 +219,10 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravaragendamentos(Preenchido(Of Dadosagendamentos.agendamentosObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro horario codcliente nomecliente dataconsulta codfuncionario nomefuncionario 2 tipoconsulta codconvenio horafim codservico"),
                      dados.Retornadadosagendamentos("1", 2, con))
+        ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
+        Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
+        Assert.StartsWith("ERRO", dados.Gravaragendamentos(Preenchido(Of Dadosagendamentos.agendamentosObj)(), 2, uma))
+        Assert.Equal("1", dados.Retornadadosagendamentos("1", 2, uma)(0))
     End Sub
 
     <Fact>
