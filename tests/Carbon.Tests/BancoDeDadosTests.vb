@@ -219,6 +219,7 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravaragendamentos(Preenchido(Of Dadosagendamentos.agendamentosObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro horario codcliente nomecliente dataconsulta codfuncionario nomefuncionario 2 tipoconsulta codconvenio horafim codservico"),
                      dados.Retornadadosagendamentos("1", 2, con))
+        Assert.Equal("nomecliente", dados.Consultaragendamentos(2, con).Rows(0)("nome"))
         ' Um código repetido não prende a conexão: com uma só no pool, a consulta seguinte ainda a obtém.
         Dim uma As String = con & ";Max Pool Size=1;Connect Timeout=2"
         Assert.StartsWith("ERRO", dados.Gravaragendamentos(Preenchido(Of Dadosagendamentos.agendamentosObj)(), 2, uma))
