@@ -84,7 +84,7 @@ Public Class ColetaDePontoTests
         End Select
     End Function
 
-    ' ---------- 64: digital, com cada um dos três leitores (opção 02) ----------
+    ' ---------- digital, com cada um dos três leitores (opção 02) ----------
 
     <Theory>
     <InlineData(1, "Funcionário Não Localizado")>
@@ -119,7 +119,7 @@ Public Class ColetaDePontoTests
         Assert.True(Espera(Function() tela.lblstatus.Text = "Funcionário Não Localizado"))
     End Sub
 
-    ' ---------- 65: crachá digitado ou lido (opções 03 e 04) ----------
+    ' ---------- crachá digitado ou lido (opções 03 e 04) ----------
 
     <Fact>
     Public Sub Cracha_CodigoComEnterMarcaOPontoECodigoDesconhecidoERecusado()
@@ -139,7 +139,7 @@ Public Class ColetaDePontoTests
         Assert.StartsWith("CÓDIGO DE BARRAS|IP=", marcacao(4))
     End Sub
 
-    ' ---------- 66: cartão de proximidade numa porta serial (opção 138, porta na opção 112) ----------
+    ' ---------- cartão de proximidade numa porta serial (opção 138, porta na opção 112) ----------
 
     <Fact>
     Public Sub Proximidade_PortaQueNaoAbreEAvisadaNaTela()
@@ -172,7 +172,7 @@ Public Class ColetaDePontoTests
         Assert.StartsWith("CARTÃO DE PROXIMIDADE", Marcacoes()(4))
     End Sub
 
-    ' ---------- 67: a marcação e suas regras ----------
+    ' ---------- a marcação e suas regras ----------
 
     <Fact>
     Public Sub Marcacao_IntervaloMinimoEntreMarcacoesDaOpcao10()
@@ -283,7 +283,7 @@ Public Class ColetaDePontoTests
         Assert.Equal(12, Marcacoes().Count)
     End Sub
 
-    ' ---------- 68: o que segue a marcação ----------
+    ' ---------- o que segue a marcação ----------
 
     <Fact>
     Public Sub AposMarcar_ComprovanteAssinadoPorEmailImpressoraESom()
@@ -349,7 +349,7 @@ Public Class ColetaDePontoTests
         Assert.Equal("7", Marcacoes()(3))
     End Sub
 
-    ' ---------- 69: marcações offline ----------
+    ' ---------- marcações offline ----------
 
     <Fact>
     Public Sub Offline_MarcacaoGuardadaSemOBancoSobeNaAberturaSeguinteEDuplicadaEDescartada()
@@ -396,7 +396,7 @@ Public Class ColetaDePontoTests
         Assert.Equal("Ponto Já Marcado!", tela.lblstatus.Text)
     End Sub
 
-    ' ---------- 70: bandeja, sair e detectar sensor ----------
+    ' ---------- bandeja, sair e detectar sensor ----------
 
     <Fact>
     Public Sub Bandeja_EscEscondeIconeMostraSairFechaEDetectarSensorAbreOPainel()

@@ -128,7 +128,7 @@ Public Class FerramentasDoPontoTests
         Return j.listatemporeal.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text & " " & i.SubItems(4).Text).ToArray
     End Function
 
-    ' ---------- 71, 72: ponto em tempo real ----------
+    ' ---------- ponto em tempo real ----------
 
     <Fact>
     Public Sub TempoReal_PresentesEAusentesDeHojePorEmpresaEOFuncionarioAberto()
@@ -175,7 +175,7 @@ Public Class FerramentasDoPontoTests
         Assert.Contains("ANA", File.ReadAllText(App_Path() & "MarcaçõesdePontoemTempoReal111_111.html"))
     End Sub
 
-    ' ---------- 73 a 77: ajuste de ponto ----------
+    ' ---------- ajuste de ponto ----------
 
     <Fact>
     Public Sub AjusteDePonto_MarcacoesEHorarioDoDiaClicado()
@@ -296,7 +296,7 @@ Public Class FerramentasDoPontoTests
         Assert.True(Espera(Function() novos().Any, 30))
     End Sub
 
-    ' ---------- 78: justificativas ----------
+    ' ---------- justificativas ----------
 
     <Fact>
     Public Sub Justificativa_DeUmFuncionarioNumDia_ListaAbreModificaLocalizaEExclui()
@@ -371,7 +371,7 @@ Public Class FerramentasDoPontoTests
                      Enumerable.Range(0, linhas.Count \ 11).Select(Function(i) String.Join("|", {2, 3, 4, 5, 7, 8}.Select(Function(k) linhas(i * 11 + k)))).OrderBy(Function(x) x))
     End Sub
 
-    ' ---------- 79: banco de horas ----------
+    ' ---------- banco de horas ----------
 
     <Fact>
     Public Sub BancoDeHoras_DataInicialAnaliseDoSaldoEImpressao()

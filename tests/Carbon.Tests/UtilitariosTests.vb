@@ -192,9 +192,9 @@ Public Class UtilitariosTests
         Return Mid("0x" & String.Concat(par.SignHash(hash, CryptoConfig.MapNameToOID("SHA1")).Select(Function(b) b.ToString())), 1, 100)
     End Function
 
-    ' ==================== N. Utilitários (FrmMensagens) ====================
+    ' ==================== Utilitários (FrmMensagens) ====================
 
-    ' 90: dois arquivos AFD de uma vez; as marcações do PIS cadastrado gravadas com origem 3 e o número de série
+    ' dois arquivos AFD de uma vez; as marcações do PIS cadastrado gravadas com origem 3 e o número de série
     ' do REP; o PIS sem cadastro só apontado na árvore de resultados.
     <Fact>
     Public Sub ImportarAFD_DoisArquivos_MarcacoesDoPISCadastradoComOrigem3()
@@ -219,7 +219,7 @@ Public Class UtilitariosTests
         Assert.True(tela.CMdinicianovaimportacao.Visible)
     End Sub
 
-    ' 90: o período e o PIS escolhidos filtram as linhas; uma marcação já gravada não é gravada de novo.
+    ' o período e o PIS escolhidos filtram as linhas; uma marcação já gravada não é gravada de novo.
     <Fact>
     Public Sub ImportarAFD_FiltrosDePeriodoEPIS_EMarcacaoJaIncluida()
         Funcionario(1, "ANA LIMA", "123.45678.90-1")
@@ -251,7 +251,7 @@ Public Class UtilitariosTests
         End Using
     End Sub
 
-    ' 90: com o cadastro rápido marcado, o PIS sem cadastro vira um funcionário com o nome digitado e a
+    ' com o cadastro rápido marcado, o PIS sem cadastro vira um funcionário com o nome digitado e a
     ' importação recomeça com ele; a marcação lida antes dele é gravada uma vez só.
     <Fact>
     Public Sub ImportarAFD_PISDesconhecido_CadastroRapidoEReinicio()
@@ -269,7 +269,7 @@ Public Class UtilitariosTests
         Assert.Equal({"04/03/2024 07:00 1", "04/03/2024 08:00 2", "04/03/2024 12:00 2"}, Marcacoes().Select(Function(m) m(1) & " " & m(2) & " " & m(3)))
     End Sub
 
-    ' 90: por matrícula, o número lido da coluna 31 em diante acha o funcionário pelo crachá.
+    ' por matrícula, o número lido da coluna 31 em diante acha o funcionário pelo crachá.
     <Fact>
     Public Sub ImportarAFD_PorMatricula()
         Funcionario(4, "DORA MELO", barras:="4521")
@@ -285,7 +285,7 @@ Public Class UtilitariosTests
         Assert.Contains(tela.resultados.Nodes.Cast(Of TreeNode), Function(n) n.Text.Contains(": 00000009999 - linha3 : Realizar Cadastro no Sistema"))
     End Sub
 
-    ' 90: com a opção 195, cada marcação gravada manda a confirmação ao e-mail do funcionário.
+    ' com a opção 195, cada marcação gravada manda a confirmação ao e-mail do funcionário.
     <Fact>
     Public Sub ImportarAFD_Opcao195_ConfirmacaoPorEmail()
         Funcionario(1, "ANA LIMA", "123.45678.90-1", email:="ana@empresa.example")
@@ -301,7 +301,7 @@ Public Class UtilitariosTests
         Assert.Contains(Mensagens(caixa), Function(m) m.Item2.Contains("DATA: 04/03/2024 HORA: 12:00"))
     End Sub
 
-    ' 91: o AEJ da empresa no período: cabeçalho, funcionários, horários, marcações em entrada/saída, banco de
+    ' o AEJ da empresa no período: cabeçalho, funcionários, horários, marcações em entrada/saída, banco de
     ' horas, trailer com as contagens, assinado com o certificado do CNPJ.
     <Fact>
     Public Sub GerarAEJ_EmpresaEPeriodo_AssinadoComOCertificado()
@@ -338,7 +338,7 @@ Public Class UtilitariosTests
         Assert.False(tela.FrameCNPJCertificado.Visible)
     End Sub
 
-    ' 92: o AFD com o CRC-16 no fim de cada linha de registro; sem certificado do CNPJ o arquivo fica sem
+    ' o AFD com o CRC-16 no fim de cada linha de registro; sem certificado do CNPJ o arquivo fica sem
     ' assinatura e a tela pede o CNPJ do certificado.
     <Fact>
     Public Sub GerarAFD_CRC16PorLinha_SemCertificadoPedeOCNPJ()
@@ -374,7 +374,7 @@ Public Class UtilitariosTests
         Assert.Equal(0, CInt(CRC16.ComputeChecksum({})))
     End Sub
 
-    ' 93 e 94: a base offline recebe usuários e funcionários; a marcação feita offline vai para o servidor e sai
+    ' a base offline recebe usuários e funcionários; a marcação feita offline vai para o servidor e sai
     ' da base local, e a que o servidor já tem só sai da base local.
     <Fact>
     Public Sub BaseOffline_AtualizadaEMarcacoesOfflineEnviadas()
@@ -401,7 +401,7 @@ Public Class UtilitariosTests
         Assert.Equal("Não foram encontrados registros temporários", Principal.StatusServidor.Text)
     End Sub
 
-    ' 95: o código de um funcionário excluído volta com o nome digitado; um código que existe e uma opção
+    ' o código de um funcionário excluído volta com o nome digitado; um código que existe e uma opção
     ' inválida são avisados.
     <Fact>
     Public Sub RestaurarCodigo_FuncionarioExcluido_CodigoExistenteEOpcaoInvalida()
@@ -423,7 +423,7 @@ Public Class UtilitariosTests
         End Using
     End Sub
 
-    ' 96: a assinatura do comprovante feita com o certificado do CNPJ é validada; outra não.
+    ' a assinatura do comprovante feita com o certificado do CNPJ é validada; outra não.
     <Fact>
     Public Sub ValidarComprovante_AssinaturaDoCertificado()
         Dim par = CertificadoDaEmpresa(limpezas)
@@ -446,7 +446,7 @@ Public Class UtilitariosTests
         End Using
     End Sub
 
-    ' 97: as justificativas que o usuário lançou na data são apagadas; as de outro usuário ou outra data ficam.
+    ' as justificativas que o usuário lançou na data são apagadas; as de outro usuário ou outra data ficam.
     <Fact>
     Public Sub ExcluirJustificativas_DoUsuarioNaData()
         For Each registro In {({"04/03/2024", "1"}), ({"04/03/2024", "1"}), ({"04/03/2024", "2"}), ({"05/03/2024", "1"})}
@@ -468,7 +468,7 @@ Public Class UtilitariosTests
         Assert.Equal("SELECIONE O USUÁRIO", tela.txtnomeusuario.Text)
     End Sub
 
-    ' 98: com um leitor ligado (stand-in), a detecção acha o Nitgen e grava a opção 02; sem leitor, 0.
+    ' com um leitor ligado (stand-in), a detecção acha o Nitgen e grava a opção 02; sem leitor, 0.
     <Fact>
     Public Sub DetectarSensor_GravaOTipoNaOpcao02()
         Dim dedo = Path.Combine(temporaria, "dedo")
@@ -486,7 +486,7 @@ Public Class UtilitariosTests
         Assert.Equal(0, Configuracoes.Retorna_opcaoint_padrao("02", App_Path))
     End Sub
 
-    ' 99: o QR code do link de agendamento com o CNPJ da empresa.
+    ' o QR code do link de agendamento com o CNPJ da empresa.
     <Fact>
     Public Sub QRCode_DoLinkDeAgendamento()
         Principal.ToolStripMenuItem10.PerformClick()
@@ -498,7 +498,7 @@ Public Class UtilitariosTests
         Assert.Equal(link, lido.Text)
     End Sub
 
-    ' 97: o código digitado mostra o nome do usuário.
+    ' o código digitado mostra o nome do usuário.
     <Fact>
     Public Sub ExcluirJustificativas_MostraONomeDoUsuario()
         Principal.mnuutilitarios.PerformClick()
@@ -509,7 +509,7 @@ Public Class UtilitariosTests
         Assert.Equal("MARIA GERENTE", tela.txtnomeusuario.Text)
     End Sub
 
-    ' 99: o QR code e o link ficam à vista, sem o quadro dos utilitários por cima.
+    ' o QR code e o link ficam à vista, sem o quadro dos utilitários por cima.
     <Fact>
     Public Sub QRCode_AVistaNaJanela()
         Principal.ToolStripMenuItem10.PerformClick()
@@ -520,9 +520,9 @@ Public Class UtilitariosTests
         Next
     End Sub
 
-    ' ==================== O. Configurações (FrmConfiguracoes) ====================
+    ' ==================== Configurações (FrmConfiguracoes) ====================
 
-    ' 100: as opções do ponto gravadas em config.ini e mostradas de novo ao reabrir; valores em branco ganham
+    ' as opções do ponto gravadas em config.ini e mostradas de novo ao reabrir; valores em branco ganham
     ' o padrão; desligar a coleta automática desliga a janela oculta.
     <Fact>
     Public Sub Configuracoes_OpcoesGravadasEReabertas()
@@ -547,7 +547,7 @@ Public Class UtilitariosTests
         Assert.False(tela.Chkocultajanela.Checked)
     End Sub
 
-    ' 101: num PC novo, a senha SMTP fica cifrada em config.ini e volta legível na tela; um e-mail sai pelo
+    ' num PC novo, a senha SMTP fica cifrada em config.ini e volta legível na tela; um e-mail sai pelo
     ' servidor configurado, do remetente escolhido.
     <Fact>
     Public Sub Smtp_SenhaCifradaEEmailEnviado()
@@ -576,7 +576,7 @@ Public Class UtilitariosTests
         Assert.Contains("corpo do aviso", mensagem.Item2)
     End Sub
 
-    ' 102: iniciar com o Windows grava a entrada Run; a pasta de dados escolhida passa a ser App_Path.
+    ' iniciar com o Windows grava a entrada Run; a pasta de dados escolhida passa a ser App_Path.
     <Fact>
     Public Sub IniciarComWindowsEPastaDeDados()
         Dim dados = Directory.CreateDirectory(Path.Combine(temporaria, "dados")).FullName
@@ -612,7 +612,7 @@ Public Class UtilitariosTests
         Next
     End Sub
 
-    ' 103: os setores permitidos escolhidos nos subcadastros vão para setores.dat; um setor em branco é recusado.
+    ' os setores permitidos escolhidos nos subcadastros vão para setores.dat; um setor em branco é recusado.
     <Fact>
     Public Sub SetoresPermitidos_EmSetoresDat()
         Executa(base, "INSERT INTO subcadastros (codigo, tipo, descricao) VALUES (1, 5, 'PRODUCAO'), (2, 5, 'EXPEDICAO')")
@@ -637,7 +637,7 @@ Public Class UtilitariosTests
         Assert.Equal("Lista de Setores Atualizada com Sucesso!", Principal.StatusServidor.Text)
     End Sub
 
-    ' 104: o teste do leitor de proximidade lê o cartão na porta serial escolhida; o som escolhido fica na tela.
+    ' o teste do leitor de proximidade lê o cartão na porta serial escolhida; o som escolhido fica na tela.
     <Fact>
     Public Sub LeitorDeProximidadeESom()
         Dim portas = PortasSeriais()
@@ -663,7 +663,7 @@ Public Class UtilitariosTests
         Assert.Equal(som, tela.txtcaminhosom.Text)
     End Sub
 
-    ' 105: a configuração de fábrica reescreve config.ini com os padrões, e o programa reaberto entra na
+    ' a configuração de fábrica reescreve config.ini com os padrões, e o programa reaberto entra na
     ' lista de usuários.
     <Fact>
     Public Sub RestaurarConfiguracaoDeFabrica()
@@ -681,7 +681,7 @@ Public Class UtilitariosTests
         Assert.Contains("Suporte Técnico - 2", entrada.combousuarios.Items.Cast(Of String))
     End Sub
 
-    ' 106: sem cópia no servidor do fornecedor não há o que restaurar; a cópia de config.ini vai para a tabela
+    ' sem cópia no servidor do fornecedor não há o que restaurar; a cópia de config.ini vai para a tabela
     ' configuracoes do servidor (o stand-in a guarda; o teste a apaga no fim), é trocada numa segunda cópia e
     ' volta por cima do config.ini local.
     <Fact>
@@ -712,14 +712,14 @@ Public Class UtilitariosTests
         Assert.True(Principal.MdiChildren.OfType(Of FrmConfiguracoes)().Last().Chkocultacaracter.Checked)
     End Sub
 
-    ' ==================== P. Controlador de alertas (AlertadePonto) ====================
+    ' ==================== Controlador de alertas (AlertadePonto) ====================
 
     Private Shared Function Alertas() As AlertadePonto
         Principal.ControladorDeAlertaDePontoToolStripMenuItem.PerformClick()
         Return Global.Carbon.My.MyProject.Forms.AlertadePonto
     End Function
 
-    ' 107: os horários de alerta entram e saem de alertas.dat; horário inválido ou repetido é avisado.
+    ' os horários de alerta entram e saem de alertas.dat; horário inválido ou repetido é avisado.
     <Fact>
     Public Sub Alertas_HorariosEmAlertasDat()
         Dim tela = Alertas()
@@ -752,7 +752,7 @@ Public Class UtilitariosTests
         Assert.Equal({"12:00"}, Alertas().listahorarios.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
     End Sub
 
-    ' 108: as ações do alerta (relé, porta, saída, segundos, coleta, som) gravadas em 45601-45604 e relidas.
+    ' as ações do alerta (relé, porta, saída, segundos, coleta, som) gravadas em 45601-45604 e relidas.
     <Fact>
     Public Sub Alertas_AcoesGravadasERelidas()
         Dim tela = Alertas()
@@ -775,7 +775,7 @@ Public Class UtilitariosTests
         Assert.Equal({"7", "/dev/ttyUSB0", "/tmp/alerta.wav"}, {CStr(tela.TXTtempodispositivo.Value), tela.comboporta.Text, tela.txtcaminhosom.Text})
     End Sub
 
-    ' 109: ativar grava a opção 555 e liga o relógio de alertas da tela principal; desativar desliga os dois.
+    ' ativar grava a opção 555 e liga o relógio de alertas da tela principal; desativar desliga os dois.
     <Fact>
     Public Sub Alertas_AtivarEDesativar()
         ' um alerta longe de agora, para que não dispare durante o teste
@@ -795,7 +795,7 @@ Public Class UtilitariosTests
         Assert.False(Principal.tempoalerta.Enabled)
     End Sub
 
-    ' 110: acionar o dispositivo manda FF, saída, 01 pela porta e, passados os segundos, FF, saída, 00.
+    ' acionar o dispositivo manda FF, saída, 01 pela porta e, passados os segundos, FF, saída, 00.
     <Fact>
     Public Sub Alertas_AcionarReleAgora()
         Dim portas = PortasSeriais()
@@ -813,7 +813,7 @@ Public Class UtilitariosTests
         Assert.Equal("Porta Fechada com Sucesso!", Principal.StatusServidor.Text)
     End Sub
 
-    ' 33: na hora do alerta a coleta de ponto abre só com "Abrir Coleta de Ponto" marcado (opção 45602).
+    ' na hora do alerta a coleta de ponto abre só com "Abrir Coleta de Ponto" marcado (opção 45602).
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
@@ -832,7 +832,7 @@ Public Class UtilitariosTests
         Assert.Equal(abrecoleta, Application.OpenForms.OfType(Of RecepcaoBiometrica)().Any())
     End Sub
 
-    ' 107: o Sair da aba de horários fecha a janela, como os outros Sair.
+    ' o Sair da aba de horários fecha a janela, como os outros Sair.
     <Fact>
     Public Sub Alertas_SairDaAbaDeHorariosFechaAJanela()
         Dim tela = Alertas()
