@@ -18,12 +18,12 @@ Public Class MelnoRo
 
     Function App_Path() As String
 
-        Dim strAssemblyName As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim EXEPath As String = AppDomain.CurrentDomain.BaseDirectory
         ' The trailing separator lets callers append "Fotos" directly.
-        If Mid(strAssemblyName, strAssemblyName.Length, 1) = "\" Or Mid(strAssemblyName, strAssemblyName.Length, 1) = "/" Then
-            Return strAssemblyName
+        If Mid(EXEPath, EXEPath.Length, 1) = "\" Or Mid(EXEPath, EXEPath.Length, 1) = "/" Then
+            Return EXEPath
         Else
-            Return strAssemblyName & IO.Path.DirectorySeparatorChar
+            Return EXEPath & IO.Path.DirectorySeparatorChar
         End If
 
     End Function
