@@ -212,9 +212,7 @@ Public Class DadosLocalDBLite
 
             If ArquivoExiste(basedados01) = False Then
 
-                Dim basedados05 As String
-                basedados05 = basedados.Replace(".sqlite", ".db")
-                FileSystem.FileCopy(basedados05, basedados01)
+                FileSystem.FileCopy(basedados.Replace(".sqlite", ".db"), basedados01)
 
             End If
 
@@ -329,9 +327,7 @@ Public Class DadosLocalDBLite
 
             conn.Close()
 
-            Dim textoerro = Err.Description
-
-            Return "ERRO: Atualizando CNPJ em USO: " & Mid(textoerro, 1, 100)
+            Return "ERRO: Atualizando CNPJ em USO: " & Mid(Err.Description, 1, 100)
 
         End Try
 
