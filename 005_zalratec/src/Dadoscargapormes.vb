@@ -397,16 +397,16 @@ Public Class Dadoscargapormes
 
         Try
 
-            Dim diaszzz As String = String.Empty
+            Dim colunasdias As String = String.Empty
             For cont As Integer = 1 To 31
 
                 ' Each pass adds "dNN = @dNN, ". The trailing comma is followed by mes in the SET
                 ' list, so the statement needs no trimming.
-                diaszzz = diaszzz & "d" & Format(cont, "0#") & " = @d" & Format(cont, "0#") & ", "
+                colunasdias = colunasdias & "d" & Format(cont, "0#") & " = @d" & Format(cont, "0#") & ", "
 
             Next
 
-            strInstrucao = "UPDATE cargapormes SET  " & diaszzz & " mes = @mes, ano = @ano, cargahoraria = @cargahoraria  Where codigogerado = @codigogerado"
+            strInstrucao = "UPDATE cargapormes SET  " & colunasdias & " mes = @mes, ano = @ano, cargahoraria = @cargahoraria  Where codigogerado = @codigogerado"
             If tipobase = "2" Then
                 Comando_mysql.CommandText = strInstrucao
 
@@ -617,17 +617,17 @@ Public Class Dadoscargapormes
 
         Try
 
-            Dim diaszzz As String = String.Empty
+            Dim colunasdias As String = String.Empty
             For cont As Integer = 1 To 31
 
-                diaszzz = diaszzz & "@d" & Format(cont, "0#") & ", "
+                colunasdias = colunasdias & "@d" & Format(cont, "0#") & ", "
 
             Next
 
             ' The INSERT lists no columns, so values go in by position. The table's columns must
             ' run d01 to d31, then mes, ano, cargahoraria and codigogerado in that order, which is
             ' 35 values in all.
-            strInstrucao = "INSERT INTO cargapormes VALUES(" & diaszzz & "  @mes,  @ano, @cargahoraria, @codigogerado )"
+            strInstrucao = "INSERT INTO cargapormes VALUES(" & colunasdias & "  @mes,  @ano, @cargahoraria, @codigogerado )"
             If tipobase = "2" Then
                 Comando_mysql.CommandText = strInstrucao
                 Comando_mysql.CommandText = strInstrucao

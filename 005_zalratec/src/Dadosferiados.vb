@@ -59,7 +59,7 @@ Public Class Dadosferiados
             For i = 0 To 1
                 For Each linha As DataRow In dt.Rows()
                     Dim datastr As String = linha.Item("data").ToString
-                    Dim ngambas As String = Mid(datastr, 5, 4)
+                    Dim anogravado As String = Mid(datastr, 5, 4)
                     Dim repetir As String = linha.Item("repetir").ToString
                     If i = 0 Then
                         ' The stored data is DDMMYYYY text and the stored year is ignored here:

@@ -656,7 +656,7 @@ Public Class Dadosfornecedores
             End If
             Dim TABELARESULTANTE As List(Of String) = New List(Of String)
             For Each row As DataRow In tabela.Rows
-                Dim TESTE As String
+                Dim senha As String
                 TABELARESULTANTE.Add(row("codigo").ToString)
                 TABELARESULTANTE.Add(row("nome").ToString)
                 TABELARESULTANTE.Add(row("datacadastro").ToString)
@@ -670,7 +670,7 @@ Public Class Dadosfornecedores
                 TABELARESULTANTE.Add(row("cpf").ToString)
                 ' Slashes are stripped from this value, so "12/34" becomes "1234".
                 TABELARESULTANTE.Add(row("expiracao").ToString.Replace("/", ""))
-                TESTE = row("pass").ToString
+                senha = row("pass").ToString
                 TABELARESULTANTE.Add(row("pass"))
             Next
             Return TABELARESULTANTE

@@ -1940,10 +1940,10 @@ Public Class Dadosfuncionarios
             Dim lista As New List(Of String)
 
             For Each dr As DataRow In dtable.Rows
-                Dim ola = dr("codigo").ToString()
+                Dim codigo = dr("codigo").ToString()
                 ' Format pads the code to at least eight digits: 42 becomes "00000042", and
                 ' 123456789 keeps all nine. Int truncates, so a stored "42.7" becomes "00000042".
-                lista.Add(Format(Int(ola), "0000000#"))
+                lista.Add(Format(Int(codigo), "0000000#"))
             Next
 
             Return lista

@@ -1435,7 +1435,7 @@ finalizar:
         Dim ClasseRps As New Dadosrps
         Dim subcadastro As New Dadossubcadastros
         Dim loces As Integer = 1
-        Dim coder As String = "1"
+        Dim codempresa As String = "1"
         ' The file name is fixed, so calls that share a caminhopadrao write to the same file. They
         ' must not run at the same time.
         Dim Caminho As String = caminhopadrao & "LOTEPORRPSTMP.xml"
@@ -1445,7 +1445,7 @@ finalizar:
         If qtdlote = "" Then qtdlote = 0
         qtdlote = Int(qtdlote) + 1
         Dim Dados_contribuinte As New List(Of String)
-        Dados_contribuinte = empresa.Retornadadosempresas(coder, tipobase, strConexao)
+        Dados_contribuinte = empresa.Retornadadosempresas(codempresa, tipobase, strConexao)
         Dim regesptributacao As String = Dados_contribuinte(74)
         If regesptributacao = "True" Or regesptributacao = "1" Then
             metodotransmissao = 1
@@ -1578,7 +1578,7 @@ finalizar:
     Function GerarArquivoUNICORPS(ByVal codigorps As String, ByVal codcliente As String, ByVal tipobase As String, ByVal strConexao As String, ByVal caminhopadrao As String) As String
 
         Dim vtgDTR(1) As Date
-        Dim coder As String = "1"
+        Dim codempresa As String = "1"
         Dim instrucaoSql As String = String.Empty
         Dim instrucaoSql1 As String = String.Empty
         Dim Cn As New SqlConnection(strConexao)
@@ -2152,7 +2152,7 @@ finalizar:
     ''' </summary>
     Function GerarLOTERPS(ByVal ListaRPS As ListView, ByVal caminhopadrao As String, ByVal tipobase As String, ByVal strConexao As String) As String
         Dim vtgDTR(1) As Date
-        Dim coder As String = "1"
+        Dim codempresa As String = "1"
         Dim instrucaoSql As String = String.Empty
         Dim instrucaoSql1 As String = String.Empty
         Dim Cn As New SqlConnection(strConexao)
@@ -2171,7 +2171,7 @@ finalizar:
         Dim qtderpsselecionados As String = ListaRPS.Items.Count
         '*************************
         Dim Dados_contribuinte As New List(Of String)
-        Dados_contribuinte = empresa.Retornadadosempresas(coder, tipobase, strConexao)
+        Dados_contribuinte = empresa.Retornadadosempresas(codempresa, tipobase, strConexao)
         Dim regesptributacao As String = Dados_contribuinte(74)
         Dim Versaoxml As String = Dados_contribuinte(8)
         Versaoxml = Versaoxml.Replace(".", "")

@@ -640,7 +640,7 @@ Public Class Dadosturmas
             Return "-1"
 
         Catch ex As Exception
-            Dim mucdecodigoatual As String = Err.Description & " " & Err.Number
+            Dim strerro As String = Err.Description & " " & Err.Number
             ' Any failure returns -1, including a value that Convert.ToInt32 cannot parse. The
             ' error text is not passed back.
             Return "-1"
