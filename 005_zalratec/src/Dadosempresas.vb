@@ -1614,7 +1614,7 @@ Public Class Dadosempresas
             Dim ret As String
             ' Converting the time to text and back keeps only whole seconds, because the default
             ' DateTime text has no fractional part. Both conversions use the current culture.
-            ret = CStr(linha.Item(0).ToString)
+            ret = linha.Item(0).ToString
             Dim horaservidor As Date = CDate(ret)
             If ajuste = 0 Then
                 Return horaservidor
