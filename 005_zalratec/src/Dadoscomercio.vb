@@ -115,8 +115,7 @@ Public Class Dadoscomercio
             Else
                 ' Only the first matching row is read; later duplicates are ignored.
                 For Each datarow As DataRow In dataTable.Rows
-                    Dim dado_site = datarow.Item("nacional").ToString
-                    Return dado_site
+                    Return datarow.Item("nacional").ToString
                 Next
             End If
             Return codigoestado
@@ -163,8 +162,7 @@ Public Class Dadoscomercio
                 Return ""
             Else
                 For Each datarow As DataRow In dataTable.Rows
-                    Dim dado_site = datarow.Item("nacional").ToString
-                    Return dado_site
+                    Return datarow.Item("nacional").ToString
                 Next
             End If
             Return codigoestado

@@ -920,9 +920,7 @@ Public Class Dadosnfe
             Next
 
             Dim objconversor As New Conversor()
-            Dim dtretorno = objconversor.ConverterListaItensVendaParaDataTable(itenscarregados)
-
-            Return dtretorno
+            Return objconversor.ConverterListaItensVendaParaDataTable(itenscarregados)
         Catch ex As Exception
             Dim descricaoerro = Err.Description
             Return Nothing

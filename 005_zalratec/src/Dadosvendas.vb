@@ -1094,8 +1094,7 @@ Public Class Dadosvendas
             Next
             Dim conversor As New Conversor
 
-            Dim dba As DataTable = conversor.ConverterListaItensVendaParaDataTable(lista2)
-            Return dba
+            Return conversor.ConverterListaItensVendaParaDataTable(lista2)
         Catch ex As Exception
             Dim msg As String = Err.Description
             Return Nothing

@@ -81,8 +81,7 @@ Module INI
         Dim arquivo As String = caminhoarquivo & "config.ini"
         ' Returns whether WritePrivateProfileString succeeded; the API creates the file or section
         ' when missing.
-        Dim retornoseguranca As Boolean = EscreveINI("Opcoes", chave, CStr(valor), arquivo)
-        Return retornoseguranca
+        Return EscreveINI("Opcoes", chave, CStr(valor), arquivo)
     End Function
 
     'OPCOES FOLHA

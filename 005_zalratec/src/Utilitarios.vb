@@ -1028,8 +1028,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             Retorna = FotosFuncionarios.RetornaFotoServidorAsByte(codigofuncionario, "2", tipobasedados, ConexaoClienteCrypt)
             If Not IsNothing(Retorna) Then
                 If Retorna.Length > 0 Then
-                    Dim base64String As String = System.Convert.ToBase64String(Retorna, 0, Retorna.Length)
-                    Return base64String
+                    Return System.Convert.ToBase64String(Retorna, 0, Retorna.Length)
                 End If
             End If
             Return ""
@@ -1048,8 +1047,7 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
 
             If Not IsNothing(Retorna) Then
                 If Retorna.Length > 0 Then
-                    Dim base64String As String = System.Convert.ToBase64String(Retorna, 0, Retorna.Length)
-                    Return base64String
+                    Return System.Convert.ToBase64String(Retorna, 0, Retorna.Length)
                 End If
             End If
             Return ""
