@@ -906,53 +906,53 @@ Public Class FrmBoasVindas
         Dim caminhopasta As String = ""
 
         Dim opcaorelatorio As Boolean
-        Dim controlevisualHorasExtra As Boolean
-        Dim quantidademinutoshe As Integer
-        Dim opcaoleigou As Boolean
+        Dim atribuifolgaferiado As Boolean
+        Dim tempotolerancia As Integer
+        Dim verificatolerancia As Boolean
         Dim aplicaTorreselect As Boolean
-        Dim bancodehoras As Boolean
+        Dim descontadiasfalta As Boolean
         Dim separafolgaferiado As Boolean
-        Dim exibeRelatorio As String
+        Dim percentualfolga As String
         Dim exibeHentrada As Boolean
-        Dim exibeHsaida As Boolean
-        Dim Hextracentral As Boolean
-        Dim exibenomeFantasia As Boolean
-        Dim exibecodigodafolha As Boolean
-        Dim exibir As Boolean
-        Dim hexclusaoponto As Boolean
-        Dim opcagrupadoabonos As Boolean
-        Dim exibicoesbasefolha As Boolean
-        Dim exibicoesnorteadoras As Boolean
-        Dim contadorpagina As Boolean, exibirfuncionarioslist As Boolean
+        Dim incluicargo As Boolean
+        Dim incluisetor As Boolean
+        Dim opcaoch As Boolean
+        Dim exibesomadiaria As Boolean
+        Dim exiberesumo As Boolean
+        Dim adicionalnoturno As Boolean
+        Dim imprimelogo As Boolean
+        Dim incluicontadorpagina As Boolean
+        Dim bancodehoras As Boolean
+        Dim controleHEeDevedora As Boolean, diferenciahe As Boolean
 
         IniciaCarbonCarregando(CarbonCarregando1, "Carregando informações iniciais..." & vbCr & "Aguarde...", Me.Height, Me.Width)
         opcaorelatorio = Configuracoes.Retorna_opcao_padrao("8014", App_Path)
-        controlevisualHorasExtra = Configuracoes.Retorna_opcao_padrao("42", App_Path)
-        quantidademinutoshe = Configuracoes.Retorna_opcaoint_padrao("24", App_Path)
-        opcaoleigou = Configuracoes.Retorna_opcao_padrao("8015", App_Path)
+        atribuifolgaferiado = Configuracoes.Retorna_opcao_padrao("42", App_Path)
+        tempotolerancia = Configuracoes.Retorna_opcaoint_padrao("24", App_Path)
+        verificatolerancia = Configuracoes.Retorna_opcao_padrao("8015", App_Path)
         aplicaTorreselect = Configuracoes.Retorna_opcao_padrao("103", App_Path)
-        bancodehoras = Configuracoes.Retorna_opcao_padrao("8016", App_Path)
+        descontadiasfalta = Configuracoes.Retorna_opcao_padrao("8016", App_Path)
         separafolgaferiado = Configuracoes.Retorna_opcao_padrao("8023", App_Path)
-        exibeRelatorio = Configuracoes.Retorna_opcaotexto_padrao("121", App_Path)
+        percentualfolga = Configuracoes.Retorna_opcaotexto_padrao("121", App_Path)
         exibeHentrada = Configuracoes.Retorna_opcao_padrao("168", App_Path)
-        exibeHsaida = Configuracoes.Retorna_opcao_padrao("183", App_Path)
-        Hextracentral = Configuracoes.Retorna_opcao_padrao("8024", App_Path)
-        exibenomeFantasia = Configuracoes.Retorna_opcao_padrao("8011", App_Path)
-        exibecodigodafolha = Configuracoes.Retorna_opcao_padrao("8012", App_Path)
-        exibir = Configuracoes.Retorna_opcao_padrao("8013", App_Path)
-        hexclusaoponto = Configuracoes.Retorna_opcao_padrao("8026", App_Path)
-        opcagrupadoabonos = Configuracoes.Retorna_opcao_padrao("10", App_Path)
-        exibicoesbasefolha = Configuracoes.Retorna_opcao_padrao("09", App_Path)
-        exibicoesnorteadoras = Configuracoes.Retorna_opcao_padrao("8022", App_Path)
-        contadorpagina = Configuracoes.Retorna_opcao_padrao("8025", App_Path)
-        exibirfuncionarioslist = Configuracoes.Retorna_opcao_padrao("8017", App_Path)
+        incluicargo = Configuracoes.Retorna_opcao_padrao("183", App_Path)
+        incluisetor = Configuracoes.Retorna_opcao_padrao("8024", App_Path)
+        opcaoch = Configuracoes.Retorna_opcao_padrao("8011", App_Path)
+        exibesomadiaria = Configuracoes.Retorna_opcao_padrao("8012", App_Path)
+        exiberesumo = Configuracoes.Retorna_opcao_padrao("8013", App_Path)
+        adicionalnoturno = Configuracoes.Retorna_opcao_padrao("8026", App_Path)
+        imprimelogo = Configuracoes.Retorna_opcao_padrao("10", App_Path)
+        incluicontadorpagina = Configuracoes.Retorna_opcao_padrao("09", App_Path)
+        bancodehoras = Configuracoes.Retorna_opcao_padrao("8022", App_Path)
+        controleHEeDevedora = Configuracoes.Retorna_opcao_padrao("8025", App_Path)
+        diferenciahe = Configuracoes.Retorna_opcao_padrao("8017", App_Path)
 
         Dim percentualextra50 As String = Configuracoes.Retorna_opcaotexto_padrao("130", App_Path)
         Dim percentualextra100 As String = Configuracoes.Retorna_opcaotexto_padrao("131", App_Path)
 
         Dim descontadiafaltabanco As Boolean = Configuracoes.Retorna_opcao_padrao("99", App_Path)
         Dim modobancoresumido As Boolean = Configuracoes.Retorna_opcao_padrao("8027", App_Path)
-        Dim tamanhofontería As Integer = Configuracoes.Retorna_opcaoint_padrao("8027", App_Path)
+        Dim tamanhofonte As Integer = Configuracoes.Retorna_opcaoint_padrao("8027", App_Path)
         Dim toleranciabh As String
         toleranciabh = Configuracoes.Retorna_opcaotexto_padrao("03", App_Path)
 
@@ -991,12 +991,12 @@ Public Class FrmBoasVindas
         Dim retornocalculo As New List(Of String)
         Dim listafunc As New List(Of String)
         listafunc = classebuscafuncionarios.Retornadadosfuncionarios(lblcodfuncionario.Text, tipobasedados, ConexaoClienteCrypt, False, False)
-        Dim opcaorelsinteticoexibir As String
-        Dim opcaorelsinteticopercentual As String
-        Dim opcaorelsinteticotempo As String
-        opcaorelsinteticoexibir = Configuracoes.Retorna_opcaotexto_padrao("57", App_Path)
-        opcaorelsinteticopercentual = Configuracoes.Retorna_opcaotexto_padrao("58", App_Path)
-        opcaorelsinteticotempo = Configuracoes.Retorna_opcaoint_padrao("11", App_Path)
+        Dim percentualsintetico As String
+        Dim temposintetico As String
+        Dim tiposintetico As String
+        percentualsintetico = Configuracoes.Retorna_opcaotexto_padrao("57", App_Path)
+        temposintetico = Configuracoes.Retorna_opcaotexto_padrao("58", App_Path)
+        tiposintetico = Configuracoes.Retorna_opcaoint_padrao("11", App_Path)
 
         Dim opcoesRel As New zalratec.Relatorios.OpcoesRelatorioObj
 
@@ -1009,36 +1009,36 @@ Public Class FrmBoasVindas
         opcoesRel.caminhopastapdf = caminhopasta
         opcoesRel.caminhohtml = nomefisicorel
         opcoesRel.listafuncionarios = listafunc
-        opcoesRel.imprimelogo = opcagrupadoabonos
-        opcoesRel.bancodehoras = exibicoesnorteadoras
+        opcoesRel.imprimelogo = imprimelogo
+        opcoesRel.bancodehoras = bancodehoras
         opcoesRel.apresentacao = opcaorelatorio
-        opcoesRel.incluisetor = Hextracentral
-        opcoesRel.incluicargo = exibeHsaida
-        opcoesRel.opcaoch = exibenomeFantasia
-        opcoesRel.exibesomadiaria = exibecodigodafolha
-        opcoesRel.atribuifolgaferiado = controlevisualHorasExtra
-        opcoesRel.verificatolerancia = opcaoleigou
-        opcoesRel.tempotolerancia = quantidademinutoshe
-        opcoesRel.exiberesumo = exibir
-        opcoesRel.controleHEeDevedora = contadorpagina
+        opcoesRel.incluisetor = incluisetor
+        opcoesRel.incluicargo = incluicargo
+        opcoesRel.opcaoch = opcaoch
+        opcoesRel.exibesomadiaria = exibesomadiaria
+        opcoesRel.atribuifolgaferiado = atribuifolgaferiado
+        opcoesRel.verificatolerancia = verificatolerancia
+        opcoesRel.tempotolerancia = tempotolerancia
+        opcoesRel.exiberesumo = exiberesumo
+        opcoesRel.controleHEeDevedora = controleHEeDevedora
 
-        opcoesRel.descontadiasfalta = bancodehoras
-        opcoesRel.diferenciahe = exibirfuncionarioslist
+        opcoesRel.descontadiasfalta = descontadiasfalta
+        opcoesRel.diferenciahe = diferenciahe
         opcoesRel.separafolgaeferiado = separafolgaferiado
         opcoesRel.percentualextra50 = percentualextra50
         opcoesRel.percentualextra100 = percentualextra100
-        opcoesRel.percentualfolga = exibeRelatorio
-        opcoesRel.adicionalnoturno = hexclusaoponto
-        opcoesRel.contadorpagina = exibicoesbasefolha
+        opcoesRel.percentualfolga = percentualfolga
+        opcoesRel.adicionalnoturno = adicionalnoturno
+        opcoesRel.contadorpagina = incluicontadorpagina
         opcoesRel.nomeaplicativo = nomeaplicativo
         opcoesRel.versaoplataforma = FrmSobre.lblversao.Text
         opcoesRel.descontadiafaltabanco = descontadiafaltabanco
-        opcoesRel.tamanhofonte = tamanhofontería
+        opcoesRel.tamanhofonte = tamanhofonte
         opcoesRel.modobancoresumido = modobancoresumido
         opcoesRel.toleranciabancodehoras = Int(toleranciabh)
-        opcoesRel.tiposintetico = opcaorelsinteticotempo
-        opcoesRel.temposintetico = opcaorelsinteticopercentual
-        opcoesRel.percentualsintetico = opcaorelsinteticoexibir
+        opcoesRel.tiposintetico = tiposintetico
+        opcoesRel.temposintetico = temposintetico
+        opcoesRel.percentualsintetico = percentualsintetico
         retornocalculo = Relatorios.GerarRelatorioConvencionaldePonto(opcoesRel)
         Select Case Mid(retornocalculo(0), 1, 10)
             Case "NAOSELECIO"
