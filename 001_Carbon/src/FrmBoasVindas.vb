@@ -886,22 +886,22 @@ Public Class FrmBoasVindas
         LblStatus.Text = "Gerando Relatório... Aguarde..."
 
         DoEvents()
-        Dim inicionoturno As String = classeconfiguracoes.Retorna_opcaotexto_padrao("64", App_Path)
-        Dim fimnoturno As String = classeconfiguracoes.Retorna_opcaotexto_padrao("63", App_Path)
-        fimnoturno = fimnoturno & ":00"
-        If IsDate(fimnoturno) = False Then
-            fimnoturno = "21:59:59"
-        Else
-            Dim datafimnoturno As Date = CDate(fimnoturno)
-            fimnoturno = Format(datafimnoturno.AddSeconds(-1), "HH:mm:ss")
-        End If
-
+        Dim fimnoturno As String = classeconfiguracoes.Retorna_opcaotexto_padrao("64", App_Path)
+        Dim inicionoturno As String = classeconfiguracoes.Retorna_opcaotexto_padrao("63", App_Path)
         inicionoturno = inicionoturno & ":00"
         If IsDate(inicionoturno) = False Then
-            inicionoturno = "04:59:59"
+            inicionoturno = "21:59:59"
         Else
             Dim datainicionoturno As Date = CDate(inicionoturno)
             inicionoturno = Format(datainicionoturno.AddSeconds(-1), "HH:mm:ss")
+        End If
+
+        fimnoturno = fimnoturno & ":00"
+        If IsDate(fimnoturno) = False Then
+            fimnoturno = "04:59:59"
+        Else
+            Dim datafimnoturno As Date = CDate(fimnoturno)
+            fimnoturno = Format(datafimnoturno.AddSeconds(-1), "HH:mm:ss")
         End If
         Dim caminhopasta As String = ""
 
@@ -1004,8 +1004,8 @@ Public Class FrmBoasVindas
         opcoesRel.ConexaoClienteCrypt = ConexaoClienteCrypt
         opcoesRel.datainicio = CDate(diaselecionadoini)
         opcoesRel.datafim = CDate(diaselecionadofim)
-        opcoesRel.inicionoturno = fimnoturno
-        opcoesRel.fimnoturno = inicionoturno
+        opcoesRel.inicionoturno = inicionoturno
+        opcoesRel.fimnoturno = fimnoturno
         opcoesRel.caminhopastapdf = caminhopasta
         opcoesRel.caminhohtml = nomefisicorel
         opcoesRel.listafuncionarios = listafunc
