@@ -99,7 +99,7 @@ Public Class RecepcaoBiometrica
     ''' </summary>
     Private Sub RecepcaoBiometrica_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim verificacrachaprevio = Configuracoes.Retorna_opcao_padrao("03", App_Path())
-        Dim qualconfig As String = Configuracoes.Retorna_opcaoint_padrao("03", App_Path())
+        Dim segundoslimpatela As String = Configuracoes.Retorna_opcaoint_padrao("03", App_Path())
         notificaemailatraso = Configuracoes.Retorna_opcao_padrao("209", App_Path())
         If notificaemailatraso = True Then
             listadadosempresastmp = classebuscaempresas.Retornadadosempresas("", tipobasedados, ConexaoClienteCrypt)
@@ -119,7 +119,7 @@ Public Class RecepcaoBiometrica
         exibeavisos = Configuracoes.Retorna_opcao_padrao("162", App_Path())
         lblajuste.Text = Configuracoes.Retorna_opcaotexto_padrao("77", App_Path())
         listahorariosinseridos.Clear()
-        If qualconfig = "" Or qualconfig = "0" Then qualconfig = 5
+        If segundoslimpatela = "" Or segundoslimpatela = "0" Then segundoslimpatela = 5
         Dim dataehoraatual = New Object()
         dataehoraatual = Nothing
         utilizarhoradoservidor = Configuracoes.Retorna_opcao_padrao("11", App_Path())
@@ -150,7 +150,7 @@ Public Class RecepcaoBiometrica
 
         ' Option 03 gives the seconds before the screen clears, using 5 when it is blank or "0".
         ' For example, "8" gives 8000 ms.
-        tempolimpatela.Interval = Convert.ToInt16(qualconfig) * 1000
+        tempolimpatela.Interval = Convert.ToInt16(segundoslimpatela) * 1000
         lblleitor.Text = Configuracoes.Retorna_opcaoint_padrao("02", App_Path())
         FrmTelaPrincipal.StatusServidor.Text = "Carregando dados..."
         DoEvents()
@@ -916,8 +916,8 @@ Public Class RecepcaoBiometrica
         End If
 
         'Verifica se é necessário aguardar N num de minutos desde a última leitura
-        Dim tempoeotivodivisor As String = Configuracoes.Retorna_opcaoint_padrao("10", App_Path())
-        If tempoeotivodivisor = "" Then tempoeotivodivisor = 3
+        Dim minutosentremarcacoes As String = Configuracoes.Retorna_opcaoint_padrao("10", App_Path())
+        If minutosentremarcacoes = "" Then minutosentremarcacoes = 3
 
         Dim CancelaMarcacaoAoReiniciar As Boolean = Configuracoes.Retorna_opcao_padrao("51", App_Path())
         cmdcancela.Visible = False
@@ -934,9 +934,9 @@ Public Class RecepcaoBiometrica
         ' Option 10 works as follows. Above 1 it is a waiting window in minutes. Exactly 1 skips
         ' every repeat check. 0 or a negative value only blocks an identical date and HH:mm
         ' already in the session list. A blank value becomes 3.
-        If tempoeotivodivisor <> "" And IsNumeric(tempoeotivodivisor) Then
-            If Int(tempoeotivodivisor) > 0 Then
-                verificamarcacaoanterior = Convert.ToInt16(tempoeotivodivisor)
+        If minutosentremarcacoes <> "" And IsNumeric(minutosentremarcacoes) Then
+            If Int(minutosentremarcacoes) > 0 Then
+                verificamarcacaoanterior = Convert.ToInt16(minutosentremarcacoes)
                 If verificamarcacaoanterior > 1 Then
                     Dim ultimahoraMARCACAO As String
                     lblstatus.Text = "Verificando tempo entre marcações"
@@ -1166,9 +1166,9 @@ Public Class RecepcaoBiometrica
                 End If
 
             End If
-            Dim horasegunidoctrl As Boolean = Configuracoes.Retorna_opcao_padrao("204", App_Path())
+            Dim utilizaproxy As Boolean = Configuracoes.Retorna_opcao_padrao("204", App_Path())
             Dim horaservidortext As String = ""
-            If ModoOffline = False Then horaservidortext = FuncoesPrincipais.Utilitarios.RetornaHoraServidor(UTC, lblajuste.Text, horasegunidoctrl)
+            If ModoOffline = False Then horaservidortext = FuncoesPrincipais.Utilitarios.RetornaHoraServidor(UTC, lblajuste.Text, utilizaproxy)
             ' Any answer that is not a date switches the form to offline mode. A later successful
             ' server write in GravarPontoFuncionario, or network availability at Load, clears that
             ' mode.
@@ -1373,8 +1373,8 @@ Public Class RecepcaoBiometrica
             Exit Sub
         End If
 
-        Dim SoundIOReader As New AudioFile(arquivosom)
-        SoundIOReader.Play()
+        Dim arquivosonoro As New AudioFile(arquivosom)
+        arquivosonoro.Play()
         DoEvents()
 
     End Sub
