@@ -56,16 +56,16 @@ Public Class AlertadePonto
     End Sub
 
     Private Sub cmdbuscasom_Click(sender As Object, e As EventArgs) Handles cmdbuscasom.Click
-        Dim sua1 As New OpenFileDialog
+        Dim dialogosom As New OpenFileDialog
         Dim opcao As Integer
         Dim arquivosom As AudioFile
         Dim tempcaminho As String
-        sua1.Title = "Selecione Arquivo de Som"
-        sua1.Filter = "Arquivos MP3 (*.mp3)|*.mp3|Arquivos Wave (*.wav)|*.wav|Arquivos MIDI (*.mdi)|*.mdi"
-        sua1.InitialDirectory = "C:\CarbonServices\"
-        sua1.FileName = "*.mp3"
-        sua1.ShowDialog()
-        tempcaminho = sua1.FileName
+        dialogosom.Title = "Selecione Arquivo de Som"
+        dialogosom.Filter = "Arquivos MP3 (*.mp3)|*.mp3|Arquivos Wave (*.wav)|*.wav|Arquivos MIDI (*.mdi)|*.mdi"
+        dialogosom.InitialDirectory = "C:\CarbonServices\"
+        dialogosom.FileName = "*.mp3"
+        dialogosom.ShowDialog()
+        tempcaminho = dialogosom.FileName
         If Not ArquivoExiste(tempcaminho) Then
             Exit Sub
         End If
