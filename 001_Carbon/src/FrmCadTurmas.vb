@@ -254,7 +254,7 @@ Public Class FrmCadTurmas
     Private Function Preenchedadosturmas(listadadosturma As List(Of String)) As Boolean
         Dim sformatado As String
         'extrai e insere dados do usuário na tela
-        sformatado = CStr(listadadosturma(0))
+        sformatado = listadadosturma(0)
         lblcodigo.Text = sformatado 'codigo
         lbldatacadastro.Text = listadadosturma(1)
         txtcodfuncionario.Text = listadadosturma(2)
@@ -264,7 +264,7 @@ Public Class FrmCadTurmas
         txtsaida.Text = listadadosturma(6)
         txttotalclientes.Text = listadadosturma(7)
 
-        sformatado = CStr(listadadosturma(8))
+        sformatado = listadadosturma(8)
         ' A stored flag counts as set when it is "True", "1" or "-1" (VB's integer True); any
         ' other value clears the box.
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
@@ -272,37 +272,37 @@ Public Class FrmCadTurmas
         Else
             chkdiasemana0.Checked = False
         End If
-        sformatado = CStr(listadadosturma(9))
+        sformatado = listadadosturma(9)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana1.Checked = True
         Else
             chkdiasemana1.Checked = False
         End If
-        sformatado = CStr(listadadosturma(10))
+        sformatado = listadadosturma(10)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana2.Checked = True
         Else
             chkdiasemana2.Checked = False
         End If
-        sformatado = CStr(listadadosturma(11))
+        sformatado = listadadosturma(11)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana3.Checked = True
         Else
             chkdiasemana3.Checked = False
         End If
-        sformatado = CStr(listadadosturma(12))
+        sformatado = listadadosturma(12)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana4.Checked = True
         Else
             chkdiasemana4.Checked = False
         End If
-        sformatado = CStr(listadadosturma(13))
+        sformatado = listadadosturma(13)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana5.Checked = True
         Else
             chkdiasemana5.Checked = False
         End If
-        sformatado = CStr(listadadosturma(14))
+        sformatado = listadadosturma(14)
         If sformatado = "True" Or sformatado = "1" Or sformatado = "-1" Then
             chkdiasemana6.Checked = True
         Else
