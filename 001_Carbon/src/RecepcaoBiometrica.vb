@@ -1490,7 +1490,7 @@ Public Class RecepcaoBiometrica
                     If chdodia <> "" And chdodia <> "XXXX" And chdodia <> "0000" Then
                         Dim horaentrada = Relatorios.Retornadadoshorariosnalista(chdodia, listahorarioscompletatmp)(3)
                         horaentrada = Format(Now, "dd/MM/yyyy") & " " & horaentrada & ":00"
-                        If CDate(dataehoramarcacao) > CDate(horaentrada).AddMinutes(toleranciaavisoatraso) Then
+                        If dataehoramarcacao > CDate(horaentrada).AddMinutes(toleranciaavisoatraso) Then
                             Return True
                         End If
                     End If
@@ -1502,7 +1502,7 @@ Public Class RecepcaoBiometrica
                         Dim horaiso As String = Relatorios.Retornadadoshorariosnalista(chdodia, listahorarioscompletatmp)(5)
                         If IsDate(horaiso & ":00") Then
                             horaiso = Format(Now, "dd/MM/yyyy") & " " & horaiso & ":00"
-                            If CDate(dataehoramarcacao) > CDate(horaiso).AddMinutes(toleranciaavisoatrasoretorno) Then
+                            If dataehoramarcacao > CDate(horaiso).AddMinutes(toleranciaavisoatrasoretorno) Then
                                 Return True
                             End If
                         End If

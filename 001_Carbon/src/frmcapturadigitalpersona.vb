@@ -159,7 +159,7 @@ Public Class frmcapturadigitalpersona
 
     Private Sub enrollment_OnCancel(ByVal enrollmentControl As EnrollmentControl, ByVal result As DPUruNet.Constants.ResultCode, ByVal fingerPosition As Integer) Handles enrollmentControl.OnCancel
         If enrollmentControl.Reader IsNot Nothing Then
-            SendMessage("OnCancel:  " & Convert.ToString(enrollmentControl.Reader.Description.Name) & ", finger " & fingerPosition & "")
+            SendMessage("OnCancel:  " & enrollmentControl.Reader.Description.Name & ", finger " & fingerPosition & "")
         Else
             SendMessage("OnCancel:  No Reader Connected, finger " & fingerPosition & "")
         End If
@@ -169,7 +169,7 @@ Public Class frmcapturadigitalpersona
 
     Private Sub enrollment_OnCaptured(ByVal enrollmentControl As EnrollmentControl, ByVal captureResult As CaptureResult, ByVal fingerPosition As Integer) Handles enrollmentControl.OnCaptured
         If enrollmentControl.Reader IsNot Nothing Then
-            SendMessage("OnCaptured:  " & Convert.ToString(enrollmentControl.Reader.Description.Name) & ", finger " & fingerPosition & ", quality " & captureResult.Quality.ToString())
+            SendMessage("OnCaptured:  " & enrollmentControl.Reader.Description.Name & ", finger " & fingerPosition & ", quality " & captureResult.Quality.ToString())
         Else
             SendMessage("OnCaptured:  No Reader Connected, finger " & fingerPosition & "")
         End If
@@ -201,7 +201,7 @@ Public Class frmcapturadigitalpersona
 
     Private Sub enrollment_OnDelete(ByVal enrollmentControl As EnrollmentControl, ByVal result As DPUruNet.Constants.ResultCode, ByVal fingerPosition As Integer) Handles enrollmentControl.OnDelete
         If enrollmentControl.Reader IsNot Nothing Then
-            SendMessage("OnDelete:  " & Convert.ToString(enrollmentControl.Reader.Description.Name) & ", finger " & fingerPosition & "")
+            SendMessage("OnDelete:  " & enrollmentControl.Reader.Description.Name & ", finger " & fingerPosition & "")
             SendMessage("Enrollment Finger Mask: " & _enrollmentControl.EnrolledFingerMask)
         Else
             SendMessage("OnDelete:  No Reader Connected, finger " & fingerPosition & "")
@@ -217,7 +217,7 @@ Public Class frmcapturadigitalpersona
         lblinstrucoes.Text = "Poderá Agora cadastrar um novo dedo ou finalizar a captura clicando em [CONCLUIR]"
 
         If enrollmentControl.Reader IsNot Nothing Then
-            SendMessage("OnEnroll:  " & Convert.ToString(enrollmentControl.Reader.Description.Name) & ", finger " & fingerPosition & "")
+            SendMessage("OnEnroll:  " & enrollmentControl.Reader.Description.Name & ", finger " & fingerPosition & "")
             SendMessage("Enrollment Finger Mask: " & _enrollmentControl.EnrolledFingerMask)
         Else
             SendMessage("OnEnroll:  No Reader Connected, finger " & fingerPosition & "")
@@ -245,7 +245,7 @@ Public Class frmcapturadigitalpersona
             lblinstrucoes.Text = ("")
             lblinstrucoes2.Visible = True
 
-            SendMessage("OnStartEnroll:  " & Convert.ToString(enrollmentControl.Reader.Description.Name) & ", finger " & fingerPosition & "")
+            SendMessage("OnStartEnroll:  " & enrollmentControl.Reader.Description.Name & ", finger " & fingerPosition & "")
         Else
             SendMessage("OnStartEnroll:  No Reader Connected, finger " & fingerPosition & "")
         End If
