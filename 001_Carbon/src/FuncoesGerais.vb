@@ -378,8 +378,7 @@ Module FuncoesGerais
           imageBytes.Length)
         ' Convert byte() to image 
         ms.Write(imageBytes, 0, imageBytes.Length)
-        Dim image As Image = System.Drawing.Image.FromStream(ms, True)
-        Return image
+        Return System.Drawing.Image.FromStream(ms, True)
     End Function
     ''' <summary>
     ''' The placeholder is shown before the file is deleted. A failed delete is reported in the

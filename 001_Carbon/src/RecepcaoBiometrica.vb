@@ -1925,8 +1925,7 @@ Public Class RecepcaoBiometrica
 
     End Function
     Public Function myCallback(ByRef cbParam0 As NBioAPI.IndexSearch.CALLBACK_PARAM_0, userParam As IntPtr) As UInteger
-        Dim dwRetValue As UInteger = Convert.ToUInt32(0)
-        Return dwRetValue
+        Return Convert.ToUInt32(0)
     End Function
 
     ''' <summary>
