@@ -446,12 +446,12 @@ Partial Public Class FrmRelatorioJornada
             primeiramarcacaooriginaldodia = CDate(primeiramarcacaoinseridododia)
         Else
             If IsNothing(primeiramarcacaoinseridododia) = False Then
-                If CDate(primeiramarcacaooriginaldodia) > CDate(primeiramarcacaoinseridododia) Then
+                If primeiramarcacaooriginaldodia > CDate(primeiramarcacaoinseridododia) Then
                     primeiramarcacaooriginaldodia = CDate(primeiramarcacaoinseridododia)
                 End If
             End If
         End If
-        If CDate(primeiramarcacaooriginaldodia) <> CDate("01/01/2012") Then
+        If primeiramarcacaooriginaldodia <> CDate("01/01/2012") Then
             datafinal = Format(primeiramarcacaooriginaldodia, "HH:mm")
         Else
             datafinal = Nothing
@@ -511,15 +511,15 @@ Partial Public Class FrmRelatorioJornada
                 If segundamarcacao <> "" And segundamarcacao.Length = 5 Then segundamarcacao = segundamarcacao & ":00"
                 ' The first row replaces the marker, and each later row is kept only if it is
                 ' later in the day.
-                If CDate(dataprimeiraentrada) = CDate("01/01/2012") Then
+                If dataprimeiraentrada = CDate("01/01/2012") Then
                     dataprimeiraentrada = segundamarcacao
                 Else
-                    If CDate(segundamarcacao) > CDate(dataprimeiraentrada) Then
+                    If CDate(segundamarcacao) > dataprimeiraentrada Then
                         dataprimeiraentrada = segundamarcacao
                     End If
                 End If
             Next
-            If CDate(dataprimeiraentrada) <> CDate("01/01/2012") Then
+            If dataprimeiraentrada <> CDate("01/01/2012") Then
                 datafinal = Format(dataprimeiraentrada, "HH:mm")
             Else
                 datafinal = Nothing

@@ -460,12 +460,12 @@ Partial Public Class FrmRelatorioJornada
             maiormarcacaooriginal = CType(maiormarcacaoinserida, Date)
         Else
             If Not IsNothing(maiormarcacaoinserida) Then
-                If CType(maiormarcacaooriginal, Date) < CType(maiormarcacaoinserida, Date) Then
+                If maiormarcacaooriginal < CType(maiormarcacaoinserida, Date) Then
                     maiormarcacaooriginal = CType(maiormarcacaoinserida, Date)
                 End If
             End If
         End If
-        If CType(maiormarcacaooriginal, Date) <> CType("01/01/2012", Date) Then
+        If maiormarcacaooriginal <> CType("01/01/2012", Date) Then
             marcacaoultima = Format(maiormarcacaooriginal, "HH:mm")
         Else
             marcacaoultima = Nothing
