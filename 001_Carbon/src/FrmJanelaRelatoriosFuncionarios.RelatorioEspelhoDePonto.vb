@@ -460,7 +460,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
 
 
             If codigofuncionario = listaapresentacoes.Item(contador + 2) Then
-                If CDate(dataatual).Date >= CDate(apresentacaoinicio).Date And CDate(dataatual).Date <= CDate(apresentacaofim).Date Then
+                If dataatual.Date >= CDate(apresentacaoinicio).Date And dataatual.Date <= CDate(apresentacaofim).Date Then
 
                     If listaapresentacoes.Item(contador + 5) = "6" Then
 
