@@ -691,7 +691,7 @@ Partial Public Class FrmTelaPrincipal
 
         ' The label text is the only store for the remaining count, so it must always hold a
         ' number or be empty.
-        lbltemporegressivo.Text = CInt(Convert.ToInt16(lbltemporegressivo.Text) - 1)
+        lbltemporegressivo.Text = Convert.ToInt16(lbltemporegressivo.Text) - 1
         StatusServidor.Text = "Alerta em " & lbltemporegressivo.Text & " segundos"
 
         Dim valor As Double = Convert.ToDouble(lbltemporegressivo.Text)
