@@ -238,7 +238,7 @@ Partial Public Class FrmFerramentasdoPonto
         ' back to company 1.
         codigoempresa1 = classebuscafuncionarios.Retornadadosfuncionarios(codfuncionario, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt, False, False)(57)
         If codigoempresa1 = "" Or codigoempresa1 = "0" Then
-            codigoempresa1 = CStr(1)
+            codigoempresa1 = "1"
         End If
         listaempresas = classebuscaempresas.Retornadadosempresas(codigoempresa1, FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
         If listaempresas.Count > 4 Then

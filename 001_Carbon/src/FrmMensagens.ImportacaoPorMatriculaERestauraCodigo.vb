@@ -321,7 +321,7 @@ Partial Public Class FrmMensagens
 
             MsgBox("Código de Registro restaurado com Sucesso!", vbInformation, nomeaplicativo)
             Exit Sub
-        ElseIf tp = CStr(7) Then
+        ElseIf tp = "7" Then
 
             ' empresa
             Dim codigonovaemp As String = InputBox("Digite o Código da Empresa a ser Restaurado:", nomeaplicativo)
