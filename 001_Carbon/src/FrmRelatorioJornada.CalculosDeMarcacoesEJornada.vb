@@ -187,7 +187,6 @@ Partial Public Class FrmRelatorioJornada
     ''' to 07:00 next day becomes 22:00–05:00, which is 420 minutes.
     ''' </summary>
     Private Function retornatempoadicionanoturno(ByVal dtentrada As Date, ByVal dtsaida As Date) As String
-        Dim tempcompletor As String
         Dim entradatoString As String = Format(dtentrada, "HH:mm:ss")
         Dim saidatoString As String = Format(dtsaida, "HH:mm:ss")
         ' Both values come from time-only strings, so they share the same default date. The
@@ -254,8 +253,7 @@ Partial Public Class FrmRelatorioJornada
             total = total & ":00"
         End If
 
-        tempcompletor = total
-        Return tempcompletor
+        Return total
     End Function
 
     ''' <summary>
