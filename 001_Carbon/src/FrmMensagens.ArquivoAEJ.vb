@@ -459,7 +459,6 @@ Partial Public Class FrmMensagens
     End Sub
     Public Function RetornaCRC16String(ByVal sCommand As String)
         ' Keeps only the first 4 characters of the checksum of the UTF-8 bytes.
-        Dim retornoteste = Mid(CRC16.ComputeChecksum(System.Text.Encoding.UTF8.GetBytes(sCommand)), 1, 4)
-        RetornaCRC16String = retornoteste
+        Return Mid(CRC16.ComputeChecksum(System.Text.Encoding.UTF8.GetBytes(sCommand)), 1, 4)
     End Function
 End Class

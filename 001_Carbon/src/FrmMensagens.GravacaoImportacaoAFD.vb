@@ -370,12 +370,11 @@ Partial Public Class FrmMensagens
         End While
         arquivo.Close()
         Dim caminhoarquivotrabalho As String = FuncoesGerais.App_Path & "\afdtmp.txt"
-        Dim arquivoTrabalho As String = mensagem
         ' This overwrites afdtmp.txt in the application folder on every call. The file is written
         ' with StreamWriter's default encoding, while the source was read with the pt-BR ANSI code
         ' page.
         Dim writer As New StreamWriter(caminhoarquivotrabalho)
-        writer.Write(arquivoTrabalho)
+        writer.Write(mensagem)
         writer.Close()
         Return caminhoarquivotrabalho
     End Function

@@ -84,8 +84,6 @@ Partial Public Class FrmMensagens
         Dim arquivoorignal As String
         ofd.Multiselect = True
         ofd.Filter = "Arquivos Tipo Texto|*.txt;*.dat|afd|*.afd|Todos os Arquivos|*.*"
-        Dim f As String
-        f = ofd.Filter
         ofd.Title = "Selecionar Arquivo Fonte de Dados (AFD)"
         If ofd.ShowDialog() = DialogResult.OK Then
             gravacaocancelada = False
@@ -159,7 +157,6 @@ Partial Public Class FrmMensagens
 
         tempod = "0"
         Dim pathtemp As String
-        Dim conteudo As String
         While mysr.EndOfStream = False
             tempod = mysr.ReadLine()
             Dim dia As String
@@ -179,9 +176,8 @@ Partial Public Class FrmMensagens
         ' The result always goes to afdtmp.txt in the application folder and overwrites the
         ' previous run. The path is returned. If no line matched, the file is empty.
         pathtemp = App_Path() & "\afdtmp.txt"
-        conteudo = varaux
         Dim sw As New StreamWriter(pathtemp)
-        sw.Write(conteudo)
+        sw.Write(varaux)
         sw.Close()
         Return pathtemp
     End Function
