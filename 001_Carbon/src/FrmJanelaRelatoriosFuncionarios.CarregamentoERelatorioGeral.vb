@@ -146,9 +146,9 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
             Dim empresa As String
             ' The company code is the text after the first "-" plus one space. For example, "ACME
             ' - 3" gives "3". Entries without a dash fall back to "1".
-            Dim codigoempresa As Integer = InStr(comboempresas.Text, "-")
-            If codigoempresa > 0 Then
-                empresa = Mid(comboempresas.Text, codigoempresa + 2)
+            Dim posixhifen As Integer = InStr(comboempresas.Text, "-")
+            If posixhifen > 0 Then
+                empresa = Mid(comboempresas.Text, posixhifen + 2)
             Else
                 empresa = "1"
             End If
@@ -246,9 +246,9 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim codigoempresafiltragem As String = ""
         ' Same parsing as the main combo. Entries without a dash, including the all-companies
         ' entry, send "1" as the filter.
-        Dim codigoempresa As Integer = InStr(ComboEmpresas2.Text, "-")
-        If codigoempresa > 0 Then
-            codigoempresafiltragem = Mid(ComboEmpresas2.Text, codigoempresa + 2)
+        Dim posixhifen As Integer = InStr(ComboEmpresas2.Text, "-")
+        If posixhifen > 0 Then
+            codigoempresafiltragem = Mid(ComboEmpresas2.Text, posixhifen + 2)
         Else
             codigoempresafiltragem = "1"
         End If
@@ -631,9 +631,9 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim dtafinal As DateTime = CDate(datafinal)
         ' Unlike the refresh path, an entry without a dash leaves the filter empty here.
         Dim codigoempresafiltragem As String = ""
-        Dim codigoempresa As Integer = InStr(ComboEmpresas2.Text, "-")
-        If codigoempresa > 0 Then
-            codigoempresafiltragem = Mid(ComboEmpresas2.Text, codigoempresa + 2)
+        Dim posixhifen As Integer = InStr(ComboEmpresas2.Text, "-")
+        If posixhifen > 0 Then
+            codigoempresafiltragem = Mid(ComboEmpresas2.Text, posixhifen + 2)
         End If
 
         FuncoesGerais.GerarRelatoriodeListaPadrao(codigoempresafiltragem, dtainicio, dtafinal, "Relatório Geral de Marcações de Ponto", ListaFuncionariosgeral, True, "", True)
