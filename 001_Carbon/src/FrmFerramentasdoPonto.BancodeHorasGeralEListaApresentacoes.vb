@@ -520,7 +520,7 @@ Partial Public Class FrmFerramentasdoPonto
         Dim listafuncionarios As New List(Of String)
         listafuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", 2, ConexaoClienteCrypt, False, True)
 
-        Const indsomaclientes As Integer = 67
+        Const indsomafuncionarios As Integer = 67
         Dim dataevento As String
         dataevento = Txtdataeventonicial.Text
 
@@ -682,7 +682,7 @@ Partial Public Class FrmFerramentasdoPonto
 
             ' The step is 67 plus the loop's own 1, so each pass lands on the first field of
             ' the next 68-entry employee record. That field is the employee code.
-            indfunc = indfunc + indsomaclientes
+            indfunc = indfunc + indsomafuncionarios
         Next
 
 

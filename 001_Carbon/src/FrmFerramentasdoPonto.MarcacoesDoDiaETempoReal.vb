@@ -225,9 +225,9 @@ Partial Public Class FrmFerramentasdoPonto
         Dim codigoempresa As String = ""
         ' The company code is the text after the dash and the character that follows it, so "A -
         ' 12" gives "12". With no dash, or an employee with no company, no filter applies.
-        Dim temp2 As Integer = InStr(comboempresas2.Text, "-")
-        If temp2 > 0 Then
-            codigoempresa = Mid(comboempresas2.Text, temp2 + 2)
+        Dim posicaohifen As Integer = InStr(comboempresas2.Text, "-")
+        If posicaohifen > 0 Then
+            codigoempresa = Mid(comboempresas2.Text, posicaohifen + 2)
         End If
         ' Each employee record is 68 strings because of the "cont += 67" plus the loop step. Code
         ' is at +0, name at +3 and company at +57, so the second employee starts at index 68.
