@@ -329,13 +329,13 @@ Partial Public Class FrmMensagens
     Private Function CadastroRapidoFuncionario(NomeFuncionario As String, PIS As String) As Boolean
         Dim Classedadosfuncionarios As New zalratec.Dadosfuncionarios
         Dim Dadosfuncionario As New Dadosfuncionarios.funcionariosObj
-        Dim IndiceMaiorMarcacao As Integer
-        IndiceMaiorMarcacao = classebuscafuncionarios.RetornaMaiorcodigoCadastradofuncionarios(tipobasedados, ConexaoClienteCrypt)
-        IndiceMaiorMarcacao = IndiceMaiorMarcacao + 1
+        Dim codigonovofuncionario As Integer
+        codigonovofuncionario = classebuscafuncionarios.RetornaMaiorcodigoCadastradofuncionarios(tipobasedados, ConexaoClienteCrypt)
+        codigonovofuncionario = codigonovofuncionario + 1
         With Dadosfuncionario
-            .codigo = IndiceMaiorMarcacao
+            .codigo = codigonovofuncionario
             'gravar os dados funcionario
-            .barras = IndiceMaiorMarcacao
+            .barras = codigonovofuncionario
             .datacadastro = Format(Now, "dd/MM/yyyy")
             .nome = NomeFuncionario
             .PIS = PIS
