@@ -328,9 +328,9 @@ Partial Public Class FrmCadFuncionarios
                 ' Catch skips only that line, so the lines after it are still loaded.
                 linhaarquivo = sw.ReadLine.Split(vbTab)
                 Dim newItem As New ListViewItem
-                newItem.Text = CStr(linhaarquivo(0))
-                newItem.SubItems.Add(CStr(linhaarquivo(1)))
-                newItem.SubItems.Add(CStr(linhaarquivo(2)))
+                newItem.Text = linhaarquivo(0)
+                newItem.SubItems.Add(linhaarquivo(1))
+                newItem.SubItems.Add(linhaarquivo(2))
                 listSearchDB.Items.Add(newItem)
             Catch
                 Continue While

@@ -194,7 +194,7 @@ Partial Public Class FrmCadFuncionarios
         If IsNumeric(lblcodigoassinalados.Text) Then
             dadosfuncionario.preassinalado = CInt(lblcodigoassinalados.Text)
         Else
-            dadosfuncionario.preassinalado = CInt("0")
+            dadosfuncionario.preassinalado = 0
         End If
 
         dadosfuncionario.vale = chkvale.Checked
