@@ -18,10 +18,7 @@ Partial Public Class FrmCadCargaHoraria
             Exit Sub
         End If
         Dim dadoshorarios As New Dadoshorarios.horariosObj
-        Dim cordalinha, nomedacor As System.Drawing.Color
-        cordalinha = cmdselecionacor.BackColor
-        nomedacor = cordalinha
-        dadoshorarios.cor = ColorTranslator.ToHtml(nomedacor)
+        dadoshorarios.cor = ColorTranslator.ToHtml(cmdselecionacor.BackColor)
         dadoshorarios.entrada01 = txtentrada1.Text
         dadoshorarios.saida01 = txtsaida1.Text
         dadoshorarios.entrada02 = txtentrada2.Text
@@ -301,7 +298,6 @@ Partial Public Class FrmCadCargaHoraria
         Dim dadoscargapormesobj As New Dadoscargapormes.cargapormesObj
         Dim codigogeradomes As String
         codigogeradomes = Format(mes, "0#") & Format(ano, "000#") & lblcodigo.Text
-        Dim d01, d02, d03, d04, d05, d06, d07, d08, d09, d10, d11, d12, d13, d14, d15, d16, d17, d18, d19, d20, d21, d22, d23, d24, d25, d26, d27, d28, d29, d30, d31 As String
         Dim contcolunas As Integer
         Dim dataelemento As Date
         Dim stmp As String
@@ -347,68 +343,37 @@ Partial Public Class FrmCadCargaHoraria
                 dadosdias(contcolunas) = "XXXX"
             End If
         Next
-        d01 = dadosdias(1)
-        d02 = dadosdias(2)
-        d03 = dadosdias(3)
-        d04 = dadosdias(4)
-        d05 = dadosdias(5)
-        d06 = dadosdias(6)
-        d07 = dadosdias(7)
-        d08 = dadosdias(8)
-        d09 = dadosdias(9)
-        d10 = dadosdias(10)
-        d11 = dadosdias(11)
-        d12 = dadosdias(12)
-        d13 = dadosdias(13)
-        d14 = dadosdias(14)
-        d15 = dadosdias(15)
-        d16 = dadosdias(16)
-        d17 = dadosdias(17)
-        d18 = dadosdias(18)
-        d19 = dadosdias(19)
-        d20 = dadosdias(20)
-        d21 = dadosdias(21)
-        d22 = dadosdias(22)
-        d23 = dadosdias(23)
-        d24 = dadosdias(24)
-        d25 = dadosdias(25)
-        d26 = dadosdias(26)
-        d27 = dadosdias(27)
-        d28 = dadosdias(28)
-        d29 = dadosdias(29)
-        d30 = dadosdias(30)
-        d31 = dadosdias(31)
-        dadoscargapormesobj.d01 = d01
-        dadoscargapormesobj.d02 = d02
-        dadoscargapormesobj.d03 = d03
-        dadoscargapormesobj.d04 = d04
-        dadoscargapormesobj.d05 = d05
-        dadoscargapormesobj.d06 = d06
-        dadoscargapormesobj.d07 = d07
-        dadoscargapormesobj.d08 = d08
-        dadoscargapormesobj.d09 = d09
-        dadoscargapormesobj.d10 = d10
-        dadoscargapormesobj.d11 = d11
-        dadoscargapormesobj.d12 = d12
-        dadoscargapormesobj.d13 = d13
-        dadoscargapormesobj.d14 = d14
-        dadoscargapormesobj.d15 = d15
-        dadoscargapormesobj.d16 = d16
-        dadoscargapormesobj.d17 = d17
-        dadoscargapormesobj.d18 = d18
-        dadoscargapormesobj.d19 = d19
-        dadoscargapormesobj.d20 = d20
-        dadoscargapormesobj.d21 = d21
-        dadoscargapormesobj.d22 = d22
-        dadoscargapormesobj.d23 = d23
-        dadoscargapormesobj.d24 = d24
-        dadoscargapormesobj.d25 = d25
-        dadoscargapormesobj.d26 = d26
-        dadoscargapormesobj.d27 = d27
-        dadoscargapormesobj.d28 = d28
-        dadoscargapormesobj.d29 = d29
-        dadoscargapormesobj.d30 = d30
-        dadoscargapormesobj.d31 = d31
+        dadoscargapormesobj.d01 = dadosdias(1)
+        dadoscargapormesobj.d02 = dadosdias(2)
+        dadoscargapormesobj.d03 = dadosdias(3)
+        dadoscargapormesobj.d04 = dadosdias(4)
+        dadoscargapormesobj.d05 = dadosdias(5)
+        dadoscargapormesobj.d06 = dadosdias(6)
+        dadoscargapormesobj.d07 = dadosdias(7)
+        dadoscargapormesobj.d08 = dadosdias(8)
+        dadoscargapormesobj.d09 = dadosdias(9)
+        dadoscargapormesobj.d10 = dadosdias(10)
+        dadoscargapormesobj.d11 = dadosdias(11)
+        dadoscargapormesobj.d12 = dadosdias(12)
+        dadoscargapormesobj.d13 = dadosdias(13)
+        dadoscargapormesobj.d14 = dadosdias(14)
+        dadoscargapormesobj.d15 = dadosdias(15)
+        dadoscargapormesobj.d16 = dadosdias(16)
+        dadoscargapormesobj.d17 = dadosdias(17)
+        dadoscargapormesobj.d18 = dadosdias(18)
+        dadoscargapormesobj.d19 = dadosdias(19)
+        dadoscargapormesobj.d20 = dadosdias(20)
+        dadoscargapormesobj.d21 = dadosdias(21)
+        dadoscargapormesobj.d22 = dadosdias(22)
+        dadoscargapormesobj.d23 = dadosdias(23)
+        dadoscargapormesobj.d24 = dadosdias(24)
+        dadoscargapormesobj.d25 = dadosdias(25)
+        dadoscargapormesobj.d26 = dadosdias(26)
+        dadoscargapormesobj.d27 = dadosdias(27)
+        dadoscargapormesobj.d28 = dadosdias(28)
+        dadoscargapormesobj.d29 = dadosdias(29)
+        dadoscargapormesobj.d30 = dadosdias(30)
+        dadoscargapormesobj.d31 = dadosdias(31)
         dadoscargapormesobj.mes = mes
         dadoscargapormesobj.ano = ano
         dadoscargapormesobj.cargahoraria = lblcodigo.Text
