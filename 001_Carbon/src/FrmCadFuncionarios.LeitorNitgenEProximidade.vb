@@ -654,12 +654,10 @@ Partial Public Class FrmCadFuncionarios
         If retornoproximidade <> "" Then
             cmdcartaoproximidade.BackColor = Color.White
 
-            Dim novoretorno As String
-            novoretorno = retornoproximidade
             ' The three bytes were joined as hex text, and the "&H" prefix turns that text into a
             ' decimal number. For example, bytes 1A 2B 3C give "1A2B3C", which becomes 1715004.
             ' Hex() drops leading zeros, so a byte 05 adds only "5".
-            retornoproximidade = CInt("&H" & novoretorno)
+            retornoproximidade = CInt("&H" & retornoproximidade)
 
             Dim Verificaproximidade As New List(Of String)
             Verificaproximidade = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, True, False)

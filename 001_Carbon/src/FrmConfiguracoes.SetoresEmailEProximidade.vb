@@ -273,8 +273,7 @@ Partial Public Class FrmConfiguracoes
 
         If retornoproximidade <> "" Then
 
-            Dim tempnum As String = retornoproximidade
-            retornoproximidade = CInt("&H" & tempnum)
+            retornoproximidade = CInt("&H" & retornoproximidade)
             FrmTelaPrincipal.StatusServidor.Text = "Cartão de Proximidade Identificado com Sucesso! " & " Código: " & retornoproximidade
             MsgBox("Cartão de Proximidade Identificado com Sucesso!" & vbCr & "Código: " & retornoproximidade, MsgBoxStyle.Information, nomeaplicativo)
 
