@@ -439,8 +439,8 @@ Partial Public Class FrmCadCargaHoraria
         If carregandocondicoes = True Then Exit Sub
         ' The company name is taken from two characters past the first hyphen, as in "code -
         ' name". If there is no hyphen, InStr gives 0 and the name starts at the second character.
-        Dim posicaodoiscpontos As Integer = InStr(comboempresas.Text, "-")
-        Dim nomeempresa As String = Mid(comboempresas.Text, posicaodoiscpontos + 2)
+        Dim posicaotraco As Integer = InStr(comboempresas.Text, "-")
+        Dim nomeempresa As String = Mid(comboempresas.Text, posicaotraco + 2)
         FuncoesPrincipais.CarregaListaFuncionarios(listafuncionarios, nomeempresa, "")
         lblnumfuncionarios.Text = CStr(listafuncionarios.Items.Count)
         chkselecionatodos.Checked = False

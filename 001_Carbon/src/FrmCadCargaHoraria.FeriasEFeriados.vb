@@ -196,21 +196,21 @@ Partial Public Class FrmCadCargaHoraria
     End Function
 
 
-    Private Function PreenchedadosFerias(ByVal listadadoscliente As List(Of String)) As Boolean
+    Private Function PreenchedadosFerias(ByVal listadadosferias As List(Of String)) As Boolean
         ' Field order expected from Retornadadosferias: 0 code, 1 employee code, 2 start, 3 end, 4
         ' obs, 5 type, 6 registration date.
-        lblcodigoferias.Text = listadadoscliente(0)
+        lblcodigoferias.Text = listadadosferias(0)
         ' Setting the employee code raises txtcodfuncionario_TextChanged, which fills
         ' txtnomefuncionario. The title set at the end of this function depends on that lookup
         ' having run first.
-        txtcodfuncionario.Text = listadadoscliente(1)
-        calendarioinicial.SelectDate(listadadoscliente(2))
+        txtcodfuncionario.Text = listadadosferias(1)
+        calendarioinicial.SelectDate(listadadosferias(2))
         lblperiodoinicialferias.Text = Format(calendarioinicial.SelectedDates(0).Date, "dd/MM/yyyy")
-        calendariofinal.SelectDate(listadadoscliente(3))
+        calendariofinal.SelectDate(listadadosferias(3))
         lblperiodofinalferias.Text = Format(calendariofinal.SelectedDates(0).Date, "dd/MM/yyyy")
 
-        txtobs.Text = listadadoscliente(4)
-        Select Case listadadoscliente(5).Trim
+        txtobs.Text = listadadosferias(4)
+        Select Case listadadosferias(5).Trim
             Case "0"
                 opttipo0.Checked = True
             Case "1"
@@ -218,7 +218,7 @@ Partial Public Class FrmCadCargaHoraria
             Case "2"
                 opttipo2.Checked = True
         End Select
-        lbldatacadastro.Text = listadadoscliente(6)
+        lbldatacadastro.Text = listadadosferias(6)
 
         FrmTelaPrincipal.StatusServidor.Text = "Cadastro de Férias Carregado com Sucesso! (" + txtnomefuncionario.Text + ")"
         Me.Text = "Cadastro do Férias - " + txtnomefuncionario.Text
@@ -393,12 +393,12 @@ Partial Public Class FrmCadCargaHoraria
         ' highest code plus 1.
         If IsNumeric(lblcodigoferiado.Text) = True Then
             objetoferiado.codigo = lblcodigoferiado.Text.Trim
-            Dim attt = classebuscaferiados.Atualizarferiado(objetoferiado, tipobasedados, conexaoclientecrypt)
-            If IsNumeric(attt) Then
+            Dim retornoalterado = classebuscaferiados.Atualizarferiado(objetoferiado, tipobasedados, conexaoclientecrypt)
+            If IsNumeric(retornoalterado) Then
                 FrmTelaPrincipal.StatusServidor.Text = "Feriado Alterado com Sucesso!"
                 Exit Sub
             Else
-                FrmTelaPrincipal.StatusServidor.Text = attt
+                FrmTelaPrincipal.StatusServidor.Text = retornoalterado
             End If
         Else
             Dim ultimonumero = classebuscaferiados.RetornaMaiorcodigoCadastradoferiados(tipobasedados, conexaoclientecrypt)

@@ -459,9 +459,9 @@ Partial Public Class FrmCadCargaHoraria
         Dim data As String
         Dim newdate As DateTime
         Dim flag As Integer
-        ' Despite its name, mes holds the day of the month of datainicio. It is the first day of
-        ' the first month to fill. It is set to 0 when the loop moves to the next month.
-        Dim mes As Integer = Format(datainicio, "dd")
+        ' diainicial holds the day of the month of datainicio. It is the first day of the first
+        ' month to fill. It is set to 0 when the loop moves to the next month.
+        Dim diainicial As Integer = Format(datainicio, "dd")
         Dim mesatual As Integer = Format(datainicio, "MM")
         Dim anodatainicial As Integer = Format(datainicio, "yyyy")
         Dim paraescala As Boolean = True
@@ -483,7 +483,7 @@ Partial Public Class FrmCadCargaHoraria
         ' characters 1-2 and 3-6, so this layout must not change.
         codigointerno = Format(mesatual, "0#") & Format(anodatainicial, "000#") & lblcodigo.Text
 
-        For dia = mes To 31
+        For dia = diainicial To 31
             data = Format(dia, "0#") & "/" & Format(mesatual, "0#") & "/" & anodatainicial
             If IsDate(data) Then
                 If (DateTime.TryParseExact(data, "MM/dd/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, newdate)) Then
@@ -600,10 +600,10 @@ Partial Public Class FrmCadCargaHoraria
             If newdate >= datafim Then
                 Exit For
             Else
-                ' dia is set to 0 because Next adds 1, so the next month starts at day 1. mes = 0
-                ' makes sure later months start at day 1, not at the first day of datainicio.
-                mes = 0
-                dia = mes
+                ' dia is set to 0 because Next adds 1, so the next month starts at day 1. diainicial
+                ' = 0 makes sure later months start at day 1, not at the first day of datainicio.
+                diainicial = 0
+                dia = diainicial
                 mesatual = mesatual + 1
                 If mesatual > 12 Then
                     mesatual = 1
@@ -654,9 +654,9 @@ Partial Public Class FrmCadCargaHoraria
                     ' Each schedule takes 4 strings: X is the code and X+2 is the name. They are
                     ' shown as "name {code}", which cmdselecionacargahoraria parses later.
                     For X = 0 To Minhalista.Count - 1 Step 4
-                        Dim nomeesetor As String
-                        nomeesetor = Minhalista.Item(X + 2) & " {" & Minhalista.Item(X) & "}"
-                        combocargahoraria.Items.Add(nomeesetor)
+                        Dim nomeecodigo As String
+                        nomeecodigo = Minhalista.Item(X + 2) & " {" & Minhalista.Item(X) & "}"
+                        combocargahoraria.Items.Add(nomeecodigo)
                     Next
                     combocargahoraria.Text = txtnome.Text & " {" & lblcodigo.Text & "}"
                 End If
@@ -667,19 +667,19 @@ Partial Public Class FrmCadCargaHoraria
     ''' Copies the schedule chosen in the combo into a new schedule named from txtnomenovacarga.
     ''' </summary>
     Private Sub cmdselecionacargahoraria_Click(sender As Object, e As EventArgs) Handles cmdselecionacargahoraria.Click
-        Dim vhrdsetor As String = ""
-        Dim Coordenadadesetor As Integer = 0
+        Dim codigocargaorigem As String = ""
+        Dim posicaochave As Integer = 0
 
         Dim Textotodo As String = combocargahoraria.Text
         ' InStr returns 0 when there is no "{", and comparing an Integer to Nothing is the same as
         ' comparing it to 0.
-        Coordenadadesetor = InStr(combocargahoraria.Text, "{")
-        If Coordenadadesetor = Nothing Then
+        posicaochave = InStr(combocargahoraria.Text, "{")
+        If posicaochave = Nothing Then
             epErro.SetError(combocargahoraria, "Selecione uma Carga Horária Válida")
             Exit Sub
         End If
         ' Takes the code between the braces. For example, "Night {12}" gives "12".
-        vhrdsetor = Mid(combocargahoraria.Text, Coordenadadesetor + 1).Replace("}", "")
+        codigocargaorigem = Mid(combocargahoraria.Text, posicaochave + 1).Replace("}", "")
         ' The new record must be saved first, so that lblcodigo holds the new code before the
         ' monthly schedules are duplicated into it.
         Novocadastrocargahoraria()
@@ -688,7 +688,7 @@ Partial Public Class FrmCadCargaHoraria
         Dim codigonovocargahoraria As Integer
         codigonovocargahoraria = lblcodigo.Text
         Dim resultado As Boolean
-        resultado = classebuscacargapormes.duplicarcargapormes(vhrdsetor, codigonovocargahoraria, tipobasedados, ConexaoClienteCrypt)
+        resultado = classebuscacargapormes.duplicarcargapormes(codigocargaorigem, codigonovocargahoraria, tipobasedados, ConexaoClienteCrypt)
         If resultado Then
             FrmTelaPrincipal.JanelaControleCargaHoraria(codigonovocargahoraria, 0, "")
             Me.Close()

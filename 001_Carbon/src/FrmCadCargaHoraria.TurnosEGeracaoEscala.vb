@@ -208,14 +208,14 @@ Partial Public Class FrmCadCargaHoraria
     ''' </summary>
     Private Sub cmdgeraescala_Click(sender As Object, e As EventArgs) Handles cmdgeraescala.Click
         ' The implicit conversion needs comboano3 to hold a numeric year.
-        Dim anb As Integer = comboano3.Text
+        Dim anoint As Integer = comboano3.Text
 
         Dim mesint As Integer = combomes3.SelectedIndex + 1
         Dim mesfimint, anofim As Integer
 
         Dim dataprocesso, dataini, datafim As Date
         ' The string is built day first, and CDate reads it with the current culture.
-        dataini = CDate("01/" & Format(mesint, "0#") & "/" & anb)
+        dataini = CDate("01/" & Format(mesint, "0#") & "/" & anoint)
         ' The loop bound adds one more month, so ctdnummes + 1 months are generated. For example,
         ' a start in month 3 with ctdnummes 2 writes months 3, 4 and 5.
         datafim = dataini.AddMonths(Convert.ToInt32(ctdnummes.Value))
