@@ -11,33 +11,33 @@ CmdNovo.Click
     Private Sub CmdVoltar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
 CmdVoltar.Click
 
-        Dim x As String = lblcodigo.Text
-        Dim y As String = x
+        Dim codigoatual As String = lblcodigo.Text
+        Dim codigoanterior As String = codigoatual
 
-        Dim ListadeFuncionarios As New List(Of String)
+        Dim ListadeClientes As New List(Of String)
 
-        ListadeFuncionarios = classebuscaclientes.Retornalistadecodigoscadastradosclientes(tipobasedados, ConexaoClienteCrypt)
+        ListadeClientes = classebuscaclientes.Retornalistadecodigoscadastradosclientes(tipobasedados, ConexaoClienteCrypt)
 
         ' A single non-numeric entry is a marker: "NAOENCONTRADO" or an error text shown as is. A
         ' single numeric entry is one record and carries on.
-        If ListadeFuncionarios.Count = 1 Then
-            If Not IsNumeric(ListadeFuncionarios.Item(0)) Then
-                If ListadeFuncionarios.Item(0) = "NAOENCONTRADO" Then
+        If ListadeClientes.Count = 1 Then
+            If Not IsNumeric(ListadeClientes.Item(0)) Then
+                If ListadeClientes.Item(0) = "NAOENCONTRADO" Then
                     FrmTelaPrincipal.StatusServidor.Text = "Cadastros Não Localizados!"
                     Exit Sub
                 Else
-                    FrmTelaPrincipal.StatusServidor.Text = ListadeFuncionarios.Item(0)
+                    FrmTelaPrincipal.StatusServidor.Text = ListadeClientes.Item(0)
                     Exit Sub
                 End If
             End If
         End If
 
-        x = VoltarRegistro(ListadeFuncionarios, x)
+        codigoatual = VoltarRegistro(ListadeClientes, codigoatual)
 
-        Carregadadoscliente(Int(x))
+        Carregadadoscliente(Int(codigoatual))
 
         ' An unchanged code means there was no earlier record to move to.
-        If y = x Then
+        If codigoanterior = codigoatual Then
             FrmTelaPrincipal.StatusServidor.Text = "Primeiro Registro!"
         End If
 
@@ -207,8 +207,8 @@ CmdVoltar.Click
     Private Sub CmdAvancar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
     CmdAvancar.Click
 
-        Dim x As String = lblcodigo.Text
-        Dim y As String = x
+        Dim codigoatual As String = lblcodigo.Text
+        Dim codigoanterior As String = codigoatual
         Dim ListadeClientes As New List(Of String)
 
         ListadeClientes = classebuscaclientes.Retornalistadecodigoscadastradosclientes(tipobasedados, ConexaoClienteCrypt)
@@ -225,12 +225,12 @@ CmdVoltar.Click
             End If
         End If
 
-        x = AvancarRegistro(ListadeClientes, x)
+        codigoatual = AvancarRegistro(ListadeClientes, codigoatual)
 
-        Carregadadoscliente(Int(x))
+        Carregadadoscliente(Int(codigoatual))
 
         ' An unchanged code means there was no later record to move to.
-        If y = x Then
+        If codigoanterior = codigoatual Then
             FrmTelaPrincipal.StatusServidor.Text = "Último Registro!"
         End If
 
