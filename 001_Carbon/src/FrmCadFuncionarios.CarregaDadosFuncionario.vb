@@ -421,7 +421,7 @@ Partial Public Class FrmCadFuncionarios
     Private Sub CmdAvancar_Click(sender As Object, e As EventArgs) Handles CmdAvancar.Click
 
         Dim codigoaverificar As String = lblcodigo.Text
-        Dim codigoavacanssado As String = codigoaverificar
+        Dim codigoanterior As String = codigoaverificar
 
         Dim listadecodigos As New List(Of String)
 
@@ -447,7 +447,7 @@ Partial Public Class FrmCadFuncionarios
             ' This check has to follow the load, because Carregadadosfuncionario writes its own
             ' status and "Último Registro!" must replace it. An unchanged code is reported as the
             ' last record.
-            If codigoavacanssado = codigoaverificar Then
+            If codigoanterior = codigoaverificar Then
 
                 FrmTelaPrincipal.StatusServidor.Text = "Último Registro!"
 
