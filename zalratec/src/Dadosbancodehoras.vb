@@ -642,10 +642,14 @@ Public Class Dadosbancodehoras
             Dim datadtinicial As String = datainicio.Year & "-" & datainicio.Month.ToString("0#") & "-" & datainicio.Day.ToString("0#") & " " & "00:00:00"
             Dim datadeFinal As String = datafim.Year & "-" & datafim.Month.ToString("0#") & "-" & datafim.Day.ToString("0#") & " " & "23:59:59"
 
-            ' STR_TO_DATE with '%d/%m/%Y' reads the datainicio column (the event's date) as day/month/year text. A
+            ' STR_TO_DATE with '%d/%m/%Y' (CONVERT style 103 on SQL Server) reads the datainicio column (the event's date) as day/month/year text. A
             ' value in another layout yields NULL, so that row is not returned. The bounds are
             ' built from Date values, so they hold only digits, dashes, spaces and colons.
-            strInstrucao &= " WHERE STR_TO_DATE(datainicio, '%d/%m/%Y') between '" & datadtinicial & "' and '" & datadeFinal & "'"
+            If tipobase = 2 Then
+                strInstrucao &= " WHERE STR_TO_DATE(datainicio, '%d/%m/%Y') between '" & datadtinicial & "' and '" & datadeFinal & "'"
+            Else
+                strInstrucao &= " WHERE TRY_CONVERT(datetime, datainicio, 103) between CONVERT(datetime, '" & datadtinicial & "', 120) and CONVERT(datetime, '" & datadeFinal & "', 120)"
+            End If
 
             ' Executar comando SQL
             If tipobase = 2 Then
