@@ -81,6 +81,12 @@ Public Class BancoDeDadosTests
         Dim dados As New Dadoscargahorarias
         Assert.Equal("1", dados.Gravarcargahorarias(Preenchido(Of Dadoscargahorarias.cargahorariasObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro nome 1"), dados.Retornadadoscargahorarias("1", 2, con))
+        ' A busca por funcionário devolve as férias dele, no layout de sete campos.
+        Dim ferias As New Dadosferias.feriasObj With {.codigo = 1, .codfuncionario = "7", .inicio = "01072024",
+            .fim = "15072024", .obs = "obs", .tipo = "1", .datacadastro = "30/06/2024"}
+        Assert.Equal("1", New Dadosferias().Gravarferias(ferias, 2, con, "3", "Ana"))
+        Assert.Equal({"1", "7", "01/07/2024", "15/07/2024", "obs" & vbCrLf & "Lançada pelo Usuário: 3 - Ana", "1", "30/06/2024"},
+                     dados.Retornadadoscargahorariasporfuncionario("7", 2, con))
     End Sub
 
     <Fact>

@@ -440,7 +440,7 @@ Public Class Dadoscargahorarias
     End Function
 
     ''' <summary>
-    ''' Only the first matching row is returned, as seven entries: codigo, codfuncionario, inicio,
+    ''' Reads the employee's rows in ferias, whose columns these are. Only the first matching row is returned, as seven entries: codigo, codfuncionario, inicio,
     ''' fim, obs, tipo, datacadastro. No match gives an empty list.
     ''' </summary>
     Public Function Retornadadoscargahorariasporfuncionario(codigofuncionario As String, tipobase As Integer, strConexao As String) As List(Of String)
@@ -453,7 +453,7 @@ Public Class Dadoscargahorarias
             Dim dt As New DataTable()
             Dim ds As New DataSet()
 
-            strInstrucao = "SELECT * FROM cargahorarias" & " WHERE codfuncionario = @codfuncionario"
+            strInstrucao = "SELECT * FROM ferias" & " WHERE codfuncionario = @codfuncionario"
             cmd.Parameters.AddWithValue("@codfuncionario", codigofuncionario)
             cmdmy.Parameters.AddWithValue("@codfuncionario", codigofuncionario)
 
