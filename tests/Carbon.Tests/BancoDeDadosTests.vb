@@ -107,6 +107,9 @@ Public Class BancoDeDadosTests
         Dim feriado As New Dadosferiados.feriadosObj With {.codigo = 1, .data = "25122024", .repetir = True, .motivo = "Natal"}
         Assert.Equal("1", dados.Gravarferiado(feriado, 2, con))
         Assert.Equal({"1", "25/12/2024", "True", "Natal"}, dados.Retornadadosferiados("1", 2, con))
+        ' Um feriado que não se repete fica no ano gravado: o de 2023 não entra num período de 2024.
+        Assert.Equal("1", dados.Gravarferiado(New Dadosferiados.feriadosObj With {.codigo = 2, .data = "01052023", .repetir = False, .motivo = "Ponte"}, 2, con))
+        Assert.Equal({"25/12/2024"}, dados.Retornadadosferiadosporperiodo(New Date(2024, 1, 1), New Date(2024, 12, 31), 2, con))
     End Sub
 
     <Fact>

@@ -52,7 +52,7 @@ Public Class Dadosferiados
 
             Dim listaretorno = New List(Of String)()
             Dim i As Integer
-            ' Pass 0 rebuilds each stored day and month in the start year and pass 1 in the end
+            ' Pass 0 rebuilds each repeating day and month in the start year and pass 1 in the end
             ' year, so a period that crosses a year boundary still matches. For example,
             ' 20/12/2023 to 10/01/2024 finds 0101 as 01/01/2024. When both dates are in the same
             ' year, the second pass skips the dates already in the list.
@@ -62,18 +62,18 @@ Public Class Dadosferiados
                     Dim anogravado As String = Mid(datastr, 5, 4)
                     Dim repetir As String = linha.Item("repetir").ToString
                     If i = 0 Then
-                        ' The stored data is DDMMYYYY text and the stored year is ignored here:
-                        ' "25122023" with a start in 2025 gives "25/12/2025". A 29 February moved
-                        ' into a non-leap year makes CDate throw, and the whole call then returns
-                        ' the error list.
-                        Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & datainicio.Year
+                        ' The stored data is DDMMYYYY text. A repeating holiday takes the start
+                        ' year: "25122023" with a start in 2025 gives "25/12/2025"; a one-off one
+                        ' keeps its stored year. A repeating 29 February moved into a non-leap year
+                        ' makes CDate throw, and the whole call then returns the error list.
+                        Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & If(repetir = "True" Or repetir = "1" Or repetir = "-1", CStr(datainicio.Year), anogravado)
                         ' CDate reads the built string with the current culture. The day-first
                         ' order therefore needs a culture that parses dd/MM.
                         If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim AndAlso Not listaretorno.Contains(guardadata) Then
                             listaretorno.Add(guardadata)
                         End If
                     Else
-                        Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & datafim.Year
+                        Dim guardadata As String = Mid(datastr, 1, 2) + "/" + Mid(datastr, 3, 2) + "/" & If(repetir = "True" Or repetir = "1" Or repetir = "-1", CStr(datafim.Year), anogravado)
                         If CDate(guardadata) >= datainicio And CDate(guardadata) <= datafim AndAlso Not listaretorno.Contains(guardadata) Then
                             listaretorno.Add(guardadata)
                         End If
