@@ -230,6 +230,7 @@ Partial Public Class FrmConfiguracoes
         chkemitesom.Checked = classeconfiguracoes.Retorna_opcao_padrao("23", Carbon.FuncoesGerais.App_Path)
         chkenviaemaildeponto.Checked = classeconfiguracoes.Retorna_opcao_padrao("28", Carbon.FuncoesGerais.App_Path)
 
+        Chkidentificaestacao.Checked = classeconfiguracoes.Retorna_opcao_padrao("32", Carbon.FuncoesGerais.App_Path)
         Chkocultajanela.Checked = classeconfiguracoes.Retorna_opcao_padrao("33", Carbon.FuncoesGerais.App_Path)
 
         Chkatribuidiafolgaferiado.Checked = classeconfiguracoes.Retorna_opcao_padrao("42", Carbon.FuncoesGerais.App_Path)

@@ -530,6 +530,7 @@ Public Class UtilitariosTests
         tela.ChkModocoletaauto.Checked = True
         tela.Chkocultajanela.Checked = True
         tela.chkbloquearmultiplasaberturas.Checked = True
+        tela.Chkidentificaestacao.Checked = True
         tela.Txttolerancia.Text = ""
         tela.TxtIntervalo.Text = "15"
         tela.ComboUTC.SelectedIndex = 0
@@ -541,7 +542,7 @@ Public Class UtilitariosTests
         Assert.Equal({True, True, True}, {Configuracoes.Retorna_opcao_padrao("13", App_Path), Configuracoes.Retorna_opcao_padrao("33", App_Path), Configuracoes.Retorna_opcao_padrao("92", App_Path)})
         Assert.Equal({10, 15}, {Configuracoes.Retorna_opcaoint_padrao("24", App_Path), Configuracoes.Retorna_opcaoint_padrao("10", App_Path)})
         tela = Configuracoesdoponto()
-        Assert.Equal({True, True}, {tela.ChkModocoletaauto.Checked, tela.Chkocultajanela.Checked})
+        Assert.Equal({True, True, True}, {tela.ChkModocoletaauto.Checked, tela.Chkocultajanela.Checked, tela.Chkidentificaestacao.Checked})
         Assert.Equal({"10", "15", "UTC -3  (Brasília/Rio de Janeiro/São Paulo)"}, {tela.Txttolerancia.Text, tela.TxtIntervalo.Text, tela.ComboUTC.Text})
         tela.ChkModocoletaauto.Checked = False
         Assert.False(tela.Chkocultajanela.Checked)
