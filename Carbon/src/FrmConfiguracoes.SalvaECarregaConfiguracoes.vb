@@ -256,6 +256,7 @@ Partial Public Class FrmConfiguracoes
         Chkiniciaoffline.Checked = classeconfiguracoes.Retorna_opcao_padrao("207", Carbon.FuncoesGerais.App_Path)
         ChkSincroniza.Checked = classeconfiguracoes.Retorna_opcao_padrao("208", Carbon.FuncoesGerais.App_Path)
         Chknotificaemailatraso.Checked = classeconfiguracoes.Retorna_opcao_padrao("209", Carbon.FuncoesGerais.App_Path)
+        Chkincluisetorconvencional.Checked = classeconfiguracoes.Retorna_opcao_padrao("8024", Carbon.FuncoesGerais.App_Path)
         Chkiniciacomwindows.Checked = classeconfiguracoes.Retorna_opcao_padrao("8720", Carbon.FuncoesGerais.App_Path)
 
         txtservidorsmtp.Text = classeconfiguracoes.Retorna_opcaotexto_padrao("08", Carbon.FuncoesGerais.App_Path)

@@ -531,6 +531,7 @@ Public Class UtilitariosTests
         tela.Chkocultajanela.Checked = True
         tela.chkbloquearmultiplasaberturas.Checked = True
         tela.Chkidentificaestacao.Checked = True
+        tela.Chkincluisetorconvencional.Checked = True
         tela.Txttolerancia.Text = ""
         tela.TxtIntervalo.Text = "15"
         tela.ComboUTC.SelectedIndex = 0
@@ -542,7 +543,7 @@ Public Class UtilitariosTests
         Assert.Equal({True, True, True}, {Configuracoes.Retorna_opcao_padrao("13", App_Path), Configuracoes.Retorna_opcao_padrao("33", App_Path), Configuracoes.Retorna_opcao_padrao("92", App_Path)})
         Assert.Equal({10, 15}, {Configuracoes.Retorna_opcaoint_padrao("24", App_Path), Configuracoes.Retorna_opcaoint_padrao("10", App_Path)})
         tela = Configuracoesdoponto()
-        Assert.Equal({True, True, True}, {tela.ChkModocoletaauto.Checked, tela.Chkocultajanela.Checked, tela.Chkidentificaestacao.Checked})
+        Assert.Equal({True, True, True, True}, {tela.ChkModocoletaauto.Checked, tela.Chkocultajanela.Checked, tela.Chkidentificaestacao.Checked, tela.Chkincluisetorconvencional.Checked})
         Assert.Equal({"10", "15", "UTC -3  (Brasília/Rio de Janeiro/São Paulo)"}, {tela.Txttolerancia.Text, tela.TxtIntervalo.Text, tela.ComboUTC.Text})
         tela.ChkModocoletaauto.Checked = False
         Assert.False(tela.Chkocultajanela.Checked)
