@@ -209,7 +209,7 @@ Public Class FrmJanelaAgendamento
             FuncoesGerais.mudastatus(lblstatus, 0)
             Exit Sub 'sai do exclui
         End If
-        Classebuscaagendamentos.Excluiragendamentos(CInt(lblcodigo.Text), FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
+        If IsNumeric(lblcodigo.Text) Then Classebuscaagendamentos.Excluiragendamentos(CInt(lblcodigo.Text), FuncoesGerais.tipobasedados, FuncoesGerais.ConexaoClienteCrypt)
         FrmTelaPrincipal.StatusServidor.Text = "Registro Excluído com Sucesso!"
         If FrmTelaPrincipal.JanelaAgendamento(Now(), "") Then Me.Close()
     End Sub

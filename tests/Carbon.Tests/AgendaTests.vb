@@ -269,7 +269,13 @@ Public Class AgendaTests
         End Using
         Assert.Equal({"NAOENCONTRADO", "1"}, New Dadosagendamentos().Retornadadosagendamentos("1", 2, conexao))
         ' Depois de excluir abre um agendamento em branco
-        Assert.Equal("Controle de Agendamentos", Aberta(Of FrmJanelaAgendamento)().Text)
+        Dim branco = Aberta(Of FrmJanelaAgendamento)()
+        Assert.Equal("Controle de Agendamentos", branco.Text)
+        ' O em branco, ainda não gravado, também se exclui: fecha e abre outro
+        Using m As New Modais(DialogResult.Yes)
+            branco.CmdExcluir.PerformClick()
+        End Using
+        Assert.True(branco.IsDisposed)
         Assert.Empty(Application.OpenForms.OfType(Of FrmCadFuncionarios)())
     End Sub
 
