@@ -226,7 +226,7 @@ Partial Public Class FrmCadEmpresas
 
 
         ''Deletando arquivo de foto
-        If classebuscaempresas.Excluirempresas(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True AndAlso classebuscafotos.Excluirfotos(3, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True Then
+        If IsNumeric(lblcodigo.Text) AndAlso classebuscaempresas.Excluirempresas(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True AndAlso classebuscafotos.Excluirfotos(3, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Foto e Registro Excluídos com Sucesso!"
             Close()
 

@@ -269,6 +269,14 @@ Public Class CadastrosTests
         Assert.False(FotoGuardada("2", 3, conexao))
         ' A foto do funcionário de mesmo código fica
         Assert.True(FotoGuardada("2", 2, conexao))
+        ' Um cadastro novo, ainda não gravado, também se exclui: a janela fecha sem apagar nenhuma empresa
+        empresa = DirectCast(Principal.ActiveMdiChild, FrmCadEmpresas)
+        empresa.CmdNovo.PerformClick()
+        Using m As New Modais(DialogResult.Yes)
+            empresa.CmdExcluir.PerformClick()
+        End Using
+        Assert.True(empresa.IsDisposed)
+        Assert.Equal(75, New Dadosempresas().Retornadadosempresas("", 2, conexao).Count)
     End Sub
 
     <Fact>
