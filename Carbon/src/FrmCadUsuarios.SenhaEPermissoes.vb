@@ -137,7 +137,8 @@ Partial Public Class FrmCadUsuarios
         Dim listapermissoes As New List(Of String)
 
         ' The lookup reports a missing record as a two-item list whose first item is
-        ' "NAOENCONTRADO"; any other list is taken as the user's rights.
+        ' "NAOENCONTRADO", and a failure as a list whose first item is "ERRO"; any other list is
+        ' taken as the user's rights.
         listapermissoes = classebuscausuarios.Retornalistapermissoesdousuario(lblcodigo.Text, tipobasedados, ConexaoClienteCrypt)
 
         If listapermissoes.Count = 2 AndAlso listapermissoes(0) = "NAOENCONTRADO" Then
@@ -148,9 +149,9 @@ Partial Public Class FrmCadUsuarios
 
         End If
 
-        ' A Nothing list from either call ends the load here, before any checkbox or frame is
-        ' changed.
-        If IsNothing(listapermissoes) Then
+        ' A Nothing list from either call, or an ERRO list, ends the load here, before any
+        ' checkbox or frame is changed.
+        If IsNothing(listapermissoes) OrElse listapermissoes(0) = "ERRO" Then
 
             FrmTelaPrincipal.StatusServidor.Text = "Não foi Possível carregar Lista de Permissões de Acesso! Verifique sua Conexão..."
             Exit Sub

@@ -713,6 +713,12 @@ Public Class CadastrosTests
         usuario.cmdpermissoes.PerformClick()
         Assert.True(usuario.chkopcao54.Checked AndAlso usuario.chkopcao2.Checked AndAlso Not usuario.chkopcao59.Checked)
         usuario.cmdsalvaacessos.PerformClick()
+        ' Sem conexão com a base, nada é carregado e a tela diz por quê
+        ConexaoClienteCrypt = conexao & "_fora"
+        usuario.cmdpermissoes.PerformClick()
+        ConexaoClienteCrypt = conexao
+        Assert.Equal("Não foi Possível carregar Lista de Permissões de Acesso! Verifique sua Conexão...", Principal.StatusServidor.Text)
+        Assert.False(usuario.framepermissoes.Visible)
         usuario.Close()
 
         ' O próximo login do usuário 3 carrega as permissões dele
