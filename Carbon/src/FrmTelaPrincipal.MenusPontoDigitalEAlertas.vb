@@ -76,7 +76,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
 
     Private Sub PrintPreviewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripButton.Click
-        JanelaFerramentasdoPonto(1, "")
+        JanelaFerramentasdoPonto("", 1)
 
     End Sub
     ''' <summary>

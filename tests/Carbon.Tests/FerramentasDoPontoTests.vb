@@ -489,10 +489,12 @@ Public Class FerramentasDoPontoTests
             Next
             Assert.Equal(Enumerable.Repeat("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", 4), m.Textos)
         End Using
-        ' A barra de ferramentas abre a janela; cada aba ainda pede a sua função.
+        ' A barra de ferramentas abre a janela no ajuste de ponto, com a função 15; cada outra aba ainda pede a sua.
+        listapermissoesdousuario(listapermissoesdousuario.IndexOf("15") + 1) = "1"
         Principal.PrintPreviewToolStripButton.PerformClick()
         Dim j = Janela()
-        Assert.False(j.frameajusteprincipal.Visible Or j.frameprincipal.Visible)
+        Assert.False(j.frameprincipal.Visible)
+        j.TabFerramentas.SelectedIndex = 0
         j.Cmdatualizarinformacoes.PerformClick()
         Assert.Equal("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO: TEMPO REAL", Principal.StatusServidor.Text)
         Assert.Empty(j.listatemporeal.Items)
