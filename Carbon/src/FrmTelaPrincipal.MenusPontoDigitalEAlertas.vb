@@ -224,6 +224,11 @@ Partial Public Class FrmTelaPrincipal
                 ChildForm.frameopcoes01.Visible = True
                 ChildForm.TabERelatorios.SelectedIndex = 4
             Case 4
+                If verificaseusuariotempermissao(41) = False Then
+                    MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    Exit Sub
+                End If
+
                 ChildForm.Show()
                 ChildForm.Text = "Relatório de Marcações Ajustadas"
                 ChildForm.frameprincipal.Visible = True

@@ -53,4 +53,23 @@ Public Class CarbonTests
             FechaJanelas()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MarcacoesAjustadas_RelatorioSoComAPermissao41()
+        Sessao.Entrar()
+        Principal.Show()
+        Try
+            ' 41 is what the report's own button (CmdAnalisaDadosPontoManual) asks.
+            For i = 0 To listapermissoesdousuario.Count - 1 Step 2
+                If listapermissoesdousuario(i) = "41" Then listapermissoesdousuario(i + 1) = "0"
+            Next
+            Using m As New Modais()
+                Principal.MnuRelatorioMarcacoesAjustadas.PerformClick()
+                Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
+            End Using
+            Assert.DoesNotContain(Principal.MdiChildren, Function(f) f.Visible)
+        Finally
+            FechaJanelas()
+        End Try
+    End Sub
 End Class
