@@ -898,7 +898,7 @@ Module FuncoesGerais
             Try
                 If Directory.Exists(FuncoesGerais.App_Path() & possivelpastaexcluir & "\") = True Then
 
-                    My.Computer.FileSystem.RenameDirectory(possivelpastaexcluir, "Fotos")
+                    My.Computer.FileSystem.RenameDirectory(FuncoesGerais.App_Path() & possivelpastaexcluir & "\", "Fotos")
                 Else
                     Directory.CreateDirectory(pastarelativa)
                 End If

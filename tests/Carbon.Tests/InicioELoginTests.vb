@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Windows.Forms
+Imports Microsoft.Win32
 Imports zalratec
 
 ' A janela de entrada (FrmBoasVindas), o login, a verificação de licença e a janela Sobre. O servidor de
@@ -253,6 +254,33 @@ Public Class InicioELoginTests
         Assert.Contains(Sessao.CNPJ & " | EMPRESA TESTE LTDA", Entrada.comboempresacnpjcodigo.Items.Cast(Of String))
         Entrada.CmdCancelar.PerformClick()
         Assert.True(Entrada.Frameusuarios.Visible)
+    End Sub
+
+    ' Trocar de empresa (F4) guarda as fotos da empresa em uso e traz de volta as guardadas da outra, na pasta
+    ' de dados escolhida nas configurações (o registro), que não é a pasta de onde o programa roda.
+    <Fact>
+    Public Sub TrocaDeEmpresa_TrazDeVoltaAsFotosGuardadasDaOutra()
+        Dim pasta = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim semchave As Boolean = Registry.CurrentUser.OpenSubKey("Software\CarbonServices") Is Nothing
+        Dim chave = Registry.CurrentUser.CreateSubKey("Software\CarbonServices")
+        Dim antes = {chave.GetValue("UtilizaCaminho"), chave.GetValue("CaminhoPadrao")}
+        chave.SetValue("UtilizaCaminho", "True") : chave.SetValue("CaminhoPadrao", pasta)
+        Try
+            ' As pastas com os nomes que o código monta (sem MONO_IOMAP o "\" fica no nome).
+            Directory.CreateDirectory(App_Path() & "Fotos\")
+            Directory.CreateDirectory(App_Path() & "Fotos22333444000155\")
+            File.WriteAllText(Path.Combine(App_Path() & "Fotos22333444000155\", "C1.jpg"), "")
+            RenomearPastaFotos(Sessao.CNPJ, "22.333.444/0001-55")
+            Assert.True(Directory.Exists(App_Path() & "Fotos11222333000181"))
+            Assert.True(File.Exists(Path.Combine(App_Path() & "Fotos", "C1.jpg")))
+        Finally
+            If semchave Then
+                Registry.CurrentUser.DeleteSubKeyTree("Software\CarbonServices")
+            Else
+                chave.SetValue("UtilizaCaminho", If(antes(0), "")) : chave.SetValue("CaminhoPadrao", If(antes(1), ""))
+            End If
+            Directory.Delete(pasta, True)
+        End Try
     End Sub
 
     <Fact>
