@@ -168,7 +168,7 @@ Partial Public Class FrmTelaPrincipal
     End Sub
     ''' <summary>
     ''' carregandocondicoes stays True while the report form is being set up and is cleared after it
-    ''' is focused.
+    ''' is focused, or when the permission is refused.
     ''' </summary>
     Private Sub JanelaRelatoriosFuncionarios(tiporelatorio As Integer)
         carregandocondicoes = True
@@ -182,6 +182,7 @@ Partial Public Class FrmTelaPrincipal
             Case 0 'ESPELHO DE PONTO
                 If verificaseusuariotempermissao(40) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 
@@ -193,6 +194,7 @@ Partial Public Class FrmTelaPrincipal
             Case 1 'Relatório Geral de Marcações
                 If verificaseusuariotempermissao(50) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 
@@ -204,6 +206,7 @@ Partial Public Class FrmTelaPrincipal
             Case 2
                 If verificaseusuariotempermissao(41) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 
@@ -215,6 +218,7 @@ Partial Public Class FrmTelaPrincipal
             Case 3
                 If verificaseusuariotempermissao(43) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 
@@ -226,6 +230,7 @@ Partial Public Class FrmTelaPrincipal
             Case 4
                 If verificaseusuariotempermissao(41) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 
@@ -239,6 +244,7 @@ Partial Public Class FrmTelaPrincipal
             Case 5 'Horas extras
                 If verificaseusuariotempermissao(41) = False Then
                     MsgBox("FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!", vbInformation, "ACESSO NEGADO!")
+                    carregandocondicoes = False
                     Exit Sub
                 End If
 

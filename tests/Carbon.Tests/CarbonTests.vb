@@ -72,4 +72,27 @@ Public Class CarbonTests
             FechaJanelas()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub RelatorioNegado_DeixaOFiltroPorEmpresaDoRelatorioAbertoFuncionando()
+        Dim conexao = Sessao.Entrar()
+        Dim funcionarios As New zalratec.Dadosfuncionarios
+        funcionarios.Gravarfuncionarios(New zalratec.Dadosfuncionarios.funcionariosObj With {.codigo = 1, .nome = "ANA", .codempresa = "1", .ativo = True}, 2, conexao)
+        funcionarios.Gravarfuncionarios(New zalratec.Dadosfuncionarios.funcionariosObj With {.codigo = 2, .nome = "BRUNO", .codempresa = "2", .ativo = True}, 2, conexao)
+        Principal.Show()
+        Try
+            Principal.Cmrelatoriodeponto.PerformClick()
+            Dim espelho = Principal.MdiChildren.OfType(Of FrmJanelaRelatoriosFuncionarios)().Single()
+            For i = 0 To listapermissoesdousuario.Count - 1 Step 2
+                If listapermissoesdousuario(i) = "41" Then listapermissoesdousuario(i + 1) = "0"
+            Next
+            Using New Modais()
+                Principal.MnuRelatorioMarcacoesAjustadas.PerformClick()
+            End Using
+            espelho.comboempresas.Text = "EMPRESA TESTE LTDA - 1"
+            Assert.Equal({"1"}, espelho.listafuncionarios.Items.Cast(Of ListViewItem).Select(Function(f) f.Text))
+        Finally
+            FechaJanelas()
+        End Try
+    End Sub
 End Class
