@@ -59,7 +59,7 @@ Public Class CadastrosTests
             (p.COLETADEPONTOToolStripMenuItem, "Coleta de Ponto", 9),
             (p.CutToolStripMenuItem, "Intervalos Pré-assinalados", 14), (p.RedoToolStripMenuItem, "Turnos (CH)", 11), (p.Mnucadcargahoraria, "Escala Mensal", 10),
             (p.ToolStripMenuItem11, "Relatório Espelho de Ponto Eletrônico", 40), (p.Mnurrelatorioferias, "Férias / Licenças por Período", 41),
-            (p.DadosDeFuncionáriosToolStripMenuItem, "|Dados de Funcionários", 43), (p.MnuRelatorioMarcacoesAjustadas, "Relatório de Ajustes", 0),
+            (p.DadosDeFuncionáriosToolStripMenuItem, "|Dados de Funcionários", 43), (p.MnuRelatorioMarcacoesAjustadas, "Relatório de Ajustes", 41),
             (p.MnuRelatorioJornada, "Jornada de Trabalho", 0), (p.ToolStripMenuItem12, "Relatório Geral de Marcações por Período", 50),
             (p.ToolStripMenuItem6, "|Ajuste de Ponto", 15), (p.ApresentaçãoDeJustificativaToolStripMenuItem, "|Apresentação de Justificativa", 80),
             (p.mnuutilitarios, "|Utilitários", 131), (p.MnuGerarArquivoEJ, "|Arquivo Eletrônico de Jornada (AEJ)", 0),
@@ -69,7 +69,7 @@ Public Class CadastrosTests
             (p.IndexToolStripMenuItem, "|Atualizar o Sistema", 0), (p.SearchToolStripMenuItem, "|Contactar o Suporte", 0),
             (p.LeitoresBiométricosCompatíveisToolStripMenuItem, "|Leitores Compatíveis", 0), (p.ContentsToolStripMenuItem, "|Sobre o Sistema", 0),
             (p.NewToolStripButton, "Cadastro de Funcionários", 2), (p.OpenToolStripButton, "Coleta de Ponto", 9),
-            (p.PrintToolStripButton, "Escala Mensal", 10), (p.PrintPreviewToolStripButton, "Ferramentas do Ponto", 0),
+            (p.PrintToolStripButton, "Escala Mensal", 10), (p.PrintPreviewToolStripButton, "|Ajuste de Ponto", 15),
             (p.Cmrelatoriodeponto, "Relatório Espelho de Ponto Eletrônico", 40)}
         Dim todas As New List(Of String)(listapermissoesdousuario)
         For Each caso In casos

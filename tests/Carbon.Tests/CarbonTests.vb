@@ -35,45 +35,6 @@ Public Class CarbonTests
     End Sub
 
     <Fact>
-    Public Sub BarraDeFerramentas_AbreOAjusteDePontoSoComAPermissaoDele()
-        Sessao.Entrar()
-        Principal.Show()
-        Try
-            ' The toolbar button opens the punch adjustment tab (permission 15).
-            Principal.PrintPreviewToolStripButton.PerformClick()
-            Assert.Equal(1, Principal.MdiChildren.OfType(Of FrmFerramentasdoPonto)().Single().TabFerramentas.SelectedIndex)
-            For i = 0 To listapermissoesdousuario.Count - 1 Step 2
-                If listapermissoesdousuario(i) = "15" Then listapermissoesdousuario(i + 1) = "0"
-            Next
-            Using m As New Modais()
-                Principal.PrintPreviewToolStripButton.PerformClick()
-                Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
-            End Using
-        Finally
-            FechaJanelas()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub MarcacoesAjustadas_RelatorioSoComAPermissao41()
-        Sessao.Entrar()
-        Principal.Show()
-        Try
-            ' 41 is what the report's own button (CmdAnalisaDadosPontoManual) asks.
-            For i = 0 To listapermissoesdousuario.Count - 1 Step 2
-                If listapermissoesdousuario(i) = "41" Then listapermissoesdousuario(i + 1) = "0"
-            Next
-            Using m As New Modais()
-                Principal.MnuRelatorioMarcacoesAjustadas.PerformClick()
-                Assert.Equal({"FUNÇÃO NÃO PERMITIDA À ESTE USUÁRIO!"}, m.Textos)
-            End Using
-            Assert.DoesNotContain(Principal.MdiChildren, Function(f) f.Visible)
-        Finally
-            FechaJanelas()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub RelatorioNegado_DeixaOFiltroPorEmpresaDoRelatorioAbertoFuncionando()
         Dim conexao = Sessao.Entrar()
         Dim funcionarios As New zalratec.Dadosfuncionarios
