@@ -175,6 +175,12 @@ Public Class frmfolhaderelatorio
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' The text from checkPrint on is drawn within the margins, and checkPrint moves past the
+        ' characters that fit on this page.
+        Dim caracterespagina, linhaspagina As Integer
+        e.Graphics.MeasureString(txtrelatorio.Text.Substring(checkPrint), txtrelatorio.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, caracterespagina, linhaspagina)
+        e.Graphics.DrawString(txtrelatorio.Text.Substring(checkPrint), txtrelatorio.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        checkPrint = checkPrint + caracterespagina
         ' More pages are requested while checkPrint is below the text length.
         If (checkPrint < txtrelatorio.TextLength) Then
             e.HasMorePages = True

@@ -391,6 +391,32 @@ Public Class RelatoriosTelasTests
     End Sub
 
     <Fact>
+    Public Sub Folha_NoModoSimplesImprimeOTextoNumaPagina()
+        Base()
+        Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
+        folha.Show()
+        folha.txtrelatorio.Text = "Jornada conferida."
+        ' Páginas que nada escrevem seriam pedidas sem fim: a décima encerra o trabalho.
+        Dim paginas As Integer = 0
+        AddHandler folha.PrintDocument1.PrintPage, Sub(origem, pagina)
+                                                       paginas += 1
+                                                       If paginas = 10 Then pagina.HasMorePages = False
+                                                   End Sub
+        Dim novos = NovosPdfs()
+        Using New Dialogos(pasta)
+            folha.cmdimprimir.PerformClick()
+        End Using
+        Assert.Equal(1, paginas)
+        Assert.True(Espera(Function() novos().Any(Function(pdf) TextoDoPdf(pdf).Contains("Jornada conferida.")), 60))
+    End Sub
+
+    Private Shared Function TextoDoPdf(pdf As String) As String
+        Using leitor = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return leitor.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
     Public Sub Jornada_TodosOsFuncionariosEResumoDeHorasImpresso()
         Base()
         Dim analise = Jornada()
