@@ -501,7 +501,7 @@ Partial Public Class FrmCadCargaHoraria
                 ' flag 0 means a record for this month already exists and will be updated; 1 means
                 ' it will be inserted. Only the value from the last day processed in the month is
                 ' used.
-                If classebuscacargapormes.verificasecodigocargapormesexiste(codigointerno, tipobasedados, ConexaoClienteCrypt) Then
+                If classebuscacargapormes.verificasecodigocargapormesexiste(codigointerno, tipobasedados, ConexaoClienteCrypt) = "1" Then
                     flag = 0
                 Else
                     flag = 1
@@ -580,19 +580,22 @@ Partial Public Class FrmCadCargaHoraria
 
 
                 'atualiza
-                Dim resultadoassistente As Boolean
+                Dim resultadoassistente As String
                 resultadoassistente = MinhaClasseDadosCargaPorMesassistente.Atualizarcargaporms(mynewCargapormesassistente, tipobasedados, ConexaoClienteCrypt)
-                If resultadoassistente Then
+                If IsNumeric(resultadoassistente) Then
 
                     FrmTelaPrincipal.StatusServidor.Text = "Escala Alterada Com Sucesso!"
+                Else
+                    MsgBox(resultadoassistente, vbExclamation + vbOKOnly, nomeaplicativo)
                 End If
             Else
                 'grava
-                Dim resultadoassistente As Boolean
+                Dim resultadoassistente As String
                 resultadoassistente = MinhaClasseDadosCargaPorMesassistente.Gravarcargaporms(mynewCargapormesassistente, tipobasedados, ConexaoClienteCrypt)
-                If resultadoassistente Then
+                If IsNumeric(resultadoassistente) Then
                     FrmTelaPrincipal.StatusServidor.Text = "Escala Gravada Com Sucesso!"
-
+                Else
+                    MsgBox(resultadoassistente, vbExclamation + vbOKOnly, nomeaplicativo)
                 End If
 
 
@@ -687,12 +690,15 @@ Partial Public Class FrmCadCargaHoraria
         SalvarRegistroCargaHoraria()
         Dim codigonovocargahoraria As Integer
         codigonovocargahoraria = lblcodigo.Text
-        Dim resultado As Boolean
+        Dim resultado As String
         resultado = classebuscacargapormes.duplicarcargapormes(codigocargaorigem, codigonovocargahoraria, tipobasedados, ConexaoClienteCrypt)
-        If resultado Then
+        ' "1" is a finished copy and "False" a source with no months; any other text is the error.
+        If resultado = "1" Then
             FrmTelaPrincipal.JanelaControleCargaHoraria(codigonovocargahoraria, 0, "")
             Me.Close()
             Exit Sub
+        ElseIf resultado <> "False" Then
+            FrmTelaPrincipal.StatusServidor.Text = resultado
         End If
 
     End Sub

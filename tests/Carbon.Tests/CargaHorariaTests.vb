@@ -144,6 +144,46 @@ Public Class CargaHorariaTests
     End Sub
 
     <Fact>
+    Public Sub Escala_AssistentesDeRodizioEDeCopiaDizemOErroDaBase()
+        Dim base As String = Sessao.Entrar()
+        Try
+            GravaTurno(base)
+            Call New Dadoscargahorarias().Gravarcargahorarias(New Dadoscargahorarias.cargahorariasObj With {.codigo = 1, .nome = "NOTURNO"}, 2, base)
+            Call New Dadoscargapormes().Gravarcargaporms(New Dadoscargapormes.cargapormesObj With {.mes = 5, .ano = 2024, .cargahoraria = 1, .codigogerado = "0520241"}, 2, base)
+            Dim tela = Abre(Principal.Mnucadcargahoraria)
+            tela.CmdAvancar.PerformClick()
+            tela.cmdassistente.PerformClick()
+            tela.tabassistente.SelectedIndex = 1
+            tela.ListaCH2.Items(0).Selected = True
+            Clica(tela.ListaCH2)
+            tela.txtdiastrabalho01.Text = "2"
+            tela.txtdiastrabalho02.Text = "1"
+            tela.txtdatainicial.Text = "01/06/2024"
+            tela.txtdatafinal.Text = "30/06/2024"
+            ' A base sai do ar antes da geração.
+            ConexaoClienteCrypt = base.Replace("database=", "database=fora_")
+            Using m As New Modais()
+                tela.cmdgerarescallatrabalho.PerformClick()
+                Assert.StartsWith("ERRO: Não foi possível SALVAR cargaporms!", m.Textos.Single())
+            End Using
+            ConexaoClienteCrypt = base
+            Assert.Equal({"0520241"}, Meses(base))
+
+            ' De volta, a base responde mas recusa gravar os meses da cópia.
+            tela = Abre(Principal.Mnucadcargahoraria)
+            tela.CmdAvancar.PerformClick()
+            tela.cmdassistente.PerformClick()
+            tela.tabassistente.SelectedIndex = 2
+            tela.txtnomenovacarga.Text = "NOTURNO B"
+            Executa(base, "ALTER TABLE cargapormes ADD recusa INT NOT NULL")
+            tela.cmdselecionacargahoraria.PerformClick()
+            Assert.StartsWith("Erro ao Duplicar Carga Horaria ERRO: Não foi possível SALVAR cargaporms!", Principal.StatusServidor.Text)
+        Finally
+            FechaJanelas()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Escala_ExcluiUmMesQueVoltaASerPreenchidoEDepoisAEscalaInteira()
         Dim base As String = Sessao.Entrar()
         Try
