@@ -121,8 +121,8 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         Dim separafolgaeferiado As Boolean = ChkfolgasXferiados.Checked
         Dim percentualfolga As String = Configuracoes.Retorna_opcaotexto_padrao("121", App_Path)
 
-        Dim incluicargo As Boolean = Configuracoes.Retorna_opcao_padrao("168", App_Path)
-        Dim incluisetor As Boolean = Configuracoes.Retorna_opcao_padrao("183", App_Path)
+        Dim incluicargo As Boolean = Configuracoes.Retorna_opcao_padrao("183", App_Path)
+        Dim incluisetor As Boolean = Configuracoes.Retorna_opcao_padrao("8024", App_Path)
 
         Dim modohorasextras50100 As Boolean = Configuracoes.Retorna_opcao_padrao("8024", App_Path)
         Dim modobancoresumido As Boolean = Configuracoes.Retorna_opcao_padrao("8027", App_Path)

@@ -157,9 +157,9 @@ Public Class RelatoriosTelasTests
     <Fact>
     Public Sub Espelho_NoNavegadorComAsOpcoesQueAAbaGuarda()
         Base()
-        ' Os dados do funcionário que o espelho mostra vêm das opções 183 (setor) e 168 (cargo) das configurações.
-        Configuracoes.Gravar_opcao_padrao("183", True, App_Path)
-        Configuracoes.Gravar_opcao_padrao("168", False, App_Path)
+        ' Os dados do funcionário que o espelho mostra vêm das opções 8024 (setor) e 183 (cargo) que as configurações gravam.
+        Configuracoes.Gravar_opcao_padrao("8024", True, App_Path)
+        Configuracoes.Gravar_opcao_padrao("183", False, App_Path)
         Dim relatorios = Espelho()
         relatorios.listafuncionarios.Items.Cast(Of ListViewItem).First(Function(item) item.Text = "1").Checked = True
         relatorios.chksomadiaria.Checked = True
