@@ -71,6 +71,8 @@ Partial Public Class FrmRelatorioJornada
             FrmTelaPrincipal.StatusServidor.Text = "Carregando Logomarca..."
             ' Lets the status label repaint while printing runs on the UI thread.
             DoEvents()
+            ' The logo is the employee's company photo (type 3), as the company register saves it.
+            picogo.Image = New DadosFotos().RetornaFotoServidor(strcodigoempresa, 3, tipobasedados, ConexaoClienteCrypt, App_Path())
             FrmTelaPrincipal.StatusServidor.Text = "Emitindo Relatório..."
             If Not IsNothing(picogo.Image) Then
                 Relatorio.Graphics.DrawImage(picogo.Image, margemdireita - 70, SomaY, 50, 50)

@@ -117,6 +117,8 @@ Partial Public Class FrmRelatorioJornada
             frmtelaprincipal.StatusServidor.Text = "Carregando Logomarca..."
             ' Lets the status bar repaint while this runs inside the print event.
             DoEvents()
+            ' The logo is the chosen company's photo (type 3), as the company register saves it.
+            imagem.Image = New zalratec.DadosFotos().RetornaFotoServidor(idempresa, 3, tipobasedados, ConexaoClienteCrypt, App_Path())
             frmtelaprincipal.StatusServidor.Text = "Emitindo Relatório..."
             If Not IsNothing(imagem.Image) Then Relatorio.Graphics.DrawImage(imagem.Image, Right - 70, posicao_y, 50, 50)
             DoEvents()

@@ -327,9 +327,28 @@ Public Class RelatoriosTelasTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>A logomarca da empresa 1 (a foto tipo 3, toda vermelha), que a opção 10 manda imprimir.</summary>
+    Private Sub Logomarca()
+        Dim arquivo As String = Path.Combine(pasta, "logo.png")
+        Using imagem As New Drawing.Bitmap(50, 50)
+            Drawing.Graphics.FromImage(imagem).Clear(Drawing.Color.Red)
+            imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Assert.True(New DadosFotos().Gravarfotos("3", "1", arquivo, 2, conexao))
+        Configuracoes.Gravar_opcao_padrao("10", True, App_Path)
+    End Sub
+
+    ''' <summary>Se a primeira página da prévia da folha tem a logomarca, acima da linha do cabeçalho (y = 50).</summary>
+    Private Shared Function ComLogomarca(folha As frmfolhaderelatorio) As Boolean
+        Dim paginas = DirectCast(Dialogos.Campo(folha.PrintPreviewControl1, "page_infos"), Drawing.Printing.PreviewPageInfo())
+        Dim imagem = DirectCast(paginas(0).Image, Drawing.Bitmap)
+        Return Enumerable.Range(0, 50).Any(Function(y) Enumerable.Range(0, imagem.Width).Any(Function(x) imagem.GetPixel(x, y).ToArgb() = Drawing.Color.Red.ToArgb()))
+    End Function
+
     <Fact>
     Public Sub Jornada_DetalhadoNaFolhaVisualizadoImpressoESalvoEmArquivo()
         Base()
+        Logomarca()
         Dim analise = Jornada()
         analise.txtcodfuncionario2.Text = "1"
         analise.cmdanalisaperiodo.PerformClick()
@@ -337,9 +356,10 @@ Public Class RelatoriosTelasTests
         Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
         Assert.True(folha.Visible)
         Assert.Equal("Relatório Detalhado de Jornada de Trabalho (1)", folha.PrintPreviewControl1.Document.DocumentName)
+        DepoisDaPrevia(folha)
+        Assert.True(ComLogomarca(folha))
 
         ' Visualizar: a janela de prévia mostra as páginas do relatório; fechada, volta-se à folha.
-        DepoisDaPrevia(folha)
         Dim paginas As Integer = -1
         Using olha As New Timer With {.Interval = 50}
             AddHandler olha.Tick, Sub()
@@ -432,11 +452,13 @@ Public Class RelatoriosTelasTests
         Assert.Equal({"ANA 1 16:30:00 00:30:00 00:00:00 03", "BRUNO 2 00:00:00 00:00:00 16:00:00 03"}, Linhas(analise.listaresumofuncionarios, 0, 1, 2, 3, 4, 7))
 
         novos = NovosPdfs()
+        Logomarca()
         analise.cmdimprimeresumo.PerformClick()
         Dim folha = Global.Carbon.My.MyProject.Forms.frmfolhaderelatorio
         Assert.Equal("Resumo de Horas Trabalhadas", folha.PrintPreviewControl1.Document.DocumentName)
         Using New Dialogos(pasta)
             DepoisDaPrevia(folha)
+            Assert.True(ComLogomarca(folha))
             folha.cmdimprimir.PerformClick()
         End Using
         Assert.True(Espera(Function() novos().Any, 60))
