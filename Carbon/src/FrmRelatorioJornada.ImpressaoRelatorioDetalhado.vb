@@ -97,8 +97,9 @@ Partial Public Class FrmRelatorioJornada
         'codigo funcionario
         Relatorio.Graphics.DrawString("Funcionário: " & strcodigofuncionario & "-" & strnomefuncionario, fontelinha4, Brushes.Black, margemesquerda + 10, SomaY, New StringFormat())
         SomaY = SomaY + 15
-        ' Option "183" adds the sector line under the employee name.
-        If Configuracoes.Retorna_opcao_padrao("183", App_Path()) = True Then
+        ' Option "8024" (include the employee's sector, in the settings) adds the sector line under
+        ' the employee name.
+        If Configuracoes.Retorna_opcao_padrao("8024", App_Path()) = True Then
             Dim strsetor As String = "Setor: " & listadados(7)
             Relatorio.Graphics.DrawString(strsetor, fonteLinha6, Brushes.Black, margemesquerda, SomaY, New StringFormat())
             SomaY = SomaY + 15

@@ -349,6 +349,9 @@ Public Class RelatoriosTelasTests
     Public Sub Jornada_DetalhadoNaFolhaVisualizadoImpressoESalvoEmArquivo()
         Base()
         Logomarca()
+        ' O setor de ANA, pela opção 8024 (setor), não pela 183 (cargo).
+        Configuracoes.Gravar_opcao_padrao("8024", True, App_Path)
+        Configuracoes.Gravar_opcao_padrao("183", False, App_Path)
         Dim analise = Jornada()
         analise.txtcodfuncionario2.Text = "1"
         analise.cmdanalisaperiodo.PerformClick()
@@ -380,7 +383,7 @@ Public Class RelatoriosTelasTests
         Using New Dialogos(pasta & ".pdf")
             DepoisDaPrevia(folha)
             folha.cmdimprimir.PerformClick()
-            Assert.True(Espera(Function() novos().Any, 60))
+            Assert.True(Espera(Function() novos().Any(Function(pdf) TextoDoPdf(pdf).Contains("Setor: PRODUCAO")), 60))
             folha.cmdsalvar.PerformClick()
         End Using
         ' Impresso em arquivo, o relatório sai em PostScript, seja qual for o nome.
