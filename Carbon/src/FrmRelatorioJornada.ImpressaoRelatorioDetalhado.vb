@@ -69,15 +69,16 @@ Partial Public Class FrmRelatorioJornada
         Dim picogo As New PictureBox
         If existelogo = True Then
             FrmTelaPrincipal.StatusServidor.Text = "Carregando Logomarca..."
-            ' Lets the status label repaint while printing runs on the UI thread.
-            DoEvents()
+            ' Repaints the status bar alone: pumping all messages here would let the preview repaint
+            ' and print the document again inside this page.
+            FrmTelaPrincipal.StatusStrip.Refresh()
             ' The logo is the employee's company photo (type 3), as the company register saves it.
             picogo.Image = New DadosFotos().RetornaFotoServidor(strcodigoempresa, 3, tipobasedados, ConexaoClienteCrypt, App_Path())
             FrmTelaPrincipal.StatusServidor.Text = "Emitindo Relatório..."
             If Not IsNothing(picogo.Image) Then
                 Relatorio.Graphics.DrawImage(picogo.Image, margemdireita - 70, SomaY, 50, 50)
             End If
-            DoEvents()
+            FrmTelaPrincipal.StatusStrip.Refresh()
 
         End If
         Dim strdatahora As String = ""

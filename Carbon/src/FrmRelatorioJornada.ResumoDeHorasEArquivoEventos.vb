@@ -115,13 +115,14 @@ Partial Public Class FrmRelatorioJornada
         Dim imagem As New PictureBox
         If justificado Then
             frmtelaprincipal.StatusServidor.Text = "Carregando Logomarca..."
-            ' Lets the status bar repaint while this runs inside the print event.
-            DoEvents()
+            ' Repaints the status bar alone: pumping all messages here would let the preview repaint
+            ' and print the document again inside this page.
+            frmtelaprincipal.StatusStrip.Refresh()
             ' The logo is the chosen company's photo (type 3), as the company register saves it.
             imagem.Image = New zalratec.DadosFotos().RetornaFotoServidor(idempresa, 3, tipobasedados, ConexaoClienteCrypt, App_Path())
             frmtelaprincipal.StatusServidor.Text = "Emitindo Relatório..."
             If Not IsNothing(imagem.Image) Then Relatorio.Graphics.DrawImage(imagem.Image, Right - 70, posicao_y, 50, 50)
-            DoEvents()
+            frmtelaprincipal.StatusStrip.Refresh()
         End If
         Dim empresa As String = ""
         Dim tamanho As Double
