@@ -32,6 +32,11 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarempresas(Preenchido(Of Dadosempresas.empresasObj)(), 2, con))
         Assert.Equal(Campos("1 razaosocial datacadastro 1 1 fantasia ie im cnpj responsavel codexterno cep estado logradouro numero complemento bairro municipio codmunicipio cep1 estado1 logradouro1 numero1 complemento1 bairro1 municipio1 codmunicipio1 tel3 tel2 tel1 tel email2 email1 email fundacao suframa pais codpais banco codbanco agencia conta operacao limcred 1 obs cep2 estado2 logradouro2 numero2 complemento2 bairro2 municipio2 tel4 tel5 email3 cei arqfiscal atividade nomecontador cpfcontador crccontador cnpjcontador pis confins icms codrec csticms codcedente digitoagencia digitoconta digitocedente convenio chave codmunicipio2"),
                      dados.Retornadadosempresas("1", 2, con))
+        ' O código do país editado na tela chega à base.
+        Dim empresa = Preenchido(Of Dadosempresas.empresasObj)()
+        empresa.codpais = "1058"
+        Assert.Equal("1", dados.Atualizarempresas(empresa, 2, con))
+        Assert.Equal("1058", dados.Retornadadosempresas("1", 2, con)(37))
     End Sub
 
     <Fact>
