@@ -210,6 +210,9 @@ Public Class ZalratecBibliotecaTests
         Sql(con, "UPDATE rps SET tsCodigoTributacao = ''")
         Assert.StartsWith("Código da Atividade Fiscal", dados.GerarArquivoUNICORPS("1", "1", "2", con, pasta))
         Assert.StartsWith("ERRO: Código da Atividade Fiscal", dados.GerarLOTERPS(lista, pasta, "2", con))
+        ' O lote seguinte ganha a chave seguinte dos subcadastros; sem base vem o aviso.
+        Assert.Equal("4", dados.GravarLoteemSubcadastros("7", "4", "4", 2, con))
+        Assert.StartsWith("Erro ao Gravar Lote", dados.GravarLoteemSubcadastros("8", "5", "5", 2, con & "_ausente"))
     End Sub
 
     <Fact>

@@ -1997,7 +1997,7 @@ finalizar:
     ''' </summary>
     Function GravarLoteemSubcadastros(ByVal numerolote As String, ByVal rpsinicial As String, ByVal rpsfinal As String, ByVal tipobase As Integer, ByVal strConexao As String) As String
         Dim classe As New Dadossubcadastros
-        Dim codigo = RetornaMaiorcodigoCadastradorps(tipobase, strConexao)
+        Dim codigo = classe.RetornaMaiorcodigoCadastradoSubcadastros(tipobase, strConexao)
         codigo = codigo + 1
         Dim regsubcadastros As New Dadossubcadastros.subcadastrosObj
         regsubcadastros.codigo = codigo
@@ -2005,7 +2005,7 @@ finalizar:
         regsubcadastros.descricao = numerolote
         regsubcadastros.valor = rpsinicial
         regsubcadastros.valor2 = rpsfinal
-        Dim resultado As Boolean = classe.Gravarsubcadastros(regsubcadastros, tipobase, strConexao)
+        Dim resultado As Boolean = classe.Gravarsubcadastros(regsubcadastros, tipobase, strConexao) = "1"
         If resultado Then
             GravarLoteemSubcadastros = rpsfinal
         Else
