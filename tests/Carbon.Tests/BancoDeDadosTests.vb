@@ -167,6 +167,8 @@ Public Class BancoDeDadosTests
         Assert.True(dados.GravarPontodesconsiderado(1, "05/03/2024", "08:01", "1", "7", "REPETIDA", "1", "2", con))
         Assert.Equal({"1", "", "05/03/2024", "08:01", "7", "REPETIDA", "1"},
                      dados.Retornalistadesconsideradosnadatafuncionario("7", New Date(2024, 3, 5), 2, con))
+        ' Um código já gravado não grava de novo, e a tela ouve a falha.
+        Assert.False(dados.GravarPontodesconsiderado(1, "05/03/2024", "08:02", "1", "7", "REPETIDA", "1", "2", con))
     End Sub
 
     <Fact>

@@ -803,15 +803,13 @@ Public Class Dadosdesconsiderados
         desconsiderados.motivo = motivo
         desconsiderados.origem = Int(origem)
 
-        ' tipo 0 updates the record; any other value inserts it. True is returned whatever the
-        ' called method reports, because its "1" or "ERRO" string is discarded. codigogerado is
-        ' never set on this path, so it is written as an empty string.
+        ' tipo 0 updates the record; any other value inserts it. True is returned only when the
+        ' called method reports "1"; its "ERRO" string gives False. codigogerado is never set on
+        ' this path, so it is written as an empty string.
         If tipo = 0 Then
-            depdesconsiderados.Atualizardesconsiderado(desconsiderados, tipobase, Strconexao)
-            Return True
+            Return depdesconsiderados.Atualizardesconsiderado(desconsiderados, tipobase, Strconexao) = "1"
         Else
-            depdesconsiderados.Gravardesconsiderado(desconsiderados, tipobase, Strconexao)
-            Return True
+            Return depdesconsiderados.Gravardesconsiderado(desconsiderados, tipobase, Strconexao) = "1"
         End If
 
     End Function
