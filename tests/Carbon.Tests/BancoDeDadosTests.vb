@@ -58,6 +58,10 @@ Public Class BancoDeDadosTests
         Dim dados As New DadosFotos
         Assert.True(dados.Gravarfotos("2", "5", arquivo, 2, con))
         Assert.Equal(New Byte() {1, 2, 3}, dados.RetornaFotoServidorAsByte("5", 2, 2, con))
+        ' Trocar a foto de outro tipo do mesmo código deixa esta como está.
+        Assert.True(dados.Gravarfotos("3", "5", arquivo, 2, con))
+        Assert.True(dados.Atualizarfotos("3", "5", {9}, 2, con))
+        Assert.Equal({New Byte() {1, 2, 3}, New Byte() {9}}, {dados.RetornaFotoServidorAsByte("5", 2, 2, con), dados.RetornaFotoServidorAsByte("5", 3, 2, con)})
         ' A smaller logo replaces a larger one: the cache file holds exactly the new image.
         Dim pasta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
         Directory.CreateDirectory(pasta)

@@ -173,8 +173,8 @@ Public Class DadosFotos
     End Function
 
     ''' <summary>
-    ''' The WHERE filters on codigo only, so every photo of that code gets this tipo and these
-    ''' bytes, whatever its previous type.
+    ''' The WHERE filters on codigo and tipo, so only the photo of that type gets these bytes;
+    ''' the code's photos of other types stay as they were.
     ''' </summary>
     Public Function Atualizarfotos(ByVal tipo As String, _
                                 ByVal codigo As String, _
@@ -185,7 +185,7 @@ Public Class DadosFotos
             Case "2"
                 Try
                     Using Conexao As New MySqlConnection(strConexaobasesdedados)
-                    Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
+                    Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo and tipo = @tipo"
                     Dim updateCmd = New MySqlCommand(selectSQL, Conexao)
 
                     updateCmd.CommandText = selectSQL
@@ -205,7 +205,7 @@ Public Class DadosFotos
             Case Else
                 Try
                     Using Conexao As New SqlClient.SqlConnection(strConexaobasesdedados)
-                    Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo"
+                    Dim selectSQL As String = "UPDATE fotos SET  tipo = @tipo, arquivo = @arquivo  Where codigo = @codigo and tipo = @tipo"
                     Dim updateCmd = New SqlCommand(selectSQL, Conexao)
 
                     updateCmd.CommandText = selectSQL
