@@ -204,6 +204,7 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarclientes(Preenchido(Of Dadosclientes.clientesObj)(), 2, con))
         Assert.Equal(Campos("1 datacadastro razaosocial 1 1 fantasia ie im cnpj responsavel codexterno cep estado logradouro numero complemento bairro municipio codmunicipio cep1 estado1 logradouro1 numero1 complemento1 bairro1 municipio1 codmunicipio1 tel3 tel2 tel1 tel email2 email1 email fundacao suframa pais codpais banco codbanco agencia conta operacao limcred 1 1 1 obs codempresa codrevendedor grupo site impressaodigital"),
                      dados.Retornadadosclientes("1", 2, con))
+        Assert.Equal({"1", "razaosocial", "datacadastro", "1", "fundacao", "codexterno", "cnpj", "", ""}, dados.Retornadadostodososclientesativos(2, con))
     End Sub
 
     <Fact>

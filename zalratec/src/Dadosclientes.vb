@@ -684,8 +684,10 @@ Public Class Dadosclientes
             Dim oTabela As DataTable = New DataTable
             Dim dSet As DataSet = New DataSet
             ' The filter compares with the text '0', and each database converts it to match the
-            ' column's type.
-            Me.strInstrucao = "Select * FROM clientes where ativo <> '0'"
+            ' column's type. clientes has no nome, nascimento or cpf: razaosocial, fundacao and cnpj
+            ' are read in their places, and expiracao and pass, which it has no column for, come
+            ' back empty.
+            Me.strInstrucao = "Select *, razaosocial AS nome, fundacao AS nascimento, cnpj AS cpf, '' AS expiracao, '' AS pass FROM clientes where ativo <> '0'"
             Dim livrosRetorno As List(Of String) = New List(Of String)
             If tipobase = "2" Then
                 command1.CommandText = Me.strInstrucao
