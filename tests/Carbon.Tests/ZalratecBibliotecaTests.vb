@@ -272,6 +272,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(Campos("1 datacadastro vencimento valor codigodebarras descricao 0 1 tipoconta codfornecedor titularbanco nomebanco codbanco agencia conta codcliente codrastreio 1 datapagamento codusuario 2 formadepagamento origem codorigem valorpago referencia"),
                      dados.Retornadadoscontasapagar("1", 2, con, True))
         Assert.Equal("nomefornecedor", dados.Consultarcontasapagar(2, con).Rows(0)("nome"))
+        Assert.Equal({"nomefornecedor", "1", "", "", "", "codigodebarras", "nomebanco"}, dados.Localizarcontasapagar(0, "fornecedor", 2, con))
 
         conta.descricao = "aluguel"
         Assert.Equal("1", dados.Atualizarcontasapagar(conta, 2, con))

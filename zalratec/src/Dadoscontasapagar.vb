@@ -664,9 +664,11 @@ Public Class Dadoscontasapagar
     End Function
 
     ''' <summary>
-    ''' tipobusca picks the column: 0 nome, 1 codigo, 2 telefone, 3 cpf, 4 pis, 5 barras, 6 banco.
-    ''' It returns 7 strings per row in that same order, except that codigo comes second and nome
-    ''' first. On an exception it returns "ERRO" and the message.
+    ''' tipobusca picks the column: 0 nomefornecedor, 1 codigo, 2 telefone, 3 cpf, 4 pis, 5
+    ''' codigodebarras, 6 nomebanco. It returns 7 strings per row in that same order, except that
+    ''' codigo comes second and nomefornecedor first. A bill has no telefone, cpf or pis column:
+    ''' those entries are empty, and searches 2 to 4 return "ERRO" and the message, as any exception
+    ''' does.
     ''' </summary>
     Public Function Localizarcontasapagar(tipobusca As Integer, strbusca As String, tipobase As Integer, strConexao As String) As List(Of String)
         Dim contasapagar As New Dadoscontasapagar
@@ -682,7 +684,7 @@ Public Class Dadoscontasapagar
         Try
             Select Case tipobusca
                 Case 0
-                    strInstrucao = "SELECT * FROM contasapagar where nome like @busca"
+                    strInstrucao = "SELECT * FROM contasapagar where nomefornecedor like @busca"
                     ' Wrapping in % gives a contains match: "ab" becomes "%ab%". Any % or _ typed
                     ' in strbusca is not escaped and still acts as a wildcard.
                     valorbusca = "%" & strbusca & "%"
@@ -706,10 +708,10 @@ Public Class Dadoscontasapagar
                     strInstrucao = "SELECT * FROM contasapagar where pis like @busca"
                     valorbusca = "%" & strbusca & "%"
                 Case 5
-                    strInstrucao = "SELECT *  FROM contasapagar where barras like @busca"
+                    strInstrucao = "SELECT *  FROM contasapagar where codigodebarras like @busca"
                     valorbusca = "%" & strbusca & "%"
                 Case 6
-                    strInstrucao = "SELECT *  FROM contasapagar where banco = @busca"
+                    strInstrucao = "SELECT *  FROM contasapagar where nomebanco = @busca"
                     ' Case 6 is an exact match. A Nothing strbusca is sent as an empty string.
                     valorbusca = If(strbusca, "")
             End Select
@@ -736,13 +738,13 @@ Public Class Dadoscontasapagar
                 SqlConn.Close()
             End If
             For Each row As DataRow In dt.Rows()
-                resultado.Add(row("nome").ToString())
+                resultado.Add(row("nomefornecedor").ToString())
                 resultado.Add(row("codigo").ToString())
-                resultado.Add(row("telefone").ToString())
-                resultado.Add(row("cpf").ToString())
-                resultado.Add(row("pis").ToString())
-                resultado.Add(row("barras").ToString())
-                resultado.Add(row("banco").ToString())
+                resultado.Add("")
+                resultado.Add("")
+                resultado.Add("")
+                resultado.Add(row("codigodebarras").ToString())
+                resultado.Add(row("nomebanco").ToString())
             Next row
 
             Return resultado
