@@ -312,6 +312,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal("1", dados.Gravarcontasareceber(conta, 2, con))
         Assert.Equal(Campos("1 datacadastro vencimento valor codigodebarras descricao 0 1 tipoconta valorrecebido formarecebimento codcliente nomecliente numparcela datapagamento codusuario 2 codorigem totalparcelas"),
                      dados.Retornadadoscontasareceber("1", 2, con, True))
+        Assert.Equal({"nomecliente", "1", "", "", "", "codigodebarras", ""}, dados.Localizarcontasareceber(0, "cliente", 2, con))
 
         conta.descricao = "mensalidade"
         Assert.Equal("1", dados.Atualizarcontasareceber(conta, 2, con))

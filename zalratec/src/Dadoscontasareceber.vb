@@ -356,7 +356,8 @@ Public Class Dadoscontasareceber
 
     ''' <summary>
     ''' Searches by the column chosen in tipobusca (0 to 6). Each match adds seven strings to the
-    ''' flat result list.
+    ''' flat result list. A bill has no telefone, cpf, pis or banco column: searches 2, 3, 4 and 6
+    ''' return "ERRO" and the message, as any failure does.
     ''' </summary>
     Public Function Localizarcontasareceber(ByVal tipobusca As Integer, ByVal strbusca As String, ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
         Dim contasareceber As New Dadoscontasareceber
@@ -372,7 +373,7 @@ Public Class Dadoscontasareceber
             'para buscar com like é preciso declarar to-do o valor da clausula depois do like
             Select Case tipobusca
                 Case 0 'busca pelo Nome
-                    strInstrucao = "Select * FROM contasareceber where nome Like @busca"
+                    strInstrucao = "Select * FROM contasareceber where nomecliente Like @busca"
                     ' The wildcards go into the parameter value, not the SQL. For example,
                     ' searching "ana" sends "%ana%" and matches any value containing "ana".
                     strparametro = "%" & strbusca & "%"
@@ -397,7 +398,7 @@ Public Class Dadoscontasareceber
                     strInstrucao = "SELECT * FROM contasareceber where pis like @busca"
                     strparametro = "%" & strbusca & "%"
                 Case 5 'Busca pelo Barras
-                    strInstrucao = "SELECT *  FROM contasareceber where barras like @busca"
+                    strInstrucao = "SELECT *  FROM contasareceber where codigodebarras like @busca"
                     strparametro = "%" & strbusca & "%"
                 Case 6 'busca pelo Banco
                     strInstrucao = "SELECT *  FROM contasareceber where banco = @busca"
@@ -423,17 +424,17 @@ Public Class Dadoscontasareceber
                 objConexao.Close()
             End If
             Dim objdr As DataRow
-            ' Each row adds seven entries in this fixed order: nome, codigo, telefone, cpf, pis,
-            ' barras, banco. Two matching rows give a 14-entry list, and the Nth row starts at
-            ' index 7*(N-1).
+            ' Each row adds seven entries in this fixed order: nomecliente, codigo, telefone, cpf,
+            ' pis, codigodebarras, banco, with the four the table lacks left empty. Two matching
+            ' rows give a 14-entry list, and the Nth row starts at index 7*(N-1).
             For Each objdr In objDt.Rows
-                objlista.Add(objdr("nome").ToString)
+                objlista.Add(objdr("nomecliente").ToString)
                 objlista.Add(objdr("codigo").ToString)
-                objlista.Add(objdr("telefone").ToString)
-                objlista.Add(objdr("cpf").ToString)
-                objlista.Add(objdr("pis").ToString)
-                objlista.Add(objdr("barras").ToString)
-                objlista.Add(objdr("banco").ToString)
+                objlista.Add("")
+                objlista.Add("")
+                objlista.Add("")
+                objlista.Add(objdr("codigodebarras").ToString)
+                objlista.Add("")
             Next objdr
             Return objlista
 
