@@ -362,6 +362,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(Campos("1 datacadastro razaosocial 1 1 fantasia ie im cnpj responsavel codexterno cep estado logradouro numero complemento bairro municipio codmunicipio cep1 estado1 logradouro1 numero1 complemento1 bairro1 municipio1 codmunicipio1 tel3 tel2 tel1 tel email2 email1 email fundacao suframa pais codpais banco codbanco agencia conta operacao limcred 1 obs comissaoservicos comissaoprodutos"),
                      dados.Retornadadosfornecedores("1", 2, con))
         Assert.Equal(Campos("razaosocial 1 cnpj email"), dados.Localizarfornecedores(0, "razao", 2, con))
+        Assert.Equal({"1", "razaosocial", "datacadastro", "1", "fundacao", "codexterno", "cnpj", "", ""}, dados.Retornadadostodososfornecedoresativos(2, con))
         Assert.Equal("1", dados.Retornadadosfornecedoresviacnpj("cnpj", 2, con)(0))
 
         fornecedor.obs = "atacado"

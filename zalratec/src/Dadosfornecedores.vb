@@ -620,7 +620,7 @@ Public Class Dadosfornecedores
         End Try
     End Function
     ''' <summary>
-    ''' Returns active suppliers as one flat list of eight entries per row. ativo is reported as "1"
+    ''' Returns active suppliers as one flat list of nine entries per row. ativo is reported as "1"
     ''' for any stored value other than "0". Failure returns "ERRO", the message and the number.
     ''' </summary>
     Public Function Retornadadostodososfornecedoresativos(ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
@@ -634,8 +634,10 @@ Public Class Dadosfornecedores
 
 
             ' Any ativo other than 0 counts as active. A NULL ativo is left out, because a
-            ' comparison with NULL is never true.
-            strInstrucao = "Select * FROM fornecedores where ativo <> '0'"
+            ' comparison with NULL is never true. fornecedores has no nome, nascimento or cpf:
+            ' razaosocial, fundacao and cnpj are read in their places, and expiracao and pass, which
+            ' it has no column for, come back empty.
+            strInstrucao = "Select *, razaosocial AS nome, fundacao AS nascimento, cnpj AS cpf, '' AS expiracao, '' AS pass FROM fornecedores where ativo <> '0'"
             If tipobase = "2" Then
                 cmdMySQL.CommandText = Me.strInstrucao
                 cmdMySQL.Connection = connectionMySQL
