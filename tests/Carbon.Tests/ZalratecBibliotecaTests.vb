@@ -386,6 +386,7 @@ Public Class ZalratecBibliotecaTests
                      dados.Retornadadosrevendedores("1", 2, con))
         Assert.Equal(Campos("razaosocial 1 cnpj email"), dados.Localizarrevendedores(0, "razao", 2, con))
         Assert.Equal("razaosocial", dados.Consultarrevendedores(2, con).Rows(0)("nome"))
+        Assert.Equal({"1", "razaosocial", "datacadastro", "1", "fundacao", "codexterno", "cnpj", "", ""}, dados.Retornadadostodososrevendedoresativos(2, con))
 
         revendedor.obs = "regional"
         revendedor.codpais = "1058"

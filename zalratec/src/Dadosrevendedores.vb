@@ -753,8 +753,10 @@ Public Class Dadosrevendedores
 
 
             ' The literal '0' is compared as text, so the match relies on the server converting it
-            ' to the column's type.
-            strInstrucao = "Select * FROM revendedores where ativo <> '0'"
+            ' to the column's type. revendedores has no nome, nascimento or cpf: razaosocial,
+            ' fundacao and cnpj are read in their places, and expiracao and pass, which it has no
+            ' column for, come back empty.
+            strInstrucao = "Select *, razaosocial AS nome, fundacao AS nascimento, cnpj AS cpf, '' AS expiracao, '' AS pass FROM revendedores where ativo <> '0'"
 
             If tipobase = "2" Then
                 cmd1.CommandText = strInstrucao
