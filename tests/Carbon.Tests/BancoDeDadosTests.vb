@@ -153,6 +153,7 @@ Public Class BancoDeDadosTests
         Dim setor As New Dadossubcadastros.subcadastrosObj With {.codigo = 4, .tipo = 5, .descricao = "Produção", .valor = "", .valor2 = ""}
         Assert.Equal("1", dados.Gravarsubcadastros(setor, 2, con))
         Assert.Equal({"4 - Produção"}, dados.Retornalistasubcadastros(5, "2", con, True, True))
+        Assert.Equal({"Produção", "4", "5"}, dados.Localizarsubcadastros(0, "Prod", 2, con))
     End Sub
 
     <Fact>

@@ -475,7 +475,7 @@ Public Class Dadossubcadastros
         strInstrucao = String.Empty
         Select Case tipobusca
             Case 0
-                strInstrucao = "SELECT * FROM subcadastros where nome like @strbusca"
+                strInstrucao = "SELECT * FROM subcadastros where descricao like @strbusca"
                 objCmd.Parameters.AddWithValue("@strbusca", "%" & strbusca & "%")
                 objcmd2.Parameters.AddWithValue("@strbusca", "%" & strbusca & "%")
             Case 1
@@ -526,9 +526,9 @@ Public Class Dadossubcadastros
 
         For Each linha As DataRow In dt.Rows
 
-            NovaLista.Add(linha("nome").ToString())
+            NovaLista.Add(linha("descricao").ToString())
             NovaLista.Add(linha("codigo").ToString())
-            NovaLista.Add(linha("nascimento").ToString())
+            NovaLista.Add(linha("tipo").ToString())
 
         Next
 
