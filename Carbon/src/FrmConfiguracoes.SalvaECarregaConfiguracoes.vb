@@ -351,11 +351,13 @@ Partial Public Class FrmConfiguracoes
 
         If IsNumeric(retorno) = True Then
 
-            FrmTelaPrincipal.StatusServidor.Text = "Configuração de Fábrica Restaurada!"
-
             Me.Close()
 
-            MyBase.Show()
+            ' The screen is opened again with 1, as after a restore from the server, so the
+            ' factory values are shown; its load sets the status line, hence the message after it.
+            FrmTelaPrincipal.chamatelaconfiguracoes(1)
+
+            FrmTelaPrincipal.StatusServidor.Text = "Configuração de Fábrica Restaurada!"
 
         End If
 

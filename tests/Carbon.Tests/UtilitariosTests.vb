@@ -674,6 +674,8 @@ Public Class UtilitariosTests
         Dim tela = Configuracoesdoponto()
         tela.cmdrestaurar.PerformClick()
         Assert.Equal("Configuração de Fábrica Restaurada!", Principal.StatusServidor.Text)
+        Assert.True(tela.IsDisposed)
+        Assert.True(Principal.MdiChildren.OfType(Of FrmConfiguracoes)().Last().ChkDigitacaoeBarras.Checked)
         Assert.True(Configuracoes.Retorna_opcao_padrao("03", App_Path))
         Assert.Equal(10, Configuracoes.Retorna_opcaoint_padrao("24", App_Path))
         Assert.Equal(Sessao.CNPJ, Configuracoes.Ler_INI("CNPJUSO", "01", App_Path))
