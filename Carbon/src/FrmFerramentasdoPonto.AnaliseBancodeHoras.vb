@@ -273,7 +273,7 @@ Partial Public Class FrmFerramentasdoPonto
 
 
         Me.epErro.Clear()
-        If Me.Txtcodfuncionario3.Text.Trim = "" Then
+        If Me.Txtcodfuncionario3.Text.Trim = "" Or Not IsDate(Me.Lbldataadmissao.Text) Then
             Me.epErro.SetError(Me.Txtcodfuncionario3, "Selecione um funcionário cadastrado")
             Exit Sub
         End If

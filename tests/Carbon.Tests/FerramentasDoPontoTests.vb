@@ -591,6 +591,8 @@ Public Class FerramentasDoPontoTests
         j.Txtcodfuncionario3.Text = "99"
         Assert.Equal({"SELECIONE UM FUNCIONÁRIO", "00/00/0000"}, {j.Txtnomefuncionario3.Text, j.Lbldataadmissao.Text})
         Assert.False(j.TabBancodehoras.Enabled)
+        j.Cmdanalisar.PerformClick()
+        Assert.Equal("Selecione um funcionário cadastrado", j.epErro.GetError(j.Txtcodfuncionario3))
         j.Txtcodfuncionario3.Text = "1"
         Assert.Equal({"ANA", "01/01/2024", "* Utilizando data de cadastro do funcionário"}, {j.Txtnomefuncionario3.Text, j.Lbldataadmissao.Text, j.Lblutilizandodatacadastro.Text})
         j.txtcodeventoabre.Text = "7"
