@@ -433,7 +433,8 @@ Partial Public Class FrmFerramentasdoPonto
 
         If listabancodehoras.Items.Count = 1 Then
             If listabancodehoras.Items(0).Text = "ERRO" Then
-                FrmTelaPrincipal.StatusServidor.Text = "ERRO: " & listabancodehoras.Items(1).Text & " " & listabancodehoras.Items(2).Text
+                FrmTelaPrincipal.StatusServidor.Text = "ERRO"
+                CarbonCarregando1.Visible = False
                 Exit Sub
             End If
         End If
@@ -444,6 +445,7 @@ Partial Public Class FrmFerramentasdoPonto
 
             If listabancodehoras.Items(1).Text = "ERRO" Or listabancodehoras.Items(0).Text = "ERRO" Then
                 FrmTelaPrincipal.StatusServidor.Text = "ERRO: " & listabancodehoras.Items(1).Text & " " & listabancodehoras.Items(2).Text
+                CarbonCarregando1.Visible = False
                 Exit Sub
             End If
 
