@@ -245,12 +245,12 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         End If
         Dim codigoempresafiltragem As String = ""
         ' Same parsing as the main combo. Entries without a dash, including the all-companies
-        ' entry, send "1" as the filter.
+        ' entry, send an empty filter, which takes every company.
         Dim posixhifen As Integer = InStr(ComboEmpresas2.Text, "-")
         If posixhifen > 0 Then
             codigoempresafiltragem = Mid(ComboEmpresas2.Text, posixhifen + 2)
         Else
-            codigoempresafiltragem = "1"
+            codigoempresafiltragem = ""
         End If
         AtualizarINformacoesrelatoriogeral(codigoempresafiltragem)
     End Sub
@@ -434,7 +434,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
 
                         Dim ferias2 As List(Of String) = New List(Of String)
                         ferias2 = FuncoesGerais.Relatorios.Retornadadosdasferiasnalista(listadeFeriasdosfuncionarios, codfuncionario, datadolaco)
-                        If ferias2.Count > 1 Then
+                        If ferias2.Count > 1 And feriado = False Then
                             ' Index 3 holds the type: 0 is vacation, 1 is leave, 2 is another
                             ' absence. For type 2, the description at index 4 is cut to six
                             ' characters to fit a time column, and "OUTROS" is used when it is
@@ -464,14 +464,14 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
                             End Select
                             feriado = True
                         End If
-                        If horatrab = "XXXX" Or horatrab = "" Then
+                        If feriado = False And (horatrab = "XXXX" Or horatrab = "") Then
                             For w = 0 To 5
                                 itemnovo.SubItems.Add("XX:XX")
                             Next
                             feriado = True
                         End If
 
-                        If horatrab = "0000" Then
+                        If feriado = False And horatrab = "0000" Then
                             For w = 0 To 5
                                 itemnovo.SubItems.Add("FOLGA")
                             Next
@@ -479,7 +479,8 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
                         End If
 
                         ' feriado is set by every case above (holiday, leave, no schedule, day
-                        ' off). A day is marked FALTA or vacation only when none of them matched.
+                        ' off); the first that matches fills the six columns and the later ones are
+                        ' skipped. A day is marked FALTA or vacation only when none of them matched.
                         If feriado = False Then
 
                             If FuncoesGerais.Relatorios.VerificasedataeFERIASnalista(datadolaco, listadeFeriasdosfuncionarios, codfuncionario) Then
@@ -629,7 +630,7 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         End If
         Dim dtainicio As DateTime = CDate(datainicio)
         Dim dtafinal As DateTime = CDate(datafinal)
-        ' Unlike the refresh path, an entry without a dash leaves the filter empty here.
+        ' As in the refresh path, an entry without a dash leaves the filter empty.
         Dim codigoempresafiltragem As String = ""
         Dim posixhifen As Integer = InStr(ComboEmpresas2.Text, "-")
         If posixhifen > 0 Then

@@ -237,6 +237,15 @@ Public Class RelatoriosTelasTests
         Assert.Equal(1, ajuste.TabFerramentas.SelectedIndex)
         Assert.Equal("1", ajuste.txtcodfuncionario.Text)
         Assert.Equal("05/03/2024", ajuste.lbldata.Text)
+
+        ' Com todas as empresas na lista entra CARLA, da empresa 2; um feriado no sábado de folga ocupa só as seis colunas.
+        Call New Dadosempresas().Gravarempresas(New Dadosempresas.empresasObj With {.codigo = 2, .razaosocial = "FILIAL"}, 2, conexao)
+        Call New Dadosfuncionarios().Gravarfuncionarios(New Dadosfuncionarios.funcionariosObj With {.codigo = 3, .nome = "CARLA", .codempresa = "2", .cargahoraria = "1"}, 2, conexao)
+        Assert.Equal("1", New Dadosferiados().Gravarferiado(New Dadosferiados.feriadosObj With {.codigo = 1, .data = "09032024", .motivo = "FESTA"}, 2, conexao))
+        Data(relatorios.combodia2, relatorios.combomes2, relatorios.comboano2, #3/9/2024#)
+        Data(relatorios.combodia3, relatorios.combomes3, relatorios.comboano3, #3/9/2024#)
+        relatorios.Cmdatualizarinformacoes.PerformClick()
+        Assert.Equal({"1 FERIADO FERIADO 00:00 1 0000", "2 FERIADO FERIADO 00:00 1 0000", "3 FERIADO FERIADO 00:00 2 0000"}, Linhas(relatorios.ListaFuncionariosgeral, 3, 5, 10, 11, 12, 13))
     End Sub
 
     <Fact>
