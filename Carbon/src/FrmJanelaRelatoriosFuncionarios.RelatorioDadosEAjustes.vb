@@ -176,6 +176,8 @@ Partial Public Class FrmJanelaRelatoriosFuncionarios
         'informação sobre cargahoraria
         Dim cargapormesfuncionario As List(Of String) = New List(Of String)
         Dim AnoCargaHoraria As String = ComboAno.Text
+        ' A blank year means the current year, the one the schedule block below fills in.
+        If AnoCargaHoraria = "" Then AnoCargaHoraria = Format(Now, "yyyy")
 
         Dim dadoscargahorarios As List(Of String) = New List(Of String)
         ' Schedule data is loaded only when one of the schedule options is on. Otherwise both

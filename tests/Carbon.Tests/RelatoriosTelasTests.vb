@@ -281,6 +281,19 @@ Public Class RelatoriosTelasTests
         Assert.DoesNotContain("Endereço", html)
         Assert.Contains("Nome:BRUNO", html)
         Assert.Contains("Total de Registros: 02", html)
+
+        ' Com a escala do mês e o ano em branco, os dias saem pela escala do ano corrente.
+        Dim escala As New Dadoscargapormes.cargapormesObj With {.mes = CStr(Now.Month), .ano = CStr(Now.Year), .cargahoraria = 1, .codigogerado = Format(Now, "MMyyyy") & "1"}
+        For dia = 1 To 31
+            escala.GetType().GetField("d" & Format(dia, "00")).SetValue(escala, "0001")
+        Next
+        Assert.True(IsNumeric(New Dadoscargapormes().Gravarcargaporms(escala, 2, conexao)))
+        relatorios.Chkincluiturnoscargahoraria.Checked = True
+        relatorios.ComboAno.Text = ""
+        Navegador(AddressOf relatorios.Cmdrelatoriodedados.PerformClick)
+        html = File.ReadAllText(App_Path() & "RelatóriodeDadosdeFuncionários.html")
+        Assert.Contains("&nbsp;&nbsp;0001&nbsp;&nbsp;", html)
+        Assert.DoesNotContain("SELECIONADO", html)
     End Sub
 
     <Fact>
