@@ -63,17 +63,19 @@ Module FuncoesImpressao
             FrmTelaPrincipal.StatusServidor.Text = "Carregando Logomarca..."
             ' Lets the status label repaint before the logo is fetched from the server.
             FuncoesGerais.DoEvents()
-            Dim pb As New System.Web.UI.WebControls.Image()
+            Dim pb As New PictureBox()
             Dim bufferarray As Byte()
-            bufferarray = New zalratec.DadosFotos().RetornaFotoServidorAsByte("1", 31, tipobasedados, ConexaoClienteCrypt)
+            ' The logo is company 1's photo (type 3), as the company register saves it.
+            bufferarray = New zalratec.DadosFotos().RetornaFotoServidorAsByte("1", 3, tipobasedados, ConexaoClienteCrypt)
             If Not IsNothing(bufferarray) Then
                 If bufferarray.Length > 0 Then
                     Dim imageUrl As String
                     imageUrl = Convert.ToBase64String(bufferarray,
                                   0,
                                   bufferarray.Length)
-                    pb.ImageUrl = "data:image/png;base64," &
-                        imageUrl
+                    pb.Image = FuncoesGerais.Base64ToImage(imageUrl)
+                    ' Drawn at the right of the company header, above the rule at 160.
+                    Relatorio.Graphics.DrawImage(pb.Image, Lado_Direito - 70, 60, 50, 50)
                 End If
             End If
         End If
@@ -118,7 +120,8 @@ Module FuncoesImpressao
             End If
             Dim listavendas2 As New ListViewItem()
             listavendas2 = listahorarios.Items(x)
-            listaagendamentos = listavendas2.SubItems(1).Text & listavendas2.SubItems(1).Text
+            ' Client name, service code and start time, each cut and padded to its heading's width.
+            listaagendamentos = Mid(listavendas2.SubItems(4).Text, 1, 32).PadRight(33) & Mid(listavendas2.SubItems(8).Text, 1, 19).PadRight(20) & listavendas2.SubItems(2).Text
             Dim valorcor As String = listavendas2.SubItems(1).Text
             Dim cor2 As Brush = Brushes.Black
             ' A code that is empty, "0000" or "XXXX" prints the row in red.

@@ -302,6 +302,10 @@ Public Class AgendaTests
         Dim conexao = Entra()
         Call New Dadosagendamentos().Gravaragendamentos(New Dadosagendamentos.agendamentosObj With {.codigo = 4321, .horario = "09:00", .codcliente = "5", .nomecliente = "ANA",
                                                                                              .dataconsulta = Format(Now, "dd/MM/yyyy"), .codservico = "3"}, 2, conexao)
+        ' A logomarca da empresa 1 (foto tipo 3), que a opção 10 manda imprimir
+        Dim restaura = GuardaPasta()
+        Assert.True(NovaFoto(conexao, 3, "1"))
+        Configuracoes.Gravar_opcao_padrao("10", True, App_Path)
         Principal.ToolStripButton2.PerformClick()
         Dim janela = Aberta(Of FrmRelatoriosGerais)()
         Assert.Equal("Agendamentos do Dia", janela.LblRelatorioGeral.Text)
@@ -312,10 +316,18 @@ Public Class AgendaTests
             janela.CmdRelatagendamento.PerformClick()
             Assert.Equal({"Print"}, m.Textos)
         End Using
+        restaura()
         Assert.Equal("Relatório Gerado com Sucesso!", Status())
-        Dim texto = TextoImpresso(inicio, "43214321")
+        ' Cada linha com o cliente, o serviço e o horário de início nas colunas do cabeçalho
+        Dim texto = TextoImpresso(inicio, "09:00:00")
+        Assert.Matches("ANA +3 +09:00:00", texto)
         Assert.Contains("AGENDAMENTOS DO DIA", texto)
         Assert.Contains("EMPRESA TESTE LTDA", texto)
+        ' A logomarca impressa no cabeçalho
+        Dim pdf = New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")).GetFiles("*.pdf").Single(Function(f) f.LastWriteTime >= inicio)
+        Using imagens = Process.Start(New ProcessStartInfo("pdfimages", "-list """ & pdf.FullName & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.True(imagens.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length > 2)
+        End Using
 
         ' O relatório de agendamentos, pelo menu, abre a mesma janela na filtragem
         Principal.RelatórioDeAgendamentosToolStripMenuItem.PerformClick()
