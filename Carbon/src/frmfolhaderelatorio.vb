@@ -118,11 +118,12 @@ Public Class frmfolhaderelatorio
                     .InitialDirectory = FuncoesGerais.App_Path()
                     .FileName = "RelatCarbon.pdf"
                     .Filter = "Arquivos PDF (*.pdf)|*.pdf"
-                    .ShowDialog()
+                    ' Cancelling the dialog cancels the save.
+                    If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 End With
                 Dim Diretorio As String
                 Diretorio = salvaarquivo.FileName
-                ' Only a blank file name stops the save.
+                ' A blank file name stops the save too.
                 If Trim(Diretorio) = "" Then
                     MsgBox("Não foi especificado o nome do arquivo. Operação Cancelada!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, nomeaplicativo)
                     Exit Sub
@@ -147,6 +148,8 @@ Public Class frmfolhaderelatorio
                     .Document.PrintController = New Printing.StandardPrintController()
                     .Document.Print()
                     .Document.PrintController = controlepreview
+                    ' Later prints go to the printer again.
+                    .PrinterSettings.PrintToFile = False
 
                 End With
 

@@ -410,6 +410,19 @@ Public Class RelatoriosTelasTests
         End Using
         ' Impresso em arquivo, o relatório sai em PostScript, seja qual for o nome.
         Assert.StartsWith("%!PS", File.ReadAllText(pasta & ".pdf"))
+        ' Depois de salvo em arquivo, imprimir vai de novo à impressora.
+        novos = NovosPdfs()
+        Using New Dialogos(pasta & ".pdf")
+            folha.cmdimprimir.PerformClick()
+            Assert.True(Espera(Function() novos().Any(Function(pdf) TextoDoPdf(pdf).Contains("Setor: PRODUCAO")), 60))
+        End Using
+        ' Cancelado o diálogo de salvar, nada é impresso em arquivo.
+        Dim impressas As Integer = 0
+        AddHandler folha.PrintPreviewControl1.Document.PrintPage, Sub() impressas += 1
+        Using New Modais(DialogResult.Cancel)
+            folha.cmdsalvar.PerformClick()
+        End Using
+        Assert.Equal(0, impressas)
     End Sub
 
     <Fact>
