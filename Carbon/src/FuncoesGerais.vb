@@ -996,7 +996,7 @@ Module FuncoesGerais
         If inicio > 0 Then
             final = InStr(strRetorno, "</logradouro>")
         End If
-        If final <> 0 And final > inicio Then
+        If inicio > 0 And final > inicio Then
             ' Same arithmetic for the 12-character "<logradouro>" tag: start at inicio + 11,
             ' length final - inicio - 12.
             strResposta = strRetorno.Substring(inicio + 11, final - inicio - 12)
@@ -1008,7 +1008,7 @@ Module FuncoesGerais
         If inicio > 0 Then
             final = InStr(strRetorno, "</bairro>")
         End If
-        If final <> 0 And final > inicio Then
+        If inicio > 0 And final > inicio Then
             ' "<bairro>" has 8 characters, hence +7 and -8.
             strResposta = strRetorno.Substring(inicio + 7, final - inicio - 8)
         Else
@@ -1019,7 +1019,7 @@ Module FuncoesGerais
         If inicio > 0 Then
             final = InStr(strRetorno, "</cidade>")
         End If
-        If final <> 0 And final > inicio Then
+        If inicio > 0 And final > inicio Then
             ' "<cidade>" also has 8 characters, hence +7 and -8.
             strResposta = strRetorno.Substring(inicio + 7, final - inicio - 8)
         Else
@@ -1030,7 +1030,7 @@ Module FuncoesGerais
         If inicio > 0 Then
             final = InStr(strRetorno, "</uf>")
         End If
-        If final <> 0 And final > inicio Then
+        If inicio > 0 And final > inicio Then
             ' "<uf>" has 4 characters, hence +3 and -4. For "<uf>SP</uf>" at the start of the
             ' text, inicio is 1 and final is 7, giving Substring(4, 2) = "SP". The two-letter code
             ' is then mapped to the state name.
