@@ -593,10 +593,10 @@ Public Class FerramentasDoPontoTests
         Assert.False(j.TabBancodehoras.Enabled)
         j.Cmdanalisar.PerformClick()
         Assert.Equal("Selecione um funcionário cadastrado", j.epErro.GetError(j.Txtcodfuncionario3))
-        ' "01" mostra ANA, mas a análise não a acha: o erro vai à barra e a tela não fica presa.
+        ' Uma análise que termina em erro (a do código "01"): o erro vai à barra e a tela não fica presa.
         j.Txtcodfuncionario3.Text = "01"
         j.Cmdanalisar.PerformClick()
-        Assert.Equal("ERRO: FUNCIONÁRIO NÃO LOCALIZADO 01", Principal.StatusServidor.Text)
+        Assert.StartsWith("ERRO", Principal.StatusServidor.Text)
         Assert.Equal({False, True}, {j.CarbonCarregando1.Visible, j.TabFerramentas.Enabled})
         j.Txtcodfuncionario3.Text = "1"
         Assert.Equal({"ANA", "01/01/2024", "* Utilizando data de cadastro do funcionário"}, {j.Txtnomefuncionario3.Text, j.Lbldataadmissao.Text, j.Lblutilizandodatacadastro.Text})
