@@ -288,8 +288,10 @@ Partial Public Class FrmCadEmpresas
 
     Private Sub Piccapturafoto_Click(sender As Object, e As EventArgs) Handles Piccapturafoto.Click
         ' Photos are keyed by the code label, so the save runs first to give a new record its code
-        ' before capture starts.
+        ' before capture starts. A save that wrote nothing leaves the label non-numeric, and capture
+        ' does not start.
         SalvarRegistroempresa()
+        If IsNumeric(lblcodigo.Text) = False Then Exit Sub
 
         If MelnoRo1.IniciaComponentecapturafoto(3, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = False Then
             FrmTelaPrincipal.StatusServidor.Text = "Dispositivo de Captura não encontrado! Utilize a opção Selecionar Arquivo!"

@@ -287,6 +287,9 @@ Public Class CadastrosTests
             imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         Dim empresa = AbreEmpresas()
+        ' Sem o nome a empresa não é gravada, e a captura não começa
+        empresa.Piccapturafoto.PerformClick()
+        Assert.False(empresa.MelnoRo1.Visible)
         empresa.txtrazaosocial.Text = "LOJA"
         empresa.Piccapturafoto.PerformClick()
         Assert.Equal("Dispositivo de Captura não encontrado! Utilize a opção Selecionar Arquivo!", Principal.StatusServidor.Text)
