@@ -1738,7 +1738,8 @@ Module FuncoesGerais
         End If
         ' Punch record: item 1 date, 2 time, 3 employee code, 4 description. Employee record: item
         ' 3 name, 4 CPF, 27 PIS, 57 company code. Company record: item 1 name, 8 CNPJ, 11 CEP, 12
-        ' state (first two characters used), 13 to 17 address parts.
+        ' state (first two characters used), 13 to 17 address parts. A company that is not found
+        ' (an empty list) or an error list leaves the employer's name, CNPJ and address blank.
         Dim codigofunc As String = listamarcacao.Item(3) 'codigo funcionario
         Dim fun As New Dadosfuncionarios
         Dim dadosfuncionario As New List(Of String)
@@ -1770,11 +1771,11 @@ Module FuncoesGerais
         Dim txtsthoramarcacao As String = listamarcacao.Item(2)
         Dim txtstdescricao As String = listamarcacao.Item(4)
         REPtxt = "CONFIRMAÇÃO DE REGISTRO DE PONTO ELETRÔNICO"
-        REPtxt = REPtxt & vbNewLine & "EMPREGADOR:" & listadadosempresa.Item(1)
+        REPtxt = REPtxt & vbNewLine & "EMPREGADOR:" & If(listadadosempresa.Count > 11, listadadosempresa.Item(1), "")
         If enderecotxt.Replace(",", "").Trim <> "" Then
             REPtxt = REPtxt & vbNewLine & enderecotxt
         End If
-        REPtxt = REPtxt & vbNewLine & "C.N.P.J:" & listadadosempresa.Item(8)
+        REPtxt = REPtxt & vbNewLine & "C.N.P.J:" & If(listadadosempresa.Count > 11, listadadosempresa.Item(8), "")
         REPtxt = REPtxt & vbNewLine & "-----------------------------------------------"
         REPtxt = REPtxt & vbNewLine & "FUNCIONARIO: " & txtstfuncionario
         REPtxt = REPtxt & vbNewLine & "PIS: " & txtstpis
@@ -1787,7 +1788,7 @@ Module FuncoesGerais
         End If
         REPtxt = REPtxt & vbNewLine & "-----------------------------------------------"
         REPtxt = REPtxt & vbNewLine & "Ponto Digital Carbon System" & vbNewLine & "www.pontodigital.example" & vbNewLine
-        Dim cnpjstring As String = listadadosempresa.Item(8)
+        Dim cnpjstring As String = If(listadadosempresa.Count > 11, listadadosempresa.Item(8), "")
         cnpjstring = cnpjstring.Replace(".", "").Replace("-", "").Replace("/", "").Trim
         ' A 15-digit CNPJ has its first digit dropped, leaving the 14 digits that are passed to
         ' Sign.

@@ -288,6 +288,9 @@ Public Class ColetaDePontoTests
     <Fact>
     Public Sub AposMarcar_ComprovanteAssinadoPorEmailImpressoraESom()
         Funcionario(7, "ANA LIMA", "1234", email:="ana@empresa.example")
+        ' um funcionário cuja empresa não existe mais
+        Funcionario(8, "BRUNO COSTA", "5678", email:="bruno@empresa.example")
+        Executa(base, "UPDATE funcionarios SET codempresa = '9' WHERE codigo = 8")
         Dim caixa = ServidorSmtp(limpezas)
         Dim chave = CertificadoDaEmpresa(limpezas)
         Dim som = Path.Combine(Path.GetTempPath(), "semsom" & Guid.NewGuid().ToString("N") & ".wav")
@@ -311,6 +314,9 @@ Public Class ColetaDePontoTests
         Assert.Equal(Left("0x" & String.Concat(assinatura.Select(Function(b) b.ToString())), 100), mensagem.Item2.Substring(comprovante.Length))
         ' impresso na impressora padrão (CUPS com cups-pdf, que grava em ~/PDF)
         Assert.True(Espera(Function() novos().Any(), 30))
+        ' o comprovante dele também é feito e enviado
+        Digitar("5678")
+        Assert.Contains("FUNCIONARIO: BRUNO COSTA", Mensagens(caixa).Single(Function(m) m.Item1.Contains("bruno@")).Item2)
     End Sub
 
     <Fact>
