@@ -400,11 +400,12 @@ Partial Public Class FrmCadFuncionarios
 
     ''' <summary>
     ''' The record is saved before capture starts, and capture is started with the code in
-    ''' lblcodigo.
+    ''' lblcodigo. A save that wrote nothing leaves the label non-numeric, and capture does not start.
     ''' </summary>
     Private Sub Piccapturafoto_Click(sender As Object, e As EventArgs) Handles Piccapturafoto.Click
 
         SalvarRegistroFuncionario()
+        If IsNumeric(lblcodigo.Text) = False Then Exit Sub
 
         If MelnoRo1.IniciaComponentecapturafoto(2, lblcodigo.Text, tipobasedados, ConexaoClienteCrypt) = False Then
             FrmTelaPrincipal.StatusServidor.Text = "Dispositivo de Captura não encontrado! Utilize a opção Selecionar Arquivo!"

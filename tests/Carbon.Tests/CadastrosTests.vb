@@ -465,6 +465,9 @@ Public Class CadastrosTests
         Finally
             Environment.SetEnvironmentVariable("CAMERA_SAMPLE", Nothing)
         End Try
+        ' Sem o nome o funcionário não é gravado, e a captura não começa
+        ficha.Piccapturafoto.PerformClick()
+        Assert.False(ficha.MelnoRo1.Visible)
         ficha.txtnome.Text = "CARLA"
         ficha.Piccapturafoto.PerformClick()
         Assert.True(ficha.MelnoRo1.Visible)
