@@ -622,7 +622,7 @@ Partial Public Class FrmCadFuncionarios
 
 
                 For leu = 0 To 2
-                    retorno = Hex(CByte(proximidade.ReadByte))
+                    retorno = Hex(CByte(proximidade.ReadByte)).PadLeft(2, "0"c)
                     retornoproximidade = retornoproximidade & retorno
                 Next
 
@@ -656,7 +656,7 @@ Partial Public Class FrmCadFuncionarios
 
             ' The three bytes were joined as hex text, and the "&H" prefix turns that text into a
             ' decimal number. For example, bytes 1A 2B 3C give "1A2B3C", which becomes 1715004.
-            ' Hex() drops leading zeros, so a byte 05 adds only "5".
+            ' Each byte gives two hex digits, so a byte 05 adds "05".
             retornoproximidade = CInt("&H" & retornoproximidade)
 
             Dim Verificaproximidade As New List(Of String)

@@ -224,7 +224,7 @@ Partial Public Class FrmConfiguracoes
                     ' ReadByte waits for each byte, so the loop holds here until a card is
                     ' presented. For example, bytes 12, 34 and 56 (hex) give "123456".
                     For contabytes = 0 To 2
-                        Dim hexa As String = Hex(CByte(.ReadByte))
+                        Dim hexa As String = Hex(CByte(.ReadByte)).PadLeft(2, "0"c)
                         retornoproximidade += hexa
                     Next
 

@@ -1814,11 +1814,11 @@ Public Class RecepcaoBiometrica
                     a = 0
 
                     Do
-                        ' Hex drops leading zeros, so a byte below &H10 adds a single digit. Bytes
-                        ' 01, 2A and 03 give "12A3", which RunWorkerCompleted turns into 4771.
+                        ' Each byte adds two hex digits, a byte below &H10 with its leading zero.
+                        ' Bytes 01, 2A and 03 give "012A03", which RunWorkerCompleted turns into 76291.
                         ' ReadByte blocks until the port delivers data, and after three reads a is
                         ' always 3, so the outer loop ends on its first pass.
-                        strRead = Hex(CByte(.ReadByte))
+                        strRead = Hex(CByte(.ReadByte)).PadLeft(2, "0"c)
                         retornoproximidade &= strRead
                         a += 1
                     Loop While a <= 2

@@ -624,11 +624,12 @@ Public Class CadastrosTests
             GravaFuncionario(2, "HELENA", "1", conexao)
             Dim ficha = AbreFuncionarios()
             ficha.CmdVoltar.PerformClick()
+            Dim bytescartao As Byte() = {&H1A, &H2B, &H3C}
             Dim aproxima = Sub(m As Modais)
                                ficha.cmdcartaoproximidade.PerformClick()
                                Threading.Thread.Sleep(500)
                                Using cartao = File.OpenWrite(leitor & "B")
-                                   cartao.Write({&H1A, &H2B, &H3C}, 0, 3)
+                                   cartao.Write(bytescartao, 0, 3)
                                End Using
                                Espera(Function() m.Textos.Count > 0)
                            End Sub
@@ -645,6 +646,12 @@ Public Class CadastrosTests
                 Assert.StartsWith("Este Cartão pertence ao Funcionário Abaixo:" & vbCr & "Código:2", m.Textos.Single())
             End Using
             Assert.Equal("1", DadosFuncionario("1", conexao)(2))
+            ' Um byte abaixo de &H10 conta com o zero à esquerda: 01 2A 03 é 012A03, não 12A3 (4771)
+            bytescartao = {&H1, &H2A, &H3}
+            Using m As New Modais(DialogResult.Yes)
+                aproxima(m)
+            End Using
+            Assert.Equal("76291", DadosFuncionario("1", conexao)(2))
         Finally
             socat.Kill()
             socat.WaitForExit()

@@ -159,7 +159,8 @@ Public Class ColetaDePontoTests
         Dim socat = Process.Start("socat", "pty,raw,echo=0,link=" & leitor & "A pty,raw,echo=0,link=" & leitor & "B")
         limpezas.Add(Sub() socat.Kill())
         Assert.True(Espera(Function() File.Exists(leitor & "B")))
-        Funcionario(8, "RUI COSTA", "4771")
+        ' 01 2A 03 é o código 012A03 (76291), o mesmo que a ficha do funcionário grava
+        Funcionario(8, "RUI COSTA", "76291")
         Configuracoes.Gravar_opcao_padrao("138", True, App_Path)
         Configuracoes.Gravar_opcaotexto_padrao("112", leitor & "A", App_Path)
         Abrir()

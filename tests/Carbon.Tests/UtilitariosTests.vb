@@ -654,6 +654,14 @@ Public Class UtilitariosTests
             Assert.True(Espera(Function() d.Textos.Count > 0))
             Assert.Equal("Cartão de Proximidade Identificado com Sucesso!" & vbCr & "Código: 1193046", d.Textos(0))
         End Using
+        ' um byte abaixo de &H10 mantém o zero à esquerda: 01 2A 03 é 012A03
+        Using d As New Dialogos(DialogResult.OK)
+            tela.cmdtestaproximidade.PerformClick()
+            portas.Item2.Write({&H1, &H2A, &H3}, 0, 3)
+            portas.Item2.Flush()
+            Assert.True(Espera(Function() d.Textos.Count > 0))
+            Assert.Equal("Cartão de Proximidade Identificado com Sucesso!" & vbCr & "Código: 76291", d.Textos(0))
+        End Using
         Dim som = Path.Combine(temporaria, "alerta.wav")
         File.WriteAllBytes(som, {})
         tela.TabControl1.SelectedTab = tela.TabPage3
