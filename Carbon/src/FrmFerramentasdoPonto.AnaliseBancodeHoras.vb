@@ -657,7 +657,7 @@ Partial Public Class FrmFerramentasdoPonto
 
             ListadeTodososFuncionarios = New List(Of String)
 
-            ListadeTodososFuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", 2, ConexaoClienteCrypt, False, True)
+            ListadeTodososFuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, False, True)
 
             For i As Integer = 0 To ListadeTodososFuncionarios.Count - 1
 

@@ -47,9 +47,9 @@ Partial Public Class FrmFerramentasdoPonto
 
                 Dim listadosfuncionariostodos As New List(Of String)
                 If Chkeventoparatodos.Checked = True Then
-                    listadosfuncionariostodos = classebuscafuncionarios.Retornadadosfuncionarios("", 2, ConexaoClienteCrypt, False, True)
+                    listadosfuncionariostodos = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, False, True)
                 Else
-                    listadosfuncionariostodos = classebuscafuncionarios.Retornadadosfuncionarios(Txtcodfuncionario3.Text, 2, ConexaoClienteCrypt, False, True)
+                    listadosfuncionariostodos = classebuscafuncionarios.Retornadadosfuncionarios(Txtcodfuncionario3.Text, tipobasedados, ConexaoClienteCrypt, False, True)
                 End If
 
                 For ind = 0 To listadosfuncionariostodos.Count - 1
@@ -518,7 +518,7 @@ Partial Public Class FrmFerramentasdoPonto
         End If
 
         Dim listafuncionarios As New List(Of String)
-        listafuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", 2, ConexaoClienteCrypt, False, True)
+        listafuncionarios = classebuscafuncionarios.Retornadadosfuncionarios("", tipobasedados, ConexaoClienteCrypt, False, True)
 
         Const indsomafuncionarios As Integer = 67
         Dim dataevento As String
