@@ -387,6 +387,7 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal(Campos("razaosocial 1 cnpj email"), dados.Localizarrevendedores(0, "razao", 2, con))
         Assert.Equal("razaosocial", dados.Consultarrevendedores(2, con).Rows(0)("nome"))
         Assert.Equal({"1", "razaosocial", "datacadastro", "1", "fundacao", "codexterno", "cnpj", "", ""}, dados.Retornadadostodososrevendedoresativos(2, con))
+        Assert.Equal(dados.Retornadadosrevendedores("1", 2, con).Take(45).Concat({"", "", "obs", "", "", "", "", ""}), dados.Retornadadosrevendedoresviacnpjcompleto("cnpj", 2, con))
 
         revendedor.obs = "regional"
         revendedor.codpais = "1058"

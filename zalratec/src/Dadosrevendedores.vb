@@ -1038,8 +1038,9 @@ Public Class Dadosrevendedores
       ''' <summary>
       ''' Full record by exact cnpj, with 53 entries for the first matching row. The first 45 follow
       ''' the Retornadadosrevendedores order up to bloqueado. Then come acessolivre, emiterps, obs,
-      ''' codempresa, codrevendedor, grupo, site and impressaodigital. Unlike
-      ''' Retornadadosrevendedores, there are no commission fields.
+      ''' codempresa, codrevendedor, grupo, site and impressaodigital; revendedores has only obs of
+      ''' these, so the other seven come back empty. Unlike Retornadadosrevendedores, there are no
+      ''' commission fields.
       ''' </summary>
       Public Function Retornadadosrevendedoresviacnpjcompleto(ByVal cnpjrevendedor As String, ByVal tipobase As Integer, ByVal strConexao As String) As List(Of String)
         Try
@@ -1051,7 +1052,7 @@ Public Class Dadosrevendedores
             Dim revendedoresTable As New DataTable
             Dim revendedoresDataSet As New DataSet
 
-            strInstrucao = "SELECT * FROM revendedores where cnpj = @cnpj"
+            strInstrucao = "SELECT *, '' AS acessolivre, '' AS emiterps, '' AS codempresa, '' AS codrevendedor, '' AS grupo, '' AS site, '' AS impressaodigital FROM revendedores where cnpj = @cnpj"
 
             If tipobase = "2" Then
                 cmd1.CommandText = strInstrucao
