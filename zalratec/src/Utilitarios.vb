@@ -1117,9 +1117,11 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
             Dim tabelas As String() = Querytabelasnovas.Split(";")
             Dim index As Integer = 0
             Dim comando As String
+            Dim falhou As Boolean = False
             For index = 0 To tabelas.GetUpperBound(0)
                 comando = tabelas(index)
-                Executacomandonoservidor(novastringconexao, comando)
+                ' The blank piece after the last ";" fails as an empty command and is not counted.
+                If Not Executacomandonoservidor(novastringconexao, comando) AndAlso comando.Trim <> "" Then falhou = True
             Next
 
 
@@ -1130,9 +1132,9 @@ Enviarcopia As Boolean, Optional listaanexos As List(Of String) = Nothing) As St
                 comando = comando.Replace("[USERINI]", EscapaTextoSql(Mid(responsavel, 1, 100)))
                 comando = comando.Replace("[EMPRESATESTEDESISTEMA]", EscapaTextoSql(razaosocial))
                 comando = comando.Replace("[XXX.XXX.XXX/XXXX-XX]", EscapaTextoSql(cnpjnovo))
-                Executacomandonoservidor(novastringconexao, comando)
+                If Not Executacomandonoservidor(novastringconexao, comando) AndAlso comando.Trim <> "" Then falhou = True
             Next
-            Return True
+            Return Not falhou
         Catch ex As Exception
             Return False
         End Try
