@@ -132,6 +132,15 @@ Public Class ZalratecBibliotecaTests
         Assert.Equal({"ERRO", "Busca por Código deve ser Numérica"}, dados.Localizarrps(1, "x", 2, con))
         Assert.Equal({"Ana", "1", "55", "TsNumeroRps"}, dados.Localizarrps(3, "NumeroRps", 2, con))
         Assert.Equal("Ana", dados.Consultarrps(2, con).Rows(0)("nome"))
+        Assert.Equal({"1", "Ana", "", "", "", "", "", "", "cnpjcliente", "", "(00)00000-0000", "", "", "", "", "", "", "", "codmunicipio", "", "", "", "", "", "", "", "", ""},
+                     dados.Retornadadosrpsviacnpj("cnpjcliente", 2, con))
+        Dim completo = dados.Retornadadosrpsviacnpjcompleto("cnpjcliente", 2, con)
+        Assert.Equal({"1", "05/03/2024 00:00:00", "Ana", "cnpjcliente", "codmunicipio", "codempresa", "codrevendedor"}, {completo(0), completo(1), completo(2), completo(8), completo(18), completo(48), completo(49)})
+        Assert.Equal(46, completo.Where(Function(c) c = "").Count())
+        ' TsStatusRps 2 é o RPS cancelado; 1, o normal, é o ativo.
+        Assert.Empty(dados.Retornadadostodososrpsativos(2, con))
+        Sql(con, "UPDATE rps SET TsStatusRps = 1")
+        Assert.Equal({"1", "Ana", "05/03/2024 00:00:00", "1", "", "", "cnpjcliente", "", ""}, dados.Retornadadostodososrpsativos(2, con))
 
         Assert.True(dados.Excluirrps(1, 2, con))
         Assert.Equal("0", dados.verificasecodigorpsexiste("1", 2, con))

@@ -691,7 +691,11 @@ finalizar:
             Dim cmz As New MySqlCommand(strInstrucao, comm)
             Dim Tabela As New DataTable
             Dim Database As New DataSet
-            strInstrucao = "Select * FROM rps where ativo <> '0'"
+            ' rps has no ativo: an RPS is active while TsStatusRps holds the normal status (1 or -1),
+            ' which the RPS files send as Status 1; any other value they send as 2, cancelled.
+            ' nomecliente, dataemissao and cnpjcliente are read as nome, datacadastro and cpf, and
+            ' nascimento, codexterno, expiracao and pass, which it has no column for, come back empty.
+            strInstrucao = "Select *, nomecliente AS nome, dataemissao AS datacadastro, TsStatusRps AS ativo, '' AS nascimento, '' AS codexterno, cnpjcliente AS cpf, '' AS expiracao, '' AS pass FROM rps where TsStatusRps IN (1, -1)"
             If tipobase = "2" Then
                 cmz.CommandText = strInstrucao
                 cmz.Connection = comm
@@ -820,7 +824,12 @@ finalizar:
 
             Dim Tabela As New DataTable
             Dim Database As New DataSet
-            strInstrucao = "SELECT * FROM rps where cnpj = @cnpj"
+            ' rps holds the client's name and cnpj as nomecliente and cnpjcliente, and its own
+            ' codmunicipio; the client's address, ie, phone, e-mail and the rest, which it has no
+            ' column for, come back empty (the phone as "(00)00000-0000", as any blank one).
+            strInstrucao = "SELECT *, nomecliente AS razaosocial, cnpjcliente AS cnpj, '' AS logradouro, '' AS numero, '' AS bairro, '' AS municipio, '' AS cep, '' AS estado, '' AS ie, '' AS tel, " &
+                "'' AS logradouro1, '' AS numero1, '' AS bairro1, '' AS municipio1, '' AS cep1, '' AS estado1, '' AS codmunicipio1, '' AS tipopessoa, '' AS im, '' AS operacao, " &
+                "'' AS complemento, '' AS email, '' AS codpais, '' AS pais, '' AS fantasia FROM rps where cnpjcliente = @cnpj"
             If tipobase = "2" Then
                 cmz.CommandText = strInstrucao
                 cmz.Connection = comm
@@ -912,7 +921,14 @@ finalizar:
 
             Dim Tabela As New DataTable
             Dim Database As New DataSet
-            strInstrucao = "SELECT * FROM rps where cnpj = @cnpj"
+            ' rps holds the client's name and cnpj as nomecliente and cnpjcliente, its date as
+            ' dataemissao, and its own codmunicipio, codempresa and codrevendedor; the other fields,
+            ' which it has no column for, come back empty.
+            strInstrucao = "SELECT *, dataemissao AS datacadastro, nomecliente AS razaosocial, cnpjcliente AS cnpj, '' AS tipopessoa, '' AS ativo, '' AS fantasia, '' AS ie, '' AS im, '' AS responsavel, " &
+                "'' AS codexterno, '' AS cep, '' AS estado, '' AS logradouro, '' AS numero, '' AS complemento, '' AS bairro, '' AS municipio, '' AS cep1, '' AS estado1, '' AS logradouro1, '' AS numero1, " &
+                "'' AS complemento1, '' AS bairro1, '' AS municipio1, '' AS codmunicipio1, '' AS tel3, '' AS tel2, '' AS tel1, '' AS tel, '' AS email2, '' AS email1, '' AS email, '' AS fundacao, '' AS suframa, " &
+                "'' AS pais, '' AS codpais, '' AS banco, '' AS codbanco, '' AS agencia, '' AS conta, '' AS operacao, '' AS limcred, '' AS bloqueado, '' AS acessolivre, '' AS emiterps, '' AS obs, '' AS grupo, '' AS site, " &
+                "'' AS impressaodigital FROM rps where cnpjcliente = @cnpj"
             If tipobase = "2" Then
                 cmz.CommandText = strInstrucao
                 cmz.Connection = comm
