@@ -438,6 +438,7 @@ Public Class ZalratecBibliotecaTests
         Assert.StartsWith("ERRO", dados.Gravarmensalidade(mensalidade, 2, con))
         Assert.Equal(Campos("1 2 nomemensalista mesreferencia anoreferencia 1 0 codigobarras 150,00 0 datavencimento datapagamento codusuario 7 codrps formadepagamento"),
                      dados.Retornadadosmensalidades("1", "", 2, con, False))
+        Assert.Equal({"nomemensalista", "1", ""}, dados.Localizarmensalidades(0, "mensalista", 2, con))
         ' O hash cifra o código com sete dígitos, [data], valor cobrado, (valor recebido) e serviço.
         Assert.Equal(Criptografia.Crypto.Encrypt("0000001[05/03/2024]150,00(0)7", "CHAVE_CRIPTOGRAFIA"), Sql(con, "SELECT hash FROM mensalidades")(0))
 

@@ -480,17 +480,20 @@ Public Class Dadosmensalidades
         Dim cmd As New MySqlCommand(strInstrucao, objConexao)
         Dim lista As New List(Of String)
 
+        ' mensalidades has no nomecliente, cnpjcliente, responsavel or codcliente: searches 0 and 4
+        ' query nomemensalista and codmensalista; searches 2 and 3, which it has no column for,
+        ' throw to the caller.
         Select Case tipobusca
             Case 0
-                strInstrucao = "SELECT codigo, nomecliente , cnpjcliente , responsavel , codcliente FROM mensalidades WHERE nomecliente LIKE @busca"
+                strInstrucao = "SELECT codigo, nomemensalista, codmensalista FROM mensalidades WHERE nomemensalista LIKE @busca"
             Case 1
-                strInstrucao = "SELECT codigo, nomecliente , cnpjcliente , responsavel , codcliente FROM mensalidades WHERE codigo LIKE @busca"
+                strInstrucao = "SELECT codigo, nomemensalista, codmensalista FROM mensalidades WHERE codigo LIKE @busca"
             Case 2
-                strInstrucao = "SELECT codigo, nomecliente , cnpjcliente , responsavel , codcliente FROM mensalidades WHERE cnpjcliente LIKE @busca"
+                strInstrucao = "SELECT codigo, nomemensalista, codmensalista FROM mensalidades WHERE cnpjcliente LIKE @busca"
             Case 3
-                strInstrucao = "SELECT codigo, nomecliente , cnpjcliente , responsavel , codcliente FROM mensalidades WHERE responsavel LIKE @busca"
+                strInstrucao = "SELECT codigo, nomemensalista, codmensalista FROM mensalidades WHERE responsavel LIKE @busca"
             Case 4
-                strInstrucao = "SELECT codigo, nomecliente , cnpjcliente , responsavel , codcliente FROM mensalidades WHERE codcliente LIKE @busca"
+                strInstrucao = "SELECT codigo, nomemensalista, codmensalista FROM mensalidades WHERE codmensalista LIKE @busca"
         End Select
         ' The search text is wrapped in % on both sides, so it matches anywhere in the column; a %
         ' or _ inside strbusca also acts as a wildcard.
@@ -518,9 +521,11 @@ Public Class Dadosmensalidades
         End If
 
         For Each row As DataRow In tb.Rows
-            lista.Add(row("nome").ToString)
+            ' Each match adds nomemensalista, codigo, and an empty entry for the birth date the
+            ' table lacks.
+            lista.Add(row("nomemensalista").ToString)
             lista.Add(row("codigo").ToString)
-            lista.Add(row("nascimento").ToString)
+            lista.Add("")
         Next
 
         Return lista
