@@ -608,7 +608,7 @@ Public Class Dadossubcadastros
             Dim dt As New DataTable
             Dim ds1 As New DataSet
 
-            strInstrucao = "SELECT * FROM subcadastros where codigo = @codigo"
+            strInstrucao = "SELECT * FROM empresas where codigo = @codigo"
             If tipobase = "2" Then
                 objcmd2.CommandText = strInstrucao
                 objcmd2.Connection = conn2
@@ -661,7 +661,7 @@ Public Class Dadossubcadastros
 
 
         Try
-            strInstrucao = "UPDATE subcadastros SET numero2 = @numero2, complemento2 = @complemento2 Where codigo = @codigo"
+            strInstrucao = "UPDATE empresas SET numero2 = @numero2, complemento2 = @complemento2 Where codigo = @codigo"
             If tipobase = "2" Then
                 objcmd2.CommandText = strInstrucao
                 objcmd2.Connection = conn2
