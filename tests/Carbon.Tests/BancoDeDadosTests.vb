@@ -154,6 +154,7 @@ Public Class BancoDeDadosTests
         Assert.Equal("1", dados.Gravarsubcadastros(setor, 2, con))
         Assert.Equal({"4 - Produção"}, dados.Retornalistasubcadastros(5, "2", con, True, True))
         Assert.Equal({"Produção", "4", "5"}, dados.Localizarsubcadastros(0, "Prod", 2, con))
+        Assert.Equal({"4", "Produção", "", "1", "", "", "", "", ""}, dados.Retornadadostodosossubcadastrosativos(2, con))
         ' O lote e o último RPS da empresa vão para a ficha dela.
         Call New Dadosempresas().Gravarempresas(Preenchido(Of Dadosempresas.empresasObj)(), 2, con)
         Assert.Equal("1", dados.AtualizarLoteeRPS(1, "7", "42", 2, con))

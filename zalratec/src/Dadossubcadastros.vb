@@ -402,7 +402,10 @@ Public Class Dadossubcadastros
             Dim ds1 As New DataSet
 
 
-            strInstrucao = "SELECT * FROM subcadastros where ativo <> '0'"
+            ' subcadastros has no ativo column, so every row is listed as active. It has no nome
+            ' either: descricao is read in its place, and datacadastro, nascimento, codexterno,
+            ' cpf, expiracao and pass, which it has no column for, come back empty.
+            strInstrucao = "SELECT *, descricao AS nome, '' AS datacadastro, 1 AS ativo, '' AS nascimento, '' AS codexterno, '' AS cpf, '' AS expiracao, '' AS pass FROM subcadastros"
 
             If tipobase = "2" Then
                 objcmd2.CommandText = strInstrucao
