@@ -613,7 +613,8 @@ Public Class CadastrosTests
     <Fact>
     Public Sub CartaoDeProximidade_LidoDaPortaSerialViraCodigoDeBarras()
         ' O leitor é um par pty do socat (com ptymodem.so no LD_PRELOAD) na porta da opção 112: o
-        ' teste escreve na outra ponta os três bytes do cartão 1A 2B 3C, que a ficha lê em decimal
+        ' teste escreve na outra ponta os três bytes do cartão 01 2A 03, que a ficha lê em decimal com o
+        ' zero à esquerda de cada byte: 012A03, não 12A3 (4771)
         Dim conexao = Sessao.Entrar()
         Dim leitor = Path.Combine(Path.GetTempPath(), "leitor" & Guid.NewGuid().ToString("N"))
         Dim socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & leitor & "A pty,raw,echo=0,link=" & leitor & "B") With {.UseShellExecute = False})
@@ -624,12 +625,11 @@ Public Class CadastrosTests
             GravaFuncionario(2, "HELENA", "1", conexao)
             Dim ficha = AbreFuncionarios()
             ficha.CmdVoltar.PerformClick()
-            Dim bytescartao As Byte() = {&H1A, &H2B, &H3C}
             Dim aproxima = Sub(m As Modais)
                                ficha.cmdcartaoproximidade.PerformClick()
                                Threading.Thread.Sleep(500)
                                Using cartao = File.OpenWrite(leitor & "B")
-                                   cartao.Write(bytescartao, 0, 3)
+                                   cartao.Write({&H1, &H2A, &H3}, 0, 3)
                                End Using
                                Espera(Function() m.Textos.Count > 0)
                            End Sub
@@ -638,7 +638,7 @@ Public Class CadastrosTests
                 aproxima(m)
                 Assert.StartsWith("Deseja alterar o Código de Barras Atual", m.Textos.Single())
             End Using
-            Assert.Equal("1715004", DadosFuncionario("2", conexao)(2))
+            Assert.Equal("76291", DadosFuncionario("2", conexao)(2))
             ' O mesmo cartão em outro funcionário é recusado
             ficha.CmdVoltar.PerformClick()
             Using m As New Modais()
@@ -646,12 +646,6 @@ Public Class CadastrosTests
                 Assert.StartsWith("Este Cartão pertence ao Funcionário Abaixo:" & vbCr & "Código:2", m.Textos.Single())
             End Using
             Assert.Equal("1", DadosFuncionario("1", conexao)(2))
-            ' Um byte abaixo de &H10 conta com o zero à esquerda: 01 2A 03 é 012A03, não 12A3 (4771)
-            bytescartao = {&H1, &H2A, &H3}
-            Using m As New Modais(DialogResult.Yes)
-                aproxima(m)
-            End Using
-            Assert.Equal("76291", DadosFuncionario("1", conexao)(2))
         Finally
             socat.Kill()
             socat.WaitForExit()

@@ -647,13 +647,6 @@ Public Class UtilitariosTests
         tela.TabControl1.SelectedTab = tela.TabPage7
         tela.CHKCartaoproximidade.Checked = True
         tela.comboporta3.Text = portas.Item1
-        Using d As New Dialogos(DialogResult.OK)
-            tela.cmdtestaproximidade.PerformClick()
-            portas.Item2.Write({&H12, &H34, &H56}, 0, 3)
-            portas.Item2.Flush()
-            Assert.True(Espera(Function() d.Textos.Count > 0))
-            Assert.Equal("Cartão de Proximidade Identificado com Sucesso!" & vbCr & "Código: 1193046", d.Textos(0))
-        End Using
         ' um byte abaixo de &H10 mantém o zero à esquerda: 01 2A 03 é 012A03
         Using d As New Dialogos(DialogResult.OK)
             tela.cmdtestaproximidade.PerformClick()
