@@ -562,13 +562,13 @@ Public Class ZalratecBibliotecaTests
     End Sub
 
     ''' <summary>
-    ''' Uma base de teste com as tabelas do servidor de licenças vazias, como o substituto, e só o texto
+    ''' Uma base de teste com as tabelas do servidor de licenças vazias, as do substituto, e só o texto
     ''' dos comandos 3 e 4: o CNPJ não tem base, a conexão dela fica vazia e nenhum comando roda.
     ''' </summary>
     <Fact>
     Public Sub Utilitarios_TabelasDaBaseNovaQueNaoSeCriamDaoFalso()
         Dim servidor As String = NovaBase()
-        Sql(servidor, "DROP TABLE parametros; CREATE TABLE parametros (codigo VARCHAR(50) NOT NULL PRIMARY KEY, linkupdate LONGTEXT, versao VARCHAR(255)); CREATE TABLE clientesuso (codigo INT NOT NULL PRIMARY KEY, cnpj VARCHAR(255))")
+        Sql(servidor, "DROP TABLE parametros;" & vbLf & File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "clientesuso.sql")))
         Executa(servidor, "INSERT INTO parametros VALUES ('3', @p0, ''), ('4', @p1, '')", "CREATE TABLE t (a INT);" & vbCrLf, "INSERT INTO t VALUES (1);" & vbCrLf)
         Assert.False(New Utilitarios().ConfigurarTabelaseUsuariosIniciais("11.222.333/0001-81", "Oficina Lima", "Ana Lima", "2", servidor))
     End Sub
